@@ -1,0 +1,63 @@
+Option Compare Text
+Partial Class FrmDOC
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtsh As System.Windows.Forms.TextBox
+    Friend WithEvents CmbLb As ComboBoxTreeView
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtdj As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtspmc As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TxtTxm As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents BtnSelect_spbh As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents CmbDw As System.Windows.Forms.ComboBox
+    Friend WithEvents txtpfzk2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Txtpfzk1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtjhzk As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Txtzdlszk As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Txtlszk As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Chkjfsp_flag As System.Windows.Forms.CheckBox
+    Friend WithEvents Chkstop_flag As System.Windows.Forms.CheckBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Cmbcbs As System.Windows.Forms.ComboBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents LBmain As System.Windows.Forms.Label
+    Friend WithEvents PanLeft As System.Windows.Forms.Panel
+    Friend WithEvents TabSP As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_kc As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_khjg As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_gysjg As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_pic As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_spjj As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_saleset As System.Windows.Forms.TabPage
+    Friend WithEvents BtnLb_GEt As System.Windows.Forms.Button
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents LbReadme_Zk As System.Windows.Forms.Label
+    Friend WithEvents Lbqc_kc As System.Windows.Forms.Label
+    Friend WithEvents txtzhjhj As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Txtcbj As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Txtkcsx As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Txtkcxx As System.Windows.Forms.TextBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents DGVkcsl As System.Windows.Forms.DataGridView
+    Friend WithEvents Btnkhjg_cls As System.Windows.Forms.Button
+    Friend WithEvents Btnkhjg_del As System.Windows.Forms.Button
+End Class

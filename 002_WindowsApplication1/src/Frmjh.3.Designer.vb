@@ -1,0 +1,4 @@
+Partial Class Frmjh
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class UC_input_key
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents 退货数量超过可退数提醒ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 退货数量超过可退数ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 退货数量超过可退数不提醒ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 商品备注不录入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Line商品备注ToolStripMenuItem As ToolStripSeparator
+    Friend WithEvents 商品备注要求录入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 商品备注ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Panspbz As Panel
+    Friend WithEvents txtbz As TextBox
+    Friend WithEvents ChkDefault_bz As CheckBox
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Panbtn As Panel
+    Friend WithEvents Btnok As Button
+    Friend WithEvents btnSet_sp_find As Button
+    Friend WithEvents lbzkname As Label
+    Friend WithEvents ChkDefault_zk As CheckBox
+    Friend WithEvents PanZk As Panel
+    Friend WithEvents txtzk As TextBox
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents 添加新商品档案ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LineAddNewspToolStripMenuItem As ToolStripSeparator
+    Friend WithEvents 商品录入时的筛选设置ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Line单价取值ToolStripMenuItem As ToolStripSeparator
+    Friend WithEvents 折扣取值ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 零售折扣ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 批发折扣1ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 批发折扣2ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 进货折扣ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 会员折扣ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 按客户信息中设定的定价方式ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Line折扣录入方式ToolStripMenuItem As ToolStripSeparator
+    Friend WithEvents Line退货数量超过可退数ToolStripMenuItem As ToolStripSeparator
+    Friend WithEvents lbthsl As Label
+    Friend WithEvents lbthsl_DispText As Label
+    Friend WithEvents ChkDefault_sl As CheckBox
+    Friend WithEvents Txtsl As TextBox
+    Friend WithEvents BtnSelect_spbh As Button
+    Friend WithEvents txtbhtm As TextBox
+    Friend WithEvents lbslname As Label
+    Friend WithEvents 导入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents 从txt文件导入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 从Excel文件导入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents 从进货单导入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 从批发单导入ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 从盘点单导入ToolStripMenuItem As ToolStripMenuItem
+End Class

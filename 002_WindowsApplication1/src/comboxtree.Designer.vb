@@ -1,0 +1,27 @@
+Partial Class comboxtree
+    Inherits System.ComponentModel.Component
+
+    'Component 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Component 设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Component 设计器所必需的
+    '可以使用 Component 设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        components = New System.ComponentModel.Container()
+    End Sub
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmDoc_Find
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents panmain As System.Windows.Forms.Panel
+    Friend WithEvents LBmain As System.Windows.Forms.Label
+    Friend WithEvents TVLB As System.Windows.Forms.TreeView
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents PanTv As System.Windows.Forms.Panel
+    Friend WithEvents Pan_find As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Pan_btn As System.Windows.Forms.Panel
+    Friend WithEvents Btnclose As System.Windows.Forms.Button
+    Friend WithEvents BtnPrn As System.Windows.Forms.Button
+    Friend WithEvents BtnSelect_Sp_2 As System.Windows.Forms.Button
+    Friend WithEvents BtnSelect_Sp_1 As System.Windows.Forms.Button
+    Friend WithEvents BtnDel As System.Windows.Forms.Button
+    Friend WithEvents BtnAdd As System.Windows.Forms.Button
+    Friend WithEvents BtnFind As System.Windows.Forms.Button
+    Friend WithEvents BtnDgvSet As System.Windows.Forms.Button
+    Friend WithEvents BtnLook As System.Windows.Forms.Button
+    Friend WithEvents btntool As System.Windows.Forms.Button
+    Friend WithEvents ContextMenuStripTool As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 打印标价签ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 批量更改ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 导入导出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从excel文件导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 从mdb文件导入ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 导出为mdb文件ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 导出为excel文件ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UC_find_windows_sp1 As WindowsApplication1.UC_find_windows_sp
+    Friend WithEvents CmbStoreName As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ChkNo_Clear_Dgv As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 选取所有行ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 反向选取ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 取消所有选取ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UC_Select_Ck1 As WindowsApplication1.UC_Select_Ck
+    Friend WithEvents ContextMenuStrip_sp As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 查看商品ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 复制条形码ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 复制品名ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设置查询结果显示顺序ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbselect_readme As System.Windows.Forms.Label
+    Friend WithEvents btnhelp As System.Windows.Forms.Button
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 显示与商品发生过采购业务的供应商ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+End Class

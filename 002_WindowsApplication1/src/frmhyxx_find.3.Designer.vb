@@ -1,0 +1,4 @@
+Partial Class frmhyxx_find
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,37 @@
+Option Compare Text
+Imports WindowsApplication1.MyProg
+Public Class frmlb_mc
+
+    Private Sub focusmove_Keydown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtMc.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            ' Enter moves focus on in tab order, to the confirm button.
+            Me.SelectNextControl(sender, True, True, True, True)
+        End If
+
+    End Sub
+
+    Private Sub Btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnclose.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
+        ' The empty check runs on the value returned by OC_Str_Rules, and that value stays in the
+        ' box for the caller.
+        TxtMc.Text = OC_Str_Rules(TxtMc.Text)
+
+        If TxtMc.Text = "" Then
+            MsgBox("名称不可以为空！")
+            Exit Sub
+        End If
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Public Sub New()
+
+        ' 此调用是 Windows 窗体设计器所必需的。
+        InitializeComponent()
+
+        ' 在 InitializeComponent() 调用之后添加任何初始化。
+        SetIcon(Me)
+    End Sub
+End Class

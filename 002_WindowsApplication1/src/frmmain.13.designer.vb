@@ -1,0 +1,52 @@
+Partial Class frmmain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents UC_Btn_Down_base_jsfs3 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_gyslb As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_gysxx2 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_splb As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_frmdoc3 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents PanMid_kcgl As System.Windows.Forms.Panel
+    Friend WithEvents Uc_Btn_Mid_kcbs As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_kcby As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_kcpd As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents UC_Btn_Down_base_ywdjbz2 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_storename4 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_splb2 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_frmdoc4 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Uc_Btn_Mid_kczc As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents PanMid_qtyw As System.Windows.Forms.Panel
+    Friend WithEvents Uc_Btn_Mid_qtsr As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_xsys As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_hycz As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents UC_Btn_Down_base_fylb As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_ywdjbz As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_hyxx3 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_sllb As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_jsfs4 As WindowsApplication1.UC_Btn_Down_base
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Panel15 As System.Windows.Forms.Panel
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Uc_Btn_Mid_zz As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_fyzc As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_cgyf As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents PanMid_systool As System.Windows.Forms.Panel
+    Friend WithEvents Uc_Btn_Mid_alltool As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_jz As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_sysset As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_printbq As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_chgyg As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents UC_Btn_Down_base_about As WindowsApplication1.UC_Btn_Down_base
+End Class

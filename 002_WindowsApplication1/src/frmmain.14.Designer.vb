@@ -1,0 +1,50 @@
+Partial Class frmmain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents UC_Btn_Down_base_ygxx As UC_Btn_Down_base
+    Friend WithEvents UC_Btn_Down_base_gsxx As UC_Btn_Down_base
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents PanMid_exit As System.Windows.Forms.Panel
+    Friend WithEvents ContextMenu_tool As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 非正常退出的单据ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 清除所有表格的格式设置ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 删除所有记忆的客户单价ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 删除所有记忆的供应商单价ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 删除所有分店的价格ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 移出单据删除单据ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 移回单据ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 系统重建ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 零售活动定义ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem39 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 导入旧版软件里的数据ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem40 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 导入旧版软件里的数据ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbgstel As System.Windows.Forms.Label
+    Friend WithEvents lbreginfo As System.Windows.Forms.Label
+    Friend WithEvents lbver As System.Windows.Forms.Label
+    Friend WithEvents lbhttp As System.Windows.Forms.LinkLabel
+    Friend WithEvents Timelivdog As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripMenuItem41 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 调拨单ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem42 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 调拨单ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Uc_Btn_Mid_db As Uc_Btn_Mid
+    Friend WithEvents 期初建帐ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 录入商品的期初库存成本单价ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 录入客户的期初应收款ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 录入供应商的期初应付款ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem43 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 结束期初ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 打印设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem46 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 期初建帐ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 录入商品的期初库存成本单价ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 录入客户的期初应收款ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 录入供应商的期初应付款ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem47 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 结束期初ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+End Class

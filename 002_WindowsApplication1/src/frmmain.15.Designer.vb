@@ -1,0 +1,55 @@
+Partial Class frmmain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 系统日志ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 关于系统ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Uc_Btn_Mid_prnset As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripLBreg As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents 打印商品标签ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem48 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 打印商品标签ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem49 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Uc_Btn_Mid_gsxx As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents Uc_Btn_Mid_ygxx As WindowsApplication1.Uc_Btn_Mid
+    Friend WithEvents 检查更新ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripLBver As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Btntalk As System.Windows.Forms.Button
+    Friend WithEvents BtnStart_Promt As System.Windows.Forms.Button
+    Friend WithEvents ContextMenu_ShortCuts_Key As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 快捷键_商品档案 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_前台零售 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_库存管理 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_采购进货 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_客户信息 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_商品库存查询 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_经营报表 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_聊天室 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_业务提醒 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_批发销售 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_会员信息 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 快捷键_退出系统 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanMid_report As System.Windows.Forms.Panel
+    Friend WithEvents UC_Btn_Down_report3 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report4 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents UC_Btn_Down_report5 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report6 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report7 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report8 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report1 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report2 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report9 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report10 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report11 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report12 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report13 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report14 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report15 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents UC_Btn_Down_report16 As WindowsApplication1.UC_Btn_Down_report
+    Friend WithEvents 使用帮助ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 聊天室ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 检查更新ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 使用帮助ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 其它属性1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,61 @@
+Partial Class frmpf
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 复制商品与单据到mdb文件ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+
+    Friend WithEvents 从mdb文件导入商品与单据ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip_Look As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 查看本单的操作记录ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbkh_qkxx As System.Windows.Forms.Label
+    Friend WithEvents cmbJgType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtjqbh As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents 查看单据利润ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents dgvxsjr As System.Windows.Forms.DataGridView
+    Friend WithEvents ContextMenuStrip_xsjr As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents 查看客户ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 查看本单的结算记录ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txthjmy As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txthjtcje As System.Windows.Forms.TextBox
+    Friend WithEvents txtpc As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents cmbchfs As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents 从Excel文件导入商品与单据 As ToolStripMenuItem
+    Friend WithEvents 调整数量ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents btnFind_dj As Button
+    Friend WithEvents Uc_kh1 As Uc_kh
+    Friend WithEvents btnnextdj As Button
+    Friend WithEvents btnupdj As Button
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents ContextMenuStrip_disp_history As ContextMenuStrip
+    Friend WithEvents 显示销售历史ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 显示对象ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 销售历史_所有客户ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 销售历史_只显示当前客户ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 显示方式ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 销售历史_汇总ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents 销售历史_明细ToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents btndisp_xsjr As Button
+    Friend WithEvents lbcjtzd As Label
+    Friend WithEvents lblock_readme As Label
+    Friend WithEvents lbdispic As LinkLabel
+    Friend WithEvents UC_ywdj_pic_list1 As UC_ywdj_pic_list
+    Friend WithEvents lbdispshxx As LinkLabel
+    Friend WithEvents panshxx As Panel
+    Friend WithEvents txtshxx_sj As TextBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents txtshxx_dh As TextBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents txtshxx_lxr As TextBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents txtshxx_dz As TextBox
+    Friend WithEvents btnselect_shxx As Button
+    Friend WithEvents lbkh_qkxx2 As Label
+End Class

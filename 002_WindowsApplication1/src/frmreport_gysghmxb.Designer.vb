@@ -1,0 +1,317 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmreport_gysghmxb
+    Inherits System.Windows.Forms.Form
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意:  以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label29 = New System.Windows.Forms.Label()
+        Me.BtnPrn = New System.Windows.Forms.Button()
+        Me.BtnDgvSet = New System.Windows.Forms.Button()
+        Me.Btnlook = New System.Windows.Forms.Button()
+        Me.Pan_find = New System.Windows.Forms.Panel()
+        Me.Uc_Gys1 = New WindowsApplication1.Uc_Gys()
+        Me.DTPrq2 = New System.Windows.Forms.DateTimePicker()
+        Me.DTPrq1 = New System.Windows.Forms.DateTimePicker()
+        Me.chksubtotal = New System.Windows.Forms.CheckBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Pan_btn = New System.Windows.Forms.Panel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Btnclose = New System.Windows.Forms.Button()
+        Me.BtnFind = New System.Windows.Forms.Button()
+        Me.LBmain = New System.Windows.Forms.Label()
+        Me.DGV = New System.Windows.Forms.DataGridView()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.Panmain = New System.Windows.Forms.Panel()
+        Me.Pan_find.SuspendLayout()
+        Me.Pan_btn.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        CType(Me.DGV, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel4.SuspendLayout()
+        Me.Panmain.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Label29
+        '
+        Me.Label29.AutoSize = True
+        Me.Label29.Location = New System.Drawing.Point(431, 68)
+        Me.Label29.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Size = New System.Drawing.Size(75, 15)
+        Me.Label29.TabIndex = 679
+        Me.Label29.Text = "起始日期:"
+        '
+        'BtnPrn
+        '
+        Me.BtnPrn.AutoSize = True
+        Me.BtnPrn.Dock = System.Windows.Forms.DockStyle.Left
+        Me.BtnPrn.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnPrn.Location = New System.Drawing.Point(206, 6)
+        Me.BtnPrn.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnPrn.Name = "BtnPrn"
+        Me.BtnPrn.Size = New System.Drawing.Size(108, 38)
+        Me.BtnPrn.TabIndex = 2
+        Me.BtnPrn.Text = "&P 打印、导出"
+        Me.BtnPrn.UseVisualStyleBackColor = True
+        '
+        'BtnDgvSet
+        '
+        Me.BtnDgvSet.AutoSize = True
+        Me.BtnDgvSet.Dock = System.Windows.Forms.DockStyle.Left
+        Me.BtnDgvSet.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnDgvSet.Location = New System.Drawing.Point(314, 6)
+        Me.BtnDgvSet.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnDgvSet.Name = "BtnDgvSet"
+        Me.BtnDgvSet.Size = New System.Drawing.Size(100, 38)
+        Me.BtnDgvSet.TabIndex = 3
+        Me.BtnDgvSet.Text = "表格设置"
+        Me.BtnDgvSet.UseVisualStyleBackColor = True
+        '
+        'Btnlook
+        '
+        Me.Btnlook.AutoSize = True
+        Me.Btnlook.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Btnlook.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Btnlook.Location = New System.Drawing.Point(106, 6)
+        Me.Btnlook.Margin = New System.Windows.Forms.Padding(4)
+        Me.Btnlook.Name = "Btnlook"
+        Me.Btnlook.Size = New System.Drawing.Size(100, 38)
+        Me.Btnlook.TabIndex = 1
+        Me.Btnlook.Text = "&L 查看单据"
+        Me.Btnlook.UseVisualStyleBackColor = True
+        '
+        'Pan_find
+        '
+        Me.Pan_find.BackColor = System.Drawing.Color.Gainsboro
+        Me.Pan_find.Controls.Add(Me.Uc_Gys1)
+        Me.Pan_find.Controls.Add(Me.DTPrq2)
+        Me.Pan_find.Controls.Add(Me.DTPrq1)
+        Me.Pan_find.Controls.Add(Me.chksubtotal)
+        Me.Pan_find.Controls.Add(Me.Label1)
+        Me.Pan_find.Controls.Add(Me.Label29)
+        Me.Pan_find.Controls.Add(Me.Pan_btn)
+        Me.Pan_find.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Pan_find.Location = New System.Drawing.Point(0, 50)
+        Me.Pan_find.Margin = New System.Windows.Forms.Padding(4)
+        Me.Pan_find.Name = "Pan_find"
+        Me.Pan_find.Size = New System.Drawing.Size(1184, 129)
+        Me.Pan_find.TabIndex = 18
+        '
+        'Uc_Gys1
+        '
+        Me.Uc_Gys1.BackColor = System.Drawing.Color.Transparent
+        Me.Uc_Gys1.Location = New System.Drawing.Point(18, 59)
+        Me.Uc_Gys1.Name = "Uc_Gys1"
+        Me.Uc_Gys1.Size = New System.Drawing.Size(375, 34)
+        Me.Uc_Gys1.TabIndex = 0
+        '
+        'DTPrq2
+        '
+        Me.DTPrq2.CustomFormat = "yyyy-MM-dd HH:mm:ss"
+        Me.DTPrq2.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DTPrq2.Location = New System.Drawing.Point(514, 95)
+        Me.DTPrq2.Margin = New System.Windows.Forms.Padding(4)
+        Me.DTPrq2.Name = "DTPrq2"
+        Me.DTPrq2.Size = New System.Drawing.Size(204, 25)
+        Me.DTPrq2.TabIndex = 2
+        '
+        'DTPrq1
+        '
+        Me.DTPrq1.CustomFormat = "yyyy-MM-dd HH:mm:ss"
+        Me.DTPrq1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DTPrq1.Location = New System.Drawing.Point(514, 60)
+        Me.DTPrq1.Margin = New System.Windows.Forms.Padding(4)
+        Me.DTPrq1.Name = "DTPrq1"
+        Me.DTPrq1.Size = New System.Drawing.Size(204, 25)
+        Me.DTPrq1.TabIndex = 1
+        '
+        'chksubtotal
+        '
+        Me.chksubtotal.AutoSize = True
+        Me.chksubtotal.Checked = True
+        Me.chksubtotal.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chksubtotal.Location = New System.Drawing.Point(94, 99)
+        Me.chksubtotal.Margin = New System.Windows.Forms.Padding(4)
+        Me.chksubtotal.Name = "chksubtotal"
+        Me.chksubtotal.Size = New System.Drawing.Size(149, 19)
+        Me.chksubtotal.TabIndex = 3
+        Me.chksubtotal.Text = "对供应商进行小计"
+        Me.chksubtotal.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(431, 102)
+        Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(75, 15)
+        Me.Label1.TabIndex = 680
+        Me.Label1.Text = "终止日期:"
+        '
+        'Pan_btn
+        '
+        Me.Pan_btn.BackColor = System.Drawing.Color.Silver
+        Me.Pan_btn.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Pan_btn.Controls.Add(Me.Panel2)
+        Me.Pan_btn.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Pan_btn.Location = New System.Drawing.Point(0, 0)
+        Me.Pan_btn.Margin = New System.Windows.Forms.Padding(4)
+        Me.Pan_btn.Name = "Pan_btn"
+        Me.Pan_btn.Size = New System.Drawing.Size(1184, 54)
+        Me.Pan_btn.TabIndex = 0
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.Btnclose)
+        Me.Panel2.Controls.Add(Me.BtnDgvSet)
+        Me.Panel2.Controls.Add(Me.BtnPrn)
+        Me.Panel2.Controls.Add(Me.Btnlook)
+        Me.Panel2.Controls.Add(Me.BtnFind)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Panel2.Location = New System.Drawing.Point(0, 0)
+        Me.Panel2.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Padding = New System.Windows.Forms.Padding(6)
+        Me.Panel2.Size = New System.Drawing.Size(1104, 50)
+        Me.Panel2.TabIndex = 11
+        '
+        'Btnclose
+        '
+        Me.Btnclose.AutoSize = True
+        Me.Btnclose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Btnclose.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Btnclose.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Btnclose.Location = New System.Drawing.Point(414, 6)
+        Me.Btnclose.Margin = New System.Windows.Forms.Padding(4)
+        Me.Btnclose.Name = "Btnclose"
+        Me.Btnclose.Size = New System.Drawing.Size(100, 38)
+        Me.Btnclose.TabIndex = 4
+        Me.Btnclose.Text = "&X 关闭"
+        Me.Btnclose.UseVisualStyleBackColor = True
+        '
+        'BtnFind
+        '
+        Me.BtnFind.AutoSize = True
+        Me.BtnFind.Dock = System.Windows.Forms.DockStyle.Left
+        Me.BtnFind.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnFind.Location = New System.Drawing.Point(6, 6)
+        Me.BtnFind.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnFind.Name = "BtnFind"
+        Me.BtnFind.Size = New System.Drawing.Size(100, 38)
+        Me.BtnFind.TabIndex = 0
+        Me.BtnFind.Text = "&F 统计"
+        Me.BtnFind.UseVisualStyleBackColor = True
+        '
+        'LBmain
+        '
+        Me.LBmain.AutoSize = True
+        Me.LBmain.Font = New System.Drawing.Font("宋体", 15.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.LBmain.Location = New System.Drawing.Point(13, 12)
+        Me.LBmain.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.LBmain.Name = "LBmain"
+        Me.LBmain.Size = New System.Drawing.Size(220, 25)
+        Me.LBmain.TabIndex = 0
+        Me.LBmain.Text = "供应商供货明细表"
+        '
+        'DGV
+        '
+        Me.DGV.AllowDrop = True
+        Me.DGV.AllowUserToAddRows = False
+        Me.DGV.AllowUserToDeleteRows = False
+        Me.DGV.AllowUserToOrderColumns = True
+        Me.DGV.AllowUserToResizeRows = False
+        Me.DGV.BackgroundColor = System.Drawing.SystemColors.ButtonFace
+        Me.DGV.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DGV.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DGV.Location = New System.Drawing.Point(0, 0)
+        Me.DGV.Margin = New System.Windows.Forms.Padding(4)
+        Me.DGV.Name = "DGV"
+        Me.DGV.ReadOnly = True
+        Me.DGV.RowTemplate.Height = 23
+        Me.DGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGV.Size = New System.Drawing.Size(1184, 547)
+        Me.DGV.TabIndex = 0
+        '
+        'Panel4
+        '
+        Me.Panel4.Controls.Add(Me.DGV)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel4.Location = New System.Drawing.Point(0, 179)
+        Me.Panel4.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(1184, 547)
+        Me.Panel4.TabIndex = 19
+        '
+        'Panmain
+        '
+        Me.Panmain.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Panmain.Controls.Add(Me.LBmain)
+        Me.Panmain.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panmain.Location = New System.Drawing.Point(0, 0)
+        Me.Panmain.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panmain.Name = "Panmain"
+        Me.Panmain.Size = New System.Drawing.Size(1184, 50)
+        Me.Panmain.TabIndex = 17
+        '
+        'frmreport_gysghmxb
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.Btnclose
+        Me.ClientSize = New System.Drawing.Size(1184, 726)
+        Me.Controls.Add(Me.Panel4)
+        Me.Controls.Add(Me.Pan_find)
+        Me.Controls.Add(Me.Panmain)
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.Name = "frmreport_gysghmxb"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "供应商供货明细表"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.Pan_find.ResumeLayout(False)
+        Me.Pan_find.PerformLayout()
+        Me.Pan_btn.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        CType(Me.DGV, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel4.ResumeLayout(False)
+        Me.Panmain.ResumeLayout(False)
+        Me.Panmain.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents BtnPrn As System.Windows.Forms.Button
+    Friend WithEvents BtnDgvSet As System.Windows.Forms.Button
+    Friend WithEvents Btnlook As System.Windows.Forms.Button
+    Friend WithEvents Pan_find As System.Windows.Forms.Panel
+    Friend WithEvents DTPrq2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DTPrq1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Pan_btn As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Btnclose As System.Windows.Forms.Button
+    Friend WithEvents BtnFind As System.Windows.Forms.Button
+    Friend WithEvents LBmain As System.Windows.Forms.Label
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panmain As System.Windows.Forms.Panel
+    Friend WithEvents chksubtotal As System.Windows.Forms.CheckBox
+    Friend WithEvents Uc_Gys1 As WindowsApplication1.Uc_Gys
+End Class

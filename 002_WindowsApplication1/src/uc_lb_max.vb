@@ -1,0 +1,6 @@
+''' <summary>
+''' Category button that fills the control, coloured LimeGreen.
+''' </summary>
+Public Class uc_lb_max
+
+End Class
