@@ -4,5 +4,5 @@ Friend Module Module1
     ''' any caller can change them.
     ''' </summary>
     Public Sys_Mdb_Filename As String = "bksys.mdb"
-    Public Main_Mdb_Filename As String = "bkdb.mdb"
+    Public Main_Mdb_Filename As String = "bkdata.mdb"
 End Module

@@ -97,7 +97,7 @@ Public Class frmDb_Link_CHG
         objresult = objfolderdialog.ShowDialog '显示窗体
         objfolderdialog.Dispose() '释放资源
         If objresult = Windows.Forms.DialogResult.OK Then
-            Me.TxtDbPath.Text = objfolderdialog.FileName '如果单击确定,则将选择的路径显示到文本框中
+            Me.TxtDbPath.Text = System.IO.Path.GetDirectoryName(objfolderdialog.FileName) '如果单击确定,则将选择的路径显示到文本框中
         Else
             Exit Sub
         End If

@@ -7,10 +7,10 @@ Partial Public Class Class_hy
     Dim SqlStr As String = ""
     Dim Dt As New DataTable
     Dim N As Integer
-    Public Jf_Add_Dec_Ywlx As _Jf_Add_Dec_Ywlx = New _Jf_Add_Dec_Ywlx With {.AddJf = "手工增加积分", .UseJf = "使用积分",
+    Public Shared Jf_Add_Dec_Ywlx As _Jf_Add_Dec_Ywlx = New _Jf_Add_Dec_Ywlx With {.AddJf = "手工增加积分", .UseJf = "使用积分",
                                                                              .CancelUseJf = "撤消使用积分", .LsAddJf = "零售生成积分"}
     Public HYCZD As _DJStruct_HYCZD
-    Public Hy_Pass_Check_Mode As _Hy_Pass_Check_Mode = New _Hy_Pass_Check_Mode With {.Dx = "短信", .Pass = "密码"}
+    Public Shared Hy_Pass_Check_Mode As _Hy_Pass_Check_Mode = New _Hy_Pass_Check_Mode With {.Dx = "短信", .Pass = "密码"}
     Public Hyxx As _HY
 
     Public Hyxx_From_In_Struct() As _HY

@@ -9,7 +9,7 @@ Partial Public Class FrmDOC
 
     Dim Item_Type As String = "商品"
 
-    Dim SP As New Class_SP
+    Public SP As New Class_SP
 
     Dim _Sou_bkid As Long = 0
     Dim _Clear_Val_Flag As Boolean = False

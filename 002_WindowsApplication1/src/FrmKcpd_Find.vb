@@ -887,7 +887,7 @@ Public Class FrmKcpd_Find
 
             Dim New_Rq As Date = Now
 
-            Dim tmp_pddj_obj As Mdl_金额_收款单_付款单._DJStruct_PDD
+            Dim tmp_pddj_obj As MyDJ.Mdl_金额_收款单_付款单._DJStruct_PDD
 
             '盘点单就是一个库存仓库 一个信息  建立一个盘点待审核单
             For i As Integer = 0 To pd_old_bkids_find_i

@@ -3,13 +3,6 @@ Imports System.Data.SqlClient
 Partial Public Class frmqt
     Inherits System.Windows.Forms.Form
 
-    Public TH_Flag As Boolean
-    ''' <summary>
-    ''' 下面的变量是用来标记当前最新的交易挂起情况的
-    ''' </summary>
-    ''' <remarks></remarks>
-    Dim Str_Jygq_Num As String
-
     Private Function Chg_JYZK() As Boolean
         Dim frmZk As frmqt_chg_zdzk
         Dim oldJe, oldSl, newZk As Decimal

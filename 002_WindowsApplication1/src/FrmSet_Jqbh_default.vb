@@ -32,7 +32,7 @@ Public Class FrmSet_Jqbh_default
                 .T_Dt = Dt
                 .T_Dgv = DGV
                 .T_Sumcol_Text = ""
-                .T_Sumcol_hjcols() = {}
+                .T_Sumcol_hjcols = {}
                 .T_RowHeadersVisible = False
                 .T_table_Name = ""
                 .OC_Dt_To_Dgv()

@@ -14,84 +14,84 @@ Partial Public Class frmgys
     ''' overwritten from whatever Gysxx holds.
     ''' </summary>
     Public Sub Load_gysxx(ByVal gysbh As String, ByVal Clear_Val_Flag As Boolean)
-        Gys_Read(gysbh, "")
+        Gys.Gys_Read(gysbh, "")
 
         If Clear_Val_Flag = False Then
-            If Gysxx.gysbh = "" Then
+            If Gys.Gysxx.gysbh = "" Then
                 Exit Sub
             End If
         End If
 
         ' LbSou_bh and LbSou_mc keep the loaded code and name. BtnChg uses them to detect a code
         ' change and as the key of the record to change.
-        LbSou_bh.Text = Gysxx.gysbh
-        Txtbh.Text = Gysxx.gysbh
+        LbSou_bh.Text = Gys.Gysxx.gysbh
+        Txtbh.Text = Gys.Gysxx.gysbh
 
-        LbSou_mc.Text = Gysxx.gysmc
-        TxtMc.Text = Gysxx.gysmc
+        LbSou_mc.Text = Gys.Gysxx.gysmc
+        TxtMc.Text = Gys.Gysxx.gysmc
 
-        CmbLb.Text = Gysxx.Lb
+        CmbLb.Text = Gys.Gysxx.Lb
 
         ' Adds the stored name first so it is among the items when Text is set, even if the list
         ' lacks it.
-        If Check_CMB_samp_strval(cmbstorename, Gysxx.StoreName) = False Then cmbstorename.Items.Add(Gysxx.StoreName)
-        cmbstorename.Text = Gysxx.StoreName
+        If Check_CMB_samp_strval(cmbstorename, Gys.Gysxx.StoreName) = False Then cmbstorename.Items.Add(Gys.Gysxx.StoreName)
+        cmbstorename.Text = Gys.Gysxx.StoreName
 
-        TxtDh.Text = Gysxx.Dh
-        TxtSj.Text = Gysxx.Sj
-        Txtcz.Text = Gysxx.Cz
-        Txtemail.Text = Gysxx.Email
-        Txthttp.Text = Gysxx.Http
-        txtqq.Text = Gysxx.qq
-        Txtyb.Text = Gysxx.Yb
-        TxtDz.Text = Gysxx.Dz
-        CmbKhh1.Text = Gysxx.Khh0.ToString()
-        cmbkhh2.Text = Gysxx.Khh1.ToString()
-        cmbkhh3.Text = Gysxx.Khh2.ToString()
-        cmbkhh4.Text = Gysxx.Khh3.ToString()
-        Txtzh1.Text = Gysxx.Zh0.ToString()
-        txtzh2.Text = Gysxx.Zh1.ToString()
-        txtzh3.Text = Gysxx.Zh2.ToString()
-        txtzh4.Text = Gysxx.Zh3.ToString()
-        txtsh.Text = Gysxx.Sh
-        txtbz.Text = Gysxx.Bz
+        TxtDh.Text = Gys.Gysxx.Dh
+        TxtSj.Text = Gys.Gysxx.Sj
+        Txtcz.Text = Gys.Gysxx.Cz
+        Txtemail.Text = Gys.Gysxx.Email
+        Txthttp.Text = Gys.Gysxx.Http
+        txtqq.Text = Gys.Gysxx.qq
+        Txtyb.Text = Gys.Gysxx.Yb
+        TxtDz.Text = Gys.Gysxx.Dz
+        CmbKhh1.Text = Gys.Gysxx.Khh0.ToString()
+        cmbkhh2.Text = Gys.Gysxx.Khh1.ToString()
+        cmbkhh3.Text = Gys.Gysxx.Khh2.ToString()
+        cmbkhh4.Text = Gys.Gysxx.Khh3.ToString()
+        Txtzh1.Text = Gys.Gysxx.Zh0.ToString()
+        txtzh2.Text = Gys.Gysxx.Zh1.ToString()
+        txtzh3.Text = Gys.Gysxx.Zh2.ToString()
+        txtzh4.Text = Gys.Gysxx.Zh3.ToString()
+        txtsh.Text = Gys.Gysxx.Sh
+        txtbz.Text = Gys.Gysxx.Bz
 
-        cmbjsfs.Text = Gysxx.Jsfs
-        cmbfhfs.Text = Gysxx.Fhfs
-        cmbjyfw.Text = Gysxx.Jyfw
-        cmbxydj.Text = Gysxx.Xydj
-        txtfkqx.Text = CStr(Gysxx.Fkqx)
+        cmbjsfs.Text = Gys.Gysxx.Jsfs
+        cmbfhfs.Text = Gys.Gysxx.Fhfs
+        cmbjyfw.Text = Gys.Gysxx.Jyfw
+        cmbxydj.Text = Gys.Gysxx.Xydj
+        txtfkqx.Text = CStr(Gys.Gysxx.Fkqx)
 
-        txtzje.Text = Gysxx.Zje.ToString(LOA_Str_dj_xsd)
-        txtzfk.Text = Gysxx.Zfk.ToString(LOA_Str_dj_xsd)
-        txtzyuf.Text = Gysxx.Zyuf.ToString(LOA_Str_dj_xsd)
-        txtzql.Text = Gysxx.Zql.ToString(LOA_Str_dj_xsd)
+        txtzje.Text = Gys.Gysxx.Zje.ToString(LOA_Str_dj_xsd)
+        txtzfk.Text = Gys.Gysxx.Zfk.ToString(LOA_Str_dj_xsd)
+        txtzyuf.Text = Gys.Gysxx.Zyuf.ToString(LOA_Str_dj_xsd)
+        txtzql.Text = Gys.Gysxx.Zql.ToString(LOA_Str_dj_xsd)
         ' This must come after txtzje is set, because setting txtzje fires TextChanged, which
         ' copies that value into txtzyif.
-        txtzyif.Text = Gysxx.Zyif.ToString(LOA_Str_dj_xsd)
+        txtzyif.Text = Gys.Gysxx.Zyif.ToString(LOA_Str_dj_xsd)
 
-        chkstop.Checked = Gysxx.Stop_Flag
+        chkstop.Checked = Gys.Gysxx.Stop_Flag
 
-        TxtLxr1.Text = Gysxx.Lxr(0).Xm
-        txtzw1.Text = Gysxx.Lxr(0).Zw
-        txtdh1.Text = Gysxx.Lxr(0).Dh
-        txtsj1.Text = Gysxx.Lxr(0).Sj
-        txtqq1.Text = Gysxx.Lxr(0).Qq
-        txtemail1.Text = Gysxx.Lxr(0).Email
+        TxtLxr1.Text = Gys.Gysxx.Lxr(0).Xm
+        txtzw1.Text = Gys.Gysxx.Lxr(0).Zw
+        txtdh1.Text = Gys.Gysxx.Lxr(0).Dh
+        txtsj1.Text = Gys.Gysxx.Lxr(0).Sj
+        txtqq1.Text = Gys.Gysxx.Lxr(0).Qq
+        txtemail1.Text = Gys.Gysxx.Lxr(0).Email
 
-        TxtLxr2.Text = Gysxx.Lxr(1).Xm
-        txtzw2.Text = Gysxx.Lxr(1).Zw
-        txtdh2.Text = Gysxx.Lxr(1).Dh
-        txtsj2.Text = Gysxx.Lxr(1).Sj
-        txtqq2.Text = Gysxx.Lxr(1).Qq
-        txtemail2.Text = Gysxx.Lxr(1).Email
+        TxtLxr2.Text = Gys.Gysxx.Lxr(1).Xm
+        txtzw2.Text = Gys.Gysxx.Lxr(1).Zw
+        txtdh2.Text = Gys.Gysxx.Lxr(1).Dh
+        txtsj2.Text = Gys.Gysxx.Lxr(1).Sj
+        txtqq2.Text = Gys.Gysxx.Lxr(1).Qq
+        txtemail2.Text = Gys.Gysxx.Lxr(1).Email
 
-        TxtLxr3.Text = Gysxx.Lxr(2).Xm
-        txtzw3.Text = Gysxx.Lxr(2).Zw
-        txtdh3.Text = Gysxx.Lxr(2).Dh
-        txtsj3.Text = Gysxx.Lxr(2).Sj
-        txtqq3.Text = Gysxx.Lxr(2).Qq
-        txtemail3.Text = Gysxx.Lxr(2).Email
+        TxtLxr3.Text = Gys.Gysxx.Lxr(2).Xm
+        txtzw3.Text = Gys.Gysxx.Lxr(2).Zw
+        txtdh3.Text = Gys.Gysxx.Lxr(2).Dh
+        txtsj3.Text = Gys.Gysxx.Lxr(2).Sj
+        txtqq3.Text = Gys.Gysxx.Lxr(2).Qq
+        txtemail3.Text = Gys.Gysxx.Lxr(2).Email
     End Sub
 
     Private Sub me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -168,102 +168,102 @@ Partial Public Class frmgys
     End Sub
 
     Private Sub Write_xx_To_gys()
-        Gysxx.gysbh = OC_Str_Rules(Txtbh.Text)
-        Gysxx.gysmc = OC_Str_Rules(TxtMc.Text)
-        Gysxx.Lb = OC_Str_Rules(CmbLb.Text)
+        Gys.Gysxx.gysbh = OC_Str_Rules(Txtbh.Text)
+        Gys.Gysxx.gysmc = OC_Str_Rules(TxtMc.Text)
+        Gys.Gysxx.Lb = OC_Str_Rules(CmbLb.Text)
 
-        Gysxx.StoreName = OC_Str_Rules(cmbstorename.Text)
+        Gys.Gysxx.StoreName = OC_Str_Rules(cmbstorename.Text)
 
-        Gysxx.Dh = OC_Str_Rules(TxtDh.Text)
-        Gysxx.Sj = OC_Str_Rules(TxtSj.Text)
-        Gysxx.Cz = OC_Str_Rules(Txtcz.Text)
-        Gysxx.Email = OC_Str_Rules(Txtemail.Text)
-        Gysxx.Http = OC_Str_Rules(Txthttp.Text)
-        Gysxx.qq = OC_Str_Rules(txtqq.Text)
-        Gysxx.Yb = OC_Str_Rules(Txtyb.Text)
-        Gysxx.Dz = OC_Str_Rules(TxtDz.Text)
-        Gysxx.Khh0 = OC_Str_Rules(CmbKhh1.Text)
-        Gysxx.Khh1 = OC_Str_Rules(cmbkhh2.Text)
-        Gysxx.Khh2 = OC_Str_Rules(cmbkhh3.Text)
-        Gysxx.Khh3 = OC_Str_Rules(cmbkhh4.Text)
+        Gys.Gysxx.Dh = OC_Str_Rules(TxtDh.Text)
+        Gys.Gysxx.Sj = OC_Str_Rules(TxtSj.Text)
+        Gys.Gysxx.Cz = OC_Str_Rules(Txtcz.Text)
+        Gys.Gysxx.Email = OC_Str_Rules(Txtemail.Text)
+        Gys.Gysxx.Http = OC_Str_Rules(Txthttp.Text)
+        Gys.Gysxx.qq = OC_Str_Rules(txtqq.Text)
+        Gys.Gysxx.Yb = OC_Str_Rules(Txtyb.Text)
+        Gys.Gysxx.Dz = OC_Str_Rules(TxtDz.Text)
+        Gys.Gysxx.Khh0 = OC_Str_Rules(CmbKhh1.Text)
+        Gys.Gysxx.Khh1 = OC_Str_Rules(cmbkhh2.Text)
+        Gys.Gysxx.Khh2 = OC_Str_Rules(cmbkhh3.Text)
+        Gys.Gysxx.Khh3 = OC_Str_Rules(cmbkhh4.Text)
 
 
-        Gysxx.Zh0 = OC_Str_Rules(Txtzh1.Text)
-        Gysxx.Zh1 = OC_Str_Rules(txtzh2.Text)
-        Gysxx.Zh2 = OC_Str_Rules(txtzh3.Text)
-        Gysxx.Zh3 = OC_Str_Rules(txtzh4.Text)
+        Gys.Gysxx.Zh0 = OC_Str_Rules(Txtzh1.Text)
+        Gys.Gysxx.Zh1 = OC_Str_Rules(txtzh2.Text)
+        Gys.Gysxx.Zh2 = OC_Str_Rules(txtzh3.Text)
+        Gys.Gysxx.Zh3 = OC_Str_Rules(txtzh4.Text)
 
-        Gysxx.Sh = OC_Str_Rules(txtsh.Text)
-        Gysxx.Bz = txtbz.Text
+        Gys.Gysxx.Sh = OC_Str_Rules(txtsh.Text)
+        Gys.Gysxx.Bz = txtbz.Text
 
-        Gysxx.Jsfs = OC_Str_Rules(cmbjsfs.Text)
-        Gysxx.Fhfs = OC_Str_Rules(cmbfhfs.Text)
-        Gysxx.Jyfw = OC_Str_Rules(cmbjyfw.Text)
-        Gysxx.Xydj = OC_Str_Rules(cmbxydj.Text)
+        Gys.Gysxx.Jsfs = OC_Str_Rules(cmbjsfs.Text)
+        Gys.Gysxx.Fhfs = OC_Str_Rules(cmbfhfs.Text)
+        Gys.Gysxx.Jyfw = OC_Str_Rules(cmbjyfw.Text)
+        Gys.Gysxx.Xydj = OC_Str_Rules(cmbxydj.Text)
 
         ' Totals that are not numeric are saved as 0 rather than rejected.
         If IsNumeric(txtzje.Text) = True Then
-            Gysxx.Zje = CDec(txtzje.Text)
+            Gys.Gysxx.Zje = CDec(txtzje.Text)
         Else
-            Gysxx.Zje = 0
+            Gys.Gysxx.Zje = 0
         End If
 
         If IsNumeric(txtzfk.Text) = True Then
-            Gysxx.Zfk = CDec(txtzfk.Text)
+            Gys.Gysxx.Zfk = CDec(txtzfk.Text)
         Else
-            Gysxx.Zfk = 0
+            Gys.Gysxx.Zfk = 0
         End If
 
         If IsNumeric(txtzql.Text) = True Then
-            Gysxx.Zql = CDec(txtzql.Text)
+            Gys.Gysxx.Zql = CDec(txtzql.Text)
         Else
-            Gysxx.Zql = 0
+            Gys.Gysxx.Zql = 0
         End If
 
         If IsNumeric(txtzyif.Text) = True Then
-            Gysxx.Zyif = CDec(txtzyif.Text)
+            Gys.Gysxx.Zyif = CDec(txtzyif.Text)
         Else
-            Gysxx.Zyif = 0
+            Gys.Gysxx.Zyif = 0
         End If
 
         If IsNumeric(txtzyuf.Text) = True Then
-            Gysxx.Zyuf = CDec(txtzyuf.Text)
+            Gys.Gysxx.Zyuf = CDec(txtzyuf.Text)
         Else
-            Gysxx.Zyuf = 0
+            Gys.Gysxx.Zyuf = 0
         End If
 
 
-        Gysxx.Stop_Flag = chkstop.Checked
+        Gys.Gysxx.Stop_Flag = chkstop.Checked
 
 
         Try
             ' Falls back to 0 if the text is not an integer. The Validated handler normally has
             ' already normalised it.
-            Gysxx.Fkqx = CInt(txtfkqx.Text)
+            Gys.Gysxx.Fkqx = CInt(txtfkqx.Text)
         Catch ex As Exception
-            Gysxx.Fkqx = 0
+            Gys.Gysxx.Fkqx = 0
         End Try
 
-        Gysxx.Lxr(0).Xm = OC_Str_Rules(TxtLxr1.Text)
-        Gysxx.Lxr(0).Zw = OC_Str_Rules(txtzw1.Text)
-        Gysxx.Lxr(0).Dh = OC_Str_Rules(txtdh1.Text)
-        Gysxx.Lxr(0).Sj = OC_Str_Rules(txtsj1.Text)
-        Gysxx.Lxr(0).Qq = OC_Str_Rules(txtqq1.Text)
-        Gysxx.Lxr(0).Email = OC_Str_Rules(txtemail1.Text)
+        Gys.Gysxx.Lxr(0).Xm = OC_Str_Rules(TxtLxr1.Text)
+        Gys.Gysxx.Lxr(0).Zw = OC_Str_Rules(txtzw1.Text)
+        Gys.Gysxx.Lxr(0).Dh = OC_Str_Rules(txtdh1.Text)
+        Gys.Gysxx.Lxr(0).Sj = OC_Str_Rules(txtsj1.Text)
+        Gys.Gysxx.Lxr(0).Qq = OC_Str_Rules(txtqq1.Text)
+        Gys.Gysxx.Lxr(0).Email = OC_Str_Rules(txtemail1.Text)
 
-        Gysxx.Lxr(1).Xm = OC_Str_Rules(TxtLxr2.Text)
-        Gysxx.Lxr(1).Zw = OC_Str_Rules(txtzw2.Text)
-        Gysxx.Lxr(1).Dh = OC_Str_Rules(txtdh2.Text)
-        Gysxx.Lxr(1).Sj = OC_Str_Rules(txtsj2.Text)
-        Gysxx.Lxr(1).Qq = OC_Str_Rules(txtqq2.Text)
-        Gysxx.Lxr(1).Email = OC_Str_Rules(txtemail2.Text)
+        Gys.Gysxx.Lxr(1).Xm = OC_Str_Rules(TxtLxr2.Text)
+        Gys.Gysxx.Lxr(1).Zw = OC_Str_Rules(txtzw2.Text)
+        Gys.Gysxx.Lxr(1).Dh = OC_Str_Rules(txtdh2.Text)
+        Gys.Gysxx.Lxr(1).Sj = OC_Str_Rules(txtsj2.Text)
+        Gys.Gysxx.Lxr(1).Qq = OC_Str_Rules(txtqq2.Text)
+        Gys.Gysxx.Lxr(1).Email = OC_Str_Rules(txtemail2.Text)
 
-        Gysxx.Lxr(2).Xm = OC_Str_Rules(TxtLxr3.Text)
-        Gysxx.Lxr(2).Zw = OC_Str_Rules(txtzw3.Text)
-        Gysxx.Lxr(2).Dh = OC_Str_Rules(txtdh3.Text)
-        Gysxx.Lxr(2).Sj = OC_Str_Rules(txtsj3.Text)
-        Gysxx.Lxr(2).Qq = OC_Str_Rules(txtqq3.Text)
-        Gysxx.Lxr(2).Email = OC_Str_Rules(txtemail3.Text)
+        Gys.Gysxx.Lxr(2).Xm = OC_Str_Rules(TxtLxr3.Text)
+        Gys.Gysxx.Lxr(2).Zw = OC_Str_Rules(txtzw3.Text)
+        Gys.Gysxx.Lxr(2).Dh = OC_Str_Rules(txtdh3.Text)
+        Gys.Gysxx.Lxr(2).Sj = OC_Str_Rules(txtsj3.Text)
+        Gys.Gysxx.Lxr(2).Qq = OC_Str_Rules(txtqq3.Text)
+        Gys.Gysxx.Lxr(2).Email = OC_Str_Rules(txtemail3.Text)
 
     End Sub
 
@@ -273,7 +273,7 @@ Partial Public Class frmgys
             Me.Cursor = Cursors.WaitCursor
             Write_xx_To_gys()
 
-            If Gys_Add("增加供应商") = False Then
+            If Gys.Gys_Add("增加供应商") = False Then
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -318,7 +318,7 @@ Partial Public Class frmgys
 
             ' On failure the form keeps its values so the user can correct them. Exit Sub still
             ' runs the Finally block.
-            If Gys_Chg(LbSou_bh.Text, LbSou_mc.Text) = False Then Exit Sub
+            If Gys.Gys_Chg(LbSou_bh.Text, LbSou_mc.Text) = False Then Exit Sub
             Clear_Val()
         Catch ex As Exception
         Finally
@@ -425,7 +425,7 @@ Partial Public Class frmgys
             ' Gys_Del takes an array of codes; here it holds one.
             Dim t(0) As String
             t(0) = Txtbh.Text
-            If Gys_Del(t) = True Then
+            If Gys.Gys_Del(t) = True Then
                 MsgBox("供应商已被删除！")
                 Clear_Val()
             End If
@@ -459,7 +459,7 @@ Partial Public Class frmgys
 
     Private Sub btnGet_spbh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGet_spbh.Click
         ' Builds a new code from the chosen category.
-        Txtbh.Text = Get_gys_New_gysbh(CmbLb.Text)
+        Txtbh.Text = Gys.Get_gys_New_gysbh(CmbLb.Text)
     End Sub
 
     Private Sub BtnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHelp.Click

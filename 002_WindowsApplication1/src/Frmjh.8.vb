@@ -168,8 +168,8 @@ Partial Public Class Frmjh
                 '------------作废商品库存
                 If Cur_Dj_Type <> YwDj_Type.jh_cjtzd Then
                     ' The cost price is updated before the quantity goes back into stock.
-                    If kcsp.SP_Chg_CBJ(DT.Rows(i).Item("bkid"), D_sl, hp_zhj) = False Then GoTo Err1
-                    If kcsp.SPKC_Add(DT.Rows(i).Item("bkid"), ck, D_sl) = False Then GoTo Err1
+                    If kcsp.SP_Chg_CBJ(DT.Rows(i).Item("bkid"), D_sl, hp_zhj, False) = False Then GoTo Err1
+                    If kcsp.SPKC_Add(DT.Rows(i).Item("bkid"), ck, D_sl, True, False, "", False, 0) = False Then GoTo Err1
                 End If
                 '------------增加库存跟踪
                 kcsp.Kcdtb.djbh = djbh

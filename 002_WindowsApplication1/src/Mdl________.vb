@@ -409,7 +409,7 @@ Module Mdl_单据打开_删除
     ''' Opens a document by type. Copy_Flag reaches only the jh, pf and zc viewers. Zj and unknown
     ''' types return Nothing and open no window.
     ''' </summary>
-    Function Look_YWDJ(ByVal Ywlx As String, ByVal djbh As String, ByVal _Windowstate_Min_flag As Boolean, ByVal Copy_Flag As Boolean) As Form
+    Function Look_YWDJ(ByVal Ywlx As String, ByVal djbh As String, Optional ByVal _Windowstate_Min_flag As Boolean = False, Optional ByVal Copy_Flag As Boolean = False) As Form
         Select Case Ywlx
             Case YwDj_Type.Jh_ydd, YwDj_Type.Jh_zsd, YwDj_Type.jh_cjtzd
                 Return Look_DJ_jh(djbh, Ywlx, Copy_Flag, _Windowstate_Min_flag)

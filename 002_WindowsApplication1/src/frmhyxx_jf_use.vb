@@ -155,7 +155,7 @@ Public Class frmhyxx_jf_use
 
             ' The points are deducted by passing the amount as a negative. The remark is the
             ' chosen note, plus the retail order number when goods were issued.
-            If Me.HY.Jf_Add_Dec(txthykh.Text, -1 * DecSydjf, DTPrq.Value, Jf_Add_Dec_Ywlx.UseJf, Me.cmbbz.Text & IIf(Lsd_refno = "", "", ",赠送商品，零售单号:" & Lsd_refno), True) = False Then
+            If Me.HY.Jf_Add_Dec(txthykh.Text, -1 * DecSydjf, DTPrq.Value, Class_hy.Jf_Add_Dec_Ywlx.UseJf, Me.cmbbz.Text & IIf(Lsd_refno = "", "", ",赠送商品，零售单号:" & Lsd_refno), True) = False Then
                 Exit Sub
             End If
 

@@ -412,7 +412,7 @@ Partial Public Class frmkcdb
                 Case Is = Mdl_全局变量.YwDj_Type.Db_zsd
                     Call Lock_All()
                 Case Is = Mdl_全局变量.YwDj_Type.Db_ydd
-                    If Check_djbh_StoreName(Dj_Type, Djbh) = False Then
+                    If Check_djbh_StoreName(Dj_Type, {Djbh}) = False Then
                         Call Lock_All()
                         Me.lblock_readme.Text = "当前工号的权限不允许修改删除不是自已门店录入的业务单据!"
                         Me.lblock_readme.Visible = True

@@ -281,10 +281,10 @@ Partial Public Class frmkcdb
             ' Finally re-enables it even when Save_dj throws, and the exception is then dropped.
             If BtnSave.Enabled = False Then Exit Sub
             BtnSave.Enabled = False
-            Dim _djbh As String = Save_dj()
+            Dim _djbh As String = Save_dj(False)
             BtnSave.Enabled = True
             ' The form is cleared only when Save_dj returns a document number.
-            If _djbh <> "" Then Clear_val()
+            If _djbh <> "" Then Clear_val(False)
         Catch ex As Exception
 
         Finally

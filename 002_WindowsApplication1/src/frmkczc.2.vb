@@ -72,7 +72,7 @@ Partial Public Class frmkczc
     Dim Skip_add_row_flag As Boolean = False
 
     '从【当前现存量查询】处带入的单号和仓库
-    Dim wxxcx_in_djbh As String = ""
+    Public wxxcx_in_djbh As String = ""
 
 #End Region
 

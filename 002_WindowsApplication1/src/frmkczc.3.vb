@@ -416,6 +416,5 @@ Partial Public Class frmkczc
     Private Sub Btncls_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btncls.Click
         Clear_val(True)
     End Sub
-    Public Property ZF_Flag As Boolean
 
 End Class

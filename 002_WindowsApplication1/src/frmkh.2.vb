@@ -81,7 +81,7 @@ Partial Public Class frmkh
     Private Sub Clear_Val()
         LbSou_bh.Text = ""
         LbSou_mc.Text = ""
-        KH_Init(Khxx)
+        Kh.KH_Init(Kh.Khxx)
         Load_Khxx("", True)
         If Check_CMB_samp_strval(cmbdj_val_type, LOA_Str_kh_dj_val_type) = True Then
             cmbdj_val_type.Text = LOA_Str_kh_dj_val_type
@@ -96,76 +96,76 @@ Partial Public Class frmkh
     End Sub
     Public Sub Load_Khxx(ByVal Khbh As String, ByVal Clear_Val_Flag As Boolean)
         If (QEM_NORLEREL_msf_no_dispdata("kh") = False) Then Exit Sub
-        KH_Read(Khbh, "")
+        Kh.KH_Read(Khbh, "")
         ' With False, a code that finds no record leaves every field as typed, so entering a new
         ' code does not wipe the form.
-        If Clear_Val_Flag = False AndAlso Khxx.Khbh = "" Then Exit Sub
-        LbSou_bh.Text = Khxx.Khbh
-        Txtbh.Text = Khxx.Khbh
-        LbSou_mc.Text = Khxx.Khmc
-        TxtMc.Text = Khxx.Khmc
-        CmbLb.Text = Khxx.Lb
-        TxtDh.Text = Khxx.Dh
-        TxtSj.Text = Khxx.Sj
-        Txtcz.Text = Khxx.Cz
-        Txtemail.Text = Khxx.Email
-        Txthttp.Text = Khxx.Http
-        txtqq.Text = Khxx.qq
-        Txtyb.Text = Khxx.Yb
-        TxtDz.Text = Khxx.Dz
-        CmbKhh1.Text = Khxx.Khh0.ToString
-        cmbkhh2.Text = Khxx.Khh1.ToString
-        cmbkhh3.Text = Khxx.Khh2.ToString
-        cmbkhh4.Text = Khxx.Khh3.ToString
-        Txtzh1.Text = Khxx.Zh0.ToString
-        txtzh2.Text = Khxx.Zh1.ToString
-        txtzh3.Text = Khxx.Zh2.ToString
-        txtzh4.Text = Khxx.Zh3.ToString
-        txtsh.Text = Khxx.Sh
-        txtbz.Text = Khxx.Bz
-        cmbjsfs.Text = Khxx.Jsfs
-        cmbfhfs.Text = Khxx.Fhfs
-        cmbjyfw.Text = Khxx.Jyfw
-        cmbxydj.Text = Khxx.Xydj
+        If Clear_Val_Flag = False AndAlso Kh.Khxx.Khbh = "" Then Exit Sub
+        LbSou_bh.Text = Kh.Khxx.Khbh
+        Txtbh.Text = Kh.Khxx.Khbh
+        LbSou_mc.Text = Kh.Khxx.Khmc
+        TxtMc.Text = Kh.Khxx.Khmc
+        CmbLb.Text = Kh.Khxx.Lb
+        TxtDh.Text = Kh.Khxx.Dh
+        TxtSj.Text = Kh.Khxx.Sj
+        Txtcz.Text = Kh.Khxx.Cz
+        Txtemail.Text = Kh.Khxx.Email
+        Txthttp.Text = Kh.Khxx.Http
+        txtqq.Text = Kh.Khxx.qq
+        Txtyb.Text = Kh.Khxx.Yb
+        TxtDz.Text = Kh.Khxx.Dz
+        CmbKhh1.Text = Kh.Khxx.Khh0.ToString
+        cmbkhh2.Text = Kh.Khxx.Khh1.ToString
+        cmbkhh3.Text = Kh.Khxx.Khh2.ToString
+        cmbkhh4.Text = Kh.Khxx.Khh3.ToString
+        Txtzh1.Text = Kh.Khxx.Zh0.ToString
+        txtzh2.Text = Kh.Khxx.Zh1.ToString
+        txtzh3.Text = Kh.Khxx.Zh2.ToString
+        txtzh4.Text = Kh.Khxx.Zh3.ToString
+        txtsh.Text = Kh.Khxx.Sh
+        txtbz.Text = Kh.Khxx.Bz
+        cmbjsfs.Text = Kh.Khxx.Jsfs
+        cmbfhfs.Text = Kh.Khxx.Fhfs
+        cmbjyfw.Text = Kh.Khxx.Jyfw
+        cmbxydj.Text = Kh.Khxx.Xydj
         ' The saved store is added to the list when absent, so a value outside the list still
         ' shows and is written back.
-        If Check_CMB_samp_strval(cmbstorename, Khxx.StoreName) = False Then '如果不包括则增加
-            cmbstorename.Items.Add(Khxx.StoreName)
+        If Check_CMB_samp_strval(cmbstorename, Kh.Khxx.StoreName) = False Then '如果不包括则增加
+            cmbstorename.Items.Add(Kh.Khxx.StoreName)
         End If
-        cmbstorename.Text = Khxx.StoreName
-        txtqkqx.Text = Khxx.Qkqx
-        txtqksx.Text = Khxx.Qksx.ToString(LOA_Str_dj_xsd)
-        cmbdj_val_type.Text = Khxx.Dj_Val_type
+        cmbstorename.Text = Kh.Khxx.StoreName
+        txtqkqx.Text = Kh.Khxx.Qkqx
+        txtqksx.Text = Kh.Khxx.Qksx.ToString(LOA_Str_dj_xsd)
+        cmbdj_val_type.Text = Kh.Khxx.Dj_Val_type
         ' Stored as the strings "是"/"否". Any other value reads as unchecked, and Write_xx_To_kh
         ' writes only these two back.
-        chkdj_val_yxjy.Checked = IIf(Khxx.Dj_Val_Yxjy = "是", True, False)
-        txtzje.Text = Khxx.Zje.ToString(LOA_Str_dj_xsd)
-        txtzsk.Text = Khxx.Zsk.ToString(LOA_Str_dj_xsd)
-        txtzyus.Text = Khxx.ZyUs.ToString(LOA_Str_dj_xsd)
-        txtzql.Text = Khxx.Zql.ToString(LOA_Str_dj_xsd)
-        txtzyis.Text = Khxx.Zyis.ToString(LOA_Str_dj_xsd)
-        chkstop.Checked = Khxx.Stop_Flag
+        chkdj_val_yxjy.Checked = IIf(Kh.Khxx.Dj_Val_Yxjy = "是", True, False)
+        txtzje.Text = Kh.Khxx.Zje.ToString(LOA_Str_dj_xsd)
+        txtzsk.Text = Kh.Khxx.Zsk.ToString(LOA_Str_dj_xsd)
+        txtzyus.Text = Kh.Khxx.ZyUs.ToString(LOA_Str_dj_xsd)
+        txtzql.Text = Kh.Khxx.Zql.ToString(LOA_Str_dj_xsd)
+        txtzyis.Text = Kh.Khxx.Zyis.ToString(LOA_Str_dj_xsd)
+        chkstop.Checked = Kh.Khxx.Stop_Flag
         ' Contact slots 0..2 map to the form's contact rows 1..3.
-        TxtLxr1.Text = Khxx.Lxr(0).Xm
-        txtzw1.Text = Khxx.Lxr(0).Zw
-        txtdh1.Text = Khxx.Lxr(0).Dh
-        txtsj1.Text = Khxx.Lxr(0).Sj
-        txtqq1.Text = Khxx.Lxr(0).Qq
-        txtemail1.Text = Khxx.Lxr(0).Email
+        TxtLxr1.Text = Kh.Khxx.Lxr(0).Xm
+        txtzw1.Text = Kh.Khxx.Lxr(0).Zw
+        txtdh1.Text = Kh.Khxx.Lxr(0).Dh
+        txtsj1.Text = Kh.Khxx.Lxr(0).Sj
+        txtqq1.Text = Kh.Khxx.Lxr(0).Qq
+        txtemail1.Text = Kh.Khxx.Lxr(0).Email
 
-        TxtLxr2.Text = Khxx.Lxr(1).Xm
-        txtzw2.Text = Khxx.Lxr(1).Zw
-        txtdh2.Text = Khxx.Lxr(1).Dh
-        txtsj2.Text = Khxx.Lxr(1).Sj
-        txtqq2.Text = Khxx.Lxr(1).Qq
-        txtemail2.Text = Khxx.Lxr(1).Email
+        TxtLxr2.Text = Kh.Khxx.Lxr(1).Xm
+        txtzw2.Text = Kh.Khxx.Lxr(1).Zw
+        txtdh2.Text = Kh.Khxx.Lxr(1).Dh
+        txtsj2.Text = Kh.Khxx.Lxr(1).Sj
+        txtqq2.Text = Kh.Khxx.Lxr(1).Qq
+        txtemail2.Text = Kh.Khxx.Lxr(1).Email
 
-        TxtLxr3.Text = Khxx.Lxr(2).Xm
-        txtzw3.Text = Khxx.Lxr(2).Zw
-        txtdh3.Text = Khxx.Lxr(2).Dh
-        txtsj3.Text = Khxx.Lxr(2).Sj
-        txtqq3.Text = Khxx.Lxr(2).Qq
-        txtemail3.Text = Khxx.Lxr(2).Email
+        TxtLxr3.Text = Kh.Khxx.Lxr(2).Xm
+        txtzw3.Text = Kh.Khxx.Lxr(2).Zw
+        txtdh3.Text = Kh.Khxx.Lxr(2).Dh
+        txtsj3.Text = Kh.Khxx.Lxr(2).Sj
+        txtqq3.Text = Kh.Khxx.Lxr(2).Qq
+        txtemail3.Text = Kh.Khxx.Lxr(2).Email
     End Sub
     Private Sub me_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
@@ -263,93 +263,93 @@ Partial Public Class frmkh
     ''' Every text field passes through OC_Str_Rules except Bz, which is stored exactly as typed.
     ''' </summary>
     Private Sub Write_xx_To_kh()
-        Khxx.Khbh = OC_Str_Rules(Txtbh.Text)
-        Khxx.Khmc = OC_Str_Rules(TxtMc.Text)
-        Khxx.Lb = OC_Str_Rules(CmbLb.Text)
-        Khxx.Dh = OC_Str_Rules(TxtDh.Text)
-        Khxx.Sj = OC_Str_Rules(TxtSj.Text)
-        Khxx.Cz = OC_Str_Rules(Txtcz.Text)
-        Khxx.Email = OC_Str_Rules(Txtemail.Text)
-        Khxx.Http = OC_Str_Rules(Txthttp.Text)
-        Khxx.qq = OC_Str_Rules(txtqq.Text)
-        Khxx.Yb = OC_Str_Rules(Txtyb.Text)
-        Khxx.Dz = OC_Str_Rules(TxtDz.Text)
-        Khxx.Khh0 = OC_Str_Rules(CmbKhh1.Text)
-        Khxx.Khh1 = OC_Str_Rules(cmbkhh2.Text)
-        Khxx.Khh2 = OC_Str_Rules(cmbkhh3.Text)
-        Khxx.Khh3 = OC_Str_Rules(cmbkhh4.Text)
-        Khxx.Zh0 = OC_Str_Rules(Txtzh1.Text)
-        Khxx.Zh1 = OC_Str_Rules(txtzh2.Text)
-        Khxx.Zh2 = OC_Str_Rules(txtzh3.Text)
-        Khxx.Zh3 = OC_Str_Rules(txtzh4.Text)
-        Khxx.Sh = OC_Str_Rules(txtsh.Text)
-        Khxx.Bz = txtbz.Text
-        Khxx.Jsfs = OC_Str_Rules(cmbjsfs.Text)
-        Khxx.Fhfs = OC_Str_Rules(cmbfhfs.Text)
-        Khxx.Jyfw = OC_Str_Rules(cmbjyfw.Text)
-        Khxx.Xydj = OC_Str_Rules(cmbxydj.Text)
-        Khxx.StoreName = OC_Str_Rules(cmbstorename.Text)
+        Kh.Khxx.Khbh = OC_Str_Rules(Txtbh.Text)
+        Kh.Khxx.Khmc = OC_Str_Rules(TxtMc.Text)
+        Kh.Khxx.Lb = OC_Str_Rules(CmbLb.Text)
+        Kh.Khxx.Dh = OC_Str_Rules(TxtDh.Text)
+        Kh.Khxx.Sj = OC_Str_Rules(TxtSj.Text)
+        Kh.Khxx.Cz = OC_Str_Rules(Txtcz.Text)
+        Kh.Khxx.Email = OC_Str_Rules(Txtemail.Text)
+        Kh.Khxx.Http = OC_Str_Rules(Txthttp.Text)
+        Kh.Khxx.qq = OC_Str_Rules(txtqq.Text)
+        Kh.Khxx.Yb = OC_Str_Rules(Txtyb.Text)
+        Kh.Khxx.Dz = OC_Str_Rules(TxtDz.Text)
+        Kh.Khxx.Khh0 = OC_Str_Rules(CmbKhh1.Text)
+        Kh.Khxx.Khh1 = OC_Str_Rules(cmbkhh2.Text)
+        Kh.Khxx.Khh2 = OC_Str_Rules(cmbkhh3.Text)
+        Kh.Khxx.Khh3 = OC_Str_Rules(cmbkhh4.Text)
+        Kh.Khxx.Zh0 = OC_Str_Rules(Txtzh1.Text)
+        Kh.Khxx.Zh1 = OC_Str_Rules(txtzh2.Text)
+        Kh.Khxx.Zh2 = OC_Str_Rules(txtzh3.Text)
+        Kh.Khxx.Zh3 = OC_Str_Rules(txtzh4.Text)
+        Kh.Khxx.Sh = OC_Str_Rules(txtsh.Text)
+        Kh.Khxx.Bz = txtbz.Text
+        Kh.Khxx.Jsfs = OC_Str_Rules(cmbjsfs.Text)
+        Kh.Khxx.Fhfs = OC_Str_Rules(cmbfhfs.Text)
+        Kh.Khxx.Jyfw = OC_Str_Rules(cmbjyfw.Text)
+        Kh.Khxx.Xydj = OC_Str_Rules(cmbxydj.Text)
+        Kh.Khxx.StoreName = OC_Str_Rules(cmbstorename.Text)
         ' Totals that are not numeric, including blank, are stored as 0 rather than raising.
         If IsNumeric(txtzje.Text) = True Then
-            Khxx.Zje = txtzje.Text
+            Kh.Khxx.Zje = txtzje.Text
         Else
-            Khxx.Zje = 0
+            Kh.Khxx.Zje = 0
         End If
         If IsNumeric(txtzsk.Text) = True Then
-            Khxx.Zsk = txtzsk.Text
+            Kh.Khxx.Zsk = txtzsk.Text
         Else
-            Khxx.Zsk = 0
+            Kh.Khxx.Zsk = 0
         End If
         If IsNumeric(txtzyis.Text) = True Then
-            Khxx.Zyis = txtzyis.Text
+            Kh.Khxx.Zyis = txtzyis.Text
         Else
-            Khxx.Zyis = 0
+            Kh.Khxx.Zyis = 0
 
         End If
         If IsNumeric(txtzyus.Text) = True Then
-            Khxx.ZyUs = txtzyus.Text
+            Kh.Khxx.ZyUs = txtzyus.Text
         Else
-            Khxx.ZyUs = 0
+            Kh.Khxx.ZyUs = 0
         End If
         If IsNumeric(txtzql.Text) = True Then
-            Khxx.Zql = txtzql.Text
+            Kh.Khxx.Zql = txtzql.Text
         Else
-            Khxx.Zql = 0
+            Kh.Khxx.Zql = 0
         End If
         ' Relies on implicit string conversion; any failure stores 0.
         Try
-            Khxx.Qkqx = txtqkqx.Text
+            Kh.Khxx.Qkqx = txtqkqx.Text
         Catch ex As Exception
-            Khxx.Qkqx = 0
+            Kh.Khxx.Qkqx = 0
         End Try
         Try
-            Khxx.Qksx = txtqksx.Text
+            Kh.Khxx.Qksx = txtqksx.Text
         Catch ex As Exception
-            Khxx.Qksx = 0
+            Kh.Khxx.Qksx = 0
         End Try
-        Khxx.Dj_Val_type = OC_Str_Rules(cmbdj_val_type.Text)
-        Khxx.Dj_Val_Yxjy = IIf(chkdj_val_yxjy.Checked = True, "是", "否")
-        Khxx.Stop_Flag = chkstop.Checked
-        Khxx.Lxr(0).Xm = OC_Str_Rules(TxtLxr1.Text)
-        Khxx.Lxr(0).Zw = OC_Str_Rules(txtzw1.Text)
-        Khxx.Lxr(0).Dh = OC_Str_Rules(txtdh1.Text)
-        Khxx.Lxr(0).Sj = OC_Str_Rules(txtsj1.Text)
-        Khxx.Lxr(0).Qq = OC_Str_Rules(txtqq1.Text)
-        Khxx.Lxr(0).Email = OC_Str_Rules(txtemail1.Text)
+        Kh.Khxx.Dj_Val_type = OC_Str_Rules(cmbdj_val_type.Text)
+        Kh.Khxx.Dj_Val_Yxjy = IIf(chkdj_val_yxjy.Checked = True, "是", "否")
+        Kh.Khxx.Stop_Flag = chkstop.Checked
+        Kh.Khxx.Lxr(0).Xm = OC_Str_Rules(TxtLxr1.Text)
+        Kh.Khxx.Lxr(0).Zw = OC_Str_Rules(txtzw1.Text)
+        Kh.Khxx.Lxr(0).Dh = OC_Str_Rules(txtdh1.Text)
+        Kh.Khxx.Lxr(0).Sj = OC_Str_Rules(txtsj1.Text)
+        Kh.Khxx.Lxr(0).Qq = OC_Str_Rules(txtqq1.Text)
+        Kh.Khxx.Lxr(0).Email = OC_Str_Rules(txtemail1.Text)
 
-        Khxx.Lxr(1).Xm = OC_Str_Rules(TxtLxr2.Text)
-        Khxx.Lxr(1).Zw = OC_Str_Rules(txtzw2.Text)
-        Khxx.Lxr(1).Dh = OC_Str_Rules(txtdh2.Text)
-        Khxx.Lxr(1).Sj = OC_Str_Rules(txtsj2.Text)
-        Khxx.Lxr(1).Qq = OC_Str_Rules(txtqq2.Text)
-        Khxx.Lxr(1).Email = OC_Str_Rules(txtemail2.Text)
+        Kh.Khxx.Lxr(1).Xm = OC_Str_Rules(TxtLxr2.Text)
+        Kh.Khxx.Lxr(1).Zw = OC_Str_Rules(txtzw2.Text)
+        Kh.Khxx.Lxr(1).Dh = OC_Str_Rules(txtdh2.Text)
+        Kh.Khxx.Lxr(1).Sj = OC_Str_Rules(txtsj2.Text)
+        Kh.Khxx.Lxr(1).Qq = OC_Str_Rules(txtqq2.Text)
+        Kh.Khxx.Lxr(1).Email = OC_Str_Rules(txtemail2.Text)
 
-        Khxx.Lxr(2).Xm = OC_Str_Rules(TxtLxr3.Text)
-        Khxx.Lxr(2).Zw = OC_Str_Rules(txtzw3.Text)
-        Khxx.Lxr(2).Dh = OC_Str_Rules(txtdh3.Text)
-        Khxx.Lxr(2).Sj = OC_Str_Rules(txtsj3.Text)
-        Khxx.Lxr(2).Qq = OC_Str_Rules(txtqq3.Text)
-        Khxx.Lxr(2).Email = OC_Str_Rules(txtemail3.Text)
+        Kh.Khxx.Lxr(2).Xm = OC_Str_Rules(TxtLxr3.Text)
+        Kh.Khxx.Lxr(2).Zw = OC_Str_Rules(txtzw3.Text)
+        Kh.Khxx.Lxr(2).Dh = OC_Str_Rules(txtdh3.Text)
+        Kh.Khxx.Lxr(2).Sj = OC_Str_Rules(txtsj3.Text)
+        Kh.Khxx.Lxr(2).Qq = OC_Str_Rules(txtqq3.Text)
+        Kh.Khxx.Lxr(2).Email = OC_Str_Rules(txtemail3.Text)
 
     End Sub
     Private Sub BtnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd.Click
@@ -359,7 +359,7 @@ Partial Public Class frmkh
             Call Write_xx_To_kh()
             ' Khxx is filled first because KH_Add reads from it. On failure the form keeps its
             ' entries, and Finally still restores cursor and focus.
-            If KH_Add("增加客户") = False Then Exit Sub
+            If Kh.KH_Add("增加客户") = False Then Exit Sub
             ' Read before Clear_Val, which blanks Txtbh; the auto-increment needs the code just
             ' saved.
             Old_bh = Txtbh.Text
@@ -398,7 +398,7 @@ Partial Public Class frmkh
             Call Write_xx_To_kh()
             ' The original code and name are passed so the record can be found even when Txtbh now
             ' holds a new code.
-            If KH_Chg(LbSou_bh.Text, LbSou_mc.Text) = False Then Exit Sub
+            If Kh.KH_Chg(LbSou_bh.Text, LbSou_mc.Text) = False Then Exit Sub
             Call Me.Clear_Val()
         Catch ex As Exception
         Finally

@@ -63,7 +63,7 @@ Partial Public Class frmpf
     Dim Dt As New DataTable
     Dim Sp As New Class_SP
     Dim Item_Type As String = "商品"
-    Dim wxxcx_in_djbh As String = ""
+    Public wxxcx_in_djbh As String = ""
     Dim Cur_bkid As Long = 0
 
     ''' <summary>

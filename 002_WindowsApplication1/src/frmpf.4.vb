@@ -5,10 +5,6 @@ Imports WindowsApplication1.MyVal
 Partial Public Class frmpf
     Inherits System.Windows.Forms.Form
 
-    Public Property Cur_Dj_Type As String
-    Public Property ZF_Flag As Boolean
-    Public Property TH_Flag As Boolean
-
     '对DGV的数量进行加减
     Private Sub Add_SL(ByVal r As Integer, ByVal Add_SL As Decimal)
         '计算单元格 的实洋金额等信息

@@ -37,7 +37,7 @@ Public Class frmreport_gysspkchz
 
 
     Private Sub BtnPrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrn.Click
-        Dim prn As New frmprndgv(DGV, Me.Name & "." & DGV.Name, "供应商商品库存汇总")
+        Dim prn As New frmprndgv(DGV, Me.Name & "." & DGV.Name, "供应商商品库存汇总", "")
 
         If prn Is Nothing OrElse prn.IsDisposed Then
 

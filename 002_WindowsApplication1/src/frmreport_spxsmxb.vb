@@ -261,7 +261,7 @@ Public Class frmreport_spxsmxb
             MsgBox("请先在表格中选中商品！", MsgBoxStyle.Information)
             Exit Sub
         End If
-        Dim Class_SP As New Mdl_Class.Class_SP
+        Dim Class_SP As New Class_SP
         With Class_SP
             Call .OPEN_window_SP_Look(OC_DbFiledVal_Ret_LongVal(Me.DGV.Rows(Me.DGV.CurrentRow.Index).Cells("bkid").Value))
         End With

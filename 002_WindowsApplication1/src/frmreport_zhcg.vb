@@ -91,7 +91,7 @@ Public Class frmreport_zhcg
 
                 Case TabPage_spcghz.Name
                     '商品采购汇总
-                    Dim sqr As New Wf_Report.frmreport_spcghzb
+                    Dim sqr As New frmreport_spcghzb
                     If sqr Is Nothing OrElse sqr.IsDisposed Then
 
                     Else
@@ -101,7 +101,7 @@ Public Class frmreport_zhcg
 
                 Case TabPage_spcgmx.Name
                     '商品采购明细
-                    Dim sqx As New Wf_Report.frmreport_spcgmxb
+                    Dim sqx As New frmreport_spcgmxb
                     If sqx Is Nothing OrElse sqx.IsDisposed Then
 
                     Else
@@ -111,7 +111,7 @@ Public Class frmreport_zhcg
 
                 Case TabPage_cgph.Name
                     '采购排行
-                    Dim cgph As New Wf_Report.frmreport_cgph
+                    Dim cgph As New frmreport_cgph
                     If cgph Is Nothing OrElse cgph.IsDisposed Then
 
                     Else
@@ -121,7 +121,7 @@ Public Class frmreport_zhcg
 
                 Case TabPage_spjxmx.Name
                     '商品进销明细
-                    Dim cgph1 As New Wf_Report.frmreport_spjxmx
+                    Dim cgph1 As New frmreport_spjxmx
                     If cgph1 Is Nothing OrElse cgph1.IsDisposed Then
 
                     Else

@@ -1,7 +1,7 @@
 Module Module1
-    Public Main_Mdb_Filename As String = "bkdb.mdb"
+    Public Main_Mdb_Filename As String = "bkdata.mdb"
     Public Sys_Mdb_Filename As String = "bksys.mdb"
-    Public Main_Mdb_Bak_Fn As String = "bkdb.bak"
+    Public Main_Mdb_Bak_Fn As String = "bkdata.bak"
     Public Sys_Mdb_Bak_Fn As String = "bksys.bak"
     ''' <summary>
     ''' Evaluated once at first use, so each run gets one new timestamped backup folder.

@@ -142,7 +142,7 @@ Partial Module Mdl_公共子程序
         Return end_date
     End Function
 
-    Public Sub proc_dgv_mouse_right(ByVal sender As Object, ByVal e As MouseEventArgs, ByVal mouseposition As Point, ByVal ywlx As String)
+    Public Sub proc_dgv_mouse_right(ByVal sender As Object, ByVal e As MouseEventArgs, ByVal mouseposition As Point, Optional ByVal ywlx As String = "")
         Dim hti As System.Windows.Forms.DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
         ' Clicks on headers give an index of -1 and open no menu.
         If hti.ColumnIndex > -1 And hti.RowIndex > -1 Then

@@ -388,7 +388,7 @@ Module sjyd
             End If
 
             If MessageBox.Show("您确认要选择预订取书吗？" & vbCrLf & vbCrLf & "预订单号:" & djbh_str & vbCrLf & vbCrLf & "可退回订金:" & f_sydj.ToString(LOA_Str_dj_xsd) _
-                               , "取书", vbYesNo) = Windows.Forms.DialogResult.No Then
+                               , "取书", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                 Return False
             End If
 

@@ -4,7 +4,7 @@ Imports WindowsApplication1.Mdl_读系统表
 
 Namespace ocean
 Module ocean
-    Public Sub DrabeNex_Prompt()
+    Public Sub Ocean_Soft_Prompt()
         Dim str As String = ""
         str = Read_sysinfo_simp_para("提示")
         ' Nothing is shown while the stored notice is empty.
@@ -14,7 +14,7 @@ Module ocean
         End If
     End Sub
 
-    Public Sub DrabeNex_DelPrompt()
+    Public Sub Ocean_Soft_DelPrompt()
         ' Clearing the value stops the notice from being shown again.
         write_sysinfo_simp_para("提示", "")
     End Sub

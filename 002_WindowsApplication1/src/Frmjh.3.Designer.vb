@@ -1,4 +1,0 @@
-Partial Class Frmjh
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmhyxx_find
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmkh
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmset_LS
-    Inherits System.Windows.Forms.Form
-
-End Class
