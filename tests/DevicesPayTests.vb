@@ -2,6 +2,7 @@ Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
 Imports System.Reflection
+Imports WindowsApplication1
 Imports WindowsApplication1.WxPayAPI
 
 ''' <summary>The IC card reader through the program's class_ic, and the payments through its Pay.</summary>
@@ -54,7 +55,7 @@ Public Class DevicesPayTests
     End Sub
 
     <Fact>
-    Public Sub Pay_WeChatCodeUnpaid_ReturnsEmptyAndReversesTheOrder()
+    Public Sub Pay_UnpaidWeChatAndAlipayCodes_LeaveTheSaleOpen()
         Dim server As Process = Process.Start(New ProcessStartInfo("python3",
             """" & Path.Combine(Application.StartupPath, "..", "..", "stubs", "pay", "pay_server.py") & """ 0") With {
             .UseShellExecute = False, .RedirectStandardOutput = True})
@@ -63,12 +64,14 @@ Public Class DevicesPayTests
             Environment.SetEnvironmentVariable("POS_PAY_URL", url)
             WxPayConfig.APPID = "wx1" : WxPayConfig.MCHID = "10000100" : WxPayConfig.KEY = "K" : WxPayConfig.BODY = "零售"
 
-            Dim paid As Object = CallClosingMessages(Function() Program.GetType("WindowsApplication1.MyProg.Mdl_公共子程序").
-                GetMethod("Pay").Invoke(Nothing, New Object() {12.34D, "134567890123456789"}))
+            ZFB_config.Config.appId = "2016000000000001"
+            Dim pay As MethodInfo = Program.GetType("WindowsApplication1.MyProg.Mdl_公共子程序").GetMethod("Pay")
 
-            Assert.Equal("", paid)
+            Assert.Equal("", CallClosingMessages(Function() pay.Invoke(Nothing, New Object() {12.34D, "134567890123456789"})))
+            Assert.Equal("", CallClosingMessages(Function() pay.Invoke(Nothing, New Object() {5.5D, "280000000000000001"})))
             Dim orders As String = New WebClient With {.Encoding = System.Text.Encoding.UTF8}.DownloadString(url & "/test/orders")
-            Assert.Contains("""total"": ""1234"", ""state"": ""REVOKED""", orders)
+            Assert.Contains("""auth_code"": ""134567890123456789"", ""total"": ""1234"", ""state"": ""REVOKED""", orders)
+            Assert.Contains("""auth_code"": ""280000000000000001"", ""total"": ""5.50"", ""state"": ""NOTPAY""", orders)
         Finally
             Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
             server.Kill()

@@ -251,6 +251,8 @@ Namespace Global.System.Data.OleDb
             End Try
             If markers > values.Length Then Throw New InvalidOperationException("No value given for one or more required parameters. SQL: " & sql)
             If conn.Catalog IsNot Nothing AndAlso translated.IndexOf("sysdatabases", StringComparison.OrdinalIgnoreCase) >= 0 Then ListDatabases(conn.Db)
+            ' One statement at a time on a file's shared connection, whichever thread sends it.
+            SyncLock conn.Db
             Try
                 Using cmd = conn.Db.CreateCommand()
                     cmd.CommandText = translated
@@ -292,6 +294,7 @@ Namespace Global.System.Data.OleDb
             Catch ex As SqliteException
                 Throw New InvalidOperationException(ex.Message & " SQL: " & sql, ex)
             End Try
+            End SyncLock
         End Function
 
         Private Function ParameterValue(ByVal value As Object) As Object
@@ -376,6 +379,8 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Private Function ToType(ByVal v As Object, ByVal t As Type) As Object
+            ' A Yes/No column is never null in Jet.
+            If (v Is Nothing OrElse TypeOf v Is DBNull) AndAlso t Is GetType(Boolean) Then Return False
             If v Is Nothing OrElse TypeOf v Is DBNull OrElse t Is GetType(Object) OrElse v.GetType() Is t Then Return If(v, DBNull.Value)
             Dim inv = CultureInfo.InvariantCulture
             If TypeOf v Is String Then
@@ -625,6 +630,8 @@ Namespace Global.System.Data.OleDb
                 rest = Regex.Replace(rest, "\bidentity\b(\s*\(\s*\d+\s*,\s*\d+\s*\))?|\bprimary\s+key(\s+(non)?clustered)?", "", Opt)
                 Return d.Groups("col").Value & " INTEGER PRIMARY KEY AUTOINCREMENT " & rest
             End If
+            ' Yes/No columns start False, as in Jet, also in the rows a column is added to.
+            If (word = "BIT" OrElse word = "YESNO" OrElse word = "BOOLEAN" OrElse word = "LOGICAL") AndAlso Not Regex.IsMatch(rest, "\bdefault\b", Opt) Then rest = " DEFAULT 0" & rest
             ' Words without CHAR/TEXT in them would give SQLite numeric affinity, which turns "0123" into 123.
             If word = "MEMO" OrElse word = "LONGTEXT" OrElse word = "STRING" OrElse word = "LONGCHAR" Then type = "TEXT"
             Return d.Groups("col").Value & " " & type & args & If(Array.IndexOf(TextTypes, word) >= 0, " COLLATE NOCASE ", " ") & rest
