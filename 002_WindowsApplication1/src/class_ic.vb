@@ -586,6 +586,9 @@ Class class_ic
             st = rf_authentication(icdev, 4, UserKhName_write_sector)
             If st <> 0 Then Return "读卡失败:" & vbCrLf & Ret_Err_text(st)
 
+            ' A fresh 20-character buffer for each read: reading a name with multi-byte characters
+            ' shortens the string the call hands back, too short for the next card's 16 bytes.
+            databuff = New String(Chr(0), 20)
             st = rf_read(icdev, UserKh_write_address, databuff) '
             If st <> 0 Then Return "读卡失败:" & vbCrLf & Ret_Err_text(st)
 

@@ -133,15 +133,27 @@ short rf_read(int icdev, short address, char *data)
     return 0;
 }
 
-short rf_write(int icdev, short address, const char *data)
+short rf_write(int icdev, short address, char *data)
 {
     (void)icdev;
     int st = check_block(address);
     if (st) return st;
     if (address == 0 || address % 4 == 3) return 15; /* maker block and trailers: rf_changeb3 */
+    /* Text arrives in Mono's ANSI code page, UTF-8: keep whole characters only. */
+    size_t len = strnlen(data, 16);
+    while (len < strlen(data) && len > 0 && (data[len] & 0xc0) == 0x80) len--;
     memset(card[address], 0, 16);
-    memcpy(card[address], data, strnlen(data, 16));
+    memcpy(card[address], data, len);
     save_card();
+    /* Mono copies a Declare's ByVal String back taking as many bytes as the string had
+       characters; end the text at a character boundary within that many bytes, so the copy
+       stays valid UTF-8 (the caller does not read it again). */
+    size_t chars = 0, bytes = strlen(data), cut = 0;
+    for (size_t i = 0; i < bytes; i++)
+        if ((data[i] & 0xc0) != 0x80) chars += ((unsigned char)data[i] >= 0xf0) ? 2 : 1;
+    for (size_t i = 0; i <= bytes && i <= chars; i++)
+        if (i == bytes || (data[i] & 0xc0) != 0x80) cut = i;
+    memset(data + cut, 0, bytes - cut);
     return 0;
 }
 

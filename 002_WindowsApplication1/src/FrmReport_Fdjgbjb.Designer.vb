@@ -1,0 +1,256 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmReport_Fdjgbjb
+    Inherits System.Windows.Forms.Form
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Panmain = New System.Windows.Forms.Panel()
+        Me.LBmain = New System.Windows.Forms.Label()
+        Me.Pan_find = New System.Windows.Forms.Panel()
+        Me.Pan_btn = New System.Windows.Forms.Panel()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.DGV = New System.Windows.Forms.DataGridView()
+        Me.cmbStoreName = New System.Windows.Forms.ComboBox()
+        Me.Txttxm = New System.Windows.Forms.TextBox()
+        Me.Txtspmc = New System.Windows.Forms.TextBox()
+        Me.chkyx = New System.Windows.Forms.CheckBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.BtnFind = New System.Windows.Forms.Button()
+        Me.btnlooksp = New System.Windows.Forms.Button()
+        Me.BtnPrn = New System.Windows.Forms.Button()
+        Me.BtnDgvSet = New System.Windows.Forms.Button()
+        Me.Btnclose = New System.Windows.Forms.Button()
+        Me.Panmain.SuspendLayout()
+        Me.Pan_find.SuspendLayout()
+        Me.Panel4.SuspendLayout()
+        CType(Me.DGV, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Panmain
+        '
+        Me.Panmain.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Panmain.Controls.Add(Me.LBmain)
+        Me.Panmain.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panmain.Location = New System.Drawing.Point(0, 0)
+        Me.Panmain.Name = "Panmain"
+        Me.Panmain.Size = New System.Drawing.Size(1000, 40)
+        Me.Panmain.TabIndex = 0
+        '
+        'LBmain
+        '
+        Me.LBmain.AutoSize = True
+        Me.LBmain.Font = New System.Drawing.Font("宋体", 15.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.LBmain.Location = New System.Drawing.Point(10, 10)
+        Me.LBmain.Name = "LBmain"
+        Me.LBmain.Size = New System.Drawing.Size(93, 20)
+        Me.LBmain.TabIndex = 0
+        Me.LBmain.Text = "分店价格比较表"
+        '
+        'Pan_find
+        '
+        Me.Pan_find.Controls.Add(Me.cmbStoreName)
+        Me.Pan_find.Controls.Add(Me.Label1)
+        Me.Pan_find.Controls.Add(Me.Txttxm)
+        Me.Pan_find.Controls.Add(Me.Label2)
+        Me.Pan_find.Controls.Add(Me.Txtspmc)
+        Me.Pan_find.Controls.Add(Me.Label3)
+        Me.Pan_find.Controls.Add(Me.chkyx)
+        Me.Pan_find.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Pan_find.Location = New System.Drawing.Point(0, 40)
+        Me.Pan_find.Name = "Pan_find"
+        Me.Pan_find.Size = New System.Drawing.Size(1000, 50)
+        Me.Pan_find.TabIndex = 1
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(10, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(65, 15)
+        Me.Label1.Text = "门店名称:"
+        '
+        'cmbStoreName
+        '
+        Me.cmbStoreName.FormattingEnabled = True
+        Me.cmbStoreName.Location = New System.Drawing.Point(81, 10)
+        Me.cmbStoreName.Name = "cmbStoreName"
+        Me.cmbStoreName.Size = New System.Drawing.Size(160, 25)
+        Me.cmbStoreName.TabIndex = 2
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(257, 15)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(52, 15)
+        Me.Label2.Text = "条形码:"
+        '
+        'Txttxm
+        '
+        Me.Txttxm.Location = New System.Drawing.Point(315, 10)
+        Me.Txttxm.Name = "Txttxm"
+        Me.Txttxm.Size = New System.Drawing.Size(150, 25)
+        Me.Txttxm.TabIndex = 3
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(481, 15)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(39, 15)
+        Me.Label3.Text = "品名:"
+        '
+        'Txtspmc
+        '
+        Me.Txtspmc.Location = New System.Drawing.Point(526, 10)
+        Me.Txtspmc.Name = "Txtspmc"
+        Me.Txtspmc.Size = New System.Drawing.Size(200, 25)
+        Me.Txtspmc.TabIndex = 4
+        '
+        'chkyx
+        '
+        Me.chkyx.AutoSize = True
+        Me.chkyx.Text = "只显示有效的分店价格"
+        Me.chkyx.Location = New System.Drawing.Point(742, 10)
+        Me.chkyx.Name = "chkyx"
+        Me.chkyx.Size = New System.Drawing.Size(200, 25)
+        Me.chkyx.TabIndex = 5
+        '
+        'Pan_btn
+        '
+        Me.Pan_btn.Controls.Add(Me.BtnFind)
+        Me.Pan_btn.Controls.Add(Me.btnlooksp)
+        Me.Pan_btn.Controls.Add(Me.BtnPrn)
+        Me.Pan_btn.Controls.Add(Me.BtnDgvSet)
+        Me.Pan_btn.Controls.Add(Me.Btnclose)
+        Me.Pan_btn.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Pan_btn.Name = "Pan_btn"
+        Me.Pan_btn.Size = New System.Drawing.Size(1000, 40)
+        Me.Pan_btn.TabIndex = 2
+        '
+        'BtnFind
+        '
+        Me.BtnFind.Location = New System.Drawing.Point(10, 5)
+        Me.BtnFind.Name = "BtnFind"
+        Me.BtnFind.Size = New System.Drawing.Size(90, 30)
+        Me.BtnFind.TabIndex = 0
+        Me.BtnFind.Text = "&F 查询"
+        Me.BtnFind.UseVisualStyleBackColor = True
+        '
+        'btnlooksp
+        '
+        Me.btnlooksp.Location = New System.Drawing.Point(108, 5)
+        Me.btnlooksp.Name = "btnlooksp"
+        Me.btnlooksp.Size = New System.Drawing.Size(90, 30)
+        Me.btnlooksp.TabIndex = 1
+        Me.btnlooksp.Text = "查看商品"
+        Me.btnlooksp.UseVisualStyleBackColor = True
+        '
+        'BtnPrn
+        '
+        Me.BtnPrn.Location = New System.Drawing.Point(206, 5)
+        Me.BtnPrn.Name = "BtnPrn"
+        Me.BtnPrn.Size = New System.Drawing.Size(128, 30)
+        Me.BtnPrn.TabIndex = 2
+        Me.BtnPrn.Text = "&P 打印、导出"
+        Me.BtnPrn.UseVisualStyleBackColor = True
+        '
+        'BtnDgvSet
+        '
+        Me.BtnDgvSet.Location = New System.Drawing.Point(342, 5)
+        Me.BtnDgvSet.Name = "BtnDgvSet"
+        Me.BtnDgvSet.Size = New System.Drawing.Size(90, 30)
+        Me.BtnDgvSet.TabIndex = 3
+        Me.BtnDgvSet.Text = "表格设置"
+        Me.BtnDgvSet.UseVisualStyleBackColor = True
+        '
+        'Btnclose
+        '
+        Me.Btnclose.Location = New System.Drawing.Point(440, 5)
+        Me.Btnclose.Name = "Btnclose"
+        Me.Btnclose.Size = New System.Drawing.Size(90, 30)
+        Me.Btnclose.TabIndex = 4
+        Me.Btnclose.Text = "&X 关闭"
+        Me.Btnclose.UseVisualStyleBackColor = True
+        '
+        'Panel4
+        '
+        Me.Panel4.Controls.Add(Me.DGV)
+        Me.Panel4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.TabIndex = 3
+        '
+        'DGV
+        '
+        Me.DGV.AllowUserToAddRows = False
+        Me.DGV.AllowUserToDeleteRows = False
+        Me.DGV.BackgroundColor = System.Drawing.Color.White
+        Me.DGV.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DGV.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.DGV.Name = "DGV"
+        Me.DGV.ReadOnly = True
+        Me.DGV.RowTemplate.Height = 23
+        Me.DGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.DGV.TabIndex = 0
+        '
+        'FrmReport_Fdjgbjb
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(1000, 600)
+        Me.Controls.Add(Me.Panel4)
+        Me.Controls.Add(Me.Pan_btn)
+        Me.Controls.Add(Me.Pan_find)
+        Me.Controls.Add(Me.Panmain)
+        Me.Name = "FrmReport_Fdjgbjb"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "分店价格比较表"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.Panmain.ResumeLayout(False)
+        Me.Panmain.PerformLayout()
+        Me.Pan_find.ResumeLayout(False)
+        Me.Pan_find.PerformLayout()
+        Me.Panel4.ResumeLayout(False)
+        CType(Me.DGV, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panmain As System.Windows.Forms.Panel
+    Friend WithEvents LBmain As System.Windows.Forms.Label
+    Friend WithEvents Pan_find As System.Windows.Forms.Panel
+    Friend WithEvents Pan_btn As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents DGV As System.Windows.Forms.DataGridView
+    Friend WithEvents cmbStoreName As System.Windows.Forms.ComboBox
+    Friend WithEvents Txttxm As System.Windows.Forms.TextBox
+    Friend WithEvents Txtspmc As System.Windows.Forms.TextBox
+    Friend WithEvents chkyx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents BtnFind As System.Windows.Forms.Button
+    Friend WithEvents btnlooksp As System.Windows.Forms.Button
+    Friend WithEvents BtnPrn As System.Windows.Forms.Button
+    Friend WithEvents BtnDgvSet As System.Windows.Forms.Button
+    Friend WithEvents Btnclose As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,110 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmDjj_GetJhm
+    Inherits System.Windows.Forms.Form
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下过程是 Windows 窗体设计器所必需的
+    '可以使用 Windows 窗体设计器修改它。
+    '不要使用代码编辑器修改它。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.txtjhm = New System.Windows.Forms.TextBox()
+        Me.lbjsje = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.BtnSave = New System.Windows.Forms.Button()
+        Me.Btnclose = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(30, 35)
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 100
+        Me.Label1.Text = "券号码:"
+        '
+        'txtjhm
+        '
+        Me.txtjhm.Location = New System.Drawing.Point(130, 30)
+        Me.txtjhm.Name = "txtjhm"
+        Me.txtjhm.Size = New System.Drawing.Size(260, 25)
+        Me.txtjhm.TabIndex = 0
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(30, 75)
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 101
+        Me.Label2.Text = "结算金额:"
+        '
+        'lbjsje
+        '
+        Me.lbjsje.Location = New System.Drawing.Point(130, 70)
+        Me.lbjsje.Name = "lbjsje"
+        Me.lbjsje.Size = New System.Drawing.Size(260, 25)
+        Me.lbjsje.TabIndex = 1
+        '
+        'BtnSave
+        '
+        Me.BtnSave.Location = New System.Drawing.Point(110, 120)
+        Me.BtnSave.Name = "BtnSave"
+        Me.BtnSave.Size = New System.Drawing.Size(92, 39)
+        Me.BtnSave.TabIndex = 2
+        Me.BtnSave.Text = "&Y 确认"
+        Me.BtnSave.UseVisualStyleBackColor = True
+        '
+        'Btnclose
+        '
+        Me.Btnclose.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Btnclose.Location = New System.Drawing.Point(218, 120)
+        Me.Btnclose.Name = "Btnclose"
+        Me.Btnclose.Size = New System.Drawing.Size(92, 39)
+        Me.Btnclose.TabIndex = 3
+        Me.Btnclose.Text = "&X 取消"
+        Me.Btnclose.UseVisualStyleBackColor = True
+        '
+        'frmDjj_GetJhm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.Btnclose
+        Me.ClientSize = New System.Drawing.Size(420, 190)
+        Me.Controls.Add(Me.txtjhm)
+        Me.Controls.Add(Me.lbjsje)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.BtnSave)
+        Me.Controls.Add(Me.Btnclose)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmDjj_GetJhm"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "代金券"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents txtjhm As System.Windows.Forms.TextBox
+    Friend WithEvents lbjsje As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents BtnSave As System.Windows.Forms.Button
+    Friend WithEvents Btnclose As System.Windows.Forms.Button
+End Class
