@@ -43,7 +43,7 @@ Public Class frmreport_xsrbb
     ''' monthly report's day row: returns are shown positive and taken off the sales.
     ''' </summary>
     Public Sub Find_sp()
-        If OEM_NORLEREL.Mdl_OEM_NORLEREL.QEM_NORLEREL_msf_no_dispdata("kh") Then Exit Sub
+        If Not OEM_NORLEREL.Mdl_OEM_NORLEREL.QEM_NORLEREL_msf_no_dispdata("kh") Then Exit Sub
         DGV.DataSource = Nothing
         Dim hjcol As String() = {"销售货款", "销售退货", "实际销售", "销售成本", "销售毛利", "毛利率"}
         Dim dtime1 As DateTime = dtprq.Value.Date, dtime2 As DateTime = dtprq.Value.Date.AddDays(1).AddSeconds(-1)
