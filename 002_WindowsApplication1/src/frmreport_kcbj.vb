@@ -40,7 +40,7 @@ Public Class frmreport_kcbj
             Dt = Get_CNmain_Dt(Strsql)
             Dt.Columns.Add("缺货数量", GetType(Decimal))
             For Each dr As DataRow In Dt.Rows
-                dr("缺货数量") = OC_DbFiledVal_Ret_DecimalVal(dr("库存下限")) - OC_DbFiledVal_Ret_DecimalVal(dr("库存数量")) - IIf(chkjhyd.Checked, OC_DbFiledVal_Ret_DecimalVal(dr("待审核进货数")), 0)
+                dr("缺货数量") = OC_DbFiledVal_Ret_DecimalVal(dr("库存下限")) - OC_DbFiledVal_Ret_DecimalVal(dr("库存数量")) - If(chkjhyd.Checked, OC_DbFiledVal_Ret_DecimalVal(dr("待审核进货数")), 0D)
             Next
 
             CLass_Dgv.T_Dt = Dt
