@@ -3,7 +3,7 @@
 # so Application.StartupPath is a folder that holds the programs and their data files.
 set -e
 cd "$(dirname "$0")/.."
-dotnet build POS.sln -nologo -v q
+dotnet build POS.sln -nologo -v q -clp:ErrorsOnly
 rm -rf tests/run
 mkdir -p tests/run/pristine
 cp -r install/. tests/run/
