@@ -804,9 +804,9 @@ LOA_Proc:
                         Case Mdl_全局变量.YwDj_Type.By_ydd
                             ' A reopened pending bill takes the current date, since saving it
                             ' writes a new bill. A final bill shows its stored date.
-                            DTPrq.Text = Now()
+                            DTPrq.Value = Now()
                         Case Else
-                            DTPrq.Text = QueryDs("日期")
+                            DTPrq.Value = QueryDs("日期")
                     End Select
                     _first_flag = True
                 End If

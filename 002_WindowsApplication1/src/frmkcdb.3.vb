@@ -370,9 +370,9 @@ Partial Public Class frmkcdb
                     Select Case Dj_Type
                         Case Is = (Mdl_全局变量.YwDj_Type.Db_ydd)
                             ' A pending slip takes today's date rather than its stored date.
-                            Me.DTPrq.Text = Now
+                            Me.DTPrq.Value = Now
                         Case Else
-                            Me.DTPrq.Text = blReader.Item("日期")
+                            Me.DTPrq.Value = blReader.Item("日期")
                     End Select
 
 

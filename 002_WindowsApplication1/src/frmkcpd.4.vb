@@ -52,9 +52,9 @@ Partial Public Class frmkcpd
                         Select Case Dj_Type
                             Case YwDj_Type.Pd_ydd
                                 ' A pending sheet takes today's date; a saved sheet keeps its own.
-                                Me.DTPrq.Text = Now
+                                Me.DTPrq.Value = Now
                             Case Else
-                                Me.DTPrq.Text = Dr_Fd_Val("日期")
+                                Me.DTPrq.Value = Dr_Fd_Val("日期")
                         End Select
                         ' Only the value "有效" counts as valid; anything else marks the sheet void.
                         ZF_Flag = IIf(Dr_Fd_Val("作废") = "有效", False, True)

@@ -374,9 +374,9 @@ Partial Public Class frmkczc
                     Select Case Dj_Type
                         Case Mdl_全局变量.YwDj_Type.Zc_ydd
                             ' A pending document takes today's date; a saved one keeps its own.
-                            DTPrq.Text = Now
+                            DTPrq.Value = Now
                         Case Else
-                            DTPrq.Text = rd("日期")
+                            DTPrq.Value = rd("日期")
                     End Select
                     ' Only "有效" marks the document as not void. This runs for copies too,
                     ' replacing the False set above.
