@@ -16,6 +16,7 @@ Public Class ReportTests
         If Directory.Exists(PrintOut) Then Directory.Delete(PrintOut, True)
         Run("System_Default_init")
         Assert.True(Run("DbSys_open"))
+        Run("read_gsxx")
         CType(Member("LOC_Str_dbpath"), FieldInfo).SetValue(Nothing, Application.StartupPath)
         Assert.True(Run("DbMain_open"))
         Run("read_gsxx")
@@ -68,7 +69,7 @@ Public Class ReportTests
             CType(Member("IN_ZK"), FieldInfo).SetValue(Nothing, New Decimal() {1D})
             Assert.True(jh.IN_Add_SP(False, False))
             Dim ywdj = CType(Member("YwDj_Type"), FieldInfo).GetValue(Nothing)
-            jh.Prn_Dj(ywdj.GetType().GetField("Jh_zsd").GetValue(ywdj), "测试打印机")
+            jh.Prn_Dj(CStr(ywdj.GetType().GetField("Jh_zsd").GetValue(ywdj)), "测试打印机")
             jh.Close()
         End Using
 

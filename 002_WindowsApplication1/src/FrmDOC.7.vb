@@ -28,7 +28,6 @@ Partial Class FrmDOC
     Private Sub Load_Spxx_dgvgysjg(ByVal Bkid As Long)
         Dt_To_Dgv(MyProg.Get_CNmain_Dt("select b.[供应商编号],c.[供应商],b.[折扣],b.[数量] as [供应商采购数],b.[日期] as [最后发生日期] from [book进货折扣] b,[供应商信息] c" &
                                        " where b.[供应商编号]=c.[供应商编号] and b.[bkid]=? order by b.[供应商编号]", Bkid), DGVgysjg)
-        If MyYgxx.OC_Check_Ygqx("查看进货价", False, "") = False Then DGVgysjg.Columns("折扣").Visible = False
     End Sub
 
     '各会员类别的折扣: 每个会员类别一行，商品没有设定时取会员类别的折扣

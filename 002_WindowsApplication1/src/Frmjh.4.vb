@@ -73,11 +73,11 @@ Partial Public Class Frmjh
             ' documents keep their stored dates.
             Select Case Dj_Type
                 Case YwDj_Type.Jh_ydd
-                    DTPrq.Text = Now
-                    dtpfkqx.Text = DTPrq.Value.AddDays(GYS.Gys_Read_Fkqx(Uc_Gys1.GetBh))
+                    DTPrq.Value = Now
+                    dtpfkqx.Value = DTPrq.Value.AddDays(GYS.Gys_Read_Fkqx(Uc_Gys1.GetBh))
                 Case Else
-                    DTPrq.Text = Reader("日期")
-                    dtpfkqx.Text = Reader("付款期限")
+                    DTPrq.Value = Reader("日期")
+                    dtpfkqx.Value = Reader("付款期限")
             End Select
             Cur_Dj_Type = Reader("业务类型")
             ' Opening the document itself keeps its number, serial numbers, operator and
@@ -263,7 +263,7 @@ Partial Public Class Frmjh
                     cmbjhfs.Text = ""
                     cmbdjbz.Text = ""
                     cmbjsfs.Text = ""
-                    DTPrq.Text = Now
+                    DTPrq.Value = Now
                     Txtdjbh.Text = ""
                     Txtgyslsh.Text = ""
                     txtdrlsh.Text = ""

@@ -799,7 +799,7 @@ CommTran:
             Txtdjbh.Text = aRd("单据编号")
             cmbdjbz.Text = aRd("单据备注")
             cmbjsfs.Text = aRd("结算方式")
-            DTPrq.Text = aRd("日期")
+            DTPrq.Value = aRd("日期")
             txtgh.Text = OC_DbFiledVal_Ret_StrVal(aRd("工号"))
             cmbjsr.Text = OC_DbFiledVal_Ret_StrVal(aRd("经手人"))
             cmbywy.Text = OC_DbFiledVal_Ret_StrVal(aRd("业务员"))

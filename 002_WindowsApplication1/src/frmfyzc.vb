@@ -420,7 +420,7 @@ Public Class frmfyzc
                     cmbStoreName.Text = dr("门店名称")
                     cmbdjbz.Text = dr("单据备注")
 
-                    DTPrq.Text = dr("日期")
+                    DTPrq.Value = dr("日期")
                     cmbjsfs.Text = dr("结算方式")
                     txtfpdh.Text = dr("发票单号")
 

@@ -315,7 +315,7 @@ Partial Public Class frmhyxx
             Me.txtJE_SyKyed.Text = HY.Hyxx.JE_SyKyed.ToString(Mdl_全局变量.LOA_Str_dj_xsd)
             Me.txtbz.Text = HY.Hyxx.Bz
 
-            Me.DTPcreat_rq.Text = HY.Hyxx.Creat_Rq
+            Me.DTPcreat_rq.Value = HY.Hyxx.Creat_Rq
             Me.txtXfcs_AlreadyUse1.Text = HY.Hyxx.Xfcs_AlreadyUse
             Me.txtnewsale_rq.Text = HY.Hyxx.NewSale_Rq
             Me.txtsaletotalje.Text = HY.Hyxx.SaleTotalJe.ToString(Mdl_全局变量.LOA_Str_dj_xsd)

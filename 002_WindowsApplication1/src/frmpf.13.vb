@@ -79,7 +79,6 @@ Partial Public Class frmpf
     ''' 单据利润 = 合计实洋 - 合计成本(成本单价 × 数量)
     ''' </summary>
     Private Sub 查看单据利润ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 查看单据利润ToolStripMenuItem.Click
-        If MyYgxx.OC_Check_Ygqx("查看进货价", True, "") = False Then Exit Sub
         Dim Xsje As Decimal = 0, Cbje As Decimal = 0
         For Each R As DataGridViewRow In DGV.Rows
             Xsje += MyProg.OC_DbFiledVal_Ret_DecimalVal(R.Cells("实洋").Value)

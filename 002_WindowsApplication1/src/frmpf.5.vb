@@ -79,11 +79,11 @@ Partial Public Class frmpf
                     ' A pending order opens with today's date. Its due date is today plus the
                     ' customer's payment days, so 30 days from today gives a date 30 days ahead.
                     ' SetBh must already have run so that GetBh returns this customer.
-                    DTPrq.Text = Now()
-                    dtpskqx.Text = DTPrq.Value.AddDays(KH.Kh_Read_Fkqx(Uc_kh1.GetBh()))
+                    DTPrq.Value = Now()
+                    dtpskqx.Value = DTPrq.Value.AddDays(KH.Kh_Read_Fkqx(Uc_kh1.GetBh()))
                 Case Else
-                    DTPrq.Text = Dr("日期") '批发日期
-                    dtpskqx.Text = Dr("收款期限")
+                    DTPrq.Value = Dr("日期") '批发日期
+                    dtpskqx.Value = Dr("收款期限")
             End Select
             cmbywy.Text = Dr("业务员") '业务员
             cmbjsr.Text = OC_DbFiledVal_Ret_StrVal(Dr("经手人"))

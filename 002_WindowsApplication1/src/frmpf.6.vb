@@ -68,7 +68,7 @@ Partial Public Class frmpf
                     cmbdjbz.Text = ""
                     cmbchfs.Text = ""
                     cmbjsfs.Text = ""
-                    DTPrq.Text = Now
+                    DTPrq.Value = Now
                     dtpskqx.Text = ""
                     Txtdjbh.Text = ""
                     Txtkhlsh.Text = ""

@@ -407,7 +407,7 @@ Public Class frmqtsr
                     cmbStoreName.Text = Rd("门店名称")
                     txtjqbh.Text = Rd("机器编号")
                     cmbdjbz.Text = Rd("单据备注")
-                    DTPrq.Text = Rd("日期")
+                    DTPrq.Value = Rd("日期")
                     cmbjsfs.Text = Rd("结算方式")
                     txtfpdh.Text = Rd("发票单号")
                     txthjje.Text = OC_DbFiledVal_Ret_DecimalVal(Rd("合计金额")).ToString(LOA_Str_dj_xsd)

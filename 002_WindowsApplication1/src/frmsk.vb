@@ -904,7 +904,7 @@ Public Class frmsk
             Txtdjbh.Text = dr("单据编号")
             cmbdjbz.Text = dr("单据备注")
             cmbjsfs.Text = dr("结算方式")
-            DTPrq.Text = dr("日期")
+            DTPrq.Value = dr("日期")
             txtgh.Text = OC_DbFiledVal_Ret_StrVal(dr("工号"))
             cmbjsr.Text = OC_DbFiledVal_Ret_StrVal(dr("经手人"))
             cmbywy.Text = OC_DbFiledVal_Ret_StrVal(dr("业务员"))
