@@ -11,7 +11,7 @@ cp -r tests/bin/. tests/run/
 cp install/*.mdb tests/run/pristine/ 2>/dev/null || true
 cd tests/run
 set +e
-MONO_IOMAP=all xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml 2>&1 | tee console.txt
+MONO_IOMAP=all timeout 2400 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml 2>&1 | tee console.txt
 status=${PIPESTATUS[0]}
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
