@@ -45,8 +45,8 @@ Partial Class frmqt
     Private DGVCOL_Type() As Type
     Private DGVCOL_DispFlag() As Boolean
     Private DGVCOL_Sort() As String
-    Private Class_Dgv As Class_SQLRD_DT_DGV
-    Private SP As Class_SP
+    Private Class_Dgv As New Class_SQLRD_DT_DGV
+    Private SP As New Class_SP
     Private SqlStr As String
     Private Dt As DataTable
     Private _Th_Flag As Boolean '=1销售退货，=0正常销售
@@ -57,9 +57,9 @@ Partial Class frmqt
     ''' </summary>
     Private Check_Kcsl_Bkid() As Int64
     Private Check_Kcsl_SL() As Decimal
-    Private hy As Class_hy
+    Private hy As New Class_hy
 
-    Private CLdjj As Class_djj
+    Private CLdjj As New Class_djj
 
     Public MoveLen As Integer
 
