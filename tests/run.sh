@@ -4,15 +4,22 @@
 set -e
 cd "$(dirname "$0")/.."
 dotnet build POS.sln -nologo -v q -clp:ErrorsOnly
-rm -rf tests/run
-mkdir -p tests/run/pristine
-cp -r install/. tests/run/
-cp -r tests/bin/. tests/run/
-cp install/*.mdb tests/run/pristine/ 2>/dev/null || true
-cd tests/run
+root=$PWD
 set +e
-MONO_IOMAP=all timeout 2400 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml 2>&1 | tee console.txt
-status=${PIPESTATUS[0]}
+for attempt in 1 2; do
+    rm -rf "$root/tests/run"
+    mkdir -p "$root/tests/run/pristine"
+    cp -r "$root/install/." "$root/tests/run/"
+    cp -r "$root/tests/bin/." "$root/tests/run/"
+    cp "$root"/install/*.mdb "$root/tests/run/pristine/"
+    cd "$root/tests/run"
+    # libgdiplus can abort the runner in a font finalizer (a native crash in Mono's drawing
+    # library, not in a test); then no results are written and the tests run once more.
+    MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml 2>&1 | tee console.txt
+    status=${PIPESTATUS[0]}
+    [ -f results.xml ] && break
+    echo "the test runner stopped without results (status $status)"
+done
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
 try:
