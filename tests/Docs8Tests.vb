@@ -16,32 +16,13 @@ Public Class Docs8Tests
 
     Public Sub New()
         TestData.ResetDataFiles()
-        Run("Mdl_读系统表", "System_Default_init")
-        Assert.True(Run("Mdl_数据库相关", "DbSys_open"))
-        Run("Mdl_读系统表", "read_gsxx")
-        Program.GetType("WindowsApplication1.Mdl_全局变量").GetField("LOC_Str_dbpath").SetValue(Nothing, Application.StartupPath)
-        Assert.True(Run("Mdl_数据库相关", "DbMain_open"))
-        Run("Mdl_读系统表", "Read_sysinfo")
-        Run("Mdl_填充", "SysVal_read", "员工")
-        Using f As New frmenter("进入系统")
-            f.Show()
-            CType(GetType(frmenter).GetProperty("Cmbgh", ToolForms.Hidden).GetValue(f), ComboBox).Text = "管理员"
-            CType(GetType(frmenter).GetProperty("TxtPass", ToolForms.Hidden).GetValue(f), TextBox).Text = "123"
-            CType(GetType(frmenter).GetProperty("BtnOk", ToolForms.Hidden).GetValue(f), Button).PerformClick()
-            Assert.Equal(DialogResult.OK, f.DialogResult)
-        End Using
-        Run("Mdl_读系统表", "Read_sysinfo")
-        Run("Mdl_读系统表", "System_Init_Val")
+        Program002.StartAndLogIn()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CType(Global_("Mdl_数据库相关", "CNmain"), MyDB).Close()
-        CType(Global_("Mdl_数据库相关", "CNsys"), MyDB).Close()
+        Program002.CloseDatabases()
     End Sub
 
-    Private Shared Function Run(ByVal ModuleName As String, ByVal Name As String, ByVal ParamArray Args() As Object) As Object
-        Return Program.GetType("WindowsApplication1." & ModuleName).GetMethod(Name).Invoke(Nothing, Args)
-    End Function
     Private Shared Function Global_(ByVal ModuleName As String, ByVal Name As String) As Object
         Return Program.GetType("WindowsApplication1." & ModuleName).GetField(Name).GetValue(Nothing)
     End Function

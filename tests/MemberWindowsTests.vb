@@ -9,7 +9,6 @@ Imports WindowsApplication1
 ''' </summary>
 Public Class MemberWindowsTests
     Implements IDisposable
-    Private Shared ReadOnly Program As Assembly = GetType(frmhyxx_hycz).Assembly
     ''' <summary>The main file, copied fresh into a folder of its own: no link that another test left open shares it.</summary>
     Private ReadOnly MainDb As String
 
@@ -19,36 +18,14 @@ Public Class MemberWindowsTests
         Directory.CreateDirectory(folder)
         MainDb = Path.Combine(folder, "bkdata.mdb")
         File.Copy(Path.Combine(Application.StartupPath, "pristine", "bkdata.mdb"), MainDb)
-        Run("Mdl_读系统表", "System_Default_init")
-        Assert.True(Run("Mdl_数据库相关", "DbSys_open"))
-        Run("Mdl_读系统表", "read_gsxx")
-        Program.GetType("WindowsApplication1.Mdl_全局变量").GetField("LOC_Str_dbpath").SetValue(Nothing, folder)
-        Assert.True(Run("Mdl_数据库相关", "DbMain_open"))
-        Run("Mdl_读系统表", "Read_sysinfo")
-        Run("Mdl_填充", "SysVal_read", "员工")
-        Using login As New frmenter("进入系统")
-            login.Show()
-            ToolForms.Ctl(login, "Cmbgh").Text = "管理员"
-            ToolForms.Ctl(login, "TxtPass").Text = "123"
-            ToolForms.Click(login, "BtnOk")
-            Assert.Equal(DialogResult.OK, login.DialogResult)
-        End Using
-        Run("Mdl_读系统表", "Read_sysinfo")
-        Run("Mdl_读系统表", "System_Init_Val")
+        Program002.StartAndLogIn(folder)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CType(Global_("CNmain"), MyDB).Close()
-        CType(Global_("CNsys"), MyDB).Close()
+        Program002.CloseDatabases()
         Directory.Delete(Path.GetDirectoryName(MainDb), True)
     End Sub
 
-    Private Shared Function Run(ByVal ModuleName As String, ByVal Name As String, ByVal ParamArray Args() As Object) As Object
-        Return Program.GetType("WindowsApplication1." & ModuleName).GetMethod(Name).Invoke(Nothing, Args)
-    End Function
-    Private Shared Function Global_(ByVal Name As String) As Object
-        Return Program.GetType("WindowsApplication1.Mdl_数据库相关").GetField(Name).GetValue(Nothing)
-    End Function
 
     Private Sub Exec(ByVal statement As String)
         Using cn As New SqliteConnection("Data Source=" & MainDb)

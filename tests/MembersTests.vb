@@ -11,12 +11,11 @@ Public Class MembersTests
 
     Public Sub New()
         TestData.ResetDataFiles()
-        Start()
+        Program002.StartAndLogIn()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CType(Global_("CNmain"), MyDB).Close()
-        CType(Global_("CNsys"), MyDB).Close()
+        Program002.CloseDatabases()
     End Sub
 
     ''' <summary>A module member of 002 (its modules are Friend): the static method or field of that name.</summary>
@@ -36,28 +35,6 @@ Public Class MembersTests
     Private Shared Function Global_(ByVal name As String) As Object
         Return CType(Member(name), FieldInfo).GetValue(Nothing)
     End Function
-
-    ''' <summary>frmmain's start on the seed data: settings, both databases, then the seed operator logs in.</summary>
-    Private Shared Sub Start()
-        Run("System_Default_init")
-        Assert.True(Run("DbSys_open"))
-        Run("read_gsxx")
-        CType(Member("LOC_Str_dbpath"), FieldInfo).SetValue(Nothing, Application.StartupPath)
-        Assert.True(Run("DbMain_open"))
-        Run("read_gsxx")
-        Run("Read_sysinfo")
-        Run("SysVal_read", "员工")
-        Dim op As New frmenter("进入系统")
-        op.Show()
-        Ctl(Of ComboBox)(op, "Cmbgh").Text = "管理员"
-        Ctl(Of TextBox)(op, "TxtPass").Text = "123"
-        Ctl(Of Button)(op, "BtnOk").PerformClick()
-        Assert.Equal(DialogResult.OK, op.DialogResult)
-        op.Dispose()
-        Run("Read_sysinfo")
-        Run("Read_DGV_Alig_Format_Width")
-        Run("System_Init_Val")
-    End Sub
 
     Private Shared Function Ctl(Of T As Control)(ByVal f As Form, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True)(0), T)

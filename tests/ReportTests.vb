@@ -14,27 +14,11 @@ Public Class ReportTests
     Public Sub New()
         TestData.ResetDataFiles()
         If Directory.Exists(PrintOut) Then Directory.Delete(PrintOut, True)
-        Run("System_Default_init")
-        Assert.True(Run("DbSys_open"))
-        Run("read_gsxx")
-        CType(Member("LOC_Str_dbpath"), FieldInfo).SetValue(Nothing, Application.StartupPath)
-        Assert.True(Run("DbMain_open"))
-        Run("read_gsxx")
-        Run("Read_sysinfo")
-        Run("SysVal_read", "员工")
-        Dim op As New frmenter("进入系统")
-        op.Show()
-        ToolForms.Ctl(op, "Cmbgh").Text = "管理员"
-        ToolForms.Ctl(op, "TxtPass").Text = "123"
-        CType(ToolForms.Ctl(op, "BtnOk"), Button).PerformClick()
-        op.Dispose()
-        Run("Read_DGV_Alig_Format_Width")
-        Run("System_Init_Val")
+        Program002.StartAndLogIn()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        CType(CType(Member("CNmain"), FieldInfo).GetValue(Nothing), MyDB).Close()
-        CType(CType(Member("CNsys"), FieldInfo).GetValue(Nothing), MyDB).Close()
+        Program002.CloseDatabases()
     End Sub
 
     ''' <summary>A module member of 002 (its modules are Friend).</summary>
