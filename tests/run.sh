@@ -1,6 +1,7 @@
 #!/bin/bash
 # Builds the suite and runs the tests under Mono and Xvfb from a copy of the install folder,
 # so Application.StartupPath is a folder that holds the programs and their data files.
+# Arguments go to the xunit runner (e.g. -class Tests.Start002Tests to run one class).
 set -e
 cd "$(dirname "$0")/.."
 dotnet build POS.sln -nologo -v q -clp:ErrorsOnly
@@ -15,7 +16,7 @@ for attempt in 1 2; do
     cd "$root/tests/run"
     # libgdiplus can abort the runner in a font finalizer (a native crash in Mono's drawing
     # library, not in a test); then no results are written and the tests run once more.
-    MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml 2>&1 | tee console.txt
+    MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml "$@" 2>&1 | tee console.txt
     status=${PIPESTATUS[0]}
     [ -f results.xml ] && break
     echo "the test runner stopped without results (status $status)"
