@@ -36,15 +36,10 @@ Partial Class frmqt
     ''' This field is public, so other forms can read or set it while this form is open.
     ''' </summary>
     Public Sjyd_Djbh As String
-    ''' <summary>
-    ''' These four column-description arrays are Nothing until they are assigned. Nothing in their
-    ''' declarations keeps their lengths equal, so any code that indexes them together must fill
-    ''' them to the same length.
-    ''' </summary>
-    Private DGVCOL_name() As String
-    Private DGVCOL_Type() As Type
-    Private DGVCOL_DispFlag() As Boolean
-    Private DGVCOL_Sort() As String
+    Private DGVCOL_name(100) As String
+    Private DGVCOL_Type(100) As Type
+    Private DGVCOL_DispFlag(100) As Boolean
+    Private DGVCOL_Sort(100) As String
     Private Class_Dgv As New Class_SQLRD_DT_DGV
     Private SP As New Class_SP
     Private SqlStr As String
