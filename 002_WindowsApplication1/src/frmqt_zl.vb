@@ -92,4 +92,12 @@ Public Class frmqt_zl
 
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' The window was shown once before this ShowDialog (frmqt's Save_Lsdj). Mono's ShowDialog then
+    ''' disables it with the other open forms, and a disabled window takes no key, click or Close.
+    ''' </summary>
+    Private Sub frmqt_zl_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Modal Then Enabled = True
+    End Sub
 End Class
