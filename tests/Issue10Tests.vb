@@ -7,20 +7,16 @@ Imports WindowsApplication1
 
 ''' <summary>
 ''' Issue 10's outside services after the program's own start (data files, system values, login as
-''' 管理员): the retail receipt through the report renderer's stand-in (stubs/FastReport, which
-''' writes what the program registered to a text file in the folder printout beside the program),
-''' 软件升级 against Debian's pyftpdlib on 127.0.0.1, and the shop's orders through the vendor stand-in
-''' (stubs/vendor).
+''' 管理员): 软件升级 against Debian's pyftpdlib on 127.0.0.1, and the shop's orders through the vendor
+''' stand-in (stubs/vendor). The retail receipt is in RetailTests.
 ''' </summary>
 Public Class Issue10Tests
     Implements IDisposable
     Private Shared ReadOnly Program As Assembly = GetType(frmqt).Assembly
     Private Shared ReadOnly Main_Db As String = Path.Combine(Application.StartupPath, "bkdata.mdb")
-    Private Shared ReadOnly PrintOut As String = Path.Combine(Application.StartupPath, "printout")
 
     Public Sub New()
         TestData.ResetDataFiles()
-        If Directory.Exists(PrintOut) Then Directory.Delete(PrintOut, True)
         Program002.StartAndLogIn()
     End Sub
 
@@ -39,27 +35,6 @@ Public Class Issue10Tests
                 cmd.ExecuteNonQuery()
             End Using
         End Using
-    End Sub
-
-    <Fact>
-    Public Sub RetailReceipt_PrintsTheSalesRows()
-        Exec("insert into bookinfo (bkid,条形码,品名,单位,类别,单价,成本单价,数量,库存提醒,停用,删除) values (1,'9787000000011','小票测试书','本','图书',12.5,6,10,0,0,0)")
-        Exec("insert into 零售总表 (单据编号,日期,门店名称,退货,合计金额,合计数量,合计商品种类,工号,仓库,结算方式,单据备注,业务员,机器编号,找零方式,找零卡号,会员卡号) values ('LS1','2026-01-02 09:00:00','总店','销售',25,2,1,'管理员','总店仓库','现金','','','01','','','')")
-        Exec("insert into 零售明细表 (单据编号,bkid,金额,数量,码洋,单价,折后单价,折扣,活动名称,活动类型) values ('LS1',1,25,2,25,12.5,12.5,1,'','')")
-        Exec("insert into 出入金记录 (单据类型_单据编号,结算方式,金额) values ('LS1','现金',25)")
-        Using answers As New ToolDialogAnswers("OK")
-            Using qt As New frmqt(False)
-                qt.Prn_Dj("LS1", 1, False, "", False, False)
-            End Using
-            Assert.True(Directory.Exists(PrintOut), String.Join(" | ", answers.Messages))
-        End Using
-
-        Dim printed = File.ReadAllText(Directory.GetFiles(PrintOut).Single())
-        Assert.Contains("打印格式" & vbTab & "打印格式_零售单_48mm.frx", printed)
-        Dim rows = printed.Substring(printed.IndexOf("[明细记录]")).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-        Assert.Contains("9787000000011" & vbTab & "小票测试书", rows(2))
-        Assert.Contains("2" & vbTab & "12.50" & vbTab & "1.00" & vbTab & "12.50" & vbTab & "25.00", rows(2))
-        Assert.Contains("LS1", printed.Substring(printed.IndexOf("[单据汇总]")))
     End Sub
 
     ''' <summary>
