@@ -1,11 +1,9 @@
-Imports System.Diagnostics
 Imports System.IO
-Imports System.Net
 Imports System.Reflection
 Imports WindowsApplication1
 Imports WindowsApplication1.WxPayAPI
 
-''' <summary>The IC card reader through the program's class_ic, and the payments through its Pay.</summary>
+''' <summary>The IC card reader through the program's class_ic, and WeChat Pay's signed messages (the payments themselves: RetailTests).</summary>
 Public Class DevicesPayTests
 
     Private Shared ReadOnly Program As Assembly = GetType(WxPayData).Assembly
@@ -54,45 +52,5 @@ Public Class DevicesPayTests
         Assert.StartsWith("发卡失败:" & vbCrLf & "密码验证失败", CStr(ic.IC_new("12345679", "李四", 1D, False)))
         File.Delete(card)
     End Sub
-
-    <Fact>
-    Public Sub Pay_UnpaidWeChatAndAlipayCodes_LeaveTheSaleOpen()
-        Dim server As Process = Process.Start(New ProcessStartInfo("python3",
-            """" & Path.Combine(Application.StartupPath, "..", "..", "stubs", "pay", "pay_server.py") & """ 0") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True})
-        Try
-            Dim url As String = server.StandardOutput.ReadLine()
-            Environment.SetEnvironmentVariable("POS_PAY_URL", url)
-            WxPayConfig.APPID = "wx1" : WxPayConfig.MCHID = "10000100" : WxPayConfig.KEY = "K" : WxPayConfig.BODY = "零售"
-
-            ZFB_config.Config.appId = "2016000000000001"
-            Dim pay As MethodInfo = Program.GetType("WindowsApplication1.MyProg.Mdl_公共子程序").GetMethod("Pay")
-
-            Assert.Equal("", CallClosingMessages(Function() pay.Invoke(Nothing, New Object() {12.34D, "134567890123456789"})))
-            Assert.Equal("", CallClosingMessages(Function() pay.Invoke(Nothing, New Object() {5.5D, "280000000000000001"})))
-            Dim orders As String = New WebClient With {.Encoding = System.Text.Encoding.UTF8}.DownloadString(url & "/test/orders")
-            Assert.Contains("""auth_code"": ""134567890123456789"", ""total"": ""1234"", ""state"": ""REVOKED""", orders)
-            Assert.Contains("""auth_code"": ""280000000000000001"", ""total"": ""5.50"", ""state"": ""NOTPAY""", orders)
-        Finally
-            Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
-            server.Kill()
-        End Try
-    End Sub
-
-    ''' <summary>Runs work, closing each message box it shows.</summary>
-    Private Shared Function CallClosingMessages(work As Func(Of Object)) As Object
-        Dim closer As New Timer With {.Interval = 200}
-        AddHandler closer.Tick, Sub()
-                                    For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        If box.GetType().Name = "MessageBoxForm" Then box.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        Try
-            Return work()
-        Finally
-            closer.Dispose()
-        End Try
-    End Function
 
 End Class

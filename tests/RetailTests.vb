@@ -54,6 +54,11 @@ Public Class RetailTests
                          End Sub)
     End Sub
 
+    ''' <summary>What the window system does when a dialog comes up (Xvfb has no window manager to do it).</summary>
+    Private Shared Sub Activate(ByVal w As Form)
+        GetType(Form).GetMethod("OnActivated", ToolForms.Hidden).Invoke(w, {EventArgs.Empty})
+    End Sub
+
     Private Shared Function One(ByVal sql As String, ByVal ParamArray values As Object()) As Object
         Return ToolForms.ReadOne(MainDb, sql, values)
     End Function
@@ -96,6 +101,98 @@ Public Class RetailTests
         Dim rows = printed.Substring(printed.IndexOf("[明细记录]")).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Contains(rows, Function(r) r.Contains("9787000000011" & vbTab & "零售甲") AndAlso r.Contains("25.00"))
         Assert.Contains(rows, Function(r) r.Contains("9787000000028" & vbTab & "零售乙") AndAlso r.Contains("24.00"))
+    End Sub
+
+    ''' <summary>
+    ''' A member entered with 会员卡 before the goods: 零售甲 takes the goods' member discount (0.8, the
+    ''' default 书籍会员折扣 pricing) and earns points at the default rate (points = amount of the
+    ''' points goods), 零售乙 earns none; the sale, the member's points and spending record it.
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_MemberTakesDiscountAndPoints()
+        TestData.ResetDataFiles()
+        AddGoods()
+        Exec("insert into 新系统设置 (参数名,值) values ('使用会员积分','1')")
+        Dim f = Program002.StartMain()
+        Try
+            Dim hy As New Class_hy
+            hy.Hyxx.Hykh = "H001"
+            hy.Hyxx.Xm = "会员甲"
+            hy.Hyxx.Jfds = 3
+            Assert.True(hy.HY_Add("旧版导入"))
+            Using u As New User()
+                Dim qt = OpenRetail(f)
+                u.On("frmhyxx_GetHykh", Sub(w)
+                                            ToolForms.Ctl(w, "txthykh").Text = "H001"
+                                            CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                        End Sub)
+                ToolForms.Click(qt, "btnhyk")
+                Assert.Equal("H001", ToolForms.Ctl(qt, "lbhykh").Text)
+                Scan(qt, "9787000000011", "2")
+                Scan(qt, "9787000000028", "1")
+                Assert.Equal(28D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
+                u.Replies.Enqueue("Yes")
+                u.On("frmqt_jywc", Sub(w)
+                                       ToolForms.Ctl(w, "txtje1").Text = "28"
+                                       CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                   End Sub)
+                CloseChange(u)
+                CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
+                qt.Dispose()
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("28,H001,20", One("select cast(合计金额 as int)||','||会员卡号||','||cast(本单积分 as int) from 零售总表"))
+        Assert.Equal("1,0.8,20;2,1,8", One("select group_concat(bkid||','||折扣||','||cast(金额 as int),';') from (select * from 零售明细表 order by bkid)"))
+        Assert.Equal("23,28,1", One("select cast(积分点数 as int)||','||cast(消费累计金额 as int)||','||消费次数 from 会员信息"))
+    End Sub
+
+    ''' <summary>
+    ''' Payment codes scanned at 前台零售 against the gateways' stand-in (stubs/pay): an Alipay code the
+    ''' payer has not paid gets the code's 支付失败 message and the sale stays open; a WeChat code the
+    ''' test marks paying completes the sale, paid by 微信. The merchant parameters come from the
+    ''' vendor's service, which refuses, so the test sets them.
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_PaymentCodes_UnpaidLeavesTheSaleOpen_PaidCompletesIt()
+        TestData.ResetDataFiles()
+        AddGoods()
+        Dim server = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", """" & Path.Combine(Application.StartupPath, "..", "..", "stubs", "pay", "pay_server.py") & """ 0") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim f = Program002.StartMain()
+        Try
+            Dim url = server.StandardOutput.ReadLine()
+            Environment.SetEnvironmentVariable("POS_PAY_URL", url)
+            WxPayAPI.WxPayConfig.APPID = "wx1" : WxPayAPI.WxPayConfig.MCHID = "10000100" : WxPayAPI.WxPayConfig.KEY = "K" : WxPayAPI.WxPayConfig.BODY = "零售"
+            ZFB_config.Config.appId = "2016000000000001"
+            Using u As New User()
+                Dim qt = OpenRetail(f)
+                Scan(qt, "9787000000011", "2")
+                u.Replies.Enqueue("Yes")
+                u.On("frmqt_jywc", Sub(w)
+                                       Activate(w)
+                                       CType(ToolForms.Ctl(w, "btncancel"), Button).PerformClick()
+                                   End Sub)
+                Scan(qt, "284567890123456789")
+                Assert.StartsWith("支付失败！", u.Messages.Last())
+                Assert.Equal(1, CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows.Count)
+                Assert.Equal(0L, One("select count(*) from 零售总表"))
+
+                Call New WebClient().UploadString(url & "/test/paid", "auth_code=134567890123456789")
+                u.On("frmqt_jywc", AddressOf Activate)
+                CloseChange(u)
+                Scan(qt, "134567890123456789")
+                Assert.Equal(0, CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows.Count)
+                qt.Dispose()
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
+            server.Kill()
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("微信,25", One("select 结算方式||','||cast(合计金额 as int) from 零售总表"))
+        Assert.Equal("微信,25", One("select group_concat(结算方式||','||cast(金额 as int)) from 出入金记录"))
     End Sub
 
     <Fact>
