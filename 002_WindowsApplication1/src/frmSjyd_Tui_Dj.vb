@@ -63,6 +63,23 @@ Public Class frmSjyd_Tui_Dj
             Cmd.Parameters.AddWithValue("tdj", nudtdj.Value)
             Cmd.Parameters.AddWithValue("djbh", lbdjbh.Text)
             Cmd.ExecuteNonQuery()
+
+            ' The refund leaves the till as the deposit came in, as the deposit's intake and the
+            ' booking's deletion book it.
+            Dim Crjjr As MyDJ.Mdl_金额_收款单_付款单._DJStruct_Crjjr
+            Crjjr.Bz = "图书预订--退回订金"
+            Crjjr.DjType = YwDj_Type.Sjyd
+            Crjjr.DjType_djbh = lbdjbh.Text
+            Crjjr.gh = OC_Curr_Gh
+            Crjjr.Hykh = OC_DbFiledVal_Ret_StrVal(Yd.Rows(0)("会员卡号"))
+            Crjjr.je = nudtdj.Value * -1
+            Crjjr.Jqbh = OC_Curr_jqbh
+            Crjjr.Jsfs = OC_DbFiledVal_Ret_StrVal(Yd.Rows(0)("结算方式"))
+            Crjjr.Rq = Now
+            Crjjr.StoreName = OC_Curr_StoreName
+            Crjjr.Ywy = ""
+            Crjjr.Jsr = ""
+            MyDJ.Mdl_金额_收款单_付款单.Crjjr_Add(Crjjr)
         Catch ex As Exception
             MessageBox.Show("退订金失败！" & vbCrLf & ex.Message)
             Exit Sub
