@@ -147,6 +147,9 @@ Public Class frmfyzc
                                   ByVal e As System.EventArgs) Handles cmbLB.TextChanged
         ' Every keystroke in the combo is written straight into the current cell.
         DGV.CurrentCell.Value = cmbLB.Text
+        ' The cell stays in edit mode under the overlay; its edit box takes the same text, since
+        ' Mono writes the box back into the cell when the cell is left (Windows only a changed box).
+        DGV.RefreshEdit()
     End Sub
 
     Public Function Set_Window_Work_State(ByVal _Work_State_str As String) As Boolean

@@ -134,6 +134,9 @@ Public Class frmqtsr
     Private Sub cmbLB_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLB.TextChanged
         ' Typing or picking in the overlay writes straight into the current cell.
         DGV.CurrentCell.Value = cmbLB.Text
+        ' The cell stays in edit mode under the overlay; its edit box takes the same text, since
+        ' Mono writes the box back into the cell when the cell is left (Windows only a changed box).
+        DGV.RefreshEdit()
     End Sub
     Public Function Set_Window_Work_State(ByVal _Work_State_str As String) As Boolean
         ' Locking the date depends only on its own permission, whatever the work state.
