@@ -371,7 +371,7 @@ Partial Public Class frmmain
             ' due today, also counts as not overdue.
             If DateDiff(DateInterval.Day, Now, Date_saler.AddDays(zjts)) >= 0 Then
 
-                Frmzj_find.DGV.Rows.RemoveAt(i)
+                CType(Frmzj_find.DGV.DataSource, DataTable).Rows.RemoveAt(i)
 
 
             End If
