@@ -6,9 +6,12 @@ set -e
 cd "$(dirname "$0")/.."
 dotnet build POS.sln -nologo -v q -clp:ErrorsOnly
 root=$PWD
+# Paths on Windows drives (c:\…) resolve to a folder of this run's own (stubs/windrive).
+export POS_DRIVES=$(mktemp -d)
+trap 'rm -rf "$POS_DRIVES"' EXIT
 set +e
 for attempt in 1 2; do
-    rm -rf "$root/tests/run"
+    rm -rf "$root/tests/run" "$POS_DRIVES"/*
     mkdir -p "$root/tests/run/pristine"
     cp -r "$root/install/." "$root/tests/run/"
     cp -r "$root/tests/bin/." "$root/tests/run/"
@@ -16,7 +19,7 @@ for attempt in 1 2; do
     cd "$root/tests/run"
     # libgdiplus can abort the runner in a font finalizer (a native crash in Mono's drawing
     # library, not in a test); then no results are written and the tests run once more.
-    MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml "$@" 2>&1 | tee console.txt
+    LD_PRELOAD="$root/tests/run/libwindrive.so" MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml "$@" 2>&1 | tee console.txt
     status=${PIPESTATUS[0]}
     [ -f results.xml ] && break
     echo "the test runner stopped without results (status $status)"
