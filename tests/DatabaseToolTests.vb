@@ -79,25 +79,28 @@ Public Class DatabaseToolTests
     End Sub
 
     <Fact>
-    Public Sub CreateRunsTheScriptThroughOsql()
-        Dim f = OpenSqlForm("shop_new")
-        Using d As New ToolDialogAnswers()
-            ToolForms.Click(f, "Btnok")
-            f.Dispose()
-            Assert.StartsWith("创建数据库操作成功！", d.Messages.Single())
-        End Using
-        Dim script = IO.File.ReadAllText(Path.Combine(Application.StartupPath, "creat_sqldb.sql"), Text.Encoding.Unicode)
-        Assert.StartsWith("USE [shop_new]", script)
-        ' The tool does not wait for osql: wait here until it has ended.
-        For i = 1 To 150
-            If Not OsqlRunning() Then Exit For
-            Thread.Sleep(200)
-        Next
-        Dim tables = Regex.Matches(script, "CREATE TABLE \[dbo\]\.\[([^\]]+)\]").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
-        Dim file = Path.Combine(server, "shop_new.mdf")
-        Assert.NotEmpty(tables)
-        For Each t In tables
-            Assert.True(CLng(ToolForms.ReadOne(file, "select count(*) from sqlite_master where type='table' and name=@p", t)) = 1, "table " & t)
+    Public Sub CreateRunsTheScriptOfEachVersionThroughOsql()
+        For Each version In {"2005", "2008", "2016"}
+            Dim f = OpenSqlForm("shop_" & version)
+            ToolForms.Ctl(f, "cmbDbVer").Text = "sql server " & version
+            Using d As New ToolDialogAnswers()
+                ToolForms.Click(f, "Btnok")
+                f.Dispose()
+                Assert.StartsWith("创建数据库操作成功！", d.Messages.Single())
+            End Using
+            Dim script = IO.File.ReadAllText(Path.Combine(Application.StartupPath, "creat_sqldb.sql"), Text.Encoding.Unicode)
+            Assert.StartsWith("USE [shop_" & version & "]", script)
+            ' The tool does not wait for osql: wait here until it has ended.
+            For i = 1 To 150
+                If Not OsqlRunning() Then Exit For
+                Thread.Sleep(200)
+            Next
+            Dim tables = Regex.Matches(script, "CREATE TABLE \[dbo\]\.\[([^\]]+)\]").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
+            Dim file = Path.Combine(server, "shop_" & version & ".mdf")
+            Assert.NotEmpty(tables)
+            For Each t In tables
+                Assert.True(CLng(ToolForms.ReadOne(file, "select count(*) from sqlite_master where type='table' and name=@p", t)) = 1, "table " & t)
+            Next
         Next
     End Sub
 
@@ -141,43 +144,34 @@ Public Class DatabaseToolTests
         Assert.Equal("书", ToolForms.ReadOne(Path.Combine(server, "shop_restored.mdf"), "select 名称 from 商品"))
     End Sub
 
-    <Fact(Skip:="blocked: the backup folder is c:\数据备份_…, and Mono 6.8 maps no drive letter (see the README)")>
-    Public Sub AccessFilesAreBackedUp()
+    <Fact>
+    Public Sub AccessFilesAreBackedUpToDriveCAndRestoredIntoTheChosenFolder()
         TestData.ResetDataFiles()
+        Dim target = Path.Combine(server, "data")
+        Directory.CreateDirectory(target)
         Dim f = ToolForms.StartForm(GetType(frmSqlDb))
         f.Show()
         Dim folder As String
-        Using d As New ToolDialogAnswers()
-            ToolForms.Click(f, "btnbak")
+        Try
+            Using d As New ToolDialogAnswers()
+                ToolForms.Click(f, "btnbak")
+                Assert.StartsWith("备份操作成功！", d.Messages.Single())
+                ' c:\数据备份_<time> is that folder on the drive stand-in (POS_DRIVES).
+                folder = Path.Combine(Environment.GetEnvironmentVariable("POS_DRIVES"), "c", d.Messages.Single().Split("\"c).Last())
+            End Using
+            For Each pair In {({"bkdata.mdb", "bkdata.bak"}), ({"bksys.mdb", "bksys.bak"})}
+                Assert.Equal(IO.File.ReadAllBytes(Path.Combine(Application.StartupPath, pair(0))), IO.File.ReadAllBytes(Path.Combine(folder, pair(1))))
+            Next
+            Using d As New ToolDialogAnswers(target, Path.Combine(folder, "bkdata.bak"))
+                ToolForms.Click(f, "BtnSelectFile")
+                ToolForms.Click(f, "btnrestore")
+                Assert.Equal("数据恢复成功！", d.Messages.Single())
+            End Using
+        Finally
             f.Dispose()
-            Assert.StartsWith("备份操作成功！", d.Messages.Single())
-            folder = Path.Combine(Path.GetPathRoot(Application.StartupPath), d.Messages.Single().Split("\"c).Last())
-        End Using
-        For Each pair In {({"bkdata.mdb", "bkdata.bak"}), ({"bksys.mdb", "bksys.bak"})}
-            Assert.Equal(IO.File.ReadAllBytes(Path.Combine(Application.StartupPath, pair(0))), IO.File.ReadAllBytes(Path.Combine(folder, pair(1))))
-        Next
-        Directory.Delete(folder, True)
-    End Sub
-
-    <Fact>
-    Public Sub AccessFilesAreRestoredIntoTheChosenFolder()
-        TestData.ResetDataFiles()
-        Dim backup = Path.Combine(server, "backup")
-        Dim target = Path.Combine(server, "data")
-        Directory.CreateDirectory(backup)
-        Directory.CreateDirectory(target)
-        IO.File.Copy(Path.Combine(Application.StartupPath, "bkdata.mdb"), Path.Combine(backup, "bkdata.bak"))
-        IO.File.Copy(Path.Combine(Application.StartupPath, "bksys.mdb"), Path.Combine(backup, "bksys.bak"))
-        Dim f = ToolForms.StartForm(GetType(frmSqlDb))
-        f.Show()
-        Using d As New ToolDialogAnswers(target, Path.Combine(backup, "bkdata.bak"))
-            ToolForms.Click(f, "BtnSelectFile")
-            ToolForms.Click(f, "btnrestore")
-            f.Dispose()
-            Assert.Equal("数据恢复成功！", d.Messages.Single())
-        End Using
+        End Try
         Dim sys = Path.Combine(target, "bksys.mdb")
-        Assert.True(IO.File.Exists(Path.Combine(target, "bkdata.mdb")))
+        Assert.Equal(IO.File.ReadAllBytes(Path.Combine(folder, "bkdata.bak")), IO.File.ReadAllBytes(Path.Combine(target, "bkdata.mdb")))
         Assert.Equal(target, ToolForms.ReadOne(sys, "select 值 from 新系统信息 where 参数名=@p", "数据库路径"))
         Assert.Equal("1", ToolForms.ReadOne(sys, "select 值 from 新系统信息 where 参数名=@p", "数据库升级"))
     End Sub

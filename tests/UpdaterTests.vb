@@ -40,15 +40,13 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
-    Public Sub UpgradeCopiesThePackageOverTheChosenFolderAndStartsUpdb()
+    Public Sub UpgradeBacksUpThenCopiesThePackageOverTheChosenFolderAndStartsUpdb()
         File.WriteAllText(Path.Combine(install, exeName), "old")
         File.WriteAllText(Path.Combine(install, "kept.txt"), "kept")
         Dim here = Directory.GetCurrentDirectory()
         Dim f = ToolForms.StartForm(GetType(Frmupsoft))
         Try
             f.Show()
-            ' The optional backup goes to c:\, which Mono does not map (see the README).
-            CType(ToolForms.Ctl(f, "chkbak"), CheckBox).Checked = False
             Using d As New ToolDialogAnswers(Path.Combine(install, exeName))
                 ToolForms.Click(f, "BtnSelectFile")
                 Assert.Equal(install, ToolForms.Ctl(f, "txtpath").Text)
@@ -64,6 +62,10 @@ Public Class UpdaterTests
             Assert.Equal(File.ReadAllBytes(Path.Combine(Application.StartupPath, name)), File.ReadAllBytes(Path.Combine(install, name)))
         Next
         Assert.True(File.Exists(Path.Combine(install, "kept.txt")))
+        ' 升级前进行备份 copied the install folder's files, as they were, to c:\…_升级前备份_<time>.
+        Dim backup = Directory.GetDirectories(Path.Combine(Environment.GetEnvironmentVariable("POS_DRIVES"), "c"), "*_升级前备份_*").Single()
+        Assert.Equal("old", File.ReadAllText(Path.Combine(backup, exeName)))
+        Assert.Equal("kept", File.ReadAllText(Path.Combine(backup, "kept.txt")))
     End Sub
 
     <Fact>
