@@ -63,6 +63,39 @@ Public Class DatabaseTests
         db.Close()
     End Sub
 
+    ''' <summary>Unions as 付款, 收款 and the reports build them: members in parentheses, one sorted result.</summary>
+    <Fact>
+    Public Sub ParenthesisedUnionMembersAreSortedTogether()
+        Dim file = Path.Combine(folder, "bkdata.mdb")
+        IO.File.WriteAllBytes(file, New Byte() {})
+        Dim db As New MyDB
+        Assert.True(db.OpenDb("access", file, "admin", "", ""))
+        CreateVersionTable(db)
+        Dim rs As IDataReader = Nothing
+        db.RunSql("(select 日期,版本号 from 版本表 where 版本号='V2') union all (select 日期,'其它' as 版本号 from [版本表] where 版本号='V1') order by [日期]", rs)
+        Dim t As New DataTable
+        t.Load(rs)
+        Assert.Equal({"其它", "V2"}, t.Rows.Cast(Of DataRow)().Select(Function(r) r("版本号")))
+        ' As 前台零售's 查询 (access branch) nests it: the first member is the outer select's source.
+        Assert.Equal(4, db.GetOneData("select count(*) from (select  *  from    (select 版本号 from 版本表) union all   (select 备注 from 版本表)  )"))
+        db.Close()
+    End Sub
+
+    ''' <summary>销售日报 merges a day's wholesale rows into its retail ones, each tagged with a text constant.</summary>
+    <Fact>
+    Public Sub TextConstantColumnIsTextWithoutRows()
+        Dim file = Path.Combine(folder, "bkdata.mdb")
+        IO.File.WriteAllBytes(file, New Byte() {})
+        Dim db As New MyDB
+        Assert.True(db.OpenDb("access", file, "admin", "", ""))
+        CreateVersionTable(db)
+        Dim rs As IDataReader = Nothing
+        db.RunSql("select '零售' as 业务,版本号 from 版本表 where 版本号='V9'", rs)
+        Assert.Equal(GetType(String), rs.GetFieldType(0))
+        rs.Close()
+        db.Close()
+    End Sub
+
     <Fact>
     Public Sub SqlServerCatalogIsCreatedFilledAndBackedUp()
         Dim master As New MyDB

@@ -323,6 +323,8 @@ Namespace Global.System.Data.OleDb
         ''' <summary>Each output name of a select's list with the expression it names, as far as "expression as name" shows it.</summary>
         Private Function SelectList(ByVal sql As String) As Dictionary(Of String, String)
             Dim list As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+            ' The first member of a compound select names and types its columns.
+            sql = Regex.Replace(sql, "^(\s*select\s+\*\s+from\s*\(\s*(?=select\b))+", "", Opt)
             Dim m = Regex.Match(sql, "^\s*select\s+(distinct\s+)?", Opt)
             If Not m.Success Then Return list
             Dim depth = 0, quoted = False, last = m.Length
@@ -351,6 +353,8 @@ Namespace Global.System.Data.OleDb
         Private Function InferredType(ByVal rows As List(Of Object()), ByVal i As Integer, ByVal expression As String) As Type
             If expression.StartsWith("count(") Then Return GetType(Integer)
             If Regex.IsMatch(expression, "^(sum|avg)\(") Then Return GetType(Decimal)
+            ' A text constant is a text column, as in Jet, also when no row holds it.
+            If expression.StartsWith("'") Then Return GetType(String)
             Dim fraction = Regex.IsMatch(expression, "\b(sum|avg|round)\(|\*1\.0/")
             Dim result As Type = Nothing
             For Each row In rows
@@ -512,6 +516,7 @@ Namespace Global.System.Data.OleDb
                 m = Regex.Replace(m, "\s*\+\s*(?=\x01)", " || ")
                 m = Regex.Replace(m, "(?<=\x01\d+\x02)\s*\+\s*", " || ")
                 m = m.Replace("/", "*1.0/")
+                m = UnionMembers(m)
                 m = Top(m)
                 Dim k = 0
                 m = Regex.Replace(m, "\?|@\w+", Function(x) "@p" & Threading.Interlocked.Increment(k) - 1)
@@ -543,6 +548,23 @@ Namespace Global.System.Data.OleDb
                     m = m.Substring(0, p) & " limit " & t.Groups(3).Value & m.Substring(p)
                 End If
             Loop
+        End Function
+
+        ''' <summary>
+        ''' "(select …) union all (select …)", as Jet and SQL Server take it: SQLite takes no member of
+        ''' a compound select in parentheses, so each such member becomes "select * from (select …)".
+        ''' </summary>
+        Private Function UnionMembers(ByVal m As String) As String
+            Const Compound As String = "\b(union(\s+all)?|except|intersect)"
+            For p = m.Length - 1 To 0 Step -1
+                If m(p) <> "("c OrElse Not Regex.IsMatch(m.Substring(p + 1), "^\s*select\b", Opt) Then Continue For
+                Dim before = m.Substring(0, p).TrimEnd()
+                Dim after = m.Substring(Math.Min(SegmentEnd(m, p + 1, False) + 1, m.Length))
+                If Regex.IsMatch(before, Compound & "$", Opt) OrElse ((before = "" OrElse before.EndsWith("(")) AndAlso Regex.IsMatch(after, "^\s*" & Compound, Opt)) Then
+                    m = m.Insert(p, "select * from ")
+                End If
+            Next
+            Return m
         End Function
 
         ''' <summary>Where the select starting at p ends: at the ")" closing its level, a "union" on its level (when atUnion), or the end.</summary>
