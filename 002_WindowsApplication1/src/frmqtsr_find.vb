@@ -86,9 +86,7 @@ Public Class frmqtsr_find
 
     End Sub
     Sub Find_sp()
-        ' When this returns True for "qtsr", no query runs at all and the grid keeps whatever it
-        ' showed before.
-        If OEM_NORLEREL.QEM_NORLEREL_msf_no_dispdata("qtsr") = True Then Exit Sub
+        If OEM_NORLEREL.QEM_NORLEREL_msf_no_dispdata("qtsr") = False Then Exit Sub
         If Optdispmode_dj.Checked = True Then Find_sp_hz()
         If Optdispmode_mx.Checked = True Then Find_sp_mx()
         If Optdispmode_tj.Checked = True Then Find_sp_tj()

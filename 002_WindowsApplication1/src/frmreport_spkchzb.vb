@@ -112,8 +112,7 @@ Public Class frmreport_spkchzb
     ''' </summary>
     ''' <remarks></remarks>
     Sub Find_sp()
-        ' Nothing is queried or changed when this check returns True.
-        If QEM_NORLEREL_msf_no_dispdata("kh") = True Then Exit Sub
+        If QEM_NORLEREL_msf_no_dispdata("kh") = False Then Exit Sub
 
         Dim sumcol_Text As String = "品名"
         Dim sumcol_hjcols() As String = {"上期结存数量", "上期结存金额", "上期结存码洋", "本期入库数量", "本期入库金额", "本期入库码洋", "本期出库数量", "本期出库金额", "本期出库码洋", "本期结存数量", "本期结存金额", "本期结存码洋"}

@@ -53,7 +53,7 @@ Public Class frmreport_xsrbb_hour
     End Sub
 
     Public Sub Find_sp()
-        If OEM_NORLEREL.Mdl_OEM_NORLEREL.QEM_NORLEREL_msf_no_dispdata("kh") Then Exit Sub
+        If Not OEM_NORLEREL.Mdl_OEM_NORLEREL.QEM_NORLEREL_msf_no_dispdata("kh") Then Exit Sub
         DGV.DataSource = Nothing : Dgv_init()
         Dim dr As DataRow
         Dim T_hjCol As String = "时 间"
