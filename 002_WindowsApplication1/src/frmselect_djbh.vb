@@ -18,7 +18,36 @@ Public Class frmselect_djbh
             Txtdjbh.SelectAll()
             Exit Sub
         End If
+        Read_Lines()
         Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    ''' <summary>
+    ''' The chosen document's lines, in their order, go into MyInData's IN_ arrays, which
+    ''' InData_From_Djbh's callers and the distribution windows read: goods, quantity and the
+    ''' line's discount, or Con_NotVal where the document has none.
+    ''' </summary>
+    Private Sub Read_Lines()
+        Dim Tbl As String = "", Sl As String = "数量", Zk As String = ""
+        Select Case Set_DjType
+            Case YwDj_Type.Jh_zsd : Tbl = "进货明细表" : Zk = "折扣"
+            Case YwDj_Type.Pf_zsd : Tbl = "批发明细表" : Zk = "折扣"
+            Case YwDj_Type.Pd_zsd : Tbl = "盘点单" : Sl = "盘点数量"
+            Case YwDj_Type.Zc_zsd : Tbl = "转仓单"
+            Case YwDj_Type.Bs_zsd : Tbl = "报损单" : Sl = "报损数量"
+            Case YwDj_Type.By_zsd : Tbl = "报溢单" : Sl = "报溢数量"
+            Case YwDj_Type.Db_zsd : Tbl = "调拨单" : Sl = "调拨数量"
+            Case YwDj_Type.Sjyd : Tbl = "图书预订明细表"
+        End Select
+        IN_Rec_num = -1
+        If Tbl = "" Then Return
+        For Each Row As DataRow In Get_CNmain_Dt("select * from [" & Tbl & "] where 单据编号=? order by id", Txtdjbh.Text).Rows
+            IN_Rec_num += 1
+            ReDim Preserve IN_bkid(IN_Rec_num), IN_SL(IN_Rec_num), IN_ZK(IN_Rec_num)
+            IN_bkid(IN_Rec_num) = Row("bkid")
+            IN_SL(IN_Rec_num) = Row(Sl)
+            IN_ZK(IN_Rec_num) = If(Zk = "", Con_NotVal, Row(Zk))
+        Next
     End Sub
 
     ''' <summary>

@@ -611,10 +611,7 @@ Public Class frmtsff_input_kh
     End Sub
     Private Sub btnbk_in_from_bookinfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnbk_in_from_bookinfo.Click
         Dim frm As New frmDoc_Find
-        If frm Is Nothing OrElse frm.IsDisposed Then
-        Else
-            Exit Sub
-        End If
+        If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
         frm.Set_Window_Work_State("多选")
         frm.WindowState = FormWindowState.Normal
         If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
@@ -850,10 +847,7 @@ Public Class frmtsff_input_kh
         End If
         If True Then
             Dim frm As New frmkh_Find
-            If frm Is Nothing OrElse frm.IsDisposed Then
-            Else
-                Exit Sub
-            End If
+            If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
             If frm.Set_Window_Work_State("多选") = False Then
                 frm.Dispose()
                 Exit Sub
@@ -1262,19 +1256,13 @@ Public Class frmtsff_input_kh
 #Region "打印"
     Private Sub BtnPrnkh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrnkh.Click
         Dim frm As New frmprndgv(Me.DGVkh, Me.Name & "." & Me.DGVkh.Name, "分发客户", "")
-        If frm Is Nothing OrElse frm.IsDisposed Then
-        Else
-            Exit Sub
-        End If
+        If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
         frm.ShowDialog()
         frm.Dispose()
     End Sub
     Private Sub BtnPrnbk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrnbk.Click
         Dim frm As New frmprndgv(Me.DGVbk, Me.Name & "." & Me.DGVbk.Name, "分发客户的图书", "")
-        If frm Is Nothing OrElse frm.IsDisposed Then
-        Else
-            Exit Sub
-        End If
+        If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
         frm.ShowDialog()
         frm.Dispose()
     End Sub

@@ -252,7 +252,7 @@ Module Mdl_导入数据
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function InData_From_Djbh(ByVal DjType As String) As Boolean
-        ' Only the dialog runs here. IN_Rec_num and the IN_ arrays are not touched.
+        ' The dialog fills IN_Rec_num and the IN_ arrays from the chosen document's lines.
         Dim fm As New frmselect_djbh
         fm.Set_DjType = DjType
         If fm.ShowDialog <> Windows.Forms.DialogResult.OK Then Return False
