@@ -157,7 +157,7 @@ Partial Public Class frmIC
                 back_str = "insert into IC卡 " & _
                     "(卡号,姓名,金额,停用,发卡日期,最新消费日期,备注,卡序号,门店名称,机器编号) " & _
                     "values (" & _
-                    "'" & Replace(ic.Ret_UserKh, "'", "''") & "','" & Replace(ic.Ret_UserName, "'", "''") & "'," & ic.Ret_JE & "," & "false" & ",'" & Now.ToString(Mdl_全局变量.OC_format_DateTime) & "','','" & bz & "','" & ic.Ret_ICNO & "','" & Mdl_全局变量.OC_Curr_StoreName & "','" & Mdl_全局变量.OC_Curr_jqbh & "')"
+                    "'" & Replace(ic.Ret_UserKh, "'", "''") & "','" & Replace(ic.Ret_UserName, "'", "''") & "'," & ic.Ret_JE & "," & "false" & ",'" & Now.ToString(Mdl_全局变量.OC_format_DateTime) & "','" & Now.ToString(Mdl_全局变量.OC_format_DateTime) & "','" & bz & "','" & ic.Ret_ICNO & "','" & Mdl_全局变量.OC_Curr_StoreName & "','" & Mdl_全局变量.OC_Curr_jqbh & "')"
                 CNmain.RunSql(back_str)
 
                 '添加记录
