@@ -375,6 +375,7 @@ Partial Public Class Frmjh
         MyTempSave.Mdl_临时文件.Chg_dwmc(TempSave_Djbh_Rq, Uc_Gys1.Getmc)
         dtpfkqx.Value = DTPrq.Value.AddDays(GYS.Gys_Read_Fkqx(Gysbh))
         Dim val As String = MyProg.OC_DbFiledVal_Ret_StrVal(GYS.Gys_Read_Val(Gysbh, "", "货款结算方式"))
+        If IsNothing(val) Then val = ""
         If MyProg.Check_CMB_samp_strval(Me.cmbjsfs, val) Then
             Me.cmbjsfs.Text = val
         ElseIf MyProg.Check_CMB_samp_strval(Me.cmbjsfs, LOC_Str_JSFS_Default_JH) Then
