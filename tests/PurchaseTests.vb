@@ -33,9 +33,12 @@ Friend Module TradeSteps
         Return f
     End Function
 
-    ''' <summary>Types the code and the quantity into the document's entry box and presses its OK button.</summary>
+    ''' <summary>Types the code into the document's entry box and Enter (it looks the goods up as it loses the focus), then the quantity, and presses OK.</summary>
     Friend Sub EnterGoods(ByVal w As Form, ByVal qty As String)
-        ToolForms.Ctl(w, "txtbhtm").Text = Code
+        Dim box = ToolForms.Ctl(w, "txtbhtm")
+        box.Focus()
+        box.Text = Code
+        GetType(Control).GetMethod("OnKeyDown", ToolForms.Hidden).Invoke(box, {New KeyEventArgs(Keys.Enter)})
         ToolForms.Ctl(w, "Txtsl").Text = qty
         ToolForms.Click(w, "Btnok")
     End Sub
@@ -44,6 +47,23 @@ Friend Module TradeSteps
     Friend Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
+
+    ''' <summary>Saves the document as the save-type window's button chooses, ending the opening period when the program asks.</summary>
+    Friend Sub Save(ByVal u As User, ByVal w As Form, ByVal button As String)
+        If Num("select 值 from 新系统设置 where 参数名='期初建帐'") = 1 Then u.Replies.Enqueue("Yes")
+        u.On("Frmdjsavetype_select", Sub(s) ToolForms.Click(s, button))
+        ToolForms.Click(w, "BtnSave")
+    End Sub
+
+    ''' <summary>A document of the menu item typed for supplier G1 or customer K1 with qty of the goods, saved formal.</summary>
+    Friend Sub Document(ByVal f As Form, ByVal u As User, ByVal menu As String, ByVal item As String, ByVal qty As String)
+        Program002.ClickMenu(f, menu, item)
+        Dim w = Application.OpenForms.Cast(Of Form)().Last(Function(x) TypeOf x Is Frmjh OrElse TypeOf x Is frmpf)
+        If TypeOf w Is Frmjh Then ToolForms.Ctl(w, "cmbgys").Text = "G1" Else ToolForms.Ctl(w, "cmbkh").Text = "K1"
+        EnterGoods(w, qty)
+        Save(u, w, "BtnSave")
+        w.Close()
+    End Sub
 
     Friend Function Num(ByVal sql As String, ByVal ParamArray values As Object()) As Decimal
         Return Convert.ToDecimal(If(ToolForms.ReadOne(Data, sql, values), 0))
@@ -92,6 +112,127 @@ Public Class PurchaseTests
                 Assert.Equal(0D, Num("select count(*) from 进货待审核单总表"))
                 Assert.Equal(30D, Num("select 应付款 from 进货总表 where 供应商编号='G1'"))
                 Assert.Equal(3D, Stock())
+            Finally
+                Program002.CloseMain(f)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>采购进货 > 退货 (#36): the return takes the goods back out of stock and is stored negative.</summary>
+    <Fact>
+    Public Sub ReturnTakesGoodsOutOfStock()
+        Using u As New User()
+            Dim f = Begin(u)
+            Try
+                Document(f, u, "采购进货", "采购进货", "3")
+                Document(f, u, "采购进货", "退货", "1")
+                Assert.Equal(2D, Stock())
+                Assert.Equal(-10D, Num("select 合计实洋 from 进货总表 where 退货='退货'"))
+                Assert.Equal(20D, Num("select 总金额 from 供应商信息 where 供应商编号='G1'"))
+            Finally
+                Program002.CloseMain(f)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>采购进货 > 采购差价调整单 (#37): changes the supplier's payable, not the stock.</summary>
+    <Fact>
+    Public Sub PriceAdjustmentChangesPayableOnly()
+        Using u As New User()
+            Dim f = Begin(u)
+            Try
+                Document(f, u, "采购进货", "采购进货", "3")
+                Document(f, u, "采购进货", "采购差价调整单", "1")
+                Assert.Equal(3D, Stock())
+                Assert.Equal(20D, Num("select 总金额 from 供应商信息 where 供应商编号='G1'"))
+            Finally
+                Program002.CloseMain(f)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>采购进货 > 预付 (#38): the prepayment is kept on the supplier.</summary>
+    <Fact>
+    Public Sub PrepaymentIsKeptOnSupplier()
+        Using u As New User()
+            Dim f = Begin(u)
+            Try
+                Prepay(f, u, "100")
+                Assert.Equal(100D, Num("select 已预付 from 供应商信息 where 供应商编号='G1'"))
+            Finally
+                Program002.CloseMain(f)
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Sub Prepay(ByVal f As Form, ByVal u As User, ByVal amount As String)
+        Program002.ClickMenu(f, "采购进货", "预付")
+        Dim w = Opened(Of Frmfk_yf)()
+        ToolForms.Ctl(w, "cmbgys").Text = "G1"
+        ToolForms.Ctl(w, "txtje").Text = amount
+        If Num("select 值 from 新系统设置 where 参数名='期初建帐'") = 1 Then u.Replies.Enqueue("Yes")
+        ToolForms.Click(w, "BtnSave")
+        w.Close()
+    End Sub
+
+    ''' <summary>
+    ''' 采购进货 > 付款 (#39) on two purchases: 列出单据 lists both (a union of purchases, other
+    ''' income and expenses, issue 17); 点击结清 on the first and saving pays it, the second stays owed.
+    ''' </summary>
+    <Fact>
+    Public Sub PaymentSettlesTheListedPurchase()
+        Using u As New User()
+            Dim f = Begin(u)
+            Try
+                Document(f, u, "采购进货", "采购进货", "3")
+                Document(f, u, "采购进货", "采购进货", "2")
+                Program002.ClickMenu(f, "采购进货", "付款")
+                Dim w = Opened(Of frmfk)()
+                ToolForms.Ctl(w, "cmbgys").Text = "G1"
+                ToolForms.Click(w, "btndisp")
+                Dim grid = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                Assert.Equal(3, grid.Rows.Count)
+                Assert.Equal(50D, CDec(grid.Rows(2).Cells("未付金额").Value))
+                Dim first = CStr(grid.Rows(0).Cells("单据编号").Value)
+                grid.GetType().GetMethod("OnCellMouseClick", ToolForms.Hidden).Invoke(grid, {New DataGridViewCellMouseEventArgs(grid.Columns("点击结清").Index, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                u.Replies.Enqueue("Yes")
+                ToolForms.Click(w, "BtnSave")
+                w.Close()
+                Assert.Equal(0D, Num("select 应付款 from 进货总表 where 单据编号=@p", first))
+                Assert.Equal(20D, Num("select sum(应付款) from 进货总表"))
+                Assert.Equal(30D, Num("select 已付款 from 供应商信息 where 供应商编号='G1'"))
+            Finally
+                Program002.CloseMain(f)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>商品补货管理 (#40): the goods last bought from the supplier are listed with their stock; a quantity typed in makes a purchase window with them.</summary>
+    <Fact>
+    Public Sub RestockMakesPurchaseForSupplier()
+        Using u As New User()
+            Dim f = Begin(u)
+            Try
+                Document(f, u, "采购进货", "采购进货", "3")
+                Program002.ClickMenu(f, "采购进货", "商品补货管理")
+                Dim w = Opened(Of frmjh_bh)()
+                Dim gys = CType(ToolForms.Ctl(w, "cmbgys"), ComboBox)
+                gys.SelectedItem = gys.Items.Cast(Of String)().Single(Function(x) x.StartsWith("G1 "))
+                ToolForms.Ctl(w, "cmbglfs").Text = "同一商品按最后进货关联"
+                ToolForms.Click(w, "btntj")
+                Dim grid = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                Assert.Equal(1, grid.Rows.Count)
+                Assert.Equal(3D, CDec(grid.Rows(0).Cells("库存数量").Value))
+                grid.Rows(0).Cells("单据数量").Value = 5D
+                u.On("frmFrom_Report", Sub(r) r.Close())
+                ToolForms.Click(w, "BtnCreatDJ")
+                Dim jh = Opened(Of Frmjh)()
+                Dim rows = CType(ToolForms.Ctl(jh, "DGV"), DataGridView).Rows
+                Assert.Equal(5D, CDec(rows(0).Cells("数量").Value))
+                Assert.Equal("G1", CType(ToolForms.Ctl(jh, "Uc_Gys1"), Uc_Gys).GetBh())
+                u.Replies.Enqueue("Yes")
+                jh.Close()
+                w.Close()
             Finally
                 Program002.CloseMain(f)
             End Try
