@@ -238,4 +238,30 @@ Public Class PurchaseTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>付款 with 使用预付款 (ticked as it opens): the prepayment pays first and only the rest is paid out.</summary>
+    <Fact>
+    Public Sub PaymentTakesThePrepaymentFirst()
+        Using u As New User()
+            Dim f = Begin(u)
+            Try
+                Prepay(f, u, "100")
+                Document(f, u, "采购进货", "采购进货", "3")
+                Program002.ClickMenu(f, "采购进货", "付款")
+                Dim w = Opened(Of frmfk)()
+                ToolForms.Ctl(w, "cmbgys").Text = "G1"
+                ToolForms.Click(w, "btndisp")
+                Dim grid = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                grid.GetType().GetMethod("OnCellMouseClick", ToolForms.Hidden).Invoke(grid, {New DataGridViewCellMouseEventArgs(grid.Columns("点击结清").Index, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                u.Replies.Enqueue("Yes")
+                ToolForms.Click(w, "BtnSave")
+                w.Close()
+                Assert.Equal(70D, Num("select 已预付 from 供应商信息 where 供应商编号='G1'"))
+                Assert.Equal(30D, Num("select 从预付款中扣除 from 付款单 where 单据类型='付款单' and 付款金额=0"))
+                Assert.Equal(0D, Num("select 应付款 from 进货总表"))
+            Finally
+                Program002.CloseMain(f)
+            End Try
+        End Using
+    End Sub
 End Class
