@@ -461,7 +461,7 @@ Public Class FrmStore_Ck_Jqbh
 
             Exit Sub
         End If
-        If CK_Add(DGV.Rows.Count + 1, my_mc, lbcur_select_storename.Text) Then
+        If CK_Add(DGVCK.Rows.Count + 1, my_mc, lbcur_select_storename.Text) Then
             Load_ckxx_dgvck(lbcur_select_storename.Text)
         End If
     End Sub
