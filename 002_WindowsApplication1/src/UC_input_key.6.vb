@@ -255,15 +255,16 @@ Partial Public Class UC_input_key
 #Region "Sl,Zk验证"
     ' Windows validates the box being left, and on closing the window the focused one; Mono's
     ' Form.WmClose validates every box (ValidateChildren), also the empty ones of a window opened
-    ' only to audit a document. Only a focused box is checked, as on Windows.
+    ' only to audit a document. So under Mono only a focused box is checked, as on Windows (where a
+    ' box left by a mouse click has already lost the focus when it is validated).
     Private Sub Txtsl_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txtsl.Validated
-        If Not CType(sender, TextBox).Focused Then Exit Sub
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not CType(sender, TextBox).Focused Then Exit Sub
         ' Focus returns to the field until it holds a valid decimal, so an invalid quantity cannot
         ' be left behind.
         If Check_TextBox_To_Decimal(sender) = False Then CType(sender, TextBox).Focus()
     End Sub
     Private Sub Txtzk_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtzk.Validated
-        If Not CType(sender, TextBox).Focused Then Exit Sub
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not CType(sender, TextBox).Focused Then Exit Sub
         ' In unit price mode the field holds a price and is checked as a decimal. Otherwise it is
         ' checked as a discount.
         If 折扣录入方式单价方式ToolStripMenuItem.Checked = True Then
