@@ -9,17 +9,21 @@ pictures under FOLDER/img) and answers from it. The shop's orders live in the sh
 the program itself reads (the tables 微商城_订单总表, 微商城_订单明细表, 微商城_订单进度明细):
 give its SQLite file with --db, and the order requests change it there. A member's order, as the
 mini-program would send it, is posted with opertype order_newadd ({"order": {column: value},
-"goods": [{column: value}]}).
+"goods": [{column: value}]}); a document from the shop's own mini-program with dj_newadd ({"dj": {...},
+"goods": [...]}, into 单据待处理导入汇总 / 明细).
 
-Usage: vendor_server.py FOLDER [--db SHOPDB] [--port N]   (port 0 or none: any free port; the
-base address is printed on the first line; the program's address settings (wsc_http, …) point
-at <base>/xcx/wsc.ashx and so on).
+Usage: vendor_server.py FOLDER [--db SHOPDB] [--port N] [--tls PEM]   (port 0 or none: any free
+port; the base address is printed on the first line; the program's address settings (wsc_http, …)
+point at <base>/xcx/wsc.ashx and so on). With --tls (a certificate and its key, as fixed_hosts.sh
+writes them) it also answers https on port 443, where the host names that the code fixes lead.
 """
 import argparse
 import json
 import os
 import sqlite3
+import ssl
 import subprocess
+import threading
 import time
 import urllib.parse
 from email.parser import BytesParser
@@ -72,7 +76,7 @@ def fail(msg, retval="2"):
 
 def msgcent_newadd_rec(q):
     rec = {k: q.get(k, "") for k in ("softid", "msgtype", "sendid", "recid", "msgcontent1", "msgcontent2", "msgcontent3")}
-    rec["djbh"] = q.get("djbh") or "msg-%d" % int(time.time() * 1000)
+    rec["djbh"] = q.get("djbh") or "msg-%d" % time.time_ns()
     return ok(id=append("msgcent", rec)["id"])
 
 
@@ -99,7 +103,11 @@ def msgcent_set_looktime(q):
 
 
 def talk_newadd_rec(q):
+    """A chat record, from the shop or a member; the shop database lists who talked (微商城_聊天id)."""
     rec = {k: q.get(k, "") for k in ("softid", "sendid", "recid", "msgtype", "msgcontent", "djbh", "cpbh")}
+    if ARGS.db:
+        with db() as con:
+            con.execute("insert into 微商城_聊天id (softid,sendid,recid) values (?,?,?)", (rec["softid"], rec["sendid"], rec["recid"]))
     return ok(id=append("talk", rec)["id"])
 
 
@@ -209,8 +217,8 @@ def order_newadd(q):
             con.execute("insert into 微商城_订单明细表 (%s) values (%s)" % (",".join("[%s]" % c for c in g), ",".join("?" * len(g))),
                         list(g.values()))
         recount(con, o["单据编号"])
-    append("msgcent", {"softid": q.get("softid"), "msgtype": "新订单", "sendid": o.get("会员卡号", ""), "recid": q.get("softid"),
-                       "djbh": o["单据编号"], "msgcontent1": "新订单", "msgcontent2": "", "msgcontent3": ""})
+    append("msgcent", {"softid": q.get("softid"), "msgtype": "提交新订单", "sendid": o.get("会员卡号", ""), "recid": q.get("softid"),
+                       "djbh": "msg-" + o["单据编号"], "msgcontent1": o["单据编号"], "msgcontent2": "", "msgcontent3": ""})
     return ok(djbh=o["单据编号"])
 
 
@@ -301,6 +309,23 @@ def order_chg_address(q):
     return ok()
 
 
+def dj_newadd(q):
+    """A document handed in from the shop's own mini-program (staff or a customer's 自助下单): it waits
+    in 单据待处理导入汇总 / 单据待处理导入明细 until the program makes it a document."""
+    d = dict(q.get("dj", {}))
+    d.setdefault("单据编号", "xcx%d" % time.time_ns())
+    d.setdefault("传入时间", now())
+    goods = [dict(g, 单据编号=d["单据编号"], 业务类型=d.get("业务类型", "")) for g in q.get("goods", [])]
+    d["合计数量"] = sum(float(g.get("数量", 0)) for g in goods)
+    d["合计金额"] = sum(float(g.get("金额", 0)) for g in goods)
+    d["合计码洋"] = sum(float(g.get("码洋", 0)) for g in goods)
+    with db() as con:
+        for table, row in [("单据待处理导入汇总", d)] + [("单据待处理导入明细", g) for g in goods]:
+            con.execute("insert into %s (%s) values (%s)" % (table, ",".join("[%s]" % c for c in row), ",".join("?" * len(row))),
+                        list(row.values()))
+    return ok(djbh=d["单据编号"])
+
+
 def address_newadd(q):
     """A member's address, as the mini-program would send it."""
     return ok(id=append("address", dict(q))["id"])
@@ -312,7 +337,7 @@ WSC = {
     "talk_get_reclist": talk_get_reclist, "talk_get_nolook_recnum": talk_get_nolook_recnum,
     "wsc_enable_stop": wsc_enable_stop, "wsc_state_ret": wsc_state_ret, "djj_ljhd_lj": djj_ljhd_lj,
     "creatqrcode_sd": creatqrcode, "creatqrcode_goods": creatqrcode, "creatqrcode_sjhdbh": creatqrcode,
-    "order_newadd": order_newadd, "address_newadd": address_newadd,
+    "order_newadd": order_newadd, "address_newadd": address_newadd, "dj_newadd": dj_newadd,
     "order_jd_to_send": order_jd("待收货"), "order_jd_to_already_rec": order_jd("已收货"),
     "order_jd_to_already_end": order_jd("已完结"), "order_jd_to_jj": order_jd_to_jj,
     "order_qxdd": order_qxdd, "order_qxdd_all_pt_out_end_rqsj": order_qxdd_all_pt_out_end_rqsj,
@@ -406,8 +431,15 @@ if __name__ == "__main__":
     p.add_argument("folder")
     p.add_argument("--db")
     p.add_argument("--port", type=int, default=0)
+    p.add_argument("--tls")
     ARGS = p.parse_args()
     os.makedirs(ARGS.folder, exist_ok=True)
+    if ARGS.tls:
+        tls = HTTPServer(("127.0.0.1", 443), Handler)
+        context = ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER)
+        context.load_cert_chain(ARGS.tls)
+        tls.socket = context.wrap_socket(tls.socket, server_side=True)
+        threading.Thread(target=tls.serve_forever, daemon=True).start()
     server = HTTPServer(("127.0.0.1", ARGS.port), Handler)
     ARGS.port = server.server_port
     print("http://127.0.0.1:%d/" % ARGS.port, flush=True)
