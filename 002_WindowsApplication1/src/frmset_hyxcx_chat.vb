@@ -22,8 +22,8 @@ Public Class frmset_hyxcx_chat
     End Structure
     Private dispinfo() As _dispinfo = Nothing
     Private infoNum As Integer = -1
-    Dim mylogpic As String = Application.StartupPath + "\talk_kf.png"
-    Dim userlogpic As String = Application.StartupPath + "\talk_kh.png"
+    Dim mylogpic As String = IO.Path.Combine(Application.StartupPath, "talk_kf.png")
+    Dim userlogpic As String = IO.Path.Combine(Application.StartupPath, "talk_kh.png")
     Private default_id As Int64 = 100000000
     Dim last_page_flag As Boolean = True
 

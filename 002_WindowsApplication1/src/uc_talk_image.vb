@@ -1,8 +1,8 @@
 Option Compare Text
 
 Public Class uc_talk_image
-    Dim mylogpic As String = Application.StartupPath + "\talk_kh.png"
-    Dim userlogpic As String = Application.StartupPath + "\talk_kf.png"
+    Dim mylogpic As String = IO.Path.Combine(Application.StartupPath, "talk_kh.png")
+    Dim userlogpic As String = IO.Path.Combine(Application.StartupPath, "talk_kf.png")
 
     Public Sub init(ByVal dispmode As String, ByVal disppicfn As String, ByVal disptime As String)
         ' Option Compare Text makes this match case-insensitively; any other value, including

@@ -2,8 +2,8 @@ Option Compare Text
 Imports WindowsApplication1.MyProg
 
 Public Class uc_talk_sp
-    Dim mylogpic As String = Application.StartupPath & "\talk_kh.png"
-    Dim userlogpic As String = Application.StartupPath & "\talk_kf.png"
+    Dim mylogpic As String = IO.Path.Combine(Application.StartupPath, "talk_kh.png")
+    Dim userlogpic As String = IO.Path.Combine(Application.StartupPath, "talk_kf.png")
     Dim SP As New Class_SP
     Public Sub init(ByVal dispmode As String, ByVal cpbh As String, ByVal disptime As String)
         Dim SP_ID As Long = OC_DbFiledVal_Ret_LongVal(cpbh)

@@ -1,9 +1,9 @@
 Option Compare Text
 Public Class uc_talk_text
     '我方聊天图标
-    Dim mylogpic As String = Application.StartupPath & "\talk_kh.png"
+    Dim mylogpic As String = IO.Path.Combine(Application.StartupPath, "talk_kh.png")
     '用户聊天图标
-    Dim userlogpic As String = Application.StartupPath & "\talk_kf.png"
+    Dim userlogpic As String = IO.Path.Combine(Application.StartupPath, "talk_kf.png")
 
     '初始化内容
     '@dispmode :显示模式   right :用户聊天信息 left:我方聊天信息

@@ -8,7 +8,7 @@ Namespace http_fileupload
 Module mdl_http_fileupload
 
     '用于实现 在"进销存单据", 及 "图片管理"界面中, 用到的图片上传功能
-    Public LOA_Str_IMGlist_Down_local_save_path As String = Application.StartupPath + "\ftp_temp_img\"
+    Public LOA_Str_IMGlist_Down_local_save_path As String = IO.Path.Combine(Application.StartupPath, "ftp_temp_img") + IO.Path.DirectorySeparatorChar
 
 
     '上传指定路径文件名的文件至远程的http服务器
