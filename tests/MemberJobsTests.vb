@@ -8,8 +8,222 @@ Imports WindowsApplication1
 Public Class MemberJobsTests
     Private Shared ReadOnly MainDb As String = Path.Combine(Application.StartupPath, "bkdata.mdb")
 
+    Private Shared Sub Exec(ByVal ParamArray statements As String())
+        For Each s In statements
+            ToolForms.ReadOne(MainDb, s)
+        Next
+    End Sub
+
+    ''' <summary>A member as the program writes one, with a balance and points.</summary>
+    Private Shared Sub AddMember(ByVal hykh As String, ByVal xm As String, ByVal knye As Decimal, ByVal jfds As Decimal)
+        Dim hy As New Class_hy
+        hy.Hyxx.Hykh = hykh
+        hy.Hyxx.Xm = xm
+        hy.Hyxx.Knye = knye
+        hy.Hyxx.Jfds = jfds
+        Assert.True(hy.HY_Add("旧版导入"))
+    End Sub
+
+    Private Shared Function Member(ByVal hykh As String, ByVal column As String) As Object
+        Return ToolForms.ReadOne(MainDb, "select [" & column & "] from [会员信息] where [会员卡号]=@p", hykh)
+    End Function
+
+    ''' <summary>Types into a field and leaves it, as the user's Tab does.</summary>
+    Private Shared Sub Type(ByVal w As Form, ByVal name As String, ByVal text As String)
+        Dim c = ToolForms.Ctl(w, name)
+        c.Text = text
+        GetType(Control).GetMethod("OnLeave", ToolForms.Hidden).Invoke(c, {EventArgs.Empty})
+        GetType(Control).GetMethod("OnLostFocus", ToolForms.Hidden).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the 会员管理 menu item, plays the modal window it opens with act, then closes it.
+    ''' Returns the messages shown.
+    ''' </summary>
+    Private Shared Function RunDialog(ByVal f As Form, ByVal item As String, ByVal formName As String, ByVal act As Action(Of Form), ByVal ParamArray replies As String()) As List(Of String)
+        Using u As New User(), d As New Dialogs()
+            For Each r In replies
+                u.Replies.Enqueue(r)
+            Next
+            d.On(formName, Sub(w)
+                               Try
+                                   act(w)
+                               Finally
+                                   If w.Visible Then w.Close()
+                               End Try
+                           End Sub)
+            Program002.ClickMenu(f, "会员管理", item)
+            Return u.Messages
+        End Using
+    End Function
+
     <Fact>
-    Public Sub IcCard_IssuedCardReadsBackWithItsRecord()
+    Public Sub MemberInformation_NewMemberIsSavedAndListed()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User(), d As New Dialogs()
+                d.On("frmhyxx", Sub(w)
+                                    ToolForms.Ctl(w, "txthykh").Text = "H001"
+                                    ToolForms.Ctl(w, "txtxm").Text = "李四"
+                                    ToolForms.Click(w, "BtnAdd")
+                                    w.Close()
+                                End Sub)
+                Program002.ClickMenu(f, "会员管理", "会员信息")
+                Dim list = Application.OpenForms.OfType(Of frmhyxx_find)().Single()
+                Try
+                    ToolForms.Click(list, "BtnAdd")
+                    Assert.Equal({"会员增加成功！"}, u.Messages)
+                    ToolForms.Click(list, "BtnFind")
+                    Assert.Contains("H001", CType(ToolForms.Ctl(list, "DGV"), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("会员卡号").Value)))
+                Finally
+                    list.Close()
+                End Try
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("李四", Member("H001", "姓名"))
+    End Sub
+
+    <Fact>
+    Public Sub MemberCategories_AreSavedFromTheGrid()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Dim said = RunDialog(f, "会员类别", "frmhyxx_lb", Sub(w)
+                                                             Dim g = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                                                             g.Rows(0).Cells("类别名称").Value = "金卡"
+                                                             g.Rows(0).Cells("折扣").Value = 0.8D
+                                                             ToolForms.Click(w, "BtnSave")
+                                                         End Sub)
+            Assert.Equal({"信息已保存！"}, said)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(0.8D, CDec(ToolForms.ReadOne(MainDb, "select 折扣 from 会员类别 where 类别名称=@p", "金卡")))
+    End Sub
+
+    <Fact>
+    Public Sub MemberMerge_OldCardsBalanceAndPointsGoToTheNewCard()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("H001", "张三", 30D, 5D)
+            AddMember("H002", "张三", 20D, 7D)
+            Dim said = RunDialog(f, "会员合并", "frmhyxx_hb", Sub(w)
+                                                             Type(w, "txthykh_sou", "H001")
+                                                             Type(w, "txthykh_dsg", "H002")
+                                                             ToolForms.Click(w, "btnok")
+                                                         End Sub, "Yes")
+            Assert.Equal("会员合并成功！", said.Last())
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Null(Member("H001", "姓名"))
+        Assert.Equal(50D, CDec(Member("H002", "卡内余额")))
+        Assert.Equal(12D, CDec(Member("H002", "积分点数")))
+    End Sub
+
+    <Fact>
+    Public Sub TopUp_RaisesBalanceAndWritesTheHistory()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("T001", "张三", 30D, 0D)
+            Dim said = RunDialog(f, "会员充值", "frmhyxx_hycz", Sub(w)
+                                                               Type(w, "txthykh", "T001")
+                                                               ToolForms.Ctl(w, "txtczje").Text = "100"
+                                                               ToolForms.Ctl(w, "txtzsje").Text = "20"
+                                                               ToolForms.Ctl(w, "cmbjsfs").Text = "现金"
+                                                               ToolForms.Click(w, "btnok")
+                                                           End Sub)
+            Assert.Empty(said)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(150D, CDec(Member("T001", "卡内余额")))
+        Assert.Equal(120D, CDec(ToolForms.ReadOne(MainDb, "select [金额] from [会员充值记录表] where [会员卡号]=@p", "T001")))
+        Assert.Equal(150D, CDec(ToolForms.ReadOne(MainDb, "select [结余] from [会员充值记录表] where [会员卡号]=@p", "T001")))
+    End Sub
+
+    <Fact>
+    Public Sub CardReplacement_KeepsBalanceAndPointsUnderTheNewNumber()
+        TestData.ResetDataFiles()
+        Exec("insert into [会员充值记录表] ([会员卡号],[单据编号],[金额]) values ('T001','HC1',50)")
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("T001", "张三", 50D, 8D)
+            RunDialog(f, "会员补卡、换卡", "Frmhyxx_bk_hk", Sub(w)
+                                                           Type(w, "txthykh", "T001")
+                                                           ToolForms.Ctl(w, "txtnewhykh").Text = "T002"
+                                                           ToolForms.Click(w, "btnok")
+                                                       End Sub, "Yes")
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Null(Member("T001", "姓名"))
+        Assert.Equal(50D, CDec(Member("T002", "卡内余额")))
+        Assert.Equal(8D, CDec(Member("T002", "积分点数")))
+        Assert.Equal("T002", ToolForms.ReadOne(MainDb, "select [会员卡号] from [会员充值记录表] where [单据编号]=@p", "HC1"))
+    End Sub
+
+    <Fact>
+    Public Sub Points_AddUseAndCancelUseMoveTheMembersPoints()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("H001", "张三", 0D, 10D)
+            Dim said = RunDialog(f, "增加积分", "frmhyxx_jf_add", Sub(w)
+                                                                 Type(w, "txthykh", "H001")
+                                                                 ToolForms.Ctl(w, "txtjf").Text = "5"
+                                                                 ToolForms.Click(w, "btnok")
+                                                             End Sub)
+            Assert.Equal({"增加成功！"}, said)
+            Assert.Equal(15D, CDec(Member("H001", "积分点数")))
+            said = RunDialog(f, "使用积分", "frmhyxx_jf_use", Sub(w)
+                                                             Type(w, "txthykh", "H001")
+                                                             ToolForms.Ctl(w, "txtjf").Text = "16"
+                                                             ToolForms.Click(w, "btnok")
+                                                             ToolForms.Ctl(w, "txtjf").Text = "12"
+                                                             ToolForms.Click(w, "btnok")
+                                                         End Sub)
+            Assert.Equal({"使用的积分不能超出【当前可用积分】！", "保存操作完成,您现在要打印当前单据吗？"}, said)
+            Assert.Equal(3D, CDec(Member("H001", "积分点数")))
+            said = RunDialog(f, "撤消使用积分", "frmhyxx_jf_canceluse", Sub(w)
+                                                                     Type(w, "txthykh", "H001")
+                                                                     ToolForms.Ctl(w, "txtjf").Text = "2"
+                                                                     ToolForms.Click(w, "btnok")
+                                                                 End Sub)
+            Assert.Equal({"操作成功！"}, said)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(5D, CDec(Member("H001", "积分点数")))
+        Assert.Equal(3L, ToolForms.ReadOne(MainDb, "select count(*) from 会员积分表 where 会员卡号=@p", "H001"))
+    End Sub
+
+    <Fact>
+    Public Sub TopUpOffers_AreSavedFromTheGrid()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Dim said = RunDialog(f, "会员充值赠送活动", "frmhyxx_czhd_list", Sub(w)
+                                                                        Dim g = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                                                                        g.Rows(0).Cells("活动名称").Value = "充100送10"
+                                                                        g.Rows(0).Cells("充值金额").Value = 100D
+                                                                        g.Rows(0).Cells("赠送金额").Value = 10D
+                                                                        ToolForms.Click(w, "BtnSave")
+                                                                    End Sub)
+            Assert.Equal({"保存完成！"}, said)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(10D, CDec(ToolForms.ReadOne(MainDb, "select 赠送金额 from 会员充值活动表 where 充值金额=100")))
+    End Sub
+
+    <Fact>
+    Public Sub IcCard_IssuedCardReadsBackWithItsRecordAndIsToppedUp()
         TestData.ResetDataFiles()
         Dim card = Path.Combine(Application.StartupPath, "mwrf32_card.bin")
         File.WriteAllBytes(card, New Byte() {})
@@ -34,6 +248,12 @@ Public Class MemberJobsTests
                     Assert.Equal("总店", ToolForms.Ctl(w, "txtic_read_storename").Text)
                     Assert.Equal("【充值赠送:20.00】", ToolForms.Ctl(w, "txtic_read_bz").Text)
                     Assert.NotEqual("", ToolForms.Ctl(w, "txtic_read_xfrq").Text)
+                    ToolForms.Click(w, "btnfk")
+                    Assert.Equal("此卡号已经存在,不可以重复发卡!", u.Messages.Last())
+                    ToolForms.Ctl(w, "cmbcz_jsfs").Text = "现金"
+                    CType(ToolForms.Ctl(w, "nudic_cz_je"), NumericUpDown).Value = 30
+                    ToolForms.Click(w, "btnczje")
+                    Assert.StartsWith("充值成功!", u.Messages.Last())
                 Finally
                     w.Close()
                 End Try
@@ -42,6 +262,6 @@ Public Class MemberJobsTests
             Program002.CloseMain(f)
             File.Delete(card)
         End Try
-        Assert.Equal(120D, CDec(ToolForms.ReadOne(MainDb, "select 金额 from IC卡 where 卡号=@p", "00000001")))
+        Assert.Equal(150D, CDec(ToolForms.ReadOne(MainDb, "select 金额 from IC卡 where 卡号=@p", "00000001")))
     End Sub
 End Class

@@ -53,29 +53,6 @@ Public Class MemberWindowsTests
     End Function
 
     <Fact>
-    Public Sub TopUp_RaisesBalanceAndWritesTheHistory()
-        AddMember("T001", "张三", 30D)
-        Dim f As New frmhyxx_hycz(True)
-        Try
-            f.Show()
-            ToolForms.Ctl(f, "txthykh").Text = "T001"
-            ToolForms.Ctl(f, "txtczje").Text = "100"
-            ToolForms.Ctl(f, "txtzsje").Text = "20"
-            ToolForms.Ctl(f, "cmbjsfs").Text = "现金"
-            Using d As New ToolDialogAnswers()
-                ToolForms.Click(f, "btnok")
-                Assert.Empty(d.Messages)
-            End Using
-            Assert.Equal(DialogResult.OK, f.DialogResult)
-        Finally
-            f.Dispose()
-        End Try
-        Assert.Equal(150D, CDec(Member("T001", "卡内余额")))
-        Assert.Equal(120D, CDec(ToolForms.ReadOne(MainDb, "select [金额] from [会员充值记录表] where [会员卡号]=@p", "T001")))
-        Assert.Equal(150D, CDec(ToolForms.ReadOne(MainDb, "select [结余] from [会员充值记录表] where [会员卡号]=@p", "T001")))
-    End Sub
-
-    <Fact>
     Public Sub TopUp_UnknownCardIsRefusedAndNothingWritten()
         Dim f As New frmhyxx_hycz(True)
         Try
@@ -91,29 +68,6 @@ Public Class MemberWindowsTests
             f.Dispose()
         End Try
         Assert.Equal(0L, CLng(ToolForms.ReadOne(MainDb, "select count(*) from [会员充值记录表] where [会员卡号]=@p", "NONE")))
-    End Sub
-
-    <Fact>
-    Public Sub CardReplacement_KeepsBalanceAndPointsUnderTheNewNumber()
-        Exec("insert into [会员充值记录表] ([会员卡号],[单据编号],[金额]) values ('T001','HC1',50)")
-        AddMember("T001", "张三", 50D, 8D)
-        Dim f As New Frmhyxx_bk_hk(True)
-        Try
-            f.Show()
-            ToolForms.Ctl(f, "txthykh").Text = "T001"
-            ToolForms.Ctl(f, "txtnewhykh").Text = "T002"
-            Using d As New ToolDialogAnswers("Yes")
-                ToolForms.Click(f, "btnok")
-            End Using
-            Assert.Equal(DialogResult.OK, f.DialogResult)
-        Finally
-            f.Dispose()
-        End Try
-        Assert.Null(Member("T001", "姓名"))
-        Assert.Equal("张三", Member("T002", "姓名"))
-        Assert.Equal(50D, CDec(Member("T002", "卡内余额")))
-        Assert.Equal(8D, CDec(Member("T002", "积分点数")))
-        Assert.Equal("T002", ToolForms.ReadOne(MainDb, "select [会员卡号] from [会员充值记录表] where [单据编号]=@p", "HC1"))
     End Sub
 
     <Fact>

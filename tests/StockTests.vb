@@ -38,6 +38,251 @@ Public Class StockTests
         Return CType(w.GetType().GetProperty(name, ToolForms.Hidden).GetValue(w), ToolStripItem)
     End Function
 
+    ''' <summary>Types a code and a quantity into the document's entry box and presses 确定.</summary>
+    Private Shared Sub EnterGoods(ByVal w As Form, ByVal code As String, ByVal qty As String)
+        Dim box = ToolForms.Ctl(w, "UC_input_key1")
+        box.Controls.Find("txtbhtm", True).Single().Text = code
+        box.Controls.Find("Txtsl", True).Single().Text = qty
+        GetType(Control).GetMethod("OnClick", ToolForms.Hidden).Invoke(box.Controls.Find("Btnok", True).Single(), {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Opens a stock document from the 库存管理 menu; fill chooses its warehouses and returns the
+    ''' document window (the one the menu opened, or one it opens from there). Enters 书甲 in the
+    ''' given quantity and saves with the save-type button given (BtnSave 正式单, BtnNo 待审核单,
+    ''' BtnJs 保存并结算), answering Yes to ending the opening period and No to printing (or the
+    ''' replies given; 审核 is answered with its button), then runs after on the window. Returns the
+    ''' messages shown.
+    ''' </summary>
+    Private Shared Function SaveDocument(ByVal f As Form, ByVal item As String, ByVal qty As String, ByVal saveType As String, ByVal fill As Func(Of Form, Form), Optional ByVal after As Action(Of Form) = Nothing, Optional ByVal replies As String() = Nothing) As List(Of String)
+        Using u As New User(), d As New Dialogs()
+            d.On("Frmdjsavetype_select", Sub(s) ToolForms.Click(s, saveType))
+            d.On("frmkczc_djsavetype_select", Sub(s) ToolForms.Click(s, saveType))
+            d.On("Frmdjsh", Sub(s) ToolForms.Click(s, "Btnsh"))
+            For Each r In If(replies, {"Yes"})
+                u.Replies.Enqueue(r)
+            Next
+            Program002.ClickMenu(f, "库存管理", item)
+            Dim opened = Application.OpenForms.Cast(Of Form)().Last()
+            Dim w = opened
+            Try
+                w = fill(opened)
+                EnterGoods(w, "9787000000011", qty)
+                ToolForms.Click(w, "BtnSave")
+                If after IsNot Nothing Then after(w)
+            Finally
+                w.Dispose()
+                opened.Dispose()
+            End Try
+            Return u.Messages
+        End Using
+    End Function
+
+    Private Shared Function Stock(Optional ByVal ck As String = "总店仓库") As Decimal
+        Return CDec(ToolForms.ReadOne(MainDb, "select 数量 from [book仓库] where bkid=1 and 仓库=@p", ck))
+    End Function
+
+    ''' <summary>The warehouse chosen in the document's cmbck; the same window goes on.</summary>
+    Private Shared Function InMainWarehouse(ByVal w As Form) As Form
+        ToolForms.Ctl(w, "cmbck").Text = "总店仓库"
+        Return w
+    End Function
+
+    <Fact>
+    Public Sub Stocktake_CountedQuantityBecomesTheStock()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Dim f = Program002.StartMain()
+        Try
+            Dim said = SaveDocument(f, "库存盘点", "4", "BtnSave", AddressOf InMainWarehouse)
+            Assert.StartsWith("保存操作完成！", said(1))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(4D, Stock())
+        Assert.Equal(-2D, CDec(ToolForms.ReadOne(MainDb, "select 盈亏数量 from 盘点单 where bkid=1")))
+    End Sub
+
+    <Fact>
+    Public Sub Transfer_SettledMovesStockToTheOtherWarehouse()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Exec("insert into 仓库信息 (顺序,名称,门店名称) values (2,'分店仓库','总店')")
+        Dim f = Program002.StartMain()
+        Try
+            Dim said = SaveDocument(f, "库存转仓", "2", "BtnJs", Function(admin)
+                                                                 ToolForms.Click(admin, "btnnewadd_temp")
+                                                                 Dim w = Application.OpenForms.OfType(Of frmkczc)().Single()
+                                                                 ToolForms.Ctl(w, "cmbckout").Text = "总店仓库"
+                                                                 ToolForms.Ctl(w, "cmbckin").Text = "分店仓库"
+                                                                 Return w
+                                                             End Function)
+            Assert.StartsWith("保存操作完成！", said(1))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(4D, Stock())
+        Assert.Equal(2D, Stock("分店仓库"))
+        Assert.Equal(2D, CDec(ToolForms.ReadOne(MainDb, "select 数量 from 转仓单 where bkid=1 and 转入仓库=@p", "分店仓库")))
+    End Sub
+
+    <Fact>
+    Public Sub Loss_FinalDocumentTakesStock()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Dim f = Program002.StartMain()
+        Try
+            Dim said = SaveDocument(f, "库存报损", "2", "BtnSave", AddressOf InMainWarehouse)
+            Assert.StartsWith("保存操作完成！", said(1))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(4D, Stock())
+        Assert.Equal(2D, CDec(ToolForms.ReadOne(MainDb, "select 报损数量 from 报损单 where bkid=1")))
+    End Sub
+
+    <Fact>
+    Public Sub Loss_PendingMovesNoStock_AuditTakesIt_VoidPutsItBack()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Dim f = Program002.StartMain()
+        Dim pending As Decimal = -1, audited As Decimal = -1
+        Try
+            Dim said = SaveDocument(f, "库存报损", "3", "BtnNo", AddressOf InMainWarehouse,
+                                    Sub(w)
+                                        pending = Stock()
+                                        ToolForms.Click(w, "btnFind_dj")
+                                        Dim find = Application.OpenForms.OfType(Of frmkcbs_Find)().Single()
+                                        Try
+                                            CType(ToolForms.Ctl(find, "optdjtype_ydd"), RadioButton).Checked = True
+                                            ToolForms.Click(find, "BtnDjsh")
+                                            audited = Stock()
+                                            CType(ToolForms.Ctl(find, "optdjtype_zsd"), RadioButton).Checked = True
+                                            ToolForms.Click(find, "btndj_zf")
+                                        Finally
+                                            find.Dispose()
+                                        End Try
+                                    End Sub, {"Yes", "No", "Yes"})
+            Assert.Equal("作废操作成功！", said.Last())
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(6D, pending)
+        Assert.Equal(3D, audited)
+        Assert.Equal(6D, Stock())
+        Assert.Equal(0L, ToolForms.ReadOne(MainDb, "select count(*) from [报损待审核单]"))
+        Assert.Equal(CType(Program002.Member("YwDj_Zt"), Reflection.FieldInfo).GetValue(Nothing).ZFDJ, ToolForms.ReadOne(MainDb, "select 作废 from [报损单] where bkid=1"))
+    End Sub
+
+    <Fact>
+    Public Sub Overage_FinalDocumentAddsStockAndReopensWithItsDateAndRows()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Dim f = Program002.StartMain()
+        Dim shownDate As Date, shownRows As Integer = -1
+        Try
+            Dim said = SaveDocument(f, "库存报溢", "2", "BtnSave", Function(w)
+                                                                  CType(ToolForms.Ctl(w, "DTPrq"), DateTimePicker).Value = #3/4/2026#
+                                                                  Return InMainWarehouse(w)
+                                                              End Function,
+                                    Sub(w)
+                                        ToolForms.Click(w, "btnFind_dj")
+                                        Dim find = Application.OpenForms.OfType(Of frmkcby_Find)().Single()
+                                        Try
+                                            CType(ToolForms.Ctl(find, "DTPrq1"), DateTimePicker).Value = #1/1/2026#
+                                            ToolForms.Click(find, "BtnFind")
+                                            ToolForms.Click(find, "btnlook")
+                                            Dim look = Application.OpenForms.OfType(Of frmkcby)().Single(Function(x) x IsNot w)
+                                            shownDate = CType(ToolForms.Ctl(look, "DTPrq"), DateTimePicker).Value.Date
+                                            shownRows = CType(ToolForms.Ctl(look, "DGV"), DataGridView).Rows.Count
+                                            look.Dispose()
+                                        Finally
+                                            find.Dispose()
+                                        End Try
+                                    End Sub)
+            Assert.StartsWith("保存操作完成！", said(1))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(8D, Stock())
+        Assert.Equal(2D, CDec(ToolForms.ReadOne(MainDb, "select 报溢数量 from 报溢单 where bkid=1")))
+        Assert.Equal(#3/4/2026#, shownDate)
+        Assert.Equal(1, shownRows)
+    End Sub
+
+    <Fact>
+    Public Sub CustomerAllocation_OutTakesStockForTheCustomer()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Dim f = Program002.StartMain()
+        Try
+            Dim said = SaveDocument(f, "调拨单", "2", "BtnSave", Function(w)
+                                                                ToolForms.Ctl(w, "CmbDrDc").Text = "调出"
+                                                                CType(ToolForms.Ctl(w, "Uc_kh1"), Object).SetBh("K001")
+                                                                Return InMainWarehouse(w)
+                                                            End Function)
+            Assert.StartsWith("保存操作完成！", said(1))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(4D, Stock())
+        Assert.Equal("K001", ToolForms.ReadOne(MainDb, "select 客户编号 from 调拨单 where bkid=1 and 调拨方向='调出'"))
+    End Sub
+
+    <Fact>
+    Public Sub StorageLocations_AreAddedToTheChosenWarehouse()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Dim names As New Queue(Of String)({"A区", "B区", ""})
+        Try
+            Using u As New User(), d As New Dialogs()
+                d.On("Form", Sub(box)
+                                 box.Controls.OfType(Of TextBox)().Single().Text = names.Dequeue()
+                                 box.Controls.OfType(Of Button)().Single(Function(b) b.Text = "OK").PerformClick()
+                             End Sub)
+                Program002.ClickMenu(f, "库存管理", "库位", "库位信息维护")
+                Dim w = Application.OpenForms.OfType(Of frmkw_info)().Single()
+                Try
+                    ToolForms.Click(w, "btnadd")
+                    Assert.Equal(2, CType(ToolForms.Ctl(w, "dgvkw"), DataGridView).Rows.Count)
+                Finally
+                    w.Close()
+                End Try
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(2L, ToolForms.ReadOne(MainDb, "select count(*) from 库位信息 where 仓库=@p and 名称 in ('A区','B区')", "总店仓库"))
+    End Sub
+
+    <Fact>
+    Public Sub GoodsLocations_PickedGoodsGoToThePickedLocation()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Exec("insert into 库位信息 (仓库,名称) values ('总店仓库','A区')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User(), d As New Dialogs()
+                d.On("frmkw_info", Sub(k) ToolForms.Click(k, "btnselect"))
+                Program002.ClickMenu(f, "库存管理", "库位", "商品库位管理")
+                Dim w = Application.OpenForms.OfType(Of frmkw_gl)().Single()
+                Try
+                    ToolForms.Click(w, "btnfind_sp")
+                    Dim g = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                    g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("bkid").Value = 2).Cells("选取").Value = True
+                    ToolForms.Click(w, "btnkw_add")
+                    Assert.Empty(u.Messages)
+                Finally
+                    w.Close()
+                End Try
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("A区", ToolForms.ReadOne(MainDb, "select 名称 from 库位表 where bkid=2"))
+        Assert.Null(ToolForms.ReadOne(MainDb, "select 名称 from 库位表 where bkid=1"))
+    End Sub
+
     <Fact>
     Public Sub DistributeToCustomers_TakesAPurchaseDocumentsGoodsAndSplitsThem()
         TestData.ResetDataFiles()
@@ -111,6 +356,8 @@ Public Class StockTests
                                              End Try
                                          End Sub)
                 d.On("frmselect_djbh", Sub(p)
+                                           ToolForms.Ctl(p, "Txtdjbh").Text = "JH9"
+                                           ToolForms.Click(p, "BtnOk")
                                            ToolForms.Ctl(p, "Txtdjbh").Text = "JH1"
                                            ToolForms.Click(p, "BtnOk")
                                        End Sub)
@@ -118,7 +365,7 @@ Public Class StockTests
                 u.Replies.Enqueue("Yes")
                 Program002.ClickMenu(f, "库存管理", "商品分发给门店仓库")
                 Assert.Equal(2, titles)
-                Assert.Equal("保存成功！", u.Messages.Last())
+                Assert.Equal({"没有找到单据:JH9", "您确认要保存吗?" & vbCrLf & vbCrLf & "保存后,在下次进入分发页面会自动调取显示当前的分发记录", "保存成功！"}, u.Messages)
             End Using
         Finally
             Program002.CloseMain(f)
@@ -131,12 +378,14 @@ End Class
 ''' <summary>
 ''' Answers the modal windows a job opens by their type, each once when it comes on top, in any
 ''' order: a window that never opens (a broken job) leaves the others answered, where User's steps
-''' wait strictly in turn. A step that throws closes its window; the error is thrown at Dispose.
-''' Message boxes are left to User.
+''' wait strictly in turn. A step that throws closes its window; the error is thrown at Dispose,
+''' which also disposes the windows played (the program's own code leaves its dialogs to the
+''' finalizer). Message boxes are left to User.
 ''' </summary>
 Friend Class Dialogs
     Implements IDisposable
     Private ReadOnly Acts As New Dictionary(Of String, Action(Of Form))
+    Private ReadOnly Seen As New HashSet(Of Form)
     Private ReadOnly Done As New HashSet(Of Form)
     Private ReadOnly Errors As New List(Of Exception)
     Private WithEvents Ticker As New Timer With {.Interval = 50}
@@ -152,6 +401,9 @@ Friend Class Dialogs
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
         If top Is Nothing OrElse Done.Contains(top) OrElse Not Acts.ContainsKey(top.GetType().Name) Then Return
+        ' A window is played a tick after it is first seen on top, and not from inside a handler's
+        ' Application.DoEvents (a grid that Shown fills may still be empty then).
+        If Seen.Add(top) OrElse New Diagnostics.StackTrace().GetFrames().Any(Function(x) x.GetMethod()?.Name = "DoEvents") Then Return
         Done.Add(top)
         Dim act = Acts(top.GetType().Name)
         top.BeginInvoke(New MethodInvoker(Sub()
@@ -166,6 +418,9 @@ Friend Class Dialogs
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
+        For Each w In Done
+            w.Dispose()
+        Next
         If Errors.Count > 0 Then Throw New AggregateException(Errors)
     End Sub
 End Class
