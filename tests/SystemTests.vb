@@ -1,18 +1,40 @@
 Imports System.IO
+Imports Mono.Data.Sqlite
 Imports WindowsApplication1
 
 ''' <summary>
-''' 002's 系统 menu (jobs #108–#122), each job from frmmain's own menu item as the user runs it,
-''' then the rules those jobs rest on.
+''' 002's 系统 menu (jobs #108–#122) and the top bar's 聊天室 and 快速设置 (#133, #134), each job from
+''' frmmain's own menu item or button as the user runs it, then the rules those jobs rest on.
 ''' </summary>
 Public Class SystemTests
-    Private Shared ReadOnly SysMdb As String = Path.Combine(Application.StartupPath, "bksys.mdb")
-    Private Shared ReadOnly MainMdb As String = Path.Combine(Application.StartupPath, "bkdata.mdb")
+    Friend Shared ReadOnly SysMdb As String = Path.Combine(Application.StartupPath, "bksys.mdb")
+    Friend Shared ReadOnly MainMdb As String = Path.Combine(Application.StartupPath, "bkdata.mdb")
 
     ''' <summary>The window of that type the main window opened with Show.</summary>
-    Private Shared Function Opened(Of T As Form)() As T
+    Friend Shared Function Opened(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Single()
     End Function
+
+    ''' <summary>Rows written into a data file as they stand there after earlier work, values as @a, @b, ….</summary>
+    Friend Shared Sub Exec(ByVal file As String, ByVal sql As String, ByVal ParamArray values As Object())
+        Using cn As New SqliteConnection("Data Source=" & file)
+            cn.Open()
+            Using cmd As New SqliteCommand(sql, cn)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@" & ChrW(AscW("a"c) + i), values(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>The permission dialog answered by the operator who is logged in (管理员, 123).</summary>
+    Friend Shared Sub Password(ByVal u As User)
+        u.On("frmenter", Sub(w)
+                             ToolForms.Ctl(w, "TxtPass").Text = "123"
+                             CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
+                         End Sub)
+    End Sub
 
     ''' <summary>系统 > 系统设置, then the page the named button hosts in the settings window.</summary>
     Private Shared Function SettingsPage(Of T As Form)(ByVal main As Form, ByVal button As String) As T
@@ -20,6 +42,14 @@ Public Class SystemTests
         Dim settings = Opened(Of frmset)()
         ToolForms.Click(settings, button)
         Return settings.Controls.Find("panset", True).Single().Controls.OfType(Of T)().Single()
+    End Function
+
+    Private Shared Function Setting(ByVal name As String) As Object
+        Return ToolForms.ReadOne(SysMdb, "select 值 from 新系统信息 where 参数名=@p", name)
+    End Function
+
+    Private Shared Function MainSetting(ByVal name As String) As Object
+        Return ToolForms.ReadOne(MainMdb, "select 值 from 新系统设置 where 参数名=@p", name)
     End Function
 
     ''' <summary>
@@ -49,6 +79,367 @@ Public Class SystemTests
             Dim page = SettingsPage(Of frmset_LS)(f, "btnls")
             Assert.Equal(Not was, CType(ToolForms.Ctl(page, "chkqtls_chck"), CheckBox).Checked)
             Opened(Of frmset)().Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>Every page of 系统设置 opens in the settings window with no error box.</summary>
+    <Fact>
+    Public Sub Settings_EveryPageOpens()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Program002.ClickMenu(f, "系统", "系统设置")
+            Dim settings = Opened(Of frmset)()
+            Dim pages = {"btnls", "btnwjsb", "btnhy", "btndjbh", "btndb", "btnsql", "btnqtyw", "BtnOfflineSale", "btnsendesms", "btnscreen2", "btnSet_Sp_Find", "btnzfbpay", "btnwxpay", "btnzzsy"}
+            Using u As New User()
+                For Each b In pages
+                    ToolForms.Click(settings, b)
+                    Assert.Single(ToolForms.Ctl(settings, "panset").Controls.OfType(Of Form)())
+                Next
+                Assert.Empty(u.Messages)
+            End Using
+            settings.Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 公司信息: the company's name is saved to the settings.</summary>
+    <Fact>
+    Public Sub CompanyInfo_IsSaved()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.On("FrmSet_gsxx", Sub(w)
+                                        ToolForms.Ctl(w, "txtgsmc").Text = "新华书店"
+                                        ToolForms.Click(w, "Btnsave")
+                                    End Sub)
+                Program002.ClickMenu(f, "系统", "公司信息")
+                Assert.Equal({"保存完成！"}, u.Messages)
+            End Using
+            Assert.Equal("新华书店", Setting("公司名称"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 员工信息与权限: an operator added in the staff window is listed and can log in.</summary>
+    <Fact>
+    Public Sub Staff_AddedOperatorIsListed()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.On("FrmYgxx_Find", Sub(w) ToolForms.Click(w, "Btnadd"))
+                u.On("frmygxx", Sub(w)
+                                    ToolForms.Ctl(w, "Txtgh").Text = "02"
+                                    ToolForms.Ctl(w, "Txtxm").Text = "收银"
+                                    ToolForms.Ctl(w, "Txtpass").Text = "9"
+                                    ToolForms.Ctl(w, "cmbusergroup").Text = "管理员"
+                                    ToolForms.Click(w, "btnsave")
+                                End Sub)
+                u.On("frmygxx", Sub(w) ToolForms.Click(w, "btnclose"))
+                u.On("FrmYgxx_Find", Sub(w)
+                                         Dim rows = CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows.Cast(Of DataGridViewRow)()
+                                         Assert.Contains("02", rows.Select(Function(r) CStr(r.Cells("工号").Value)))
+                                         ToolForms.Click(w, "btnclose")
+                                     End Sub)
+                Program002.ClickMenu(f, "系统", "员工信息与权限")
+                Assert.Empty(u.Messages)
+            End Using
+            Assert.Equal("收银", ToolForms.ReadOne(MainMdb, "select 姓名 from 员工信息 where 工号=@p", "02"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 更换操作员: after the confirmation the other operator logs in and is shown as current.</summary>
+    <Fact>
+    Public Sub ChangeOperator_TheOtherOperatorBecomesCurrent()
+        TestData.ResetDataFiles()
+        Exec(MainMdb, "insert into [员工信息] ([工号],[姓名],[密码],[用户组],[有效]) values ('02','收银','9','管理员',1)")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.Replies.Enqueue("Yes")
+                u.On("frmenter", Sub(w)
+                                     ToolForms.Ctl(w, "Cmbgh").Text = "02"
+                                     ToolForms.Ctl(w, "TxtPass").Text = "9"
+                                     CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
+                                 End Sub)
+                Program002.ClickMenu(f, "系统", "更换操作员")
+            End Using
+            Assert.Equal("02", ToolForms.Ctl(f, "Lbcurgh").Text)
+            Assert.Equal("02", CType(Program002.Member("OC_Curr_Gh"), Reflection.FieldInfo).GetValue(Nothing))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 打印设置: the retail receipt's template is saved to the settings.</summary>
+    <Fact>
+    Public Sub PrintSettings_TemplateIsSaved()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.On("frmset_prn", Sub(w)
+                                       ToolForms.Ctl(w, "txtls").Text = "打印格式_零售单_58mm.frx"
+                                       ToolForms.Click(w, "Btnok")
+                                   End Sub)
+                Program002.ClickMenu(f, "系统", "打印设置")
+                Assert.Equal({"保存成功！"}, u.Messages)
+            End Using
+            Assert.Equal("打印格式_零售单_58mm.frx", Setting("打印格式文件_零售单"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 系统 > 结帐: refused while the opening setup (期初建帐) is still open; after 结束期初 the chosen
+    ''' month is closed with the customers' balances and the next closing moves on to the next month.
+    ''' </summary>
+    <Fact>
+    Public Sub Closing_RefusedDuringOpeningThenClosesTheMonth()
+        TestData.ResetDataFiles()
+        Exec(MainMdb, "insert into [客户信息] ([客户编号],[客户],[总金额]) values ('K01','书店',300)")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.On("frmjz", Sub(w)
+                                  ToolForms.Click(w, "BtnJz")
+                                  ToolForms.Click(w, "btnclose")
+                              End Sub)
+                Program002.ClickMenu(f, "系统", "结帐")
+                Assert.Equal({"当前系统还在期初建帐状态，还没有结束期初，不能结帐！" & vbCrLf & "您可以在菜单【系统】-点击【结束期初】"}, u.Messages)
+            End Using
+            Using u As New User()
+                u.Replies.Enqueue("Yes")
+                Program002.ClickMenu(f, "系统", "期初建帐", "结束期初")
+                Dim month As Decimal
+                u.On("frmjz", Sub(w)
+                                  CType(ToolForms.Ctl(w, "NudYear"), NumericUpDown).Value = 2024
+                                  CType(ToolForms.Ctl(w, "NudMonth"), NumericUpDown).Value = 2
+                                  ToolForms.Click(w, "BtnJz")
+                                  month = CType(ToolForms.Ctl(w, "NudMonth"), NumericUpDown).Value
+                                  ToolForms.Click(w, "btnclose")
+                              End Sub)
+                Program002.ClickMenu(f, "系统", "结帐")
+                Assert.Equal("结帐成功", u.Messages.Last())
+                Assert.Equal(3D, month)
+            End Using
+            Assert.Equal(#2/29/2024 11:59:59 PM#, ToolForms.ReadOne(MainMdb, "select 结帐日期 from 结帐表_日期"))
+            Assert.Equal(300D, Convert.ToDecimal(ToolForms.ReadOne(MainMdb, "select 结余金额 from 结帐表_客户 where 客户编号=@p", "K01")))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 期初建帐 > 录入商品的期初库存、成本单价: an item's opening stock and cost are saved.</summary>
+    <Fact>
+    Public Sub OpeningGoods_StockAndCostAreSaved()
+        TestData.ResetDataFiles()
+        Exec(MainMdb, "insert into [bookinfo] ([bkid],[品名],[条形码],[单价]) values (1,'语文','9787000000001',20)")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.Replies.Enqueue("Yes")
+                u.On("frmsys_qc_sp", Sub(w)
+                                         ToolForms.Click(w, "BtnFind")
+                                         Dim row = CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0)
+                                         row.Cells("库存数量").Value = 5
+                                         row.Cells("成本单价").Value = 12.5
+                                         ToolForms.Click(w, "btnsave")
+                                         ToolForms.Click(w, "Btnclose")
+                                     End Sub)
+                Program002.ClickMenu(f, "系统", "期初建帐", "录入商品的期初库存、成本单价")
+                Assert.Equal("保存成功！", u.Messages.Last())
+            End Using
+            Assert.Equal(5D, Convert.ToDecimal(ToolForms.ReadOne(MainMdb, "select 数量 from book仓库 where bkid=1 and 仓库=@p", "总店仓库")))
+            Assert.Equal(12.5D, Convert.ToDecimal(ToolForms.ReadOne(MainMdb, "select 成本单价 from bookinfo where bkid=@p", 1)))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 期初建帐 > 录入客户的期初应收款: a customer's opening receivable is saved.</summary>
+    <Fact>
+    Public Sub OpeningCustomers_ReceivableIsSaved()
+        TestData.ResetDataFiles()
+        Exec(MainMdb, "insert into [客户信息] ([客户编号],[客户]) values ('K01','书店')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.Replies.Enqueue("Yes")
+                u.On("frmsys_qc_kh", Sub(w)
+                                         ToolForms.Click(w, "BtnFind")
+                                         CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0).Cells("应收款").Value = 80
+                                         ToolForms.Click(w, "btnsave")
+                                         ToolForms.Click(w, "Btnclose")
+                                     End Sub)
+                Program002.ClickMenu(f, "系统", "期初建帐", "录入客户的期初应收款")
+                Assert.Equal("保存成功！", u.Messages.Last())
+            End Using
+            Assert.Equal(80D, Convert.ToDecimal(ToolForms.ReadOne(MainMdb, "select 总金额-已收款-已预收-总去零 from 客户信息 where 客户编号=@p", "K01")))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 期初建帐 > 录入供应商的期初应付款: a supplier's opening payable is saved.</summary>
+    <Fact>
+    Public Sub OpeningSuppliers_PayableIsSaved()
+        TestData.ResetDataFiles()
+        Exec(MainMdb, "insert into [供应商信息] ([供应商编号],[供应商]) values ('G01','出版社')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.Replies.Enqueue("Yes")
+                u.On("frmsys_qc_gys", Sub(w)
+                                          ToolForms.Click(w, "BtnFind")
+                                          CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0).Cells("应付款").Value = 60
+                                          ToolForms.Click(w, "btnsave")
+                                          ToolForms.Click(w, "Btnclose")
+                                      End Sub)
+                Program002.ClickMenu(f, "系统", "期初建帐", "录入供应商的期初应付款")
+                Assert.Equal("保存成功！", u.Messages.Last())
+            End Using
+            Assert.Equal(60D, Convert.ToDecimal(ToolForms.ReadOne(MainMdb, "select 总金额-已付款-已预付-总去零 from 供应商信息 where 供应商编号=@p", "G01")))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 期初建帐 > 结束期初: after the confirmation the opening stock is posted and the opening setup is closed for good.</summary>
+    <Fact>
+    Public Sub EndOpening_PostsOpeningStockAndClosesTheSetup()
+        TestData.ResetDataFiles()
+        Exec(MainMdb, "insert into [bookinfo] ([bkid],[品名],[单价],[成本单价],[数量]) values (1,'语文',20,10,5)")
+        Exec(MainMdb, "insert into [book仓库] ([bkid],[仓库],[数量]) values (1,'总店仓库',5)")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                Program002.ClickMenu(f, "系统", "期初建帐", "结束期初")
+                Assert.Equal("1", MainSetting("期初建帐"))
+                u.Replies.Enqueue("Yes")
+                Program002.ClickMenu(f, "系统", "期初建帐", "结束期初")
+            End Using
+            Assert.Equal("0", MainSetting("期初建帐"))
+            Assert.Equal(5D, Convert.ToDecimal(ToolForms.ReadOne(MainMdb, "select sum(数量) from 库存动态表 where bkid=@p", 1)))
+            Using u As New User()
+                Program002.ClickMenu(f, "系统", "期初建帐", "结束期初")
+                Assert.Equal({"系统已经结束期初了，不用再次操作此功能！"}, u.Messages)
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 系统日志: the log lists what the operator did, here a saved company name.</summary>
+    <Fact>
+    Public Sub SystemLog_ListsTheOperatorsWork()
+        TestData.ResetDataFiles()
+        Exec(MainMdb, "insert into [系统日志] ([日期],[内容],[工号],[门店名称],[机器编号]) values (@a,'结帐2024-02-29','管理员','总店','01')", Now.ToString("yyyy-MM-dd HH:mm:ss"))
+        Dim f = Program002.StartMain()
+        Try
+            Program002.ClickMenu(f, "系统", "系统日志")
+            Dim log = Opened(Of frmreport_sysrec)()
+            ToolForms.Click(log, "BtnFind")
+            Dim rows = CType(ToolForms.Ctl(log, "DGV"), DataGridView).Rows.Cast(Of DataGridViewRow)()
+            Assert.Contains("结帐2024-02-29", rows.Select(Function(r) Convert.ToString(r.Cells("内容").Value)))
+            log.Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>系统 > 关于系统: the window shows the version and the unregistered state.</summary>
+    <Fact>
+    Public Sub About_ShowsVersionAndRegistration()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.On("frmabout", Sub(w)
+                                     Assert.StartsWith("软件版本:", ToolForms.Ctl(w, "lbsoftver").Text)
+                                     Assert.Equal("未注册", ToolForms.Ctl(w, "lbreg").Text)
+                                     ToolForms.Click(w, "btnclose")
+                                 End Sub)
+                Program002.ClickMenu(f, "系统", "关于系统")
+                Assert.Empty(u.Messages)
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 系统 > 退出系统: 返回 keeps the program open; 退出 logs the exit and closes the main window.
+    ''' </summary>
+    <Fact>
+    Public Sub Exit_CancelKeepsTheProgramExitClosesIt()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Assert.NotEqual(IntPtr.Zero, f.Handle)
+            Using u As New User()
+                u.On("frmexitsystem", Sub(w) ToolForms.Click(w, "Btnclose"))
+                Program002.ClickMenu(f, "系统", "退出系统")
+                Assert.False(f.IsDisposed)
+                u.On("frmexitsystem", Sub(w) ToolForms.Click(w, "btnexit"))
+                Program002.ClickMenu(f, "系统", "退出系统")
+            End Using
+            Assert.True(f.IsDisposed)
+            Assert.Equal("退出系统", ToolForms.ReadOne(MainMdb, "select 内容 from 系统日志 where 内容=@p", "退出系统"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>聊天室 (F8): a posted message is stored and listed with the operator.</summary>
+    <Fact>
+    Public Sub Chat_PostedMessageIsListed()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            ToolForms.Click(f, "Btntalk")
+            Dim talk = Opened(Of Frmtalk)()
+            Using u As New User()
+                u.On("Form", Sub(w)
+                                 w.Controls.OfType(Of TextBox)().Single().Text = "下午盘点"
+                                 w.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                             End Sub)
+                ToolForms.Click(talk, "btnSend")
+            End Using
+            Dim rows = CType(ToolForms.Ctl(talk, "DGV"), DataGridView).Rows.Cast(Of DataGridViewRow)()
+            Assert.Equal("管理员", rows.Single(Function(r) CStr(r.Cells("内容").Value) = "下午盘点").Cells("工号").Value)
+            talk.Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>快速设置: the setup window opens the settings on the retail page.</summary>
+    <Fact>
+    Public Sub FastSetup_OpensTheRetailSettings()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.On("FrmFirstRun", Sub(w)
+                                        ToolForms.Click(w, "btnset_ls")
+                                        ToolForms.Click(w, "Btnclose")
+                                    End Sub)
+                ToolForms.Click(f, "BtnFastSet")
+                Assert.Empty(u.Messages)
+            End Using
+            Dim settings = Opened(Of frmset)()
+            Assert.Single(ToolForms.Ctl(settings, "panset").Controls.OfType(Of frmset_LS)())
+            settings.Close()
         Finally
             Program002.CloseMain(f)
         End Try
