@@ -444,4 +444,98 @@ Public Class SystemTests
             Program002.CloseMain(f)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' 系统 > 软件升级 against the update server stand-in: 检查更新 reads the server's version and asks
+    ''' whether to update; No keeps the program as it is. (Yes downloads the package, starts it and
+    ''' ends the program with End, which would end the test runner.)
+    ''' </summary>
+    <Fact>
+    Public Sub SoftwareUpdate_FindsTheServersVersionAndAsks()
+        TestData.ResetDataFiles()
+        Dim folder = Path.Combine(Path.GetTempPath(), "pos_ftp_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(folder, "progam"))
+        File.WriteAllText(Path.Combine(folder, "progam", "update_bk.txt"), "新版本=2.0.0.1" & vbCrLf & "升级包=bksale_setup.exe" & vbCrLf)
+        Dim server = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("/usr/bin/python3", """" & Path.Combine(Application.StartupPath, "..", "..", "stubs", "vendor", "update_ftp_server.py") & """ """ & folder & """ upd pw") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim f As frmmain = Nothing
+        Try
+            Dim port = server.StandardOutput.ReadLine()
+            For Each value In {({"OCEAN_ftp_ftppath", "ftp://127.0.0.1:" & port & "/progam/"}), ({"OCEAN_ftp_userID", "upd"}), ({"OCEAN_ftp_ftppw", "pw"})}
+                Exec(MainMdb, "insert into 新系统设置 (参数名,值) values (@a,@b)", value(0), Program002.Run("Str_EncryptData", value(1)))
+            Next
+            f = Program002.StartMain()
+            Dim found As String = Nothing
+            Using u As New User()
+                u.On("FrmSet_SoftUpdate", Sub(w) ToolForms.Click(w, "btnok"))
+                u.On("FrmSet_SoftUpdate", Sub(w)
+                                              found = ToolForms.Ctl(w, "lbnewversion").Text
+                                              ToolForms.Click(w, "btncancel")
+                                          End Sub)
+                Program002.ClickMenu(f, "系统", "软件升级")
+                Assert.StartsWith("检测到有新版本 ，您现在要更新软件吗？", u.Messages.Single())
+            End Using
+            Assert.Equal("2.0.0.1", found)
+        Finally
+            If f IsNot Nothing Then Program002.CloseMain(f)
+            server.Kill()
+            Directory.Delete(folder, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 系统 > 使用帮助 asks for the vendor's help page. Mono here starts no browser for an address
+    ''' (Process.Start throws), so the program's own 显示帮助有误！ box is what the user sees.
+    ''' </summary>
+    <Fact>
+    Public Sub Help_WithoutABrowserShowsTheProgramsMessage()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                Program002.ClickMenu(f, "系统", "使用帮助")
+                Assert.StartsWith("显示帮助有误！", u.Messages.Single())
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Issue 19.4: the dialogs that the jobs below show with ShowDialog and never dispose are
+    ''' finalized by the collector; the program then goes on working.
+    ''' </summary>
+    <Fact>
+    Public Sub UndisposedDialogs_CollectedThenWorkGoesOn()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.On("frmhyxx_jf_add", Sub(w) ToolForms.Click(w, "btnclose"))
+                Program002.ClickMenu(f, "会员管理", "增加积分")
+                u.On("frmhyxx_jf_canceluse", Sub(w) ToolForms.Click(w, "btnclose"))
+                Program002.ClickMenu(f, "会员管理", "撤消使用积分")
+                u.On("frmjz", Sub(w) ToolForms.Click(w, "btnclose"))
+                Program002.ClickMenu(f, "系统", "结帐")
+                Password(u)
+                u.On("FrmFrom_Select_file", Sub(w) ToolForms.Click(w, "Btnclose"))
+                Program002.ClickMenu(f, "工具", "移回单据")
+                u.On("frmset_wmsp", Sub(w) w.Close())
+                Program002.ClickMenu(f, "基础数据维护", "定义无码商品(前台零售--无固定价格)")
+                Program002.ClickMenu(f, "基础数据维护", "代金券", "零售自动赠送代金券活动")
+                Opened(Of frmdjj_zjhd_find)().Close()
+                Assert.Empty(u.Messages)
+            End Using
+            For i = 1 To 3
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            Next
+            Program002.ClickMenu(f, "系统", "系统日志")
+            Dim log = Opened(Of frmreport_sysrec)()
+            ToolForms.Click(log, "BtnFind")
+            log.Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
 End Class

@@ -1,0 +1,221 @@
+Imports System.IO
+Imports WindowsApplication1
+
+''' <summary>
+''' 002's 工具 menu (jobs #93–#107), each job from frmmain's own menu item as the user runs it,
+''' behind the permission dialog the jobs open, then the rules those jobs rest on.
+''' </summary>
+Public Class ToolsTests
+    Private Shared ReadOnly SysMdb As String = SystemTests.SysMdb
+    Private Shared ReadOnly MainMdb As String = SystemTests.MainMdb
+
+    Private Shared Function Count(ByVal file As String, ByVal table As String) As Long
+        Return CLng(ToolForms.ReadOne(file, "select count(*) from [" & table & "]"))
+    End Function
+
+    ''' <summary>工具 > 软件异常退出时没保存的单据: a document left by a crash is listed and can be deleted.</summary>
+    <Fact>
+    Public Sub UnsavedDocuments_AreListedAndDeleted()
+        TestData.ResetDataFiles()
+        SystemTests.Exec(SysMdb, "insert into [临时单据] ([生成日期],[仓库],[数量],[bkid],[业务类型]) values ('2024-03-01 10:00:00','总店仓库',2,1,'批发单')")
+        Dim f = Program002.StartMain()
+        Try
+            Program002.ClickMenu(f, "工具", "软件异常退出时没保存的单据")
+            Dim w = SystemTests.Opened(Of frmabort)()
+            Dim grid = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+            Assert.Equal("批发单", grid.Rows.Cast(Of DataGridViewRow)().Single().Cells("业务类型").Value)
+            grid.CurrentCell = grid.Rows(0).Cells("业务类型")
+            Using u As New User()
+                u.Replies.Enqueue("Yes")
+                ToolForms.Click(w, "Btndel")
+            End Using
+            Assert.Equal(0L, Count(SysMdb, "临时单据"))
+            w.Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>工具 > 清除所有表格的格式设置: behind the password and the question, every saved grid layout is removed.</summary>
+    <Fact>
+    Public Sub ClearGridLayouts_RemovesEverySavedLayout()
+        TestData.ResetDataFiles()
+        Dim layouts = Path.Combine(Application.StartupPath, "col_order.mdb")
+        SystemTests.Exec(layouts, "insert into [列顺序表] ([表名],[列名称],[列宽度]) values ('frmkh_Find.DGV','客户','120')")
+        SystemTests.Exec(layouts, "insert into [表字体] ([表名],[大小],[字体名]) values ('frmkh_Find.DGV',12,'宋体')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                SystemTests.Password(u)
+                u.Replies.Enqueue("Yes")
+                Program002.ClickMenu(f, "工具", "清除所有表格的格式设置")
+                Assert.Equal("操作成功！", u.Messages.Last())
+            End Using
+            Assert.Equal(0L, Count(layouts, "列顺序表"))
+            Assert.Equal(0L, Count(layouts, "表字体"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 工具 > 删除所有记忆的客户单价, …的供应商单价, 删除所有分店的价格: each empties its own table
+    ''' once confirmed; answering No keeps it.
+    ''' </summary>
+    <Fact>
+    Public Sub RememberedPrices_EachItemEmptiesItsTable()
+        TestData.ResetDataFiles()
+        SystemTests.Exec(MainMdb, "insert into [book批发折扣] ([bkid],[客户编号],[折扣]) values (1,'K01',0.8)")
+        SystemTests.Exec(MainMdb, "insert into [book进货折扣] ([bkid],[供应商编号],[折扣]) values (1,'G01',0.6)")
+        SystemTests.Exec(MainMdb, "insert into [分店价格表] ([bkid],[门店名称],[零售折扣]) values (1,'分店',0.9)")
+        Dim f = Program002.StartMain()
+        Try
+            For Each item In {({"删除所有记忆的客户单价", "book批发折扣"}), ({"删除所有记忆的供应商单价", "book进货折扣"}), ({"删除所有分店的价格", "分店价格表"})}
+                Using u As New User()
+                    SystemTests.Password(u)
+                    Program002.ClickMenu(f, "工具", item(0))
+                    Assert.Equal(1L, Count(MainMdb, item(1)))
+                    SystemTests.Password(u)
+                    u.Replies.Enqueue("Yes")
+                    Program002.ClickMenu(f, "工具", item(0))
+                    Assert.Equal("操作成功！", u.Messages.Last())
+                End Using
+                Assert.Equal(0L, Count(MainMdb, item(1)))
+            Next
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 工具 > 移出单据、删除单据: the expenses of the chosen dates go into a new file and leave the
+    ''' main file; 移回单据 with that file brings them back.
+    ''' </summary>
+    <Fact>
+    Public Sub MoveOut_ThenMoveBack_RestoresTheDocuments()
+        TestData.ResetDataFiles()
+        SystemTests.Exec(MainMdb, "insert into [费用支出] ([单据编号],[日期],[门店名称],[金额]) values ('FY001','2024-01-05 09:00:00','总店',50)")
+        SystemTests.Exec(MainMdb, "insert into [费用支出] ([单据编号],[日期],[门店名称],[金额]) values ('FY002','2024-02-05 09:00:00','总店',70)")
+        Dim f = Program002.StartMain()
+        Dim movedTo As String = Nothing
+        Try
+            Using u As New User()
+                SystemTests.Password(u)
+                Program002.ClickMenu(f, "工具", "移出单据、删除单据")
+                Dim w = SystemTests.Opened(Of frmMoveORDel_DJ)()
+                CType(ToolForms.Ctl(w, "DTPrq1"), DateTimePicker).Value = #1/1/2024#
+                CType(ToolForms.Ctl(w, "DTPrq2"), DateTimePicker).Value = #1/31/2024 11:59:59 PM#
+                CType(ToolForms.Ctl(w, "chkfyzc"), CheckBox).Checked = True
+                u.Replies.Enqueue("Yes")
+                ToolForms.Click(w, "btnmove")
+                Dim done = u.Messages.Last().Split({vbCrLf}, StringSplitOptions.None)
+                Assert.Equal("移出操作完成！", done(0))
+                movedTo = done(2)
+                w.Close()
+            End Using
+            Assert.Equal("FY002", ToolForms.ReadOne(MainMdb, "select group_concat(单据编号) from 费用支出"))
+            Assert.Equal("FY001", ToolForms.ReadOne(movedTo.Replace("\", "/"), "select group_concat(单据编号) from 费用支出"))
+
+            Using u As New User()
+                SystemTests.Password(u)
+                u.On("FrmFrom_Select_file", Sub(w)
+                                                ToolForms.Ctl(w, "TxtPath_Filename").Text = movedTo
+                                                ToolForms.Click(w, "BtnSave")
+                                            End Sub)
+                Program002.ClickMenu(f, "工具", "移回单据")
+                Assert.Equal("移回单据成功！", u.Messages.Last())
+            End Using
+            Assert.Equal(50D, Convert.ToDecimal(ToolForms.ReadOne(MainMdb, "select 金额 from 费用支出 where 单据编号=@p", "FY001")))
+        Finally
+            Program002.CloseMain(f)
+            If movedTo IsNot Nothing Then File.Delete(movedTo.Replace("\", "/"))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 工具 > 系统重建 and 清空所有数据 end the program with End once done, so they are run up to
+    ''' their last question: behind the password, answering No leaves every row in place.
+    ''' </summary>
+    <Fact>
+    Public Sub RebuildAndClearAll_NoAtTheLastQuestionKeepsTheData()
+        TestData.ResetDataFiles()
+        SystemTests.Exec(MainMdb, "insert into [费用支出] ([单据编号],[日期],[金额]) values ('FY001','2024-01-05 09:00:00',50)")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                SystemTests.Password(u)
+                u.On("Frmsys_re_Creat", Sub(w)
+                                            ToolForms.Click(w, "btnok")
+                                            ToolForms.Click(w, "btnclose")
+                                        End Sub)
+                Program002.ClickMenu(f, "工具", "系统重建")
+                Assert.StartsWith("确认现在要开始重建系统吗？", u.Messages.Single())
+            End Using
+            Using u As New User()
+                SystemTests.Password(u)
+                Program002.ClickMenu(f, "工具", "清空所有数据")
+                Assert.StartsWith("您确认要清空所有数据吗？", u.Messages.Single())
+            End Using
+            Assert.Equal(1L, Count(MainMdb, "费用支出"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>工具 > 商品批量更改、打印标签: goods chosen in the goods list are printed as labels.</summary>
+    <Fact>
+    Public Sub Labels_ChosenGoodsArePrinted()
+        TestData.ResetDataFiles()
+        SystemTests.Exec(MainMdb, "insert into [bookinfo] ([bkid],[品名],[条形码],[单价]) values (1,'语文','9787000000001',20)")
+        Dim printout = Path.Combine(Application.StartupPath, "printout")
+        Dim before = If(Directory.Exists(printout), Directory.GetFiles(printout).Length, 0)
+        Dim f = Program002.StartMain()
+        Try
+            Program002.ClickMenu(f, "工具", "商品批量更改、打印标签")
+            Dim w = SystemTests.Opened(Of frmDOC_Tool)()
+            Using u As New User()
+                u.On("frmDoc_Find", Sub(find)
+                                        ToolForms.Click(find, "BtnFind")
+                                        CType(ToolForms.Ctl(find, "DGV"), DataGridView).Rows(0).Cells("选取").Value = True
+                                        ToolForms.Click(find, "BtnSelect_Sp_2")
+                                    End Sub)
+                ToolForms.Click(w, "btnsp_select")
+                Assert.Equal("语文", CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0).Cells("品名").Value)
+                u.On("frmprndj", Sub(prn) ToolForms.Click(prn, "btnprn"))
+                ToolForms.Click(w, "BtnPrnSpbq")
+                Assert.Empty(u.Messages)
+            End Using
+            Dim printed = Directory.GetFiles(printout).OrderBy(Function(p) File.GetLastWriteTime(p)).Last()
+            Assert.Equal(before + 1, Directory.GetFiles(printout).Length)
+            Assert.Contains("语文", File.ReadAllText(printed))
+            w.Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 工具 > 导入早期7.xx旧版软件里的数据: behind the password the import refuses to run over a
+    ''' database that already holds goods.
+    ''' </summary>
+    <Fact>
+    Public Sub OldVersionImport_RefusedOverExistingGoods()
+        TestData.ResetDataFiles()
+        SystemTests.Exec(MainMdb, "insert into [bookinfo] ([bkid],[品名]) values (1,'语文')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                SystemTests.Password(u)
+                u.On("FrmSet_In_old_mdb", Sub(w)
+                                              Assert.Equal("点击清空所有数据", ToolForms.Ctl(w, "BtnCls_All_Data").Text)
+                                              ToolForms.Click(w, "btnStartIn")
+                                              ToolForms.Click(w, "btnclose")
+                                          End Sub)
+                Program002.ClickMenu(f, "工具", "导入早期7.xx旧版软件里的数据")
+                Assert.StartsWith("当前数据库里已经有数据了，不能再导入！", u.Messages.Single())
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+End Class
