@@ -218,4 +218,83 @@ Public Class ToolsTests
             Program002.CloseMain(f)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' One 批量导入数据 item with a workbook of one row under the given headers (the columns the
+    ''' importer reads): the file is chosen in the program's file window and the import confirmed.
+    ''' Returns the program's messages.
+    ''' </summary>
+    Private Shared Function Import(ByVal item As String, ByVal headers As String, ByVal values As Dictionary(Of String, String), Optional ByVal itemChoice As String = Nothing) As List(Of String)
+        Dim workbook = Path.Combine(Path.GetTempPath(), "import_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim book As New NPOI.XSSF.UserModel.XSSFWorkbook()
+        Dim sheet = book.CreateSheet("Sheet1")
+        Dim names = headers.Split(" "c)
+        Dim head = sheet.CreateRow(0)
+        Dim row = sheet.CreateRow(1)
+        For c = 0 To names.Length - 1
+            head.CreateCell(c).SetCellValue(names(c))
+            row.CreateCell(c).SetCellValue(If(values.ContainsKey(names(c)), values(names(c)), ""))
+        Next
+        Using fs = File.Create(workbook)
+            book.Write(fs)
+        End Using
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                u.On("FrmFrom_Select_file", Sub(w)
+                                                ToolForms.Ctl(w, "TxtPath_Filename").Text = workbook
+                                                ToolForms.Click(w, "BtnSave")
+                                            End Sub)
+                If itemChoice IsNot Nothing Then u.On(itemChoice, Sub(w) ToolForms.Click(w, "BtnSave"))
+                u.Replies.Enqueue("Yes")
+                Program002.ClickMenu(f, "工具", "批量导入数据", item)
+                Return u.Messages
+            End Using
+        Finally
+            Program002.CloseMain(f)
+            File.Delete(workbook)
+        End Try
+    End Function
+
+    ''' <summary>工具 > 批量导入数据 > 从excel文件导入商品信息: a workbook's goods become goods of the program.</summary>
+    <Fact>
+    Public Sub ImportGoods_FromAWorkbook()
+        Dim said = Import("从excel文件导入商品信息",
+            "条形码 品名 类别 单位 单价 出版社 著作 供应商 进货折扣 零售折扣 会员折扣 批发折扣1 批发折扣2 批发折扣3 批发折扣4 最低零售折扣 最低批发折扣 库存下限 库存提醒 库位 提成点数 积分商品 限购商品 限购数量 套装书 期刊 开本 版次 装帧 页数 译者 读者对象 商品简介 微商城分类 导入单据的数量 导入单据的折扣 退货日期",
+            New Dictionary(Of String, String) From {{"条形码", "9787000000001"}, {"品名", "语文"}, {"单价", "20"}, {"单位", "本"}},
+            "frmdoc_in_out_item_select")
+        Assert.Contains("导入操作完成，共读取到1 个商品，导入成功了 1 个商品!", said)
+        Assert.Equal(20D, Convert.ToDecimal(ToolForms.ReadOne(MainMdb, "select 单价 from bookinfo where 品名=@p", "语文")))
+    End Sub
+
+    ''' <summary>工具 > 批量导入数据 > 从excel文件导入客户信息: a workbook's customer becomes a customer.</summary>
+    <Fact>
+    Public Sub ImportCustomers_FromAWorkbook()
+        Dim said = Import("从excel文件导入客户信息",
+            "客户编号 客户 类别 联系人 电话 手机 传真 email http qq 邮编 地址 开户行1 开户行2 开户行3 开户行4 帐号1 帐号2 帐号3 帐号4 税号 欠款期限 欠款上限 货款结算方式 发货方式 经营范围 信用等级 单价取值 优先使用记忆的单价 备注",
+            New Dictionary(Of String, String) From {{"客户编号", "K01"}, {"客户", "书店"}, {"电话", "0571-1234"}})
+        Assert.Contains("导入操作完成，共读取到1 个客户，导入成功了 1 个客户!", said)
+        Assert.Equal("0571-1234", ToolForms.ReadOne(MainMdb, "select 电话 from 客户信息 where 客户编号=@p", "K01"))
+    End Sub
+
+    ''' <summary>工具 > 批量导入数据 > 从excel文件导入供应商信息: a workbook's supplier becomes a supplier.</summary>
+    <Fact>
+    Public Sub ImportSuppliers_FromAWorkbook()
+        Dim said = Import("从excel文件导入供应商信息",
+            "供应商编号 供应商 类别 联系人 电话 手机 传真 email http qq 邮编 地址 开户行1 开户行2 开户行3 开户行4 帐号1 帐号2 帐号3 帐号4 税号 付款期限 货款结算方式 发货方式 经营范围 信用等级 备注",
+            New Dictionary(Of String, String) From {{"供应商编号", "G01"}, {"供应商", "出版社"}, {"电话", "010-5678"}})
+        Assert.Contains("导入操作完成", said.Last())
+        Assert.Equal("010-5678", ToolForms.ReadOne(MainMdb, "select 电话 from 供应商信息 where 供应商编号=@p", "G01"))
+    End Sub
+
+    ''' <summary>工具 > 批量导入数据 > 从excel文件导入会员信息: a workbook's member becomes a member.</summary>
+    <Fact>
+    Public Sub ImportMembers_FromAWorkbook()
+        Dim said = Import("从excel文件导入会员信息",
+            "会员卡号 姓名 会员类别 证件号 联系电话 手机 email qq 出生日期 联系地址 折扣 积分点数 卡内余额 卡密码 备注 不享受优惠 允许透支消费上限 设有消费次数 允许消费次数 设有消费时间 起始消费时间 终止消费时间 零售结算限制支付 零售结算限制支付百分比",
+            New Dictionary(Of String, String) From {{"会员卡号", "H0001"}, {"姓名", "张三"}, {"手机", "13800000000"}})
+        Assert.Contains("导入操作完成", said.Last())
+        Assert.Equal("13800000000", ToolForms.ReadOne(MainMdb, "select 手机 from 会员信息 where 会员卡号=@p", "H0001"))
+    End Sub
 End Class
