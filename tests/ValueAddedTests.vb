@@ -295,7 +295,7 @@ Public Class ValueAddedTests
     End Sub
 
     ''' <summary>#128: a school book list of two books is saved, listed and gets its QR code from the shop service.</summary>
-    <Fact(Skip:="bkdata.sql/sqldb_2016.sql declare 书单总表.配送时间 as a date, but SD_save writes the text box txtpssj there and SD_read reads it into a String, so every book list fails to read (保存书单失败: DBNull to String); fault reported to the lead")>
+    <Fact>
     Public Sub SchoolBookList_TwoBooksAreSavedListedAndGetTheirQrCode()
         Goods()
         Dim f = StartBehindCheck()
@@ -307,7 +307,7 @@ Public Class ValueAddedTests
                                                  ToolForms.Ctl(d, "txtsdmc").Text = "一年级书单"
                                                  ToolForms.Ctl(d, "txtxx").Text = "实验小学"
                                                  ToolForms.Click(d, "btnsp_select")
-                                                 CType(ToolForms.Ctl(d, "DGV"), DataGridView).Rows(1).Cells("限购数量").Value = 2D
+                                                 CType(ToolForms.Ctl(d, "DGV"), DataGridView).Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("bkid").Value) = 2).Cells("限购数量").Value = 2D
                                                  ToolForms.Click(d, "Btnsave")
                                              End Sub)
                 u.On("frmDoc_Find", Sub(d)
@@ -340,7 +340,7 @@ Public Class ValueAddedTests
     End Sub
 
     ''' <summary>#129: a member's chat message is shown and the shop's answer is sent to that member.</summary>
-    <Fact(Skip:="the chat window loads talk_kf.png and talk_kh.png beside the program; 002_WindowsApplication1/src holds them as blank pictures, but WindowsApplication1.vbproj (shared) does not copy them to install/ yet; fault reported to the lead")>
+    <Fact>
     Public Sub Chat_MemberMessageIsShownAndAnswered()
         Dim f = StartBehindCheck()
         Try
