@@ -195,6 +195,59 @@ Public Class RetailTests
         Assert.Equal("微信,25", One("select group_concat(结算方式||','||cast(金额 as int)) from 出入金记录"))
     End Sub
 
+    ''' <summary>
+    ''' 商品销售 > 自助收银: the guest checkout scans a goods and pays with a WeChat code (marked paying
+    ''' by the test); the sale ends in the same rows as at 前台零售, and the staff exit ends the mode.
+    ''' </summary>
+    <Fact>
+    Public Sub SelfCheckout_ScanAndPay()
+        TestData.ResetDataFiles()
+        AddGoods()
+        Dim server = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", """" & Path.Combine(Application.StartupPath, "..", "..", "stubs", "pay", "pay_server.py") & """ 0") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim f = Program002.StartMain()
+        Try
+            Dim url = server.StandardOutput.ReadLine()
+            Environment.SetEnvironmentVariable("POS_PAY_URL", url)
+            WxPayAPI.WxPayConfig.APPID = "wx1" : WxPayAPI.WxPayConfig.MCHID = "10000100" : WxPayAPI.WxPayConfig.KEY = "K" : WxPayAPI.WxPayConfig.BODY = "零售"
+            Call New WebClient().UploadString(url & "/test/paid", "auth_code=134567890123456789")
+            Using u As New User()
+                Program002.ClickMenu(f, "商品销售", "自助收银")
+                Dim welcome = Application.OpenForms.OfType(Of frmqt_zzsy_emp)().Single()
+                CType(ToolForms.Ctl(welcome, "btnnohyjs"), Button).PerformClick()
+                Dim scan = Application.OpenForms.OfType(Of frmqt_zzsy_sp_input)().Single()
+                Dim box = ToolForms.Ctl(scan, "txtbhtm")
+                box.Text = "9787000000028"
+                GetType(Control).GetMethod("OnKeyDown", ToolForms.Hidden).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+                Assert.Equal(8D, CDec(ToolForms.Ctl(scan, "lbhjje").Text))
+                u.Replies.Enqueue("Yes")
+                u.On("frmqt_zzsy_pay_input_fkm", Sub(w)
+                                                     ToolForms.Ctl(w, "txtfkm").Text = "134567890123456789"
+                                                     CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                                 End Sub)
+                u.On("frmqt_jywc", AddressOf Activate)
+                u.On("frmqt_zzsy_jywc", Sub(w) w.Close())
+                CType(ToolForms.Ctl(scan, "btnjs_wxzfb"), Button).PerformClick()
+                Assert.True(scan.IsDisposed)
+                u.On("frmenter", Sub(w)
+                                     ToolForms.Ctl(w, "Cmbgh").Text = "管理员"
+                                     ToolForms.Ctl(w, "TxtPass").Text = "123"
+                                     CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
+                                 End Sub)
+                ToolForms.Click(welcome, "lbexit")
+                Assert.True(welcome.IsDisposed)
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
+            server.Kill()
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("微信,8", One("select 结算方式||','||cast(合计金额 as int) from 零售总表"))
+        Assert.Equal("2,1,8", One("select bkid||','||cast(数量 as int)||','||cast(金额 as int) from 零售明细表"))
+        Assert.Equal(4D, CDec(One("select 数量 from [book仓库] where bkid=2")))
+        Assert.Equal("微信,8", One("select group_concat(结算方式||','||cast(金额 as int)) from 出入金记录"))
+    End Sub
+
     <Fact>
     Public Sub Retail_UnknownBarcode_IsNotFound()
         TestData.ResetDataFiles()
