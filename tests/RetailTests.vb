@@ -188,6 +188,8 @@ Public Class RetailTests
             End Using
         Finally
             Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
+            WxPayAPI.WxPayConfig.APPID = "" : WxPayAPI.WxPayConfig.MCHID = "" : WxPayAPI.WxPayConfig.KEY = "" : WxPayAPI.WxPayConfig.BODY = ""
+            ZFB_config.Config.appId = ""
             server.Kill()
             Program002.CloseMain(f)
         End Try
@@ -239,6 +241,8 @@ Public Class RetailTests
             End Using
         Finally
             Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
+            WxPayAPI.WxPayConfig.APPID = "" : WxPayAPI.WxPayConfig.MCHID = "" : WxPayAPI.WxPayConfig.KEY = "" : WxPayAPI.WxPayConfig.BODY = ""
+            ZFB_config.Config.appId = ""
             server.Kill()
             Program002.CloseMain(f)
         End Try
