@@ -19,6 +19,18 @@ Public Class OtherBusinessTests
         End Using
     End Sub
 
+    ''' <summary>The program started as its user starts it, the job run against it with the modal-window player, and the program ended.</summary>
+    Private Shared Sub WithProgram(ByVal job As Action(Of frmmain, User))
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                job(f, u)
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
     Private Shared Function One(ByVal sql As String, ByVal ParamArray values As Object()) As Object
         Return ToolForms.ReadOne(MainDb, sql, values)
     End Function
@@ -56,27 +68,22 @@ Public Class OtherBusinessTests
     Public Sub Booking_NewBookingTakesTheDeposit()
         TestData.ResetDataFiles()
         AddGoods()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "图书预订管理", "新增预订")
-                Dim w = Application.OpenForms.OfType(Of frmsjyd_input)().Single()
-                ToolForms.Ctl(w, "txtlxr").Text = "张三"
-                ToolForms.Ctl(w, "txtdh").Text = "13800000000"
-                For Each txm In {"9787000000011", "9787000000028"}
-                    ToolForms.Ctl(w, "txtbhtm").Text = txm
-                    ToolForms.Click(w, "Btnok")
-                Next
-                CType(ToolForms.Ctl(w, "nudsqdj"), NumericUpDown).Value = 30
-                ToolForms.Ctl(w, "cmbjsfs").Text = "现金"
-                u.Replies.Enqueue("Yes")
-                CType(ToolForms.Ctl(w, "Btnsave"), Button).PerformClick()
-                Assert.Contains(u.Messages, Function(m) m.StartsWith("保存操作完成！"))
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "图书预订管理", "新增预订")
+                        Dim w = Application.OpenForms.OfType(Of frmsjyd_input)().Single()
+                        ToolForms.Ctl(w, "txtlxr").Text = "张三"
+                        ToolForms.Ctl(w, "txtdh").Text = "13800000000"
+                        For Each txm In {"9787000000011", "9787000000028"}
+                            ToolForms.Ctl(w, "txtbhtm").Text = txm
+                            ToolForms.Click(w, "Btnok")
+                        Next
+                        CType(ToolForms.Ctl(w, "nudsqdj"), NumericUpDown).Value = 30
+                        ToolForms.Ctl(w, "cmbjsfs").Text = "现金"
+                        u.Replies.Enqueue("Yes")
+                        CType(ToolForms.Ctl(w, "Btnsave"), Button).PerformClick()
+                        Assert.Contains(u.Messages, Function(m) m.StartsWith("保存操作完成！"))
+                        w.Dispose()
+                    End Sub)
         Dim djbh = CStr(One("select 单据编号 from 图书预订总表 where 预订人='张三' and 联系电话='13800000000' and 合计数量=2 and 收取订金=30 and 结算方式='现金' and 进度='新增'"))
         Assert.NotNull(djbh)
         Assert.Equal("1,2", One("select group_concat(bkid) from (select bkid from 图书预订明细表 where 单据编号=@p order by bkid)", djbh))
@@ -91,20 +98,15 @@ Public Class OtherBusinessTests
         AddGoods()
         AddBooking()
         Exec("insert into 图书预订总表 (单据编号,有效,日期,预订人,联系电话,进度,合计数量,已取数量,收取订金,已退订金,结算方式) values ('YD2',1,'" & Now.ToString("yyyy-MM-dd HH:mm:ss") & "','李四','13900000000','全部完成',1,1,0,0,'现金')")
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "图书预订管理", "查询预订记录")
-                Dim w = Application.OpenForms.OfType(Of frmsjyd_find)().Single()
-                Assert.Equal({"YD1"}, Column(w, "单据编号"))
-                CType(ToolForms.Ctl(w, "chkwwc"), CheckBox).Checked = False
-                CType(ToolForms.Ctl(w, "BtnFind"), Button).PerformClick()
-                Assert.Equal({"YD1", "YD2"}, Column(w, "单据编号").OrderBy(Function(x) x))
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "图书预订管理", "查询预订记录")
+                        Dim w = Application.OpenForms.OfType(Of frmsjyd_find)().Single()
+                        Assert.Equal({"YD1"}, Column(w, "单据编号"))
+                        CType(ToolForms.Ctl(w, "chkwwc"), CheckBox).Checked = False
+                        CType(ToolForms.Ctl(w, "BtnFind"), Button).PerformClick()
+                        Assert.Equal({"YD1", "YD2"}, Column(w, "单据编号").OrderBy(Function(x) x))
+                        w.Dispose()
+                    End Sub)
     End Sub
 
     ''' <summary>到货提醒 lists the open booking lines whose book is in stock: 预订甲, not 预订乙.</summary>
@@ -113,18 +115,13 @@ Public Class OtherBusinessTests
         TestData.ResetDataFiles()
         AddGoods()
         AddBooking()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "图书预订管理", "预订图书到货提醒")
-                Dim w = Application.OpenForms.OfType(Of frmsjyd_dhtx)().Single()
-                Assert.Equal({"预订甲"}, Column(w, "品名"))
-                Assert.Equal({"YD1"}, Column(w, "预订单号"))
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "图书预订管理", "预订图书到货提醒")
+                        Dim w = Application.OpenForms.OfType(Of frmsjyd_dhtx)().Single()
+                        Assert.Equal({"预订甲"}, Column(w, "品名"))
+                        Assert.Equal({"YD1"}, Column(w, "预订单号"))
+                        w.Dispose()
+                    End Sub)
     End Sub
 
     ''' <summary>
@@ -137,33 +134,28 @@ Public Class OtherBusinessTests
         TestData.ResetDataFiles()
         AddGoods()
         AddBooking()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Choose(u, "YD1")
-                u.Replies.Enqueue("Yes")
-                u.Replies.Enqueue("Yes")
-                Program002.ClickMenu(f, "其它业务", "图书预订管理", "取书")
-                Dim qt = Application.OpenForms.OfType(Of frmqt)().Single()
-                Dim g = CType(ToolForms.Ctl(qt, "DGV"), DataGridView)
-                Assert.Equal({"1:2", "2:1"}, g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("bkid").Value & ":" & CInt(r.Cells("数量").Value)))
-                Dim deposit As String = Nothing
-                u.Replies.Enqueue("Yes")
-                u.On("frmqt_jywc", Sub(w)
-                                       deposit = ToolForms.Ctl(w, "lbsjyd_sydj").Text
-                                       ToolForms.Ctl(w, "txtje1").Text = "55"
-                                       CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                                   End Sub)
-                u.On("frmqt_zl", Sub(w) Key(w, Keys.Enter))
-                u.On("frmSjyd_Tui_Dj", Sub(w) CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick())
-                CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
-                Assert.Equal("可退预订金:30.00", deposit)
-                Assert.Equal(0, g.Rows.Count)
-                qt.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Choose(u, "YD1")
+                        u.Replies.Enqueue("Yes")
+                        u.Replies.Enqueue("Yes")
+                        Program002.ClickMenu(f, "其它业务", "图书预订管理", "取书")
+                        Dim qt = Application.OpenForms.OfType(Of frmqt)().Single()
+                        Dim g = CType(ToolForms.Ctl(qt, "DGV"), DataGridView)
+                        Assert.Equal({"1:2", "2:1"}, g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("bkid").Value & ":" & CInt(r.Cells("数量").Value)))
+                        Dim deposit As String = Nothing
+                        u.Replies.Enqueue("Yes")
+                        u.On("frmqt_jywc", Sub(w)
+                                               deposit = ToolForms.Ctl(w, "lbsjyd_sydj").Text
+                                               ToolForms.Ctl(w, "txtje1").Text = "55"
+                                               CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                           End Sub)
+                        u.On("frmqt_zl", Sub(w) Key(w, Keys.Enter))
+                        u.On("frmSjyd_Tui_Dj", Sub(w) CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick())
+                        CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
+                        Assert.Equal("可退预订金:30.00", deposit)
+                        Assert.Equal(0, g.Rows.Count)
+                        qt.Dispose()
+                    End Sub)
         Dim lsdh = CStr(One("select 单据编号 from 零售总表 where 合计金额=55"))
         Assert.Equal("3,30,全部完成," & lsdh, One("select cast(已取数量 as int)||','||cast(已退订金 as int)||','||进度||','||取货零售单号 from 图书预订总表 where 单据编号='YD1'"))
         Assert.Equal(0L, One("select count(*) from 图书预订明细表 where 已取数量<>数量"))
@@ -176,23 +168,18 @@ Public Class OtherBusinessTests
         TestData.ResetDataFiles()
         AddGoods()
         AddBooking()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Choose(u, "YD1")
-                u.On("frmSjyd_Tui_Dj", Sub(w)
-                                           Assert.Equal("30.00", ToolForms.Ctl(w, "lbsydj").Text)
-                                           CType(ToolForms.Ctl(w, "nudtdj"), NumericUpDown).Value = 0
-                                           CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                                           CType(ToolForms.Ctl(w, "nudtdj"), NumericUpDown).Value = 20
-                                           CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                                       End Sub)
-                Program002.ClickMenu(f, "其它业务", "图书预订管理", "退订金")
-                Assert.Equal({"退回的订金要大于0！"}, u.Messages)
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Choose(u, "YD1")
+                        u.On("frmSjyd_Tui_Dj", Sub(w)
+                                                   Assert.Equal("30.00", ToolForms.Ctl(w, "lbsydj").Text)
+                                                   CType(ToolForms.Ctl(w, "nudtdj"), NumericUpDown).Value = 0
+                                                   CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                                   CType(ToolForms.Ctl(w, "nudtdj"), NumericUpDown).Value = 20
+                                                   CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                               End Sub)
+                        Program002.ClickMenu(f, "其它业务", "图书预订管理", "退订金")
+                        Assert.Equal({"退回的订金要大于0！"}, u.Messages)
+                    End Sub)
         Assert.Equal("20,订金已退", One("select cast(已退订金 as int)||','||进度 from 图书预订总表 where 单据编号='YD1'"))
         Assert.Equal("-20,现金", One("select cast(金额 as int)||','||结算方式 from 出入金记录 where 单据类型='图书预订' and 单据类型_单据编号='YD1' and 金额<0"))
         Assert.Equal(-20D, Cash())
@@ -216,22 +203,17 @@ Public Class OtherBusinessTests
     Public Sub OtherIncome_BooksTheMoney()
         TestData.ResetDataFiles()
         Exec("insert into [类别] (项目,类别,顺序) values ('收入','房租收入',1)")
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "其它收入")
-                Dim w = Application.OpenForms.OfType(Of frmqtsr)().Single()
-                EnterLine(w, "收入类别", "房租收入", "100")
-                Assert.Equal("100.00", ToolForms.Ctl(w, "txthjje").Text)
-                ToolForms.Ctl(w, "cmbjsfs").Text = "现金"
-                u.Replies.Enqueue("Yes")
-                u.Replies.Enqueue("Yes")
-                CType(ToolForms.Ctl(w, "BtnSave"), Button).PerformClick()
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "其它收入")
+                        Dim w = Application.OpenForms.OfType(Of frmqtsr)().Single()
+                        EnterLine(w, "收入类别", "房租收入", "100")
+                        Assert.Equal("100.00", ToolForms.Ctl(w, "txthjje").Text)
+                        ToolForms.Ctl(w, "cmbjsfs").Text = "现金"
+                        u.Replies.Enqueue("Yes")
+                        u.Replies.Enqueue("Yes")
+                        CType(ToolForms.Ctl(w, "BtnSave"), Button).PerformClick()
+                        w.Dispose()
+                    End Sub)
         Dim djbh = CStr(One("select 单据编号 from 其它收入 where 收入类别='房租收入' and 金额=100 and 结算方式='现金'"))
         Assert.NotNull(djbh)
         Assert.Equal(100D, CDec(One("select 金额 from 出入金记录 where 单据类型='其它收入' and 单据类型_单据编号=@p and 结算方式='现金'", djbh)))
@@ -242,21 +224,16 @@ Public Class OtherBusinessTests
     Public Sub Expense_BooksTheMoney()
         TestData.ResetDataFiles()
         Exec("insert into [类别] (项目,类别,顺序) values ('费用','水电费',1)")
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "费用支出")
-                Dim w = Application.OpenForms.OfType(Of frmfyzc)().Single()
-                EnterLine(w, "费用类别", "水电费", "40")
-                ToolForms.Ctl(w, "cmbjsfs").Text = "现金"
-                u.Replies.Enqueue("Yes")
-                u.Replies.Enqueue("Yes")
-                CType(ToolForms.Ctl(w, "BtnSave"), Button).PerformClick()
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "费用支出")
+                        Dim w = Application.OpenForms.OfType(Of frmfyzc)().Single()
+                        EnterLine(w, "费用类别", "水电费", "40")
+                        ToolForms.Ctl(w, "cmbjsfs").Text = "现金"
+                        u.Replies.Enqueue("Yes")
+                        u.Replies.Enqueue("Yes")
+                        CType(ToolForms.Ctl(w, "BtnSave"), Button).PerformClick()
+                        w.Dispose()
+                    End Sub)
         Dim djbh = CStr(One("select 单据编号 from 费用支出 where 费用类别='水电费' and 金额=40 and 结算方式='现金'"))
         Assert.NotNull(djbh)
         Assert.Equal(-40D, CDec(One("select 金额 from 出入金记录 where 单据类型='费用支出' and 单据类型_单据编号=@p and 结算方式='现金'", djbh)))
@@ -267,26 +244,21 @@ Public Class OtherBusinessTests
     <Fact>
     Public Sub Transfer_MovesMoneyBetweenAccounts()
         TestData.ResetDataFiles()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "转帐")
-                Dim w = Application.OpenForms.OfType(Of frmzz)().Single()
-                ToolForms.Ctl(w, "cmbjsfs_sou").Text = "现金"
-                ToolForms.Ctl(w, "cmbjsfs_dsg").Text = "现金"
-                ToolForms.Ctl(w, "txtzzje").Text = "10"
-                CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                Assert.Equal({"转帐的帐户不能相同"}, u.Messages)
-                Assert.Equal(0L, One("select count(*) from 出入金记录"))
-                ToolForms.Ctl(w, "cmbjsfs_dsg").Text = "微信"
-                u.Replies.Enqueue("Yes")
-                u.Replies.Enqueue("Yes")
-                CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "转帐")
+                        Dim w = Application.OpenForms.OfType(Of frmzz)().Single()
+                        ToolForms.Ctl(w, "cmbjsfs_sou").Text = "现金"
+                        ToolForms.Ctl(w, "cmbjsfs_dsg").Text = "现金"
+                        ToolForms.Ctl(w, "txtzzje").Text = "10"
+                        CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                        Assert.Equal({"转帐的帐户不能相同"}, u.Messages)
+                        Assert.Equal(0L, One("select count(*) from 出入金记录"))
+                        ToolForms.Ctl(w, "cmbjsfs_dsg").Text = "微信"
+                        u.Replies.Enqueue("Yes")
+                        u.Replies.Enqueue("Yes")
+                        CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                        w.Dispose()
+                    End Sub)
         Assert.Equal("出金,-10,现金;入金,10,微信", One("select group_concat(单据类型||','||cast(金额 as int)||','||结算方式,';') from (select * from 出入金记录 order by id)"))
         Assert.Equal("现金,-10;微信,10", One("select group_concat(名称||','||cast(金额 as int),';') from 结算方式 where 名称 in ('现金','微信')"))
     End Sub
@@ -302,29 +274,24 @@ Public Class OtherBusinessTests
     Public Sub RentSettings_SetsTheCategoryRent()
         TestData.ResetDataFiles()
         AddRentalGoods()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                u.On("frmzj_zjset", Sub(w)
-                                        Dim g = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
-                                        g.CurrentCell = g.Rows(0).Cells("类别")
-                                        CType(ToolForms.Ctl(w, "Btnchg"), Button).PerformClick()
-                                        Assert.Equal(2D, CDec(g.Rows(0).Cells("散客租金").Value))
-                                        w.Close()
-                                    End Sub)
-                u.On("frmzj_zjset_select_chg", Sub(w)
-                                                   CType(ToolForms.Ctl(w, "nudskzj"), NumericUpDown).Value = 2
-                                                   CType(ToolForms.Ctl(w, "nudskzq"), NumericUpDown).Value = 7
-                                                   CType(ToolForms.Ctl(w, "nudskcqzj"), NumericUpDown).Value = 1
-                                                   CType(ToolForms.Ctl(w, "nudhyzj"), NumericUpDown).Value = 1
-                                                   CType(ToolForms.Ctl(w, "nudhyzq"), NumericUpDown).Value = 14
-                                                   CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                                               End Sub)
-                Program002.ClickMenu(f, "其它业务", "租金设置")
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        u.On("frmzj_zjset", Sub(w)
+                                                Dim g = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                                                g.CurrentCell = g.Rows(0).Cells("类别")
+                                                CType(ToolForms.Ctl(w, "Btnchg"), Button).PerformClick()
+                                                Assert.Equal(2D, CDec(g.Rows(0).Cells("散客租金").Value))
+                                                w.Close()
+                                            End Sub)
+                        u.On("frmzj_zjset_select_chg", Sub(w)
+                                                           CType(ToolForms.Ctl(w, "nudskzj"), NumericUpDown).Value = 2
+                                                           CType(ToolForms.Ctl(w, "nudskzq"), NumericUpDown).Value = 7
+                                                           CType(ToolForms.Ctl(w, "nudskcqzj"), NumericUpDown).Value = 1
+                                                           CType(ToolForms.Ctl(w, "nudhyzj"), NumericUpDown).Value = 1
+                                                           CType(ToolForms.Ctl(w, "nudhyzq"), NumericUpDown).Value = 14
+                                                           CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                                       End Sub)
+                        Program002.ClickMenu(f, "其它业务", "租金设置")
+                    End Sub)
         Assert.Equal("图书,2,7,1,1,14", One("select 类别||','||cast(散客租金 as int)||','||cast(散客租期 as int)||','||cast(散客超期租金 as int)||','||cast(会员租金 as int)||','||cast(会员租期 as int) from 租金设置"))
     End Sub
 
@@ -338,40 +305,35 @@ Public Class OtherBusinessTests
         TestData.ResetDataFiles()
         AddRentalGoods()
         Exec("insert into 租金设置 (类别,散客租金,散客租期,散客超期租金,会员租金,会员租期,会员超期租金) values ('图书',2,7,1,1,14,0.5)")
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "商品租借、商品归还")
-                Dim w = Application.OpenForms.OfType(Of frmzj_czgh)().Single()
-                Dim cz = Application.OpenForms.OfType(Of frmzj_cz)().Single()
-                CType(ToolForms.Ctl(cz, "optsk"), RadioButton).Checked = True
-                ToolForms.Ctl(cz, "txtskmc").Text = "李四"
-                ToolForms.Ctl(cz, "txtbhtm").Text = "9787000000011"
-                Key(ToolForms.Ctl(cz, "txtbhtm"), Keys.Enter)
-                Assert.Equal("20.00", ToolForms.Ctl(cz, "lbhjyj").Text)
-                u.Replies.Enqueue("Yes")
-                u.On("frmselect_cmb", Sub(s)
-                                          ToolForms.Ctl(s, "cmbmc").Text = "现金"
-                                          CType(ToolForms.Ctl(s, "BtnSave"), Button).PerformClick()
-                                      End Sub)
-                CType(ToolForms.Ctl(cz, "BtnSave"), Button).PerformClick()
-                Assert.Equal(1D, CDec(One("select 数量 from [book仓库] where bkid=1")))
-                Assert.Equal("散客,李四,2,7,20,", One("select 租借对象||','||租借人||','||cast(租金 as int)||','||cast(租期 as int)||','||cast(押金 as int)||','||归还日期 from 租借记录表"))
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "商品租借、商品归还")
+                        Dim w = Application.OpenForms.OfType(Of frmzj_czgh)().Single()
+                        Dim cz = Application.OpenForms.OfType(Of frmzj_cz)().Single()
+                        CType(ToolForms.Ctl(cz, "optsk"), RadioButton).Checked = True
+                        ToolForms.Ctl(cz, "txtskmc").Text = "李四"
+                        ToolForms.Ctl(cz, "txtbhtm").Text = "9787000000011"
+                        Key(ToolForms.Ctl(cz, "txtbhtm"), Keys.Enter)
+                        Assert.Equal("20.00", ToolForms.Ctl(cz, "lbhjyj").Text)
+                        u.Replies.Enqueue("Yes")
+                        u.On("frmselect_cmb", Sub(s)
+                                                  ToolForms.Ctl(s, "cmbmc").Text = "现金"
+                                                  CType(ToolForms.Ctl(s, "BtnSave"), Button).PerformClick()
+                                              End Sub)
+                        CType(ToolForms.Ctl(cz, "BtnSave"), Button).PerformClick()
+                        Assert.Equal(1D, CDec(One("select 数量 from [book仓库] where bkid=1")))
+                        Assert.Equal("散客,李四,2,7,20,", One("select 租借对象||','||租借人||','||cast(租金 as int)||','||cast(租期 as int)||','||cast(押金 as int)||','||归还日期 from 租借记录表"))
 
-                CType(ToolForms.Ctl(w, "TabControl1"), TabControl).SelectedTab = CType(ToolForms.Ctl(w, "TabPage_gh"), TabPage)
-                Dim gh = Application.OpenForms.OfType(Of frmzj_gh)().Single()
-                ToolForms.Ctl(gh, "txtbhtm").Text = "9787000000011"
-                Key(ToolForms.Ctl(gh, "txtbhtm"), Keys.Enter)
-                Assert.Equal("-18.00", ToolForms.Ctl(gh, "lbxj").Text)
-                u.Replies.Enqueue("Yes")
-                u.On("frmselect_cmb", Sub(s) CType(ToolForms.Ctl(s, "BtnSave"), Button).PerformClick())
-                CType(ToolForms.Ctl(gh, "btnsave"), Button).PerformClick()
-                Assert.Contains("归还完成！", u.Messages)
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+                        CType(ToolForms.Ctl(w, "TabControl1"), TabControl).SelectedTab = CType(ToolForms.Ctl(w, "TabPage_gh"), TabPage)
+                        Dim gh = Application.OpenForms.OfType(Of frmzj_gh)().Single()
+                        ToolForms.Ctl(gh, "txtbhtm").Text = "9787000000011"
+                        Key(ToolForms.Ctl(gh, "txtbhtm"), Keys.Enter)
+                        Assert.Equal("-18.00", ToolForms.Ctl(gh, "lbxj").Text)
+                        u.Replies.Enqueue("Yes")
+                        u.On("frmselect_cmb", Sub(s) CType(ToolForms.Ctl(s, "BtnSave"), Button).PerformClick())
+                        CType(ToolForms.Ctl(gh, "btnsave"), Button).PerformClick()
+                        Assert.Contains("归还完成！", u.Messages)
+                        w.Dispose()
+                    End Sub)
         Assert.Equal(2D, CDec(One("select 数量 from [book仓库] where bkid=1")))
         Assert.Equal(0L, One("select count(*) from 租借记录表 where 归还日期='' or 归还日期 is null"))
         Assert.Equal("20;-18", One("select group_concat(cast(金额 as int),';') from (select 金额 from 出入金记录 where 单据类型='租借' and 结算方式='现金' order by id)"))
@@ -401,19 +363,14 @@ Public Class OtherBusinessTests
     Public Sub RentalRecords_ListTodaysRentals()
         TestData.ResetDataFiles()
         AddRentals()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "租借报表", "租借记录查询")
-                Dim w = Application.OpenForms.OfType(Of frmzj_find)().Single()
-                CType(ToolForms.Ctl(w, "BtnFind"), Button).PerformClick()
-                Assert.Equal({"王五", "张三", "张三", ""}, Column(w, "租借人"))
-                Assert.Equal("合计:", Column(w, "品名").Last())
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "租借报表", "租借记录查询")
+                        Dim w = Application.OpenForms.OfType(Of frmzj_find)().Single()
+                        CType(ToolForms.Ctl(w, "BtnFind"), Button).PerformClick()
+                        Assert.Equal({"王五", "张三", "张三", ""}, Column(w, "租借人"))
+                        Assert.Equal("合计:", Column(w, "品名").Last())
+                        w.Dispose()
+                    End Sub)
     End Sub
 
     ''' <summary>租借排行榜: the month's loans per goods, most first.</summary>
@@ -421,19 +378,14 @@ Public Class OtherBusinessTests
     Public Sub RentalRanking_CountsTheLoansOfTheMonth()
         TestData.ResetDataFiles()
         AddRentals()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "租借报表", "租借排行榜")
-                Dim w = Application.OpenForms.OfType(Of frmzj_report_php)().Single()
-                Dim first = If(Now.AddDays(-20).Month = Now.Month, "3", "2")
-                Assert.Equal({"租借甲", "租借乙", "合计:"}, Column(w, "品名"))
-                Assert.Equal({first, "1"}, Column(w, "租借次数").Take(2))
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "租借报表", "租借排行榜")
+                        Dim w = Application.OpenForms.OfType(Of frmzj_report_php)().Single()
+                        Dim first = If(Now.AddDays(-20).Month = Now.Month, "3", "2")
+                        Assert.Equal({"租借甲", "租借乙", "合计:"}, Column(w, "品名"))
+                        Assert.Equal({first, "1"}, Column(w, "租借次数").Take(2))
+                        w.Dispose()
+                    End Sub)
     End Sub
 
     ''' <summary>超期未归还记录: only 李四's rental is past its term; the 合计 row stays (issue 19.2).</summary>
@@ -441,17 +393,12 @@ Public Class OtherBusinessTests
     Public Sub OverdueRentals_ListOnlyTheOverdueOnes()
         TestData.ResetDataFiles()
         AddRentals()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Program002.ClickMenu(f, "其它业务", "租借报表", "超期未归还记录")
-                Dim w = Application.OpenForms.OfType(Of frmzj_find)().Single()
-                Assert.Equal({"李四", ""}, Column(w, "租借人"))
-                Assert.Equal({"租借甲", "合计:"}, Column(w, "品名"))
-                w.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "租借报表", "超期未归还记录")
+                        Dim w = Application.OpenForms.OfType(Of frmzj_find)().Single()
+                        Assert.Equal({"李四", ""}, Column(w, "租借人"))
+                        Assert.Equal({"租借甲", "合计:"}, Column(w, "品名"))
+                        w.Dispose()
+                    End Sub)
     End Sub
 End Class

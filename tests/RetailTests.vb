@@ -6,7 +6,7 @@ Imports WindowsApplication1
 ''' <summary>
 ''' 商品销售 > 前台零售 (F2) and 自助收银, from the program's start: goods come in by barcode, 结算
 ''' writes the sale, the stock, the cash movement and the receipt (stubs/FastReport writes it to
-''' printout beside the program); members, payment codes against stubs/pay, and booked goods.
+''' printout beside the program); a member's discount and points; payment codes against stubs/pay.
 ''' </summary>
 Public Class RetailTests
     Private Shared ReadOnly MainDb As String = Path.Combine(Application.StartupPath, "bkdata.mdb")
@@ -22,11 +22,51 @@ Public Class RetailTests
         End Using
     End Sub
 
-    ''' <summary>Two goods in 总店仓库: 零售甲 (12.50, member discount 0.8, earns points) and 零售乙 (8.00).</summary>
-    Private Shared Sub AddGoods()
+    Private Shared Function One(ByVal sql As String, ByVal ParamArray values As Object()) As Object
+        Return ToolForms.ReadOne(MainDb, sql, values)
+    End Function
+
+    ''' <summary>
+    ''' The data files put back, two goods in 总店仓库: 零售甲 (12.50, member discount 0.8, earns points)
+    ''' and 零售乙 (8.00); then the program started as its user starts it, the job run against it
+    ''' with the modal-window player, and the program ended.
+    ''' </summary>
+    Private Shared Sub WithGoods(ByVal job As Action(Of frmmain, User))
+        TestData.ResetDataFiles()
         Exec("insert into bookinfo (bkid,条形码,品名,单位,类别,单价,成本单价,数量,零售折扣,会员折扣,积分商品,库存提醒,停用,删除) values " &
              "(1,'9787000000011','零售甲','本','图书',12.5,5,10,1,0.8,1,0,0,0),(2,'9787000000028','零售乙','本','图书',8,5,5,1,1,0,0,0,0)")
         Exec("insert into [book仓库] (bkid,仓库,数量) values (1,'总店仓库',10),(2,'总店仓库',5)")
+        Exec("insert into 新系统设置 (参数名,值) values ('使用会员积分','1')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                job(f, u)
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The payment gateways' stand-in (stubs/pay) on a free port, the program pointed at it, and the
+    ''' merchant parameters the vendor's service hands out (it refuses, so the test sets them and
+    ''' puts them back); the job gets the stand-in's address.
+    ''' </summary>
+    Private Shared Sub WithPayServer(ByVal job As Action(Of String))
+        Dim server = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", """" & Path.Combine(Application.StartupPath, "..", "..", "stubs", "pay", "pay_server.py") & """ 0") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            Dim url = server.StandardOutput.ReadLine()
+            Environment.SetEnvironmentVariable("POS_PAY_URL", url)
+            WxPayAPI.WxPayConfig.APPID = "wx1" : WxPayAPI.WxPayConfig.MCHID = "10000100" : WxPayAPI.WxPayConfig.KEY = "K" : WxPayAPI.WxPayConfig.BODY = "零售"
+            ZFB_config.Config.appId = "2016000000000001"
+            job(url)
+        Finally
+            Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
+            WxPayAPI.WxPayConfig.APPID = "" : WxPayAPI.WxPayConfig.MCHID = "" : WxPayAPI.WxPayConfig.KEY = "" : WxPayAPI.WxPayConfig.BODY = ""
+            ZFB_config.Config.appId = ""
+            server.Kill()
+        End Try
     End Sub
 
     ''' <summary>前台零售 as frmmain's menu opens it.</summary>
@@ -35,21 +75,38 @@ Public Class RetailTests
         Return Application.OpenForms.OfType(Of frmqt)().Single()
     End Function
 
+    Private Shared Sub Enter(ByVal c As Control)
+        GetType(Control).GetMethod("OnKeyDown", ToolForms.Hidden).Invoke(c, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
     ''' <summary>A barcode and quantity typed into 前台零售, then Enter, as a scanner does.</summary>
     Private Shared Sub Scan(ByVal qt As Form, ByVal code As String, Optional ByVal sl As String = "1")
         ToolForms.Ctl(qt, "txtsl").Text = sl
-        Dim box = ToolForms.Ctl(qt, "txtbhtm")
-        box.Text = code
-        GetType(Control).GetMethod("OnKeyDown", ToolForms.Hidden).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+        ToolForms.Ctl(qt, "txtbhtm").Text = code
+        Enter(ToolForms.Ctl(qt, "txtbhtm"))
     End Sub
 
+    Private Shared Function Rows(ByVal qt As Form) As Integer
+        Return CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows.Count
+    End Function
+
     ''' <summary>
-    ''' The change window after a paid sale, closed with Enter as its text asks; one that stays open
-    ''' is ended so the test fails instead of waiting.
+    ''' 结算 paid in cash with the given amount, and the change window closed with Enter as its text
+    ''' asks; a change window that stays open is ended so the test fails instead of waiting.
     ''' </summary>
+    Private Shared Sub PayCash(ByVal qt As Form, ByVal u As User, ByVal je As String)
+        u.On("frmqt_jywc", Sub(w)
+                               ToolForms.Ctl(w, "txtje1").Text = je
+                               CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                           End Sub)
+        CloseChange(u)
+        CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
+        Assert.DoesNotContain("找零窗口关不上", u.Messages)
+    End Sub
+
     Private Shared Sub CloseChange(ByVal u As User)
         u.On("frmqt_zl", Sub(w)
-                             GetType(Control).GetMethod("OnKeyDown", ToolForms.Hidden).Invoke(w, {New KeyEventArgs(Keys.Enter)})
+                             Enter(w)
                              If w.Visible Then u.Messages.Add("找零窗口关不上") : w.DialogResult = DialogResult.Cancel
                          End Sub)
     End Sub
@@ -59,38 +116,21 @@ Public Class RetailTests
         GetType(Form).GetMethod("OnActivated", ToolForms.Hidden).Invoke(w, {EventArgs.Empty})
     End Sub
 
-    Private Shared Function One(ByVal sql As String, ByVal ParamArray values As Object()) As Object
-        Return ToolForms.ReadOne(MainDb, sql, values)
-    End Function
-
     <Fact>
     Public Sub Retail_SellsTwoGoodsByBarcodeForCash()
-        TestData.ResetDataFiles()
         If Directory.Exists(PrintOut) Then Directory.Delete(PrintOut, True)
-        AddGoods()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Dim qt = OpenRetail(f)
-                Scan(qt, "9787000000011", "2")
-                Scan(qt, "9787000000028", "3")
-                Assert.Equal(2, CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows.Count)
-                Assert.Equal(49D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
-                CType(ToolForms.Ctl(qt, "chkprn"), CheckBox).Checked = True
-                u.Replies.Enqueue("Yes")
-                u.On("frmqt_jywc", Sub(w)
-                                       ToolForms.Ctl(w, "txtje1").Text = "50"
-                                       CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                                   End Sub)
-                CloseChange(u)
-                CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
-                Assert.Equal(0, CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows.Count)
-                Assert.DoesNotContain("找零窗口关不上", u.Messages)
-                qt.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithGoods(Sub(f, u)
+                      Dim qt = OpenRetail(f)
+                      Scan(qt, "9787000000011", "2")
+                      Scan(qt, "9787000000028", "3")
+                      Assert.Equal(2, Rows(qt))
+                      Assert.Equal(49D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
+                      CType(ToolForms.Ctl(qt, "chkprn"), CheckBox).Checked = True
+                      u.Replies.Enqueue("Yes")
+                      PayCash(qt, u, "50")
+                      Assert.Equal(0, Rows(qt))
+                      qt.Dispose()
+                  End Sub)
         Dim djbh = CStr(One("select 单据编号 from 零售总表 where 合计金额=49 and 结算方式 like '%现金%' and 退货='销售'"))
         Assert.NotNull(djbh)
         Assert.Equal("1,2,25;2,3,24", One("select group_concat(bkid||','||cast(数量 as int)||','||cast(金额 as int),';') from (select * from 零售明细表 where 单据编号=@p order by bkid)", djbh))
@@ -98,101 +138,69 @@ Public Class RetailTests
         Assert.Equal(49D, CDec(One("select sum(金额) from 出入金记录 where 单据类型_单据编号 like '%'||@p and 结算方式='现金'", djbh)))
         Dim printed = File.ReadAllText(Directory.GetFiles(PrintOut).Single())
         Assert.Contains(djbh, printed.Substring(printed.IndexOf("[单据汇总]")))
-        Dim rows = printed.Substring(printed.IndexOf("[明细记录]")).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-        Assert.Contains(rows, Function(r) r.Contains("9787000000011" & vbTab & "零售甲") AndAlso r.Contains("25.00"))
-        Assert.Contains(rows, Function(r) r.Contains("9787000000028" & vbTab & "零售乙") AndAlso r.Contains("24.00"))
+        Dim lines = printed.Substring(printed.IndexOf("[明细记录]")).Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Contains(lines, Function(r) r.Contains("9787000000011" & vbTab & "零售甲") AndAlso r.Contains("25.00"))
+        Assert.Contains(lines, Function(r) r.Contains("9787000000028" & vbTab & "零售乙") AndAlso r.Contains("24.00"))
     End Sub
 
     ''' <summary>
-    ''' A member entered with 会员卡 before the goods: 零售甲 takes the goods' member discount (0.8, the
-    ''' default 书籍会员折扣 pricing) and earns points at the default rate (points = amount of the
-    ''' points goods), 零售乙 earns none; the sale, the member's points and spending record it.
+    ''' A member entered with 会员卡 before the goods, points switched on (使用会员积分): 零售甲 takes the
+    ''' goods' member discount (0.8, the default 书籍会员折扣 pricing) and earns points at the default
+    ''' rate (one a yuan of the points goods), 零售乙 earns none; the sale and the member record it.
     ''' </summary>
     <Fact>
     Public Sub Retail_MemberTakesDiscountAndPoints()
-        TestData.ResetDataFiles()
-        AddGoods()
-        Exec("insert into 新系统设置 (参数名,值) values ('使用会员积分','1')")
-        Dim f = Program002.StartMain()
-        Try
-            Dim hy As New Class_hy
-            hy.Hyxx.Hykh = "H001"
-            hy.Hyxx.Xm = "会员甲"
-            hy.Hyxx.Jfds = 3
-            Assert.True(hy.HY_Add("旧版导入"))
-            Using u As New User()
-                Dim qt = OpenRetail(f)
-                u.On("frmhyxx_GetHykh", Sub(w)
-                                            ToolForms.Ctl(w, "txthykh").Text = "H001"
-                                            CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                                        End Sub)
-                ToolForms.Click(qt, "btnhyk")
-                Assert.Equal("H001", ToolForms.Ctl(qt, "lbhykh").Text)
-                Scan(qt, "9787000000011", "2")
-                Scan(qt, "9787000000028", "1")
-                Assert.Equal(28D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
-                u.Replies.Enqueue("Yes")
-                u.On("frmqt_jywc", Sub(w)
-                                       ToolForms.Ctl(w, "txtje1").Text = "28"
-                                       CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                                   End Sub)
-                CloseChange(u)
-                CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
-                qt.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithGoods(Sub(f, u)
+                      Dim hy As New Class_hy
+                      hy.Hyxx.Hykh = "H001"
+                      hy.Hyxx.Xm = "会员甲"
+                      hy.Hyxx.Jfds = 3
+                      Assert.True(hy.HY_Add("旧版导入"))
+                      Dim qt = OpenRetail(f)
+                      u.On("frmhyxx_GetHykh", Sub(w)
+                                                  ToolForms.Ctl(w, "txthykh").Text = "H001"
+                                                  CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                              End Sub)
+                      ToolForms.Click(qt, "btnhyk")
+                      Assert.Equal("H001", ToolForms.Ctl(qt, "lbhykh").Text)
+                      Scan(qt, "9787000000011", "2")
+                      Scan(qt, "9787000000028", "1")
+                      Assert.Equal(28D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
+                      u.Replies.Enqueue("Yes")
+                      PayCash(qt, u, "28")
+                      qt.Dispose()
+                  End Sub)
         Assert.Equal("28,H001,20", One("select cast(合计金额 as int)||','||会员卡号||','||cast(本单积分 as int) from 零售总表"))
         Assert.Equal("1,0.8,20;2,1,8", One("select group_concat(bkid||','||折扣||','||cast(金额 as int),';') from (select * from 零售明细表 order by bkid)"))
         Assert.Equal("23,28,1", One("select cast(积分点数 as int)||','||cast(消费累计金额 as int)||','||消费次数 from 会员信息"))
     End Sub
 
     ''' <summary>
-    ''' Payment codes scanned at 前台零售 against the gateways' stand-in (stubs/pay): an Alipay code the
-    ''' payer has not paid gets the code's 支付失败 message and the sale stays open; a WeChat code the
-    ''' test marks paying completes the sale, paid by 微信. The merchant parameters come from the
-    ''' vendor's service, which refuses, so the test sets them.
+    ''' Payment codes scanned at 前台零售: an Alipay code the payer has not paid gets the code's 支付失败
+    ''' message and the sale stays open; a WeChat code the test marks paying completes the sale.
     ''' </summary>
     <Fact>
     Public Sub Retail_PaymentCodes_UnpaidLeavesTheSaleOpen_PaidCompletesIt()
-        TestData.ResetDataFiles()
-        AddGoods()
-        Dim server = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", """" & Path.Combine(Application.StartupPath, "..", "..", "stubs", "pay", "pay_server.py") & """ 0") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim f = Program002.StartMain()
-        Try
-            Dim url = server.StandardOutput.ReadLine()
-            Environment.SetEnvironmentVariable("POS_PAY_URL", url)
-            WxPayAPI.WxPayConfig.APPID = "wx1" : WxPayAPI.WxPayConfig.MCHID = "10000100" : WxPayAPI.WxPayConfig.KEY = "K" : WxPayAPI.WxPayConfig.BODY = "零售"
-            ZFB_config.Config.appId = "2016000000000001"
-            Using u As New User()
-                Dim qt = OpenRetail(f)
-                Scan(qt, "9787000000011", "2")
-                u.Replies.Enqueue("Yes")
-                u.On("frmqt_jywc", Sub(w)
-                                       Activate(w)
-                                       CType(ToolForms.Ctl(w, "btncancel"), Button).PerformClick()
-                                   End Sub)
-                Scan(qt, "284567890123456789")
-                Assert.StartsWith("支付失败！", u.Messages.Last())
-                Assert.Equal(1, CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows.Count)
-                Assert.Equal(0L, One("select count(*) from 零售总表"))
+        WithGoods(Sub(f, u) WithPayServer(Sub(url)
+                                              Dim qt = OpenRetail(f)
+                                              Scan(qt, "9787000000011", "2")
+                                              u.Replies.Enqueue("Yes")
+                                              u.On("frmqt_jywc", Sub(w)
+                                                                     Activate(w)
+                                                                     CType(ToolForms.Ctl(w, "btncancel"), Button).PerformClick()
+                                                                 End Sub)
+                                              Scan(qt, "284567890123456789")
+                                              Assert.StartsWith("支付失败！", u.Messages.Last())
+                                              Assert.Equal(1, Rows(qt))
+                                              Assert.Equal(0L, One("select count(*) from 零售总表"))
 
-                Call New WebClient().UploadString(url & "/test/paid", "auth_code=134567890123456789")
-                u.On("frmqt_jywc", AddressOf Activate)
-                CloseChange(u)
-                Scan(qt, "134567890123456789")
-                Assert.Equal(0, CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows.Count)
-                qt.Dispose()
-            End Using
-        Finally
-            Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
-            WxPayAPI.WxPayConfig.APPID = "" : WxPayAPI.WxPayConfig.MCHID = "" : WxPayAPI.WxPayConfig.KEY = "" : WxPayAPI.WxPayConfig.BODY = ""
-            ZFB_config.Config.appId = ""
-            server.Kill()
-            Program002.CloseMain(f)
-        End Try
+                                              Call New WebClient().UploadString(url & "/test/paid", "auth_code=134567890123456789")
+                                              u.On("frmqt_jywc", AddressOf Activate)
+                                              CloseChange(u)
+                                              Scan(qt, "134567890123456789")
+                                              Assert.Equal(0, Rows(qt))
+                                              qt.Dispose()
+                                          End Sub))
         Assert.Equal("微信,25", One("select 结算方式||','||cast(合计金额 as int) from 零售总表"))
         Assert.Equal("微信,25", One("select group_concat(结算方式||','||cast(金额 as int)) from 出入金记录"))
     End Sub
@@ -203,49 +211,32 @@ Public Class RetailTests
     ''' </summary>
     <Fact>
     Public Sub SelfCheckout_ScanAndPay()
-        TestData.ResetDataFiles()
-        AddGoods()
-        Dim server = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", """" & Path.Combine(Application.StartupPath, "..", "..", "stubs", "pay", "pay_server.py") & """ 0") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim f = Program002.StartMain()
-        Try
-            Dim url = server.StandardOutput.ReadLine()
-            Environment.SetEnvironmentVariable("POS_PAY_URL", url)
-            WxPayAPI.WxPayConfig.APPID = "wx1" : WxPayAPI.WxPayConfig.MCHID = "10000100" : WxPayAPI.WxPayConfig.KEY = "K" : WxPayAPI.WxPayConfig.BODY = "零售"
-            Call New WebClient().UploadString(url & "/test/paid", "auth_code=134567890123456789")
-            Using u As New User()
-                Program002.ClickMenu(f, "商品销售", "自助收银")
-                Dim welcome = Application.OpenForms.OfType(Of frmqt_zzsy_emp)().Single()
-                CType(ToolForms.Ctl(welcome, "btnnohyjs"), Button).PerformClick()
-                Dim scan = Application.OpenForms.OfType(Of frmqt_zzsy_sp_input)().Single()
-                Dim box = ToolForms.Ctl(scan, "txtbhtm")
-                box.Text = "9787000000028"
-                GetType(Control).GetMethod("OnKeyDown", ToolForms.Hidden).Invoke(box, {New KeyEventArgs(Keys.Enter)})
-                Assert.Equal(8D, CDec(ToolForms.Ctl(scan, "lbhjje").Text))
-                u.Replies.Enqueue("Yes")
-                u.On("frmqt_zzsy_pay_input_fkm", Sub(w)
-                                                     ToolForms.Ctl(w, "txtfkm").Text = "134567890123456789"
-                                                     CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
-                                                 End Sub)
-                u.On("frmqt_jywc", AddressOf Activate)
-                u.On("frmqt_zzsy_jywc", Sub(w) w.Close())
-                CType(ToolForms.Ctl(scan, "btnjs_wxzfb"), Button).PerformClick()
-                Assert.True(scan.IsDisposed)
-                u.On("frmenter", Sub(w)
-                                     ToolForms.Ctl(w, "Cmbgh").Text = "管理员"
-                                     ToolForms.Ctl(w, "TxtPass").Text = "123"
-                                     CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
-                                 End Sub)
-                ToolForms.Click(welcome, "lbexit")
-                Assert.True(welcome.IsDisposed)
-            End Using
-        Finally
-            Environment.SetEnvironmentVariable("POS_PAY_URL", Nothing)
-            WxPayAPI.WxPayConfig.APPID = "" : WxPayAPI.WxPayConfig.MCHID = "" : WxPayAPI.WxPayConfig.KEY = "" : WxPayAPI.WxPayConfig.BODY = ""
-            ZFB_config.Config.appId = ""
-            server.Kill()
-            Program002.CloseMain(f)
-        End Try
+        WithGoods(Sub(f, u) WithPayServer(Sub(url)
+                                              Call New WebClient().UploadString(url & "/test/paid", "auth_code=134567890123456789")
+                                              Program002.ClickMenu(f, "商品销售", "自助收银")
+                                              Dim welcome = Application.OpenForms.OfType(Of frmqt_zzsy_emp)().Single()
+                                              CType(ToolForms.Ctl(welcome, "btnnohyjs"), Button).PerformClick()
+                                              Dim scan = Application.OpenForms.OfType(Of frmqt_zzsy_sp_input)().Single()
+                                              ToolForms.Ctl(scan, "txtbhtm").Text = "9787000000028"
+                                              Enter(ToolForms.Ctl(scan, "txtbhtm"))
+                                              Assert.Equal(8D, CDec(ToolForms.Ctl(scan, "lbhjje").Text))
+                                              u.Replies.Enqueue("Yes")
+                                              u.On("frmqt_zzsy_pay_input_fkm", Sub(w)
+                                                                                   ToolForms.Ctl(w, "txtfkm").Text = "134567890123456789"
+                                                                                   CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                                                               End Sub)
+                                              u.On("frmqt_jywc", AddressOf Activate)
+                                              u.On("frmqt_zzsy_jywc", Sub(w) w.Close())
+                                              CType(ToolForms.Ctl(scan, "btnjs_wxzfb"), Button).PerformClick()
+                                              Assert.True(scan.IsDisposed)
+                                              u.On("frmenter", Sub(w)
+                                                                   ToolForms.Ctl(w, "Cmbgh").Text = "管理员"
+                                                                   ToolForms.Ctl(w, "TxtPass").Text = "123"
+                                                                   CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
+                                                               End Sub)
+                                              ToolForms.Click(welcome, "lbexit")
+                                              Assert.True(welcome.IsDisposed)
+                                          End Sub))
         Assert.Equal("微信,8", One("select 结算方式||','||cast(合计金额 as int) from 零售总表"))
         Assert.Equal("2,1,8", One("select bkid||','||cast(数量 as int)||','||cast(金额 as int) from 零售明细表"))
         Assert.Equal(4D, CDec(One("select 数量 from [book仓库] where bkid=2")))
@@ -254,24 +245,17 @@ Public Class RetailTests
 
     <Fact>
     Public Sub Retail_UnknownBarcode_IsNotFound()
-        TestData.ResetDataFiles()
-        AddGoods()
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                Dim qt = OpenRetail(f)
-                Dim prompt As String = Nothing
-                u.On("frmprompt_nosp", Sub(w)
-                                           prompt = ToolForms.Ctl(w, "lbtext").Text
-                                           w.Close()
-                                       End Sub)
-                Scan(qt, "6999999999999")
-                Assert.StartsWith("查不到该商品", prompt)
-                Assert.Equal(0, CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows.Count)
-                qt.Dispose()
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        WithGoods(Sub(f, u)
+                      Dim qt = OpenRetail(f)
+                      Dim prompt As String = Nothing
+                      u.On("frmprompt_nosp", Sub(w)
+                                                 prompt = ToolForms.Ctl(w, "lbtext").Text
+                                                 w.Close()
+                                             End Sub)
+                      Scan(qt, "6999999999999")
+                      Assert.StartsWith("查不到该商品", prompt)
+                      Assert.Equal(0, Rows(qt))
+                      qt.Dispose()
+                  End Sub)
     End Sub
 End Class
