@@ -91,8 +91,8 @@ Public Class RetailTests
     End Function
 
     ''' <summary>
-    ''' 结算 paid in cash with the given amount, and the change window closed with Enter as its text
-    ''' asks; a change window that stays open is ended so the test fails instead of waiting.
+    ''' 结算 paid in cash with the given amount, and the change window closed with its 关闭 button; a
+    ''' change window that stays open is ended so the test fails instead of waiting.
     ''' </summary>
     Private Shared Sub PayCash(ByVal qt As Form, ByVal u As User, ByVal je As String)
         u.On("frmqt_jywc", Sub(w)
@@ -106,7 +106,10 @@ Public Class RetailTests
 
     Private Shared Sub CloseChange(ByVal u As User)
         u.On("frmqt_zl", Sub(w)
-                             Enter(w)
+                             Try
+                                 ToolForms.Click(w, "btnclose")
+                             Catch ex As Exception
+                             End Try
                              If w.Visible Then u.Messages.Add("找零窗口关不上") : w.DialogResult = DialogResult.Cancel
                          End Sub)
     End Sub

@@ -84,7 +84,8 @@ Public Class frmqt_zl
 
     End Sub
 
-    Private Sub frmqt_zl_MouseClick(sender As Object, e As MouseEventArgs) Handles Me.MouseClick, btnclose.Click, Pan2.MouseClick, Pan3.MouseClick, Pan4.MouseClick, Pan5.MouseClick, txtjelj.MouseClick, txtssje.MouseClick, txtzlje.MouseClick
+    ' btnclose.Click comes with plain EventArgs (a mouse click under Mono, the keyboard on Windows).
+    Private Sub frmqt_zl_MouseClick(sender As Object, e As EventArgs) Handles Me.MouseClick, btnclose.Click, Pan2.MouseClick, Pan3.MouseClick, Pan4.MouseClick, Pan5.MouseClick, txtjelj.MouseClick, txtssje.MouseClick, txtzlje.MouseClick
 
         If Not Allow_Close Then
             Exit Sub
