@@ -74,8 +74,14 @@ Public Module Program002
         item.PerformClick()
     End Sub
 
-    ''' <summary>Ends what StartMain started: the window, without its closing questions, and both database links.</summary>
+    ''' <summary>
+    ''' Ends what StartMain started: the window, without its closing questions, every window the test
+    ''' left (the dialogs the program never disposes stay among Mono's open forms), and both database links.
+    ''' </summary>
     Public Sub CloseMain(ByVal main As Form)
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
         main.Dispose()
         CloseDatabases()
     End Sub

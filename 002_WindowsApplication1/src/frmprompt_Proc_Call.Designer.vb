@@ -27,6 +27,7 @@ Partial Public Class frmprompt_Proc_Call
         '
         'BackgroundWorker1
         '
+        Me.BackgroundWorker1.WorkerReportsProgress = True
         Me.BackgroundWorker1.WorkerSupportsCancellation = True
         '
         'frmprompt_Proc_Call

@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.Threading
 Public Class frmprompt_Proc_Call
     Dim Disp_Text As String
+    Dim frmprogress As TaskProgress
 
     ''' <summary>
     ''' A call while the worker is still busy acts as a toggle: it stops the indicator instead of
@@ -14,8 +15,16 @@ Public Class frmprompt_Proc_Call
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
-        Me.BackgroundWorker1.RunWorkerAsync()
         Disp_Text = _Disp_Text
+        ' The window is shown on the caller's thread and the worker only moves its indicator
+        ' (ReportProgress): Mono's Windows Forms runs on one thread, and a window shown and pumped
+        ' from the worker thread deadlocks it or corrupts the font cache under it.
+        frmprogress = New TaskProgress
+        frmprogress.Show()
+        frmprogress.Text = Disp_Text
+        frmprogress.lb1.Text = Disp_Text
+        frmprogress.Refresh()
+        Me.BackgroundWorker1.RunWorkerAsync()
     End Sub
 
     ''' <summary>
@@ -24,9 +33,13 @@ Public Class frmprompt_Proc_Call
     ''' <remarks></remarks>
     Public Sub waitend()
         ' This only requests cancellation. showProgress sees it on its next loop pass, within
-        ' about 50 ms, then disposes the window.
+        ' about 50 ms; the window goes at once.
         Me.BackgroundWorker1.CancelAsync()
         Me.Cursor = Cursors.Default
+        If frmprogress Is Nothing Then Exit Sub
+        frmprogress.Hide()
+        frmprogress.Dispose()
+        frmprogress = Nothing
     End Sub
 
 
@@ -42,32 +55,24 @@ Public Class frmprompt_Proc_Call
     End Sub
 
     Private Sub showProgress(ByVal worker As System.ComponentModel.BackgroundWorker)
-        Dim frmprogress As New TaskProgress
-        '显示进度窗体
-        frmprogress.Show()
-        frmprogress.Text = Disp_Text
-        frmprogress.lb1.Text = Disp_Text
-        frmprogress.Refresh()
-
         ' Value cycles 0, 5, … 100, then back to 0. That is 21 passes of 50 ms, about one second
         ' per sweep. The step must divide 100 exactly, or the reset never fires.
+        Dim Value As Integer = 0
         While Not worker.CancellationPending
-            If frmprogress.ProgressIndicator.Value = 100 Then
-                frmprogress.ProgressIndicator.Value = 0
+            If Value = 100 Then
+                Value = 0
             Else
-                frmprogress.ProgressIndicator.Value += 5
+                Value += 5
             End If
             Thread.Sleep(50)
-            ' 强制窗体重绘便于测试progress，正式环境下，该语句可以去除
-            frmprogress.Refresh()
-            ' 强制窗体响应用户操作便于测试progress，正式环境下，该语句可以去除
-            System.Windows.Forms.Application.DoEvents()
+            worker.ReportProgress(Value)
         End While
+    End Sub
 
-        frmprogress.ProgressIndicator.MarqueeAnimationSpeed = 0
-
-        frmprogress.Hide()
-        frmprogress.Dispose()
+    Private Sub BackgroundWorker1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
+        If frmprogress Is Nothing Then Exit Sub
+        frmprogress.ProgressIndicator.Value = e.ProgressPercentage
+        frmprogress.Refresh()
     End Sub
 
 End Class
