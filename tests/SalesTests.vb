@@ -3,80 +3,59 @@ Imports WindowsApplication1
 ''' <summary>002's 商品销售 menu without 前台零售 and 自助收银: wholesale sales, returns, price adjustments, advances, collections.</summary>
 Public Class SalesTests
 
-    Private Shared Function Owed(ByVal column As String) As Decimal
+    Private Shared Function Customer(ByVal column As String) As Decimal
         Return Num("select " & column & " from 客户信息 where 客户编号='K1'")
     End Function
 
     ''' <summary>商品销售 > 批发销售 (#42): the sale takes the goods out of stock and the customer owes it.</summary>
     <Fact>
     Public Sub SaleTakesStockAndIsOwed()
-        Using u As New User()
-            Dim f = Begin(u)
-            Try
-                Document(f, u, "采购进货", "采购进货", "3")
-                Document(f, u, "商品销售", "批发销售", "2")
-                Assert.Equal(1D, Stock())
-                Assert.Equal(20D, Num("select 应收款 from 批发总表 where 客户编号='K1'"))
-                Assert.Equal(20D, Owed("总金额"))
-            Finally
-                Program002.CloseMain(f)
-            End Try
-        End Using
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    Document(f, u, "商品销售", "批发销售", "2")
+                    Assert.Equal(1D, Stock())
+                    Assert.Equal(20D, Num("select 应收款 from 批发总表 where 客户编号='K1'"))
+                    Assert.Equal(20D, Customer("总金额"))
+                End Sub)
     End Sub
 
     ''' <summary>商品销售 > 退货 (#43): the return puts the goods back and is stored negative.</summary>
     <Fact>
     Public Sub ReturnPutsGoodsBack()
-        Using u As New User()
-            Dim f = Begin(u)
-            Try
-                Document(f, u, "采购进货", "采购进货", "3")
-                Document(f, u, "商品销售", "批发销售", "2")
-                Document(f, u, "商品销售", "退货", "1")
-                Assert.Equal(2D, Stock())
-                Assert.Equal(-10D, Num("select 合计实洋 from 批发总表 where 退货='退货'"))
-                Assert.Equal(10D, Owed("总金额"))
-            Finally
-                Program002.CloseMain(f)
-            End Try
-        End Using
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    Document(f, u, "商品销售", "批发销售", "2")
+                    Document(f, u, "商品销售", "退货", "1")
+                    Assert.Equal(2D, Stock())
+                    Assert.Equal(-10D, Num("select 合计实洋 from 批发总表 where 退货='退货'"))
+                    Assert.Equal(10D, Customer("总金额"))
+                End Sub)
     End Sub
 
     ''' <summary>商品销售 > 销售差价调整单 (#44): changes what the customer owes, not the stock.</summary>
     <Fact>
     Public Sub PriceAdjustmentChangesReceivableOnly()
-        Using u As New User()
-            Dim f = Begin(u)
-            Try
-                Document(f, u, "采购进货", "采购进货", "3")
-                Document(f, u, "商品销售", "批发销售", "2")
-                Document(f, u, "商品销售", "销售差价调整单", "1")
-                Assert.Equal(1D, Stock())
-                Assert.Equal(10D, Owed("总金额"))
-            Finally
-                Program002.CloseMain(f)
-            End Try
-        End Using
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    Document(f, u, "商品销售", "批发销售", "2")
+                    Document(f, u, "商品销售", "销售差价调整单", "1")
+                    Assert.Equal(1D, Stock())
+                    Assert.Equal(10D, Customer("总金额"))
+                End Sub)
     End Sub
 
     ''' <summary>商品销售 > 预收 (#45): the advance is kept on the customer.</summary>
     <Fact>
     Public Sub AdvanceIsKeptOnCustomer()
-        Using u As New User()
-            Dim f = Begin(u)
-            Try
-                Program002.ClickMenu(f, "商品销售", "预收")
-                Dim w = Opened(Of frmsk_ys)()
-                ToolForms.Ctl(w, "cmbkh").Text = "K1"
-                ToolForms.Ctl(w, "txtje").Text = "100"
-                u.Replies.Enqueue("Yes")
-                ToolForms.Click(w, "BtnSave")
-                w.Close()
-                Assert.Equal(100D, Owed("已预收"))
-            Finally
-                Program002.CloseMain(f)
-            End Try
-        End Using
+        Session(Sub(f, u)
+                    Program002.ClickMenu(f, "商品销售", "预收")
+                    Dim w = Opened(Of frmsk_ys)()
+                    ToolForms.Ctl(w, "cmbkh").Text = "K1"
+                    ToolForms.Ctl(w, "txtje").Text = "100"
+                    Save(u, w)
+                    w.Close()
+                    Assert.Equal(100D, Customer("已预收"))
+                End Sub)
     End Sub
 
     ''' <summary>
@@ -85,84 +64,63 @@ Public Class SalesTests
     ''' </summary>
     <Fact>
     Public Sub CollectionSettlesTheListedSale()
-        Using u As New User()
-            Dim f = Begin(u)
-            Try
-                Document(f, u, "采购进货", "采购进货", "5")
-                Document(f, u, "商品销售", "批发销售", "2")
-                Document(f, u, "商品销售", "批发销售", "1")
-                Program002.ClickMenu(f, "商品销售", "收款")
-                Dim w = Opened(Of frmsk)()
-                ToolForms.Ctl(w, "cmbkh").Text = "K1"
-                ToolForms.Click(w, "btndisp")
-                Dim grid = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
-                Assert.Equal(3, grid.Rows.Count)
-                Assert.Equal(30D, CDec(grid.Rows(2).Cells("未收金额").Value))
-                Dim first = CStr(grid.Rows(0).Cells("单据编号").Value)
-                grid.GetType().GetMethod("OnCellMouseClick", ToolForms.Hidden).Invoke(grid, {New DataGridViewCellMouseEventArgs(grid.Columns("点击结清").Index, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
-                u.Replies.Enqueue("Yes")
-                ToolForms.Click(w, "BtnSave")
-                w.Close()
-                Assert.Equal(0D, Num("select 应收款 from 批发总表 where 单据编号=@p", first))
-                Assert.Equal(10D, Num("select sum(应收款) from 批发总表"))
-                Assert.Equal(20D, Owed("已收款"))
-            Finally
-                Program002.CloseMain(f)
-            End Try
-        End Using
-    End Sub
-
-    ''' <summary>A sale beyond the stock asks whether stock may go negative; No keeps the sale unsaved.</summary>
-    <Fact>
-    Public Sub SaleBeyondStockStopsOnNo()
-        Using u As New User()
-            Dim f = Begin(u)
-            Try
-                Document(f, u, "采购进货", "采购进货", "3")
-                Program002.ClickMenu(f, "商品销售", "批发销售")
-                Dim w = Opened(Of frmpf)()
-                ToolForms.Ctl(w, "cmbkh").Text = "K1"
-                EnterGoods(w, "5")
-                Save(u, w, "BtnSave")
-                Assert.EndsWith("库存数不够，继续将使库存出现负值?", u.Messages.Last())
-                u.Replies.Enqueue("Yes")
-                w.Close()
-                Assert.Equal(0D, Num("select count(*) from 批发总表"))
-                Assert.Equal(3D, Stock())
-            Finally
-                Program002.CloseMain(f)
-            End Try
-        End Using
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "5")
+                    Document(f, u, "商品销售", "批发销售", "2")
+                    Document(f, u, "商品销售", "批发销售", "1")
+                    Program002.ClickMenu(f, "商品销售", "收款")
+                    Dim w = Opened(Of frmsk)()
+                    Dim grid = ListAndSettleFirst(w, "cmbkh", "K1")
+                    Assert.Equal(3, grid.Rows.Count)
+                    Assert.Equal(30D, CDec(grid.Rows(2).Cells("未收金额").Value))
+                    Dim first = CStr(grid.Rows(0).Cells("单据编号").Value)
+                    u.Replies.Enqueue("Yes")
+                    ToolForms.Click(w, "BtnSave")
+                    w.Close()
+                    Assert.Equal(0D, Num("select 应收款 from 批发总表 where 单据编号=@p", first))
+                    Assert.Equal(10D, Num("select sum(应收款) from 批发总表"))
+                    Assert.Equal(20D, Customer("已收款"))
+                End Sub)
     End Sub
 
     ''' <summary>Collecting by 微信 goes through the payment; unpaid (no merchant settings here), nothing is collected.</summary>
     <Fact>
     Public Sub UnpaidMobileCollectionCollectsNothing()
-        Using u As New User()
-            Dim f = Begin(u)
-            Try
-                Document(f, u, "采购进货", "采购进货", "3")
-                Document(f, u, "商品销售", "批发销售", "2")
-                Program002.ClickMenu(f, "商品销售", "收款")
-                Dim w = Opened(Of frmsk)()
-                ToolForms.Ctl(w, "cmbkh").Text = "K1"
-                ToolForms.Click(w, "btndisp")
-                ToolForms.Ctl(w, "cmbjsfs").Text = "微信"
-                Dim grid = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
-                grid.GetType().GetMethod("OnCellMouseClick", ToolForms.Hidden).Invoke(grid, {New DataGridViewCellMouseEventArgs(grid.Columns("点击结清").Index, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
-                u.Replies.Enqueue("Yes")
-                u.On("frmpay_input_fkm", Sub(p)
-                                             ToolForms.Ctl(p, "txtfkm").Text = "130000000000000001"
-                                             ToolForms.Click(p, "btnok")
-                                         End Sub)
-                ToolForms.Click(w, "BtnSave")
-                w.Close()
-                Assert.StartsWith("微信支付的支付参数没有设置", u.Messages.Last())
-                Assert.Equal(20D, Num("select 应收款 from 批发总表"))
-                Assert.Equal(0D, Owed("已收款"))
-            Finally
-                Program002.CloseMain(f)
-            End Try
-        End Using
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    Document(f, u, "商品销售", "批发销售", "2")
+                    Program002.ClickMenu(f, "商品销售", "收款")
+                    Dim w = Opened(Of frmsk)()
+                    ListAndSettleFirst(w, "cmbkh", "K1")
+                    ToolForms.Ctl(w, "cmbjsfs").Text = "微信"
+                    u.Replies.Enqueue("Yes")
+                    u.On("frmpay_input_fkm", Sub(p)
+                                                 ToolForms.Ctl(p, "txtfkm").Text = "130000000000000001"
+                                                 ToolForms.Click(p, "btnok")
+                                             End Sub)
+                    ToolForms.Click(w, "BtnSave")
+                    w.Close()
+                    Assert.StartsWith("微信支付的支付参数没有设置", u.Messages.Last())
+                    Assert.Equal(20D, Num("select 应收款 from 批发总表"))
+                    Assert.Equal(0D, Customer("已收款"))
+                End Sub)
+    End Sub
+
+    ''' <summary>A sale beyond the stock asks whether stock may go negative; No keeps the sale unsaved.</summary>
+    <Fact>
+    Public Sub SaleBeyondStockStopsOnNo()
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    Program002.ClickMenu(f, "商品销售", "批发销售")
+                    Dim w = Opened(Of frmpf)()
+                    ToolForms.Ctl(w, "cmbkh").Text = "K1"
+                    EnterGoods(w, "5")
+                    Save(u, w, "BtnSave")
+                    Assert.EndsWith("库存数不够，继续将使库存出现负值?", u.Messages.Last())
+                    u.Replies.Enqueue("Yes")
+                    w.Close()
+                    Assert.Equal(0D, Num("select count(*) from 批发总表"))
+                    Assert.Equal(3D, Stock())
+                End Sub)
     End Sub
 End Class
