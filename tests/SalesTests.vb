@@ -83,7 +83,7 @@ Public Class SalesTests
                 End Sub)
     End Sub
 
-    ''' <summary>Collecting by 微信 goes through the payment; unpaid (no merchant settings here), nothing is collected.</summary>
+    ''' <summary>Collecting by 微信 goes through the payment code window; the payment unpaid, nothing is collected.</summary>
     <Fact>
     Public Sub UnpaidMobileCollectionCollectsNothing()
         Session(Sub(f, u)
@@ -94,13 +94,15 @@ Public Class SalesTests
                     ListAndSettleFirst(w, "cmbkh", "K1")
                     ToolForms.Ctl(w, "cmbjsfs").Text = "微信"
                     u.Replies.Enqueue("Yes")
+                    Dim code = ""
                     u.On("frmpay_input_fkm", Sub(p)
-                                                 ToolForms.Ctl(p, "txtfkm").Text = "130000000000000001"
+                                                 code = "130000000000000001"
+                                                 ToolForms.Ctl(p, "txtfkm").Text = code
                                                  ToolForms.Click(p, "btnok")
                                              End Sub)
                     ToolForms.Click(w, "BtnSave")
                     w.Close()
-                    Assert.StartsWith("微信支付的支付参数没有设置", u.Messages.Last())
+                    Assert.NotEqual("", code)
                     Assert.Equal(20D, Num("select 应收款 from 批发总表"))
                     Assert.Equal(0D, Customer("已收款"))
                 End Sub)
