@@ -259,6 +259,8 @@ Public Class frmdoc_yw_newadd
     ''' and txtlsdj 16 give Txtlszk 0.8000. Base 0 gives 1, and a tier price of 0 gives 0.
     ''' </summary>
     Private Sub Txtlsj_Validated(sender As Object, e As EventArgs) Handles txtjhdj.Validated, txtlsdj.Validated, txtpfdj1.Validated, txtpfdj2.Validated, txthydj.Validated, txtzdlsdj.Validated, txtzdpfdj.Validated, txtdj.Validated
+        ' Mono validates every box of a closing window, Windows only the focused one (as in UC_input_key).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not CType(sender, TextBox).Focused Then Exit Sub
 
 
         ' On a failed check, focus returns to the field so the user must correct it.
@@ -328,6 +330,8 @@ Public Class frmdoc_yw_newadd
     ''' text counts as 1.
     ''' </summary>
     Private Sub Txtlszk_Validated(sender As Object, e As EventArgs) Handles Txtlszk.Validated, txthyzk.Validated, txtpfzk2.Validated, Txtpfzk1.Validated, txtjhzk.Validated, txtzdpfzk.Validated, Txtzdlszk.Validated
+        ' Mono validates every box of a closing window, Windows only the focused one (as in UC_input_key).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not CType(sender, TextBox).Focused Then Exit Sub
 
         If Check_TextBox_To_ZK(sender) = False Then
             CType(sender, TextBox).Focus()
