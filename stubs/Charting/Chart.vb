@@ -115,7 +115,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class Title
-        Public Property Text As String
+        Friend Property Text As String
         Public Property Font As Font
 
         Public Sub New(ByVal text As String)
@@ -194,7 +194,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class DataPoint
-        Public Property YValue As Double
+        Friend Property YValue As Double
         Public Property AxisLabel As String
         Public Property Label As String
         Public Property IsValueShownAsLabel As Boolean
