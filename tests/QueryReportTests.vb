@@ -37,9 +37,9 @@ Public Class QueryReportTests
         Dim d401 = Date.Now.AddDays(-401).ToString("yyyy-MM-dd HH:mm:ss")
         Dim d402 = Date.Now.AddDays(-402).ToString("yyyy-MM-dd HH:mm:ss")
         Exec("insert into 类别 (项目,类别,顺序,类别层次) values ('收入','房租',1,1),('费用','水电',1,1)",
-             "insert into bookinfo (bkid,条形码,品名,单位,类别,其它属性2,单价,零售折扣,会员折扣,成本单价,数量,最后进货时间,最后销售时间,建档时间,退货日期,最后进货价,库存提醒,库存下限) values " &
-                "(1,'9787000000011','报表测试书','本','图书','供应商一',12.5,1,1,6,7,'" & today & "','" & today & "','" & today & "','" & Date.Now.AddDays(3).ToString("yyyy-MM-dd") & "',6,1,9)," &
-                "(2,'9787000000028','滞销测试书','本','图书','供应商一',20,1,1,10,3,'" & d402 & "',null,'" & d402 & "',null,10,0,0)",
+             "insert into bookinfo (bkid,条形码,品名,单位,类别,其它属性2,单价,零售折扣,会员折扣,成本单价,数量,最后进货时间,最后销售时间,建档时间,退货日期,最后进货价,库存提醒,库存下限,出版社,版次,著作,译者,开本,装帧,读者对象,页数,书号,其它属性1,拼音编号,货架号) values " &
+                "(1,'9787000000011','报表测试书','本','图书','供应商一',12.5,1,1,6,7,'" & today & "','" & today & "','" & today & "','" & Date.Now.AddDays(3).ToString("yyyy-MM-dd") & "',6,1,9,'','','','','','','','','','','','')," &
+                "(2,'9787000000028','滞销测试书','本','图书','供应商一',20,1,1,10,3,'" & d402 & "',null,'" & d402 & "',null,10,0,0,'','','','','','','','','','','','')",
              "insert into book仓库 (bkid,仓库,数量) values (1,'总店仓库',7),(2,'总店仓库',3)",
              "insert into 分店价格表 (bkid,门店名称,零售折扣,会员折扣,有效) values (1,'总店',0.9,0.8,1)",
              "insert into 商品调拨数 (客户编号,bkid,数量) values ('K1',1,2)",
@@ -47,11 +47,11 @@ Public Class QueryReportTests
              "insert into 供应商信息 (供应商编号,供应商,总金额,已付款,类别,付款期限,门店名称) values ('G1','供应商一',100,40,'',1,'总店')",
              "insert into 会员信息 (会员卡号,姓名,会员类别,卡内余额,积分点数,累计积分,消费次数,消费累计金额,建卡日期,最新消费日期,门店名称,日期类型,出生日期月,出生日期日) values " &
                 "('H1','会员一','普通会员',100,25,25,1,25,'" & today & "','" & today & "','总店','阳历'," & Date.Now.Month & "," & Date.Now.Day & ")",
-             "insert into 进货总表 (单据编号,供应商编号,日期,仓库,作废,门店名称,合计实洋,合计码洋,合计数量,统计用合计数量,退货,应付款,已付款,去零,业务类型,工号,机器编号,结算方式) values " &
-                "('JH0','G1','" & d402 & "','总店仓库','有效','总店',40,85,5,5,'进货',0,40,0,'进货单','管理员','01','现金')," &
-                "('JH1','G1','" & today & "','总店仓库','有效','总店',60,125,10,10,'进货',60,0,0,'进货单','管理员','01','现金')",
-             "insert into 进货明细表 (单据编号,bkid,数量,统计用数量,实洋,单价,折扣,折后单价,码洋) values " &
-                "('JH0',1,2,2,10,12.5,0.4,5,25),('JH0',2,3,3,30,20,0.5,10,60),('JH1',1,10,10,60,12.5,0.48,6,125)",
+             "insert into 进货总表 (单据编号,供应商编号,日期,付款期限,仓库,作废,门店名称,合计实洋,合计码洋,合计数量,统计用合计数量,退货,应付款,已付款,去零,业务类型,工号,机器编号,结算方式,经手人,单据备注,来货单号,进货方式,批次,价格类型,供应商流水号,当日流水号,打印,打印时间) values " &
+                "('JH0','G1','" & d402 & "','" & d402 & "','总店仓库','有效','总店',40,85,5,5,'进货',0,40,0,'进货单','管理员','01','现金','','','','','','',1,1,0,'')," &
+                "('JH1','G1','" & today & "','" & today & "','总店仓库','有效','总店',60,125,10,10,'进货',60,0,0,'进货单','管理员','01','现金','','','','','','',2,1,0,'')",
+             "insert into 进货明细表 (单据编号,bkid,数量,统计用数量,实洋,单价,折扣,折后单价,码洋,存放货架号,备注,退货日期) values " &
+                "('JH0',1,2,2,10,12.5,0.4,5,25,'','',null),('JH0',2,3,3,30,20,0.5,10,60,'','',null),('JH1',1,10,10,60,12.5,0.48,6,125,'','',null)",
              "insert into 零售总表 (单据编号,日期,门店名称,退货,合计金额,合计数量,合计码洋,合计成本金额,合计毛利金额,合计商品种类,会员卡号,工号,仓库,结算方式,机器编号,业务员) values " &
                 "('LS0','" & d400 & "','总店','退货',-12.5,-1,-12.5,-6,-6.5,1,'','管理员','总店仓库','现金','01','管理员')," &
                 "('LS1','" & today & "','总店','销售',25,2,25,12,13,1,'H1','管理员','总店仓库','现金','01','管理员')",
@@ -442,8 +442,9 @@ Public Class QueryReportTests
         End Try
     End Sub
 
+    ''' <summary>采购报表; a purchase found in its 进货单 tab opens, and 打印 writes its rows.</summary>
     <Fact>
-    Public Sub PurchaseReports_TotalsDetailsAndRanking()
+    Public Sub PurchaseReports_TotalsRankingAndPrintedDocument()
         Dim f = StartWithDocuments()
         Try
             Using u As New User()
@@ -454,6 +455,22 @@ Public Class QueryReportTests
                 Assert.Equal(10D, CDec(Cell(g, "单据编号", "JH1", "数量")))
                 g = Search(OpenTab(f, "采购报表", "采购排行"))
                 Assert.Equal(0.48D, CDec(Cell(g, "类别", "图书", "折扣")))
+
+                Dim printOut = Path.Combine(Application.StartupPath, "printout")
+                If Directory.Exists(printOut) Then Directory.Delete(printOut, True)
+                Dim find = OpenTab(f, "采购报表", "进货单")
+                g = Search(find)
+                g.CurrentCell = g.Rows(0).Cells("单据编号")
+                ToolForms.Click(find, "btnlook")
+                WaitForPrompt()
+                OnWindow(u, "frmprndj", Sub(d) ToolForms.Click(d, "btnprn"))
+                ToolForms.Click(Opened(Of Frmjh)(), "BtnPrn")
+                If Failure IsNot Nothing Then Throw Failure
+                Dim printed = File.ReadAllText(Directory.GetFiles(printOut).Single())
+                Assert.Contains("打印格式" & vbTab & "打印格式_进货单_A4_210x297.frx", printed)
+                Assert.Contains("供应商一", printed)
+                Assert.Contains("JH1", printed)
+                Assert.Contains("报表测试书", printed.Substring(printed.IndexOf("[明细记录]")))
                 Assert.Empty(u.Messages)
             End Using
         Finally
