@@ -191,10 +191,13 @@ Public Class QueryReportTests
     Public Sub F6_GoodsStockQueryListsTheStock()
         Dim f = StartWithDocuments()
         Try
-            PressKey(f, Keys.F6)
-            Dim g = Search(Opened(Of frmreport_spkc)())
-            Assert.Equal(7D, CDec(Cell(g, "品名", "报表测试书", "库存数量")))
-            Assert.Equal(147.5D, CDec(Total(g, "库存金额")))
+            Using u As New User()
+                PressKey(f, Keys.F6)
+                Dim g = Search(Opened(Of frmreport_spkc)())
+                Assert.Equal(7D, CDec(Cell(g, "品名", "报表测试书", "库存数量")))
+                Assert.Equal(147.5D, CDec(Total(g, "库存金额")))
+                Assert.Empty(u.Messages)
+            End Using
         Finally
             CloseAll(f)
         End Try
