@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.Threading
 Public Class frmprompt_Proc_Call
     Dim Disp_Text As String
+    Dim Mono_Progress As TaskProgress
 
     ''' <summary>
     ''' A call while the worker is still busy acts as a toggle: it stops the indicator instead of
@@ -9,11 +10,22 @@ Public Class frmprompt_Proc_Call
     ''' </summary>
     Public Sub waitstart(Optional ByVal _Disp_Text As String = "软件正在处理，请稍等。。。")
         '如果线程仍在运行，此时用户关闭窗口，则关闭线程
-        If Me.BackgroundWorker1.IsBusy() Then
+        If Me.BackgroundWorker1.IsBusy() OrElse Not IsNothing(Mono_Progress) Then
             Call waitend()
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
+        ' Under Mono a window made on the worker thread races the UI thread in Mono's X11 driver
+        ' (libX11's input-method filter, the window table) and the process dies, so there the
+        ' window is shown on this thread and stands still until waitend.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Mono_Progress = New TaskProgress
+            Mono_Progress.Text = _Disp_Text
+            Mono_Progress.lb1.Text = _Disp_Text
+            Mono_Progress.Show()
+            Mono_Progress.Refresh()
+            Exit Sub
+        End If
         Me.BackgroundWorker1.RunWorkerAsync()
         Disp_Text = _Disp_Text
     End Sub
@@ -26,6 +38,7 @@ Public Class frmprompt_Proc_Call
         ' This only requests cancellation. showProgress sees it on its next loop pass, within
         ' about 50 ms, then disposes the window.
         Me.BackgroundWorker1.CancelAsync()
+        If Not IsNothing(Mono_Progress) Then Mono_Progress.Dispose() : Mono_Progress = Nothing
         Me.Cursor = Cursors.Default
     End Sub
 
