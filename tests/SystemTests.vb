@@ -28,12 +28,27 @@ Public Class SystemTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A step for User: when it throws, its window is closed so that the program goes on and the
+    ''' test fails on what the step left undone instead of waiting; the error is written out.
+    ''' </summary>
+    Friend Shared Function Guard(ByVal act As Action(Of Form)) As Action(Of Form)
+        Return Sub(w)
+                   Try
+                       act(w)
+                   Catch ex As Exception
+                       Console.WriteLine("step on " & w.Name & " failed: " & ex.ToString())
+                       w.Close()
+                   End Try
+               End Sub
+    End Function
+
     ''' <summary>The permission dialog answered by the operator who is logged in (管理员, 123).</summary>
     Friend Shared Sub Password(ByVal u As User)
-        u.On("frmenter", Sub(w)
+        u.On("frmenter", Guard(Sub(w)
                              ToolForms.Ctl(w, "TxtPass").Text = "123"
                              CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
-                         End Sub)
+                         End Sub))
     End Sub
 
     ''' <summary>系统 > 系统设置, then the page the named button hosts in the settings window.</summary>
@@ -113,10 +128,10 @@ Public Class SystemTests
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
-                u.On("FrmSet_gsxx", Sub(w)
+                u.On("FrmSet_gsxx", Guard(Sub(w)
                                         ToolForms.Ctl(w, "txtgsmc").Text = "新华书店"
                                         ToolForms.Click(w, "Btnsave")
-                                    End Sub)
+                                    End Sub))
                 Program002.ClickMenu(f, "系统", "公司信息")
                 Assert.Equal({"保存完成！"}, u.Messages)
             End Using
@@ -133,20 +148,20 @@ Public Class SystemTests
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
-                u.On("FrmYgxx_Find", Sub(w) ToolForms.Click(w, "Btnadd"))
-                u.On("frmygxx", Sub(w)
+                u.On("FrmYgxx_Find", Guard(Sub(w) ToolForms.Click(w, "Btnadd")))
+                u.On("frmygxx", Guard(Sub(w)
                                     ToolForms.Ctl(w, "Txtgh").Text = "02"
                                     ToolForms.Ctl(w, "Txtxm").Text = "收银"
                                     ToolForms.Ctl(w, "Txtpass").Text = "9"
                                     ToolForms.Ctl(w, "cmbusergroup").Text = "管理员"
                                     ToolForms.Click(w, "btnsave")
-                                End Sub)
-                u.On("frmygxx", Sub(w) ToolForms.Click(w, "btnclose"))
-                u.On("FrmYgxx_Find", Sub(w)
+                                End Sub))
+                u.On("frmygxx", Guard(Sub(w) ToolForms.Click(w, "btnclose")))
+                u.On("FrmYgxx_Find", Guard(Sub(w)
                                          Dim rows = CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows.Cast(Of DataGridViewRow)()
                                          Assert.Contains("02", rows.Select(Function(r) CStr(r.Cells("工号").Value)))
                                          ToolForms.Click(w, "btnclose")
-                                     End Sub)
+                                     End Sub))
                 Program002.ClickMenu(f, "系统", "员工信息与权限")
                 Assert.Empty(u.Messages)
             End Using
@@ -165,11 +180,11 @@ Public Class SystemTests
         Try
             Using u As New User()
                 u.Replies.Enqueue("Yes")
-                u.On("frmenter", Sub(w)
+                u.On("frmenter", Guard(Sub(w)
                                      ToolForms.Ctl(w, "Cmbgh").Text = "02"
                                      ToolForms.Ctl(w, "TxtPass").Text = "9"
                                      CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
-                                 End Sub)
+                                 End Sub))
                 Program002.ClickMenu(f, "系统", "更换操作员")
             End Using
             Assert.Equal("02", ToolForms.Ctl(f, "Lbcurgh").Text)
@@ -186,10 +201,10 @@ Public Class SystemTests
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
-                u.On("frmset_prn", Sub(w)
+                u.On("frmset_prn", Guard(Sub(w)
                                        ToolForms.Ctl(w, "txtls").Text = "打印格式_零售单_58mm.frx"
                                        ToolForms.Click(w, "Btnok")
-                                   End Sub)
+                                   End Sub))
                 Program002.ClickMenu(f, "系统", "打印设置")
                 Assert.Equal({"保存成功！"}, u.Messages)
             End Using
@@ -210,10 +225,10 @@ Public Class SystemTests
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
-                u.On("frmjz", Sub(w)
+                u.On("frmjz", Guard(Sub(w)
                                   ToolForms.Click(w, "BtnJz")
                                   ToolForms.Click(w, "btnclose")
-                              End Sub)
+                              End Sub))
                 Program002.ClickMenu(f, "系统", "结帐")
                 Assert.Equal({"当前系统还在期初建帐状态，还没有结束期初，不能结帐！" & vbCrLf & "您可以在菜单【系统】-点击【结束期初】"}, u.Messages)
             End Using
@@ -221,13 +236,13 @@ Public Class SystemTests
                 u.Replies.Enqueue("Yes")
                 Program002.ClickMenu(f, "系统", "期初建帐", "结束期初")
                 Dim month As Decimal
-                u.On("frmjz", Sub(w)
+                u.On("frmjz", Guard(Sub(w)
                                   CType(ToolForms.Ctl(w, "NudYear"), NumericUpDown).Value = 2024
                                   CType(ToolForms.Ctl(w, "NudMonth"), NumericUpDown).Value = 2
                                   ToolForms.Click(w, "BtnJz")
                                   month = CType(ToolForms.Ctl(w, "NudMonth"), NumericUpDown).Value
                                   ToolForms.Click(w, "btnclose")
-                              End Sub)
+                              End Sub))
                 Program002.ClickMenu(f, "系统", "结帐")
                 Assert.Equal("结帐成功", u.Messages.Last())
                 Assert.Equal(3D, month)
@@ -248,14 +263,14 @@ Public Class SystemTests
         Try
             Using u As New User()
                 u.Replies.Enqueue("Yes")
-                u.On("frmsys_qc_sp", Sub(w)
+                u.On("frmsys_qc_sp", Guard(Sub(w)
                                          ToolForms.Click(w, "BtnFind")
                                          Dim row = CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0)
                                          row.Cells("库存数量").Value = 5
                                          row.Cells("成本单价").Value = 12.5
                                          ToolForms.Click(w, "btnsave")
                                          ToolForms.Click(w, "Btnclose")
-                                     End Sub)
+                                     End Sub))
                 Program002.ClickMenu(f, "系统", "期初建帐", "录入商品的期初库存、成本单价")
                 Assert.Equal("保存成功！", u.Messages.Last())
             End Using
@@ -270,17 +285,17 @@ Public Class SystemTests
     <Fact>
     Public Sub OpeningCustomers_ReceivableIsSaved()
         TestData.ResetDataFiles()
-        Exec(MainMdb, "insert into [客户信息] ([客户编号],[客户]) values ('K01','书店')")
+        Exec(MainMdb, "insert into [客户信息] ([客户编号],[客户],[门店名称],[停用]) values ('K01','书店','所有门店',0)")
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
                 u.Replies.Enqueue("Yes")
-                u.On("frmsys_qc_kh", Sub(w)
+                u.On("frmsys_qc_kh", Guard(Sub(w)
                                          ToolForms.Click(w, "BtnFind")
                                          CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0).Cells("应收款").Value = 80
                                          ToolForms.Click(w, "btnsave")
                                          ToolForms.Click(w, "Btnclose")
-                                     End Sub)
+                                     End Sub))
                 Program002.ClickMenu(f, "系统", "期初建帐", "录入客户的期初应收款")
                 Assert.Equal("保存成功！", u.Messages.Last())
             End Using
@@ -294,17 +309,17 @@ Public Class SystemTests
     <Fact>
     Public Sub OpeningSuppliers_PayableIsSaved()
         TestData.ResetDataFiles()
-        Exec(MainMdb, "insert into [供应商信息] ([供应商编号],[供应商]) values ('G01','出版社')")
+        Exec(MainMdb, "insert into [供应商信息] ([供应商编号],[供应商],[门店名称],[停用]) values ('G01','出版社','所有门店',0)")
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
                 u.Replies.Enqueue("Yes")
-                u.On("frmsys_qc_gys", Sub(w)
+                u.On("frmsys_qc_gys", Guard(Sub(w)
                                           ToolForms.Click(w, "BtnFind")
                                           CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0).Cells("应付款").Value = 60
                                           ToolForms.Click(w, "btnsave")
                                           ToolForms.Click(w, "Btnclose")
-                                      End Sub)
+                                      End Sub))
                 Program002.ClickMenu(f, "系统", "期初建帐", "录入供应商的期初应付款")
                 Assert.Equal("保存成功！", u.Messages.Last())
             End Using
@@ -364,11 +379,11 @@ Public Class SystemTests
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
-                u.On("frmabout", Sub(w)
+                u.On("frmabout", Guard(Sub(w)
                                      Assert.StartsWith("软件版本:", ToolForms.Ctl(w, "lbsoftver").Text)
                                      Assert.Equal("未注册", ToolForms.Ctl(w, "lbreg").Text)
                                      ToolForms.Click(w, "btnclose")
-                                 End Sub)
+                                 End Sub))
                 Program002.ClickMenu(f, "系统", "关于系统")
                 Assert.Empty(u.Messages)
             End Using
@@ -387,10 +402,10 @@ Public Class SystemTests
         Try
             Assert.NotEqual(IntPtr.Zero, f.Handle)
             Using u As New User()
-                u.On("frmexitsystem", Sub(w) ToolForms.Click(w, "Btnclose"))
+                u.On("frmexitsystem", Guard(Sub(w) ToolForms.Click(w, "Btnclose")))
                 Program002.ClickMenu(f, "系统", "退出系统")
                 Assert.False(f.IsDisposed)
-                u.On("frmexitsystem", Sub(w) ToolForms.Click(w, "btnexit"))
+                u.On("frmexitsystem", Guard(Sub(w) ToolForms.Click(w, "btnexit")))
                 Program002.ClickMenu(f, "系统", "退出系统")
             End Using
             Assert.True(f.IsDisposed)
@@ -409,10 +424,10 @@ Public Class SystemTests
             ToolForms.Click(f, "Btntalk")
             Dim talk = Opened(Of Frmtalk)()
             Using u As New User()
-                u.On("Form", Sub(w)
+                u.On("Form", Guard(Sub(w)
                                  w.Controls.OfType(Of TextBox)().Single().Text = "下午盘点"
                                  w.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
-                             End Sub)
+                             End Sub))
                 ToolForms.Click(talk, "btnSend")
             End Using
             Dim rows = CType(ToolForms.Ctl(talk, "DGV"), DataGridView).Rows.Cast(Of DataGridViewRow)()
@@ -430,10 +445,10 @@ Public Class SystemTests
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
-                u.On("FrmFirstRun", Sub(w)
+                u.On("FrmFirstRun", Guard(Sub(w)
                                         ToolForms.Click(w, "btnset_ls")
                                         ToolForms.Click(w, "Btnclose")
-                                    End Sub)
+                                    End Sub))
                 ToolForms.Click(f, "BtnFastSet")
                 Assert.Empty(u.Messages)
             End Using
@@ -467,11 +482,11 @@ Public Class SystemTests
             f = Program002.StartMain()
             Dim found As String = Nothing
             Using u As New User()
-                u.On("FrmSet_SoftUpdate", Sub(w) ToolForms.Click(w, "btnok"))
-                u.On("FrmSet_SoftUpdate", Sub(w)
+                u.On("FrmSet_SoftUpdate", Guard(Sub(w) ToolForms.Click(w, "btnok")))
+                u.On("FrmSet_SoftUpdate", Guard(Sub(w)
                                               found = ToolForms.Ctl(w, "lbnewversion").Text
                                               ToolForms.Click(w, "btncancel")
-                                          End Sub)
+                                          End Sub))
                 Program002.ClickMenu(f, "系统", "软件升级")
                 Assert.StartsWith("检测到有新版本 ，您现在要更新软件吗？", u.Messages.Single())
             End Using
@@ -502,40 +517,52 @@ Public Class SystemTests
     End Sub
 
     ''' <summary>
-    ''' Issue 19.4: the dialogs that the jobs below show with ShowDialog and never dispose are
-    ''' finalized by the collector; the program then goes on working.
+    ''' Issue 19.4: jobs that show the program's wait window (Prompt_Proc_Disp) and dialogs they never
+    ''' dispose. The wait window is made on the program's own thread: under Mono a window made on the
+    ''' worker thread raced this one in the X11 driver and the process died. The collector then
+    ''' finalizes the dialogs and the program goes on working.
     ''' </summary>
     <Fact>
-    Public Sub UndisposedDialogs_CollectedThenWorkGoesOn()
+    Public Sub WaitWindowAndUndisposedDialogs_ThenCollector_WorkGoesOn()
         TestData.ResetDataFiles()
         Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                u.On("frmhyxx_jf_add", Sub(w) ToolForms.Click(w, "btnclose"))
-                Program002.ClickMenu(f, "会员管理", "增加积分")
-                u.On("frmhyxx_jf_canceluse", Sub(w) ToolForms.Click(w, "btnclose"))
-                Program002.ClickMenu(f, "会员管理", "撤消使用积分")
-                u.On("frmjz", Sub(w) ToolForms.Click(w, "btnclose"))
-                Program002.ClickMenu(f, "系统", "结帐")
-                Password(u)
-                u.On("FrmFrom_Select_file", Sub(w) ToolForms.Click(w, "Btnclose"))
-                Program002.ClickMenu(f, "工具", "移回单据")
-                u.On("frmset_wmsp", Sub(w) w.Close())
-                Program002.ClickMenu(f, "基础数据维护", "定义无码商品(前台零售--无固定价格)")
-                Program002.ClickMenu(f, "基础数据维护", "代金券", "零售自动赠送代金券活动")
-                Opened(Of frmdjj_zjhd_find)().Close()
-                Assert.Empty(u.Messages)
-            End Using
-            For i = 1 To 3
-                GC.Collect()
-                GC.WaitForPendingFinalizers()
-            Next
-            Program002.ClickMenu(f, "系统", "系统日志")
-            Dim log = Opened(Of frmreport_sysrec)()
-            ToolForms.Click(log, "BtnFind")
-            log.Close()
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        Dim waitWindows As New List(Of Boolean)
+        Using watch As New Timer With {.Interval = 20}
+            AddHandler watch.Tick, Sub() waitWindows.AddRange(Application.OpenForms.OfType(Of TaskProgress)().Select(Function(w) w.InvokeRequired))
+            watch.Start()
+            Try
+                Using u As New User()
+                    Password(u)
+                    u.On("FrmFrom_Select_file", Guard(Sub(w)
+                                                    ToolForms.Ctl(w, "TxtPath_Filename").Text = SysMdb
+                                                    ToolForms.Click(w, "BtnSave")
+                                                End Sub))
+                    Program002.ClickMenu(f, "工具", "移回单据")
+                    Assert.NotEmpty(u.Messages)
+                    u.On("frmhyxx_jf_add", Guard(Sub(w) ToolForms.Click(w, "btnclose")))
+                    Program002.ClickMenu(f, "会员管理", "增加积分")
+                    u.On("frmhyxx_jf_canceluse", Guard(Sub(w) ToolForms.Click(w, "btnclose")))
+                    Program002.ClickMenu(f, "会员管理", "撤消使用积分")
+                    u.On("frmjz", Guard(Sub(w) ToolForms.Click(w, "btnclose")))
+                    Program002.ClickMenu(f, "系统", "结帐")
+                    u.On("frmset_wmsp", Guard(Sub(w) w.Close()))
+                    Program002.ClickMenu(f, "基础数据维护", "定义无码商品(前台零售--无固定价格)")
+                    Program002.ClickMenu(f, "基础数据维护", "代金券", "零售自动赠送代金券活动")
+                    Opened(Of frmdjj_zjhd_find)().Close()
+                End Using
+                Assert.NotEmpty(waitWindows)
+                Assert.DoesNotContain(True, waitWindows)
+                For i = 1 To 3
+                    GC.Collect()
+                    GC.WaitForPendingFinalizers()
+                Next
+                Program002.ClickMenu(f, "系统", "系统日志")
+                Dim log = Opened(Of frmreport_sysrec)()
+                ToolForms.Click(log, "BtnFind")
+                log.Close()
+            Finally
+                Program002.CloseMain(f)
+            End Try
+        End Using
     End Sub
 End Class

@@ -118,10 +118,10 @@ Public Class ToolsTests
 
             Using u As New User()
                 SystemTests.Password(u)
-                u.On("FrmFrom_Select_file", Sub(w)
+                u.On("FrmFrom_Select_file", SystemTests.Guard(Sub(w)
                                                 ToolForms.Ctl(w, "TxtPath_Filename").Text = movedTo
                                                 ToolForms.Click(w, "BtnSave")
-                                            End Sub)
+                                            End Sub))
                 Program002.ClickMenu(f, "工具", "移回单据")
                 Assert.Equal("移回单据成功！", u.Messages.Last())
             End Using
@@ -144,10 +144,10 @@ Public Class ToolsTests
         Try
             Using u As New User()
                 SystemTests.Password(u)
-                u.On("Frmsys_re_Creat", Sub(w)
+                u.On("Frmsys_re_Creat", SystemTests.Guard(Sub(w)
                                             ToolForms.Click(w, "btnok")
                                             ToolForms.Click(w, "btnclose")
-                                        End Sub)
+                                        End Sub))
                 Program002.ClickMenu(f, "工具", "系统重建")
                 Assert.StartsWith("确认现在要开始重建系统吗？", u.Messages.Single())
             End Using
@@ -174,14 +174,14 @@ Public Class ToolsTests
             Program002.ClickMenu(f, "工具", "商品批量更改、打印标签")
             Dim w = SystemTests.Opened(Of frmDOC_Tool)()
             Using u As New User()
-                u.On("frmDoc_Find", Sub(find)
+                u.On("frmDoc_Find", SystemTests.Guard(Sub(find)
                                         ToolForms.Click(find, "BtnFind")
                                         CType(ToolForms.Ctl(find, "DGV"), DataGridView).Rows(0).Cells("选取").Value = True
                                         ToolForms.Click(find, "BtnSelect_Sp_2")
-                                    End Sub)
+                                    End Sub))
                 ToolForms.Click(w, "btnsp_select")
                 Assert.Equal("语文", CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0).Cells("品名").Value)
-                u.On("frmprndj", Sub(prn) ToolForms.Click(prn, "btnprn"))
+                u.On("frmprndj", SystemTests.Guard(Sub(prn) ToolForms.Click(prn, "btnprn")))
                 ToolForms.Click(w, "BtnPrnSpbq")
                 Assert.Empty(u.Messages)
             End Using
@@ -206,11 +206,11 @@ Public Class ToolsTests
         Try
             Using u As New User()
                 SystemTests.Password(u)
-                u.On("FrmSet_In_old_mdb", Sub(w)
+                u.On("FrmSet_In_old_mdb", SystemTests.Guard(Sub(w)
                                               Assert.Equal("点击清空所有数据", ToolForms.Ctl(w, "BtnCls_All_Data").Text)
                                               ToolForms.Click(w, "btnStartIn")
                                               ToolForms.Click(w, "btnclose")
-                                          End Sub)
+                                          End Sub))
                 Program002.ClickMenu(f, "工具", "导入早期7.xx旧版软件里的数据")
                 Assert.StartsWith("当前数据库里已经有数据了，不能再导入！", u.Messages.Single())
             End Using
@@ -242,11 +242,11 @@ Public Class ToolsTests
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
-                u.On("FrmFrom_Select_file", Sub(w)
+                u.On("FrmFrom_Select_file", SystemTests.Guard(Sub(w)
                                                 ToolForms.Ctl(w, "TxtPath_Filename").Text = workbook
                                                 ToolForms.Click(w, "BtnSave")
-                                            End Sub)
-                If itemChoice IsNot Nothing Then u.On(itemChoice, Sub(w) ToolForms.Click(w, "BtnSave"))
+                                            End Sub))
+                If itemChoice IsNot Nothing Then u.On(itemChoice, SystemTests.Guard(Sub(w) ToolForms.Click(w, "BtnSave")))
                 u.Replies.Enqueue("Yes")
                 Program002.ClickMenu(f, "工具", "批量导入数据", item)
                 Return u.Messages
