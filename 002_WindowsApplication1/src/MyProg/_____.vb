@@ -130,6 +130,20 @@ Partial Module Mdl_公共子程序
     End Function
     Sub SetIcon(ByRef F As Form)
         F.Icon = My.Resources.图标
+        ' Under Mono a message box is owned by the window it is shown over and is never disposed.
+        ' When the collector finalizes the two, the box's finalizer (Form.Dispose(False)) takes it
+        ' out of the window's list and lays the window out on the finalizer thread, where GDI+
+        ' throws and the process ends. So under Mono a closing window lets go of the closed windows
+        ' it owns, and is not finalized itself (its window is gone once it is closed).
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            GC.SuppressFinalize(F)
+            AddHandler F.FormClosed, AddressOf Release_Closed_Owned_Forms
+        End If
+    End Sub
+    Private Sub Release_Closed_Owned_Forms(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        For Each owned As Form In CType(sender, Form).OwnedForms
+            If Not owned.Visible Then owned.Owner = Nothing
+        Next
     End Sub
 
     ''' <summary>
