@@ -131,14 +131,25 @@ Partial Module Mdl_公共子程序
     Sub SetIcon(ByRef F As Form)
         F.Icon = My.Resources.图标
         ' Under Mono a message box is owned by the window it is shown over and is never disposed.
-        ' When the collector finalizes the two, the box's finalizer (Form.Dispose(False)) takes it
-        ' out of the window's list and lays the window out on the finalizer thread, where GDI+
-        ' throws and the process ends. So under Mono a closing window lets go of the closed windows
-        ' it owns, and is not finalized itself (its window is gone once it is closed).
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then
-            GC.SuppressFinalize(F)
-            AddHandler F.FormClosed, AddressOf Release_Closed_Owned_Forms
+        ' When the collector finalizes the two, Form.Dispose(False) takes the box out of the
+        ' window's list and lays the window out on the finalizer thread, where GDI+ throws on a
+        ' font already finalized and the process ends. So under Mono every open window (each is
+        ' open when the program idles, a window behind a message box too) lets go of the closed
+        ' windows it owns as it closes, and is not finalized itself (its window is gone once closed).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not Mono_Watching_Forms Then
+            Mono_Watching_Forms = True
+            AddHandler Application.Idle, AddressOf Watch_Open_Forms
         End If
+    End Sub
+    Private Mono_Watching_Forms As Boolean
+    Private Sub Watch_Open_Forms(ByVal sender As Object, ByVal e As EventArgs)
+        Dim open(Application.OpenForms.Count - 1) As Form
+        CType(Application.OpenForms, Collections.ICollection).CopyTo(open, 0)
+        For Each F As Form In open
+            GC.SuppressFinalize(F)
+            RemoveHandler F.FormClosed, AddressOf Release_Closed_Owned_Forms
+            AddHandler F.FormClosed, AddressOf Release_Closed_Owned_Forms
+        Next
     End Sub
     Private Sub Release_Closed_Owned_Forms(ByVal sender As Object, ByVal e As FormClosedEventArgs)
         For Each owned As Form In CType(sender, Form).OwnedForms
