@@ -10,20 +10,14 @@ root=$PWD
 export POS_DRIVES=$(mktemp -d)
 trap 'rm -rf "$POS_DRIVES"' EXIT
 set +e
-for attempt in 1 2; do
-    rm -rf "$root/tests/run" "$POS_DRIVES"/*
-    mkdir -p "$root/tests/run/pristine"
-    cp -r "$root/install/." "$root/tests/run/"
-    cp -r "$root/tests/bin/." "$root/tests/run/"
-    cp "$root"/install/*.mdb "$root/tests/run/pristine/"
-    cd "$root/tests/run"
-    # libgdiplus can abort the runner in a font finalizer (a native crash in Mono's drawing
-    # library, not in a test); then no results are written and the tests run once more.
-    LD_PRELOAD="$root/tests/run/libwindrive.so" MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml "$@" 2>&1 | tee console.txt
-    status=${PIPESTATUS[0]}
-    [ -f results.xml ] && break
-    echo "the test runner stopped without results (status $status)"
-done
+rm -rf "$root/tests/run"
+mkdir -p "$root/tests/run/pristine"
+cp -r "$root/install/." "$root/tests/run/"
+cp -r "$root/tests/bin/." "$root/tests/run/"
+cp "$root"/install/*.mdb "$root/tests/run/pristine/"
+cd "$root/tests/run"
+LD_PRELOAD="$root/tests/run/libwindrive.so" MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -xml results.xml "$@" 2>&1 | tee console.txt
+status=${PIPESTATUS[0]}
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
 try:
