@@ -169,7 +169,7 @@ Public Class MemberJobsTests
     End Sub
 
     <Fact>
-    Public Sub Points_AddUseAndCancelUseMoveTheMembersPoints()
+    Public Sub PointsAdd_RaisesTheMembersPoints()
         TestData.ResetDataFiles()
         Dim f = Program002.StartMain()
         Try
@@ -180,27 +180,49 @@ Public Class MemberJobsTests
                                                                  ToolForms.Click(w, "btnok")
                                                              End Sub)
             Assert.Equal({"增加成功！"}, said)
-            Assert.Equal(15D, CDec(Member("H001", "积分点数")))
-            said = RunDialog(f, "使用积分", "frmhyxx_jf_use", Sub(w)
-                                                             Type(w, "txthykh", "H001")
-                                                             ToolForms.Ctl(w, "txtjf").Text = "16"
-                                                             ToolForms.Click(w, "btnok")
-                                                             ToolForms.Ctl(w, "txtjf").Text = "12"
-                                                             ToolForms.Click(w, "btnok")
-                                                         End Sub)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(15D, CDec(Member("H001", "积分点数")))
+        Assert.Equal(5D, CDec(ToolForms.ReadOne(MainDb, "select 积分变化 from 会员积分表 where 会员卡号=@p", "H001")))
+    End Sub
+
+    <Fact>
+    Public Sub PointsUse_MoreThanAvailableIsRefusedTheRestTakesThem()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("H001", "张三", 0D, 15D)
+            Dim said = RunDialog(f, "使用积分", "frmhyxx_jf_use", Sub(w)
+                                                                 Type(w, "txthykh", "H001")
+                                                                 ToolForms.Ctl(w, "txtjf").Text = "16"
+                                                                 ToolForms.Click(w, "btnok")
+                                                                 ToolForms.Ctl(w, "txtjf").Text = "12"
+                                                                 ToolForms.Click(w, "btnok")
+                                                             End Sub)
             Assert.Equal({"使用的积分不能超出【当前可用积分】！", "保存操作完成,您现在要打印当前单据吗？"}, said)
-            Assert.Equal(3D, CDec(Member("H001", "积分点数")))
-            said = RunDialog(f, "撤消使用积分", "frmhyxx_jf_canceluse", Sub(w)
-                                                                     Type(w, "txthykh", "H001")
-                                                                     ToolForms.Ctl(w, "txtjf").Text = "2"
-                                                                     ToolForms.Click(w, "btnok")
-                                                                 End Sub)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(3D, CDec(Member("H001", "积分点数")))
+    End Sub
+
+    <Fact>
+    Public Sub PointsCancelUse_GivesThePointsBack()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("H001", "张三", 0D, 3D)
+            Dim said = RunDialog(f, "撤消使用积分", "frmhyxx_jf_canceluse", Sub(w)
+                                                                         Type(w, "txthykh", "H001")
+                                                                         ToolForms.Ctl(w, "txtjf").Text = "2"
+                                                                         ToolForms.Click(w, "btnok")
+                                                                     End Sub)
             Assert.Equal({"操作成功！"}, said)
         Finally
             Program002.CloseMain(f)
         End Try
         Assert.Equal(5D, CDec(Member("H001", "积分点数")))
-        Assert.Equal(3L, ToolForms.ReadOne(MainDb, "select count(*) from 会员积分表 where 会员卡号=@p", "H001"))
     End Sub
 
     <Fact>

@@ -127,6 +127,27 @@ Public Class StockTests
     End Sub
 
     <Fact>
+    Public Sub Transfer_IntoTheSameWarehouseIsRefused()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Dim f = Program002.StartMain()
+        Try
+            Dim said = SaveDocument(f, "库存转仓", "2", "BtnJs", Function(admin)
+                                                                 ToolForms.Click(admin, "btnnewadd_temp")
+                                                                 Dim w = Application.OpenForms.OfType(Of frmkczc)().Single()
+                                                                 ToolForms.Ctl(w, "cmbckout").Text = "总店仓库"
+                                                                 ToolForms.Ctl(w, "cmbckin").Text = "总店仓库"
+                                                                 Return w
+                                                             End Function)
+            Assert.Equal({"转出与转入的仓库名称不能相同！"}, said)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(6D, Stock())
+        Assert.Equal(0L, ToolForms.ReadOne(MainDb, "select count(*) from 转仓单"))
+    End Sub
+
+    <Fact>
     Public Sub Loss_FinalDocumentTakesStock()
         TestData.ResetDataFiles()
         SeedPurchase()
