@@ -207,6 +207,40 @@ Public Class BaseDataTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' 商品查询 > 表格式录入商品: a unit picked with the cell's magnifier stays in the cell and is saved.
+    ''' </summary>
+    <Fact>
+    Public Sub TableInput_UnitPickedInTheCellIsSaved()
+        Run(Sub()
+                AddProducts("甲书")
+                SystemTests.Exec(SystemTests.MainMdb, "insert into [类别] ([类别],[项目],[顺序]) values ('套','商品单位',1)")
+                Menu("商品查询")
+                Dim f = Opened(Of frmDoc_Find)()
+                Using u As New User()
+                    u.On("frmdoc_table_input", Sub(w)
+                                                   Own(w, "UC_find_windows_sp1").Controls.Find("Txttxm", True).Single().Text = "690000000000"
+                                                   Press(w, "BtnFind")
+                                                   Dim g = Grid(w)
+                                                   Dim row = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) Text_(r.Cells("品名").Value) = "甲书")
+                                                   g.CurrentCell = row.Cells("单位")
+                                                   u.On("frmselect_cmb", Sub(d)
+                                                                             Own(d, "cmbmc").Text = "套"
+                                                                             Press(d, "BtnSave")
+                                                                         End Sub)
+                                                   GetType(Control).GetMethod("OnClick", ToolForms.Hidden).Invoke(g.Controls.OfType(Of Button)().Single(), {EventArgs.Empty})
+                                                   g.CurrentCell = row.Cells("品名")
+                                                   u.Replies.Enqueue("Yes")
+                                                   Press(w, "BtnSave")
+                                                   w.Close()
+                                               End Sub)
+                    Dim tools = CType(Own(f, "ContextMenuStripTool"), ContextMenuStrip)
+                    tools.Items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text.Contains("表格式录入商品")).PerformClick()
+                End Using
+                Assert.Equal("套", Read("select 单位 from bookinfo where 品名='甲书'"))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub RetailActivities_ASpendAndSaveActivityIsSaved_RefusedWhenTheReductionReachesTheSpend()
         Run(Sub()

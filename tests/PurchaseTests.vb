@@ -218,6 +218,7 @@ Public Class PurchaseTests
     Public Sub RestockMakesPurchaseForSupplier()
         Session(Sub(f, u)
                     Document(f, u, "采购进货", "采购进货", "3")
+                    SystemTests.Exec(Data, "insert into [供应商信息] ([供应商编号],[供应商],[门店名称],[停用]) values ('G2','供应商二','所有门店',0)")
                     Program002.ClickMenu(f, "采购进货", "商品补货管理")
                     Dim w = Opened(Of frmjh_bh)()
                     Dim gys = CType(ToolForms.Ctl(w, "cmbgys"), ComboBox)
@@ -228,11 +229,15 @@ Public Class PurchaseTests
                     Assert.Equal(1, grid.Rows.Count)
                     Assert.Equal(3D, CDec(grid.Rows(0).Cells("库存数量").Value))
                     grid.Rows(0).Cells("单据数量").Value = 5D
+                    ' The row's supplier is picked in the combo laid over its cell, then the user goes on.
+                    grid.CurrentCell = grid.Rows(0).Cells("供应商")
+                    grid.Controls.OfType(Of ComboBox)().Single().Text = "供应商二"
+                    grid.CurrentCell = grid.Rows(0).Cells("单据数量")
                     u.On("frmFrom_Report", Sub(r) r.Close())
                     ToolForms.Click(w, "BtnCreatDJ")
                     Dim jh = Opened(Of Frmjh)()
                     Assert.Equal(5D, CDec(CType(ToolForms.Ctl(jh, "DGV"), DataGridView).Rows(0).Cells("数量").Value))
-                    Assert.Equal("G1", CType(ToolForms.Ctl(jh, "Uc_Gys1"), Uc_Gys).GetBh())
+                    Assert.Equal("G2", CType(ToolForms.Ctl(jh, "Uc_Gys1"), Uc_Gys).GetBh())
                     u.Replies.Enqueue("Yes")
                     jh.Close()
                     w.Close()

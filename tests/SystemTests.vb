@@ -99,6 +99,33 @@ Public Class SystemTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' 系统设置 > 单据编号: a middle part picked in the combo laid over the 中间 cell stays when the
+    ''' user goes on to another cell, and 保存 writes it to 单据编号定义.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentNumbers_PickedMiddlePartIsSaved()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Dim page = SettingsPage(Of frmset_ywdjbh)(f, "btndjbh")
+            Dim grid = CType(ToolForms.Ctl(page, "DGV"), DataGridView)
+            Dim kind = CStr(grid.Rows(0).Cells("单据类型").Value)
+            grid.CurrentCell = grid.Rows(0).Cells("中间")
+            grid.Controls.OfType(Of ComboBox)().Single().Text = "门店编号"
+            grid.CurrentCell = grid.Rows(1).Cells("前缀")
+            Using u As New User()
+                ToolForms.Click(page, "BtnSave")
+                Assert.Equal({"保存完成！"}, u.Messages)
+            End Using
+            Assert.Equal("门店编号", ToolForms.ReadOne(MainMdb, "select 中间 from 单据编号定义 where 单据类型=@p", kind))
+            Opened(Of frmset)().Close()
+            page.Dispose()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
     ''' <summary>Every page of 系统设置 opens in the settings window with no error box.</summary>
     <Fact>
     Public Sub Settings_EveryPageOpens()

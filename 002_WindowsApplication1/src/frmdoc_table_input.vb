@@ -192,8 +192,12 @@ Public Class frmdoc_table_input
         End Select
 
         ' Ends the edit so the picked value goes through CellValidating and the row is flagged as
-        ' edited.
+        ' edited. Mono then writes the unchanged edit box back into the cell (Windows only a changed
+        ' box), so the picked value is put back, in the edit box too.
+        Dim Picked_Val As Object = DGV.CurrentCell.Value
         DGV.EndEdit()
+        DGV.CurrentCell.Value = Picked_Val
+        DGV.RefreshEdit()
         BtnSelect_Cpbh.Hide()
 
 

@@ -398,6 +398,9 @@ Public Class frmjh_bh
         ' Typing in the combo writes straight into the current cell. No name check happens until
         ' startcreat.
         DGV.CurrentCell.Value = CmbGys.Text
+        ' The cell stays in edit mode under the combo; its edit box takes the same text, since
+        ' Mono writes the box back into the cell when the cell is left (Windows only a changed box).
+        DGV.RefreshEdit()
 
     End Sub
     Private Sub dgv_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DGV.Scroll

@@ -205,6 +205,9 @@ Public Class frmset_ywdjbh
     Private Sub cmbmid_TextChanged(sender As Object, e As EventArgs) Handles cmbmid.TextChanged
         If IsNothing(Me.DGV.CurrentCell) Then Exit Sub
         Me.DGV.CurrentCell.Value = cmbmid.Text
+        ' The cell stays in edit mode under the combo; its edit box takes the same text, since
+        ' Mono writes the box back into the cell when the cell is left (Windows only a changed box).
+        Me.DGV.RefreshEdit()
     End Sub
 
     Private Sub MaskTxt_Scrq_Dqrq_LostFocus(sender As Object, e As EventArgs) Handles cmbmid.LostFocus
