@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Linq
 Imports System.Reflection
-Imports Mono.Data.Sqlite
 Imports WindowsApplication1
 
 ''' <summary>
@@ -26,13 +25,7 @@ Public Class Docs8Tests
         Return Program.GetType("WindowsApplication1." & ModuleName).GetField(Name).GetValue(Nothing)
     End Function
     Private Shared Sub Exec(ByVal Sql As String)
-        Using cn As New SqliteConnection("Data Source=" & Main_Db)
-            cn.Open()
-            Using cmd = cn.CreateCommand()
-                cmd.CommandText = Sql
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        ToolForms.ReadOne(Main_Db, Sql)
     End Sub
     <Fact>
     Public Sub DailySalesReport_TotalsTakeReturnsOffTheSales()

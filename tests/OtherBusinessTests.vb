@@ -1,5 +1,4 @@
 Imports System.IO
-Imports Mono.Data.Sqlite
 Imports WindowsApplication1
 
 ''' <summary>
@@ -10,13 +9,7 @@ Public Class OtherBusinessTests
     Private Shared ReadOnly MainDb As String = Path.Combine(Application.StartupPath, "bkdata.mdb")
 
     Private Shared Sub Exec(ByVal sql As String)
-        Using cn As New SqliteConnection("Data Source=" & MainDb)
-            cn.Open()
-            Using cmd = cn.CreateCommand()
-                cmd.CommandText = sql
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        ToolForms.ReadOne(MainDb, sql)
     End Sub
 
     ''' <summary>The program started as its user starts it, the job run against it with the modal-window player, and the program ended.</summary>

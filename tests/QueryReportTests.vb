@@ -1,5 +1,4 @@
 Imports System.IO
-Imports Mono.Data.Sqlite
 Imports WindowsApplication1
 
 ''' <summary>
@@ -12,15 +11,9 @@ Public Class QueryReportTests
     Private Shared ReadOnly MainDb As String = Path.Combine(Application.StartupPath, "bkdata.mdb")
 
     Private Shared Sub Exec(ByVal ParamArray statements As String())
-        Using cn As New SqliteConnection("Data Source=" & MainDb)
-            cn.Open()
-            For Each statement In statements
-                Using cmd = cn.CreateCommand()
-                    cmd.CommandText = statement
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
+        For Each statement In statements
+            ToolForms.ReadOne(MainDb, statement)
+        Next
     End Sub
 
     ''' <summary>

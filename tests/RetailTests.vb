@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Net
-Imports Mono.Data.Sqlite
 Imports WindowsApplication1
 
 ''' <summary>
@@ -13,13 +12,7 @@ Public Class RetailTests
     Private Shared ReadOnly PrintOut As String = Path.Combine(Application.StartupPath, "printout")
 
     Private Shared Sub Exec(ByVal sql As String)
-        Using cn As New SqliteConnection("Data Source=" & MainDb)
-            cn.Open()
-            Using cmd = cn.CreateCommand()
-                cmd.CommandText = sql
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        ToolForms.ReadOne(MainDb, sql)
     End Sub
 
     Private Shared Function One(ByVal sql As String, ByVal ParamArray values As Object()) As Object

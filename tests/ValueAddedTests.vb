@@ -1,7 +1,6 @@
 Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
-Imports Mono.Data.Sqlite
 Imports WindowsApplication1
 
 ''' <summary>
@@ -46,16 +45,7 @@ Public Class ValueAddedTests
     End Function
 
     Private Shared Sub Exec(ByVal Sql As String, ByVal ParamArray values As Object())
-        Using cn As New SqliteConnection("Data Source=" & Main_Db)
-            cn.Open()
-            Using cmd = cn.CreateCommand()
-                cmd.CommandText = Sql
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        ToolForms.ReadOne(Main_Db, Sql, values)
     End Sub
 
     ''' <summary>
@@ -69,7 +59,7 @@ Public Class ValueAddedTests
         Dim encrypt = GetType(frmmain).Assembly.GetType("WindowsApplication1.Mdl_读系统表").GetMethod("Str_EncryptData")
         For Each setting In {({"wsc_http", Base & "xcx/wsc.ashx"}), ({"wsc_refund", Base & "xcx/wsc_refund.ashx"}), ({"hysale_modelmessage_send", Base & "wsctest/hysale_modelmessage_send.ashx"}),
                              ({"LOA_Str_splib", Base & "xcx/splib.ashx"}), ({"LOA_Str_userlist", userlist})}
-            Exec("insert into 新系统设置 (参数名,值) values (@p0,@p1)", setting(0), encrypt.Invoke(Nothing, {setting(1)}))
+            Exec("insert into 新系统设置 (参数名,值) values (@p,@p1)", setting(0), encrypt.Invoke(Nothing, {setting(1)}))
         Next
         Return Program002.StartMain()
     End Function
