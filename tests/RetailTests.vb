@@ -112,14 +112,47 @@ Public Class RetailTests
         GetType(Form).GetMethod("OnActivated", ToolForms.Hidden).Invoke(w, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' The message loop let run until it idles, as between a user's keys (Mono's DoEvents raises no
+    ''' Idle): a window shown modal that closes at the first idle.
+    ''' </summary>
+    Private Shared Sub Idle()
+        Using w As New Form
+            Dim close As EventHandler = Sub() w.Close()
+            AddHandler Application.Idle, close
+            w.ShowDialog()
+            RemoveHandler Application.Idle, close
+        End Using
+    End Sub
+
+    ''' <summary>Whether a grid cell shows text on screen: drawn as the grid draws it, its inside holds more than one colour.</summary>
+    Private Shared Function ShowsText(ByVal g As DataGridView, ByVal row As Integer, ByVal column As String) As Boolean
+        Dim r = g.GetCellDisplayRectangle(g.Columns(column).Index, row, False)
+        Dim colours As New HashSet(Of Integer)
+        Using b As New Drawing.Bitmap(g.Width, g.Height)
+            g.DrawToBitmap(b, New Drawing.Rectangle(0, 0, g.Width, g.Height))
+            For x = r.Left + 2 To r.Right - 3
+                For y = r.Top + 2 To r.Bottom - 3
+                    colours.Add(b.GetPixel(x, y).ToArgb())
+                Next
+            Next
+        End Using
+        Return colours.Count > 1
+    End Function
+
     <Fact>
     Public Sub Retail_SellsTwoGoodsByBarcodeForCash()
         If Directory.Exists(PrintOut) Then Directory.Delete(PrintOut, True)
         WithGoods(Sub(f, u)
                       Dim qt = OpenRetail(f)
+                      Idle()
                       Scan(qt, "9787000000011", "2")
                       Scan(qt, "9787000000028", "3")
                       Assert.Equal(2, Rows(qt))
+                      For Each column In {"条形码", "品名", "数量", "金额"}
+                          Assert.True(ShowsText(CType(ToolForms.Ctl(qt, "DGV"), DataGridView), 0, column), column)
+                          Assert.True(ShowsText(CType(ToolForms.Ctl(qt, "DGV"), DataGridView), 1, column), column)
+                      Next
                       Assert.Equal(49D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
                       CType(ToolForms.Ctl(qt, "chkprn"), CheckBox).Checked = True
                       u.Replies.Enqueue("Yes")

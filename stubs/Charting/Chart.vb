@@ -3,7 +3,8 @@
 ' code of frmreport_jybb and frmchart calls, so neither window could be made. Only the members 002
 ' calls: the chart keeps its titles, areas and series, and paints each series' points plainly
 ' (columns, or a line for SeriesChartType.Line) with their axis labels; SaveImage writes that
-' picture to a file.
+' picture to a file. Like a chart control, it repaints when a series comes or goes, or a series'
+' type or points change.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 Imports System.Drawing
@@ -44,7 +45,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
         Public ReadOnly Property ChartAreas As New Collection(Of ChartArea)
         Public ReadOnly Property Legends As New Collection(Of Legend)
-        Public ReadOnly Property Series As New Collection(Of Series)
+        Public ReadOnly Property Series As New SeriesCollection(Me)
         Public ReadOnly Property Titles As New Collection(Of Title)
         Public ReadOnly Property BorderSkin As New BorderSkin
         Public Property BackGradientStyle As GradientStyle
@@ -106,6 +107,31 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         End Sub
     End Class
 
+    Public Class SeriesCollection
+        Inherits Collection(Of Series)
+        Private ReadOnly Chart As Chart
+
+        Friend Sub New(ByVal chart As Chart)
+            Me.Chart = chart
+        End Sub
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As Series)
+            item.Chart = Chart
+            MyBase.InsertItem(index, item)
+            Chart.Invalidate()
+        End Sub
+
+        Protected Overrides Sub RemoveItem(ByVal index As Integer)
+            MyBase.RemoveItem(index)
+            Chart.Invalidate()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            Chart.Invalidate()
+        End Sub
+    End Class
+
     Public Class BorderSkin
         Public Property SkinStyle As BorderSkinStyle
     End Class
@@ -163,7 +189,17 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Public Property Name As String
         Public Property ChartArea As String
         Public Property Legend As String
-        Public Property ChartType As SeriesChartType = SeriesChartType.Column
+        Friend Chart As Chart
+        Private SeriesType As SeriesChartType = SeriesChartType.Column
+        Public Property ChartType As SeriesChartType
+            Get
+                Return SeriesType
+            End Get
+            Set(ByVal value As SeriesChartType)
+                SeriesType = value
+                Chart?.Invalidate()
+            End Set
+        End Property
         Public Property XValueType As ChartValueType
         Public Property MarkerStyle As MarkerStyle
         Public Property MarkerSize As Integer
@@ -175,7 +211,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Public Property LegendText As String
         Public Property Font As Font
         Public Property LabelForeColor As Color
-        Public ReadOnly Property Points As New DataPointCollection
+        Public ReadOnly Property Points As New DataPointCollection(Me)
 
         Public Sub New()
         End Sub
@@ -187,6 +223,16 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
     Public Class DataPointCollection
         Inherits Collection(Of DataPoint)
+        Private ReadOnly Series As Series
+
+        Friend Sub New(ByVal series As Series)
+            Me.Series = series
+        End Sub
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As DataPoint)
+            MyBase.InsertItem(index, item)
+            Series.Chart?.Invalidate()
+        End Sub
 
         Public Sub AddY(ByVal yValue As Double)
             Add(New DataPoint With {.YValue = yValue})

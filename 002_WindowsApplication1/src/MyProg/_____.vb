@@ -149,6 +149,42 @@ Partial Module Mdl_公共子程序
             GC.SuppressFinalize(F)
             RemoveHandler F.FormClosed, AddressOf Release_Closed_Owned_Forms
             AddHandler F.FormClosed, AddressOf Release_Closed_Owned_Forms
+            Watch_Grids(F)
+        Next
+    End Sub
+    ' Under Mono a grid that sizes its rows to their cells (AutoSizeRowsMode) leaves the cells' font
+    ' and padding out of a row's height, and draws no text that does not fit the cell, so rows with a
+    ' large font or padding showed empty. Each grid of an open window is watched once: its rows are
+    ' made as tall as Windows makes them (the text, the padding, 3 px of margin and the border) when
+    ' rows come in, a value changes or the mode is set.
+    Private ReadOnly Mono_Fitted_Grids As New Runtime.CompilerServices.ConditionalWeakTable(Of DataGridView, Object)
+    Private Sub Watch_Grids(ByVal Parent As Control)
+        For Each C As Control In Parent.Controls
+            Dim G = TryCast(C, DataGridView)
+            Dim Seen As Object = Nothing
+            If G IsNot Nothing AndAlso Not Mono_Fitted_Grids.TryGetValue(G, Seen) Then
+                Mono_Fitted_Grids.Add(G, Nothing)
+                AddHandler G.RowsAdded, Sub(s, e) Fit_Grid_Rows(G, e.RowIndex, e.RowCount)
+                AddHandler G.CellValueChanged, Sub(s, e) Fit_Grid_Rows(G, e.RowIndex, 1)
+                AddHandler G.DataBindingComplete, Sub(s, e) Fit_Grid_Rows(G, 0, G.Rows.Count)
+                AddHandler G.AutoSizeRowsModeChanged, Sub(s, e) Fit_Grid_Rows(G, 0, G.Rows.Count)
+                Fit_Grid_Rows(G, 0, G.Rows.Count)
+            End If
+            Watch_Grids(C)
+        Next
+    End Sub
+    Private Sub Fit_Grid_Rows(ByVal G As DataGridView, ByVal First As Integer, ByVal Count As Integer)
+        If G.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None OrElse First < 0 Then Exit Sub
+        For I As Integer = First To Math.Min(First + Count, G.Rows.Count) - 1
+            Dim Row = G.Rows(I)
+            Dim H As Integer = Row.MinimumHeight
+            For Each Cell As DataGridViewCell In Row.Cells
+                Dim Text = TryCast(Cell.FormattedValue, String)
+                If Cell.Visible AndAlso Text IsNot Nothing Then
+                    H = Math.Max(H, TextRenderer.MeasureText(If(Text = "", " ", Text), Cell.InheritedStyle.Font).Height + Cell.InheritedStyle.Padding.Vertical + 4)
+                End If
+            Next
+            Row.Height = H
         Next
     End Sub
     Private Sub Release_Closed_Owned_Forms(ByVal sender As Object, ByVal e As FormClosedEventArgs)
