@@ -12,18 +12,6 @@ Public Class OtherBusinessTests
         ToolForms.ReadOne(MainDb, sql)
     End Sub
 
-    ''' <summary>The program started as its user starts it, the job run against it with the modal-window player, and the program ended.</summary>
-    Private Shared Sub WithProgram(ByVal job As Action(Of frmmain, User))
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                job(f, u)
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
-    End Sub
-
     Private Shared Function One(ByVal sql As String, ByVal ParamArray values As Object()) As Object
         Return ToolForms.ReadOne(MainDb, sql, values)
     End Function

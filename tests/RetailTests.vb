@@ -30,14 +30,7 @@ Public Class RetailTests
              "(1,'9787000000011','零售甲','本','图书',12.5,5,10,1,0.8,1,0,0,0),(2,'9787000000028','零售乙','本','图书',8,5,5,1,1,0,0,0,0)")
         Exec("insert into [book仓库] (bkid,仓库,数量) values (1,'总店仓库',10),(2,'总店仓库',5)")
         Exec("insert into 新系统设置 (参数名,值) values ('使用会员积分','1')")
-        Dim f = Program002.StartMain()
-        Try
-            Using u As New User()
-                job(f, u)
-            End Using
-        Finally
-            Program002.CloseMain(f)
-        End Try
+        Program002.WithProgram(job)
     End Sub
 
     ''' <summary>

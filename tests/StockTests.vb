@@ -103,6 +103,20 @@ Public Class StockTests
         Assert.Equal(-2D, CDec(ToolForms.ReadOne(MainDb, "select 盈亏数量 from 盘点单 where bkid=1")))
     End Sub
 
+    ''' <summary>
+    ''' 库存转仓's new document from 总店仓库 into the given warehouse, 书甲 2, saved with 保存并结算;
+    ''' returns the messages shown.
+    ''' </summary>
+    Private Shared Function Transfer(ByVal f As Form, ByVal into As String) As List(Of String)
+        Return SaveDocument(f, "库存转仓", "2", "BtnJs", Function(admin)
+                                                           ToolForms.Click(admin, "btnnewadd_temp")
+                                                           Dim w = Application.OpenForms.OfType(Of frmkczc)().Single()
+                                                           ToolForms.Ctl(w, "cmbckout").Text = "总店仓库"
+                                                           ToolForms.Ctl(w, "cmbckin").Text = into
+                                                           Return w
+                                                       End Function)
+    End Function
+
     <Fact>
     Public Sub Transfer_SettledMovesStockToTheOtherWarehouse()
         TestData.ResetDataFiles()
@@ -110,13 +124,7 @@ Public Class StockTests
         Exec("insert into 仓库信息 (顺序,名称,门店名称) values (2,'分店仓库','总店')")
         Dim f = Program002.StartMain()
         Try
-            Dim said = SaveDocument(f, "库存转仓", "2", "BtnJs", Function(admin)
-                                                                 ToolForms.Click(admin, "btnnewadd_temp")
-                                                                 Dim w = Application.OpenForms.OfType(Of frmkczc)().Single()
-                                                                 ToolForms.Ctl(w, "cmbckout").Text = "总店仓库"
-                                                                 ToolForms.Ctl(w, "cmbckin").Text = "分店仓库"
-                                                                 Return w
-                                                             End Function)
+            Dim said = Transfer(f, "分店仓库")
             Assert.StartsWith("保存操作完成！", said(1))
         Finally
             Program002.CloseMain(f)
@@ -132,13 +140,7 @@ Public Class StockTests
         SeedPurchase()
         Dim f = Program002.StartMain()
         Try
-            Dim said = SaveDocument(f, "库存转仓", "2", "BtnJs", Function(admin)
-                                                                 ToolForms.Click(admin, "btnnewadd_temp")
-                                                                 Dim w = Application.OpenForms.OfType(Of frmkczc)().Single()
-                                                                 ToolForms.Ctl(w, "cmbckout").Text = "总店仓库"
-                                                                 ToolForms.Ctl(w, "cmbckin").Text = "总店仓库"
-                                                                 Return w
-                                                             End Function)
+            Dim said = Transfer(f, "总店仓库")
             Assert.Equal({"转出与转入的仓库名称不能相同！"}, said)
         Finally
             Program002.CloseMain(f)

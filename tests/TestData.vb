@@ -63,6 +63,18 @@ Public Module Program002
         End Using
     End Function
 
+    ''' <summary>The program started as its user starts it, the job run against it with the modal-window player, and the program ended.</summary>
+    Public Sub WithProgram(ByVal job As Action(Of WindowsApplication1.frmmain, User))
+        Dim f = StartMain()
+        Try
+            Using u As New User()
+                job(f, u)
+            End Using
+        Finally
+            CloseMain(f)
+        End Try
+    End Sub
+
     ''' <summary>Clicks the item of the main window's menu bar found by its texts, top menu first.</summary>
     Public Sub ClickMenu(ByVal main As Form, ByVal ParamArray texts As String())
         Dim items As ToolStripItemCollection = main.Controls.OfType(Of MenuStrip)().First().Items
