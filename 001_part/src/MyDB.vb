@@ -48,6 +48,7 @@ Public Class MyDB
         Dim Userpwd As String = DBPwd
         Server = DBServer
 
+        Dim oldDb As DBInterface = odb
         ' Matching is case-sensitive, so "Access" or "sqlServer" match nothing.
         Select Case sDbType
             Case "access"
@@ -74,16 +75,19 @@ Public Class MyDB
 
                 odb = New DBOleDB(sConnString)
             Case "sqlserver"
-                sConnString = String.Format("Provider=SQLOLEDB.1;Data Source={0};UID={1};PWD={2};Initial Catalog={3};connect Timeout=20;", Server, Username, Userpwd, sDBName)
+                sConnString = String.Format("Data Source={0};UID={1};PWD={2};Initial Catalog={3};connect Timeout=20;", Server, Username, Userpwd, sDBName)
                 odb = New DBSqlServer(sConnString)
 
             Case "SQLExpress", "mdf"
                 ' Windows authentication is used here, so DBUser and DBPwd are ignored for these
                 ' types.
-                sConnString = String.Format("Server={0};Initial Catalog=|DataDirectory|\{1};Integrated Security=SSPI;connect Timeout=20;", Server, sDBName)
+                sConnString = String.Format("Server={0};AttachDbFilename=|DataDirectory|\{1};Integrated Security=SSPI;connect Timeout=20;", Server, sDBName)
                 odb = New DBSqlServer(sConnString)
 
         End Select
+        If Not IsNothing(oldDb) AndAlso Not Object.ReferenceEquals(oldDb, odb) Then
+            oldDb.Close()
+        End If
         Return True
 
 

@@ -60,7 +60,7 @@ Namespace Global.System.Data.OleDb
                     Throw New InvalidOperationException("The 'Microsoft.Ace.OleDb.12.0' provider is not registered on the local machine.")
                 End If
             Else
-                Dim name = KeyValue(keys, "initial catalog", "database")
+                Dim name = KeyValue(keys, "initial catalog", "database", "attachdbfilename")
                 name = IO.Path.GetFileNameWithoutExtension(name.Replace("|DataDirectory|", "").Replace("\", "/"))
                 If name = "" Then name = "master"
                 Db = SqlDialect.OpenCatalog(name)
