@@ -72,7 +72,7 @@ Public Class Class_Col_Order
     ''' Removes every saved setting for this table: font, column layout and the alternating-row
     ''' flag.
     ''' </summary>
-    Public Sub Del_table_dispmode()
+    Public Function Del_table_dispmode() As Boolean
 
         Dim Connection As New OleDbConnection
         Dim cmd As OleDbCommand
@@ -81,7 +81,7 @@ Public Class Class_Col_Order
 
         Try
             If Not My.Computer.FileSystem.FileExists(Col_Order_Fn) Then
-                Exit Sub
+                Return True
             End If
 
             Connection.ConnectionString = Cnstr
@@ -116,13 +116,14 @@ Public Class Class_Col_Order
 
             cmd.Parameters.Add(Param)
             cmd.ExecuteNonQuery()
-
+            Return True
         Catch ex As Exception
-
+            MessageBox.Show("清除表格显示样式失败！" & vbCrLf & ex.Message)
+            Return False
         Finally
             If Connection.State = ConnectionState.Open Then Connection.Close()
         End Try
-    End Sub
+    End Function
     ''' <summary>
     ''' Wipes the saved settings of every table, not just this grid's.
     ''' </summary>
@@ -167,7 +168,7 @@ Public Class Class_Col_Order
 
         ' Deleting first keeps at most one row per table in each settings table. Read relies on
         ' this, because it keeps whichever layout row it reads last.
-        Call Del_table_dispmode()
+        If Not Del_table_dispmode() Then Exit Sub
 
 
         Try
@@ -309,6 +310,7 @@ Public Class Class_Col_Order
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
+            MessageBox.Show("保存表格显示样式失败！" & vbCrLf & ex.Message)
 
         Finally
             If Connection.State = ConnectionState.Open Then Connection.Close()

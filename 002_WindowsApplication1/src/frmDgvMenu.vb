@@ -102,7 +102,7 @@ Public Class frmDgvMenu
     Private Sub btncls_Click(sender As Object, e As EventArgs) Handles btncls.Click
         ' This skips Check_Allow_Proc_Flag, so saved settings can be cleared even when the grid
         ' has no data source.
-        Me.Col_Order.Del_table_dispmode()
+        If Not Me.Col_Order.Del_table_dispmode() Then Me.Close() : Exit Sub
         Me.Close()
         ' The grid does not change now; the cleared style only shows after the data is loaded
         ' again.
