@@ -876,11 +876,11 @@ errproc:
         Dim n As Integer = -1
         Try
             Dim DataTable_From_Excel As New DataTable
-            ' NPOI reads the sheet into a table. Nothing returns 0 here, and the caller treats
-            ' only -1 as failure.
+            ' NPOI reads the sheet into a table. Nothing returns -1 here, which the caller treats
+            ' as failure.
             DataTable_From_Excel = ExcelProc.Mdl_npoi.ReadExcelToDatatable(Path_Filename)
             If DataTable_From_Excel Is Nothing Then
-                Return 0
+                Return -1
             End If
             If DataTable_From_Excel.Rows.Count = 0 Then
                 Return -1
@@ -966,6 +966,7 @@ errproc:
 
         Dim i As Integer             '用于循环
         Dim Find_Flag As Boolean = False     '查找标记
+        Dim frmproc_in_Obj As frmproc_in = Nothing
         Try
             '读导入文件的供应商信息
             Select Case In_Type.ToUpper
@@ -975,7 +976,7 @@ errproc:
                         Return -1
                     End If
                 Case Else
-                    If 导入excel_读取供应商信息与类别(s_gyslb) = -1 Then
+                    If 导入excel_读取供应商信息与类别(s_gyslb) <= 0 Then
                         MessageBox.Show("没能读取到供应商，导入失败！")
                         Return -1
                     End If
@@ -989,7 +990,7 @@ errproc:
             End If
 
             '显示正在处理的窗体
-            Dim frmproc_in_Obj As New frmproc_in(1, gysxx_From_In_Struct.GetUpperBound(0) + 1)
+            frmproc_in_Obj = New frmproc_in(1, gysxx_From_In_Struct.GetUpperBound(0) + 1)
             frmproc_in_Obj.Show()
 
             '导入循环
@@ -1051,6 +1052,7 @@ errproc:
         Finally
             If Not IsNothing(Tmp_Dr_AAA) Then Tmp_Dr_AAA.Close()
             If Not IsNothing(Tmp_Dr_BBB) Then Tmp_Dr_BBB.Close()
+            If Not IsNothing(frmproc_in_Obj) Then frmproc_in_Obj.Dispose()
         End Try
     End Function
 
@@ -1188,7 +1190,7 @@ errproc:
             ' This runs after the code cascade above, inside the same transaction. bookinfo
             ' matches on the old name in 其它属性2.
             If Sou_Gysmc.ToUpper <> Gysxx.gysmc.ToUpper Then
-                SqlStr = "update [库存动态表] set  [单位名称]='" & SqlText(Gysxx.gysmc) & "' where [单位编号]='" & SqlText(Sou_Gysbh) & "' and [业务]='" & YwDj_Type.Jh_zsd & "'"
+                SqlStr = "update [库存动态表] set  [单位名称]='" & SqlText(Gysxx.gysmc) & "' where [单位编号]='" & SqlText(Gysxx.gysbh) & "' and [业务]='" & YwDj_Type.Jh_zsd & "'"
                 CNmain.RunSql(SqlStr.ToString)
                 SqlStr = "update [bookinfo] set  [其它属性2]='" & SqlText(Gysxx.gysmc) & "' where [其它属性2]='" & SqlText(Sou_Gysmc) & "'"
                 CNmain.RunSql(SqlStr.ToString)
@@ -1545,6 +1547,7 @@ errproc:
             Mc = Select_Window.Select_gysmc_2(0)
             cmbbh.Text = Bh
             Cmbmc.Text = Mc
+            Select_Window.Dispose()
             Return True
         Else
             Select_Window.Dispose()
