@@ -234,7 +234,8 @@ Public Class Class_Kh
             If Not Mddrdr.HasRows Then Return 1.ToString(OC_format_Lsh)
             Mddrdr.Read()
             Return (OC_DbFiledVal_Ret_IntegetVal(Mddrdr("maxlsh")) + 1).ToString(OC_format_Lsh)
-        Catch
+        Catch ex As Exception
+            MsgBox("读取当日流水号出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         Finally
             If Not IsNothing(Mddrdr) Then Mddrdr.Close()
@@ -284,7 +285,8 @@ Public Class Class_Kh
             Dbr.Read()
             If IsDBNull(Dbr(Field_Name)) Then Return Nothing
             Return Dbr(Field_Name)
-        Catch
+        Catch ex As Exception
+            MsgBox("读取客户信息出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         Finally
             If Not IsNothing(Dbr) Then Dbr.Close()
@@ -326,6 +328,10 @@ Public Class Class_Kh
         End If
         Return True
     End Function
+    Private Function Kh_SqlStr(ByVal s As String) As String
+        Return Replace(s, "'", "''")
+    End Function
+
     Public Function KH_Add(ByVal Add_Type As String) As Boolean    '从其他窗口传过来的 客户数据 已经存放在 模块 public中了
         If Add_Type <> "导入客户" And Add_Type <> "旧版导入" Then
             If Not Check_info() Then Return False
@@ -349,35 +355,35 @@ Public Class Class_Kh
             SqlStr &= ",联系人2,联系人职务2,联系人电话2,联系人手机2,联系人qq2,联系人email2"
             SqlStr &= ",联系人3,联系人职务3,联系人电话3,联系人手机3,联系人qq3,联系人email3"
             SqlStr &= ") Values ("
-            SqlStr &= "'" & Khxx.Khbh & "'"
-            SqlStr &= ",'" & Khxx.Khmc & "'"
-            SqlStr &= ",'" & Khxx.Dh & "'"
-            SqlStr &= ",'" & Khxx.Sj & "'"
-            SqlStr &= ",'" & Khxx.Cz & "'"
-            SqlStr &= ",'" & Khxx.Email & "'"
-            SqlStr &= ",'" & Khxx.Http & "'"
-            SqlStr &= ",'" & Khxx.qq & "'"
-            SqlStr &= ",'" & Khxx.Yb & "'"
-            SqlStr &= ",'" & Khxx.Dz & "'"
-            SqlStr &= ",'" & Khxx.Khh0 & "'"
-            SqlStr &= ",'" & Khxx.Khh1 & "'"
-            SqlStr &= ",'" & Khxx.Khh2 & "'"
-            SqlStr &= ",'" & Khxx.Khh3 & "'"
-            SqlStr &= ",'" & Khxx.Zh0 & "'"
-            SqlStr &= ",'" & Khxx.Zh1 & "'"
-            SqlStr &= ",'" & Khxx.Zh2 & "'"
-            SqlStr &= ",'" & Khxx.Zh3 & "'"
-            SqlStr &= ",'" & Khxx.Sh & "'"
+            SqlStr &= "'" & Kh_SqlStr(Khxx.Khbh) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khmc) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Dh) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Sj) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Cz) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Email) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Http) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.qq) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Yb) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Dz) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khh0) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khh1) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khh2) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khh3) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Zh0) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Zh1) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Zh2) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Zh3) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Sh) & "'"
             SqlStr &= "," & 1
             SqlStr &= "," & 0
             SqlStr &= "," & Khxx.Qkqx
             SqlStr &= "," & Khxx.Qksx
-            SqlStr &= ",'" & Khxx.Lb & "'"
-            SqlStr &= ",'" & Khxx.Jsfs & "'"
-            SqlStr &= ",'" & Khxx.Fhfs & "'"
-            SqlStr &= ",'" & Khxx.Jyfw & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lb) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Jsfs) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Fhfs) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Jyfw) & "'"
             SqlStr &= ",'" & Khxx.StoreName & "'"
-            SqlStr &= ",'" & Khxx.Xydj & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Xydj) & "'"
             If Add_Type <> "旧版导入" Then
                 SqlStr &= "," & 0
                 SqlStr &= "," & 0
@@ -393,24 +399,24 @@ Public Class Class_Kh
             SqlStr &= ",'" & Khxx.Dj_Val_Yxjy & "'"
             SqlStr &= "," & Khxx.Stop_Flag
             SqlStr &= ",'" & Khxx.Bz & "'"
-            SqlStr &= ",'" & Khxx.Lxr(0).Xm & "'"
-            SqlStr &= ",'" & Khxx.Lxr(0).Zw & "'"
-            SqlStr &= ",'" & Khxx.Lxr(0).Dh & "'"
-            SqlStr &= ",'" & Khxx.Lxr(0).Sj & "'"
-            SqlStr &= ",'" & Khxx.Lxr(0).Qq & "'"
-            SqlStr &= ",'" & Khxx.Lxr(0).Email & "'"
-            SqlStr &= ",'" & Khxx.Lxr(1).Xm & "'"
-            SqlStr &= ",'" & Khxx.Lxr(1).Zw & "'"
-            SqlStr &= ",'" & Khxx.Lxr(1).Dh & "'"
-            SqlStr &= ",'" & Khxx.Lxr(1).Sj & "'"
-            SqlStr &= ",'" & Khxx.Lxr(1).Qq & "'"
-            SqlStr &= ",'" & Khxx.Lxr(1).Email & "'"
-            SqlStr &= ",'" & Khxx.Lxr(2).Xm & "'"
-            SqlStr &= ",'" & Khxx.Lxr(2).Zw & "'"
-            SqlStr &= ",'" & Khxx.Lxr(2).Dh & "'"
-            SqlStr &= ",'" & Khxx.Lxr(2).Sj & "'"
-            SqlStr &= ",'" & Khxx.Lxr(2).Qq & "'"
-            SqlStr &= ",'" & Khxx.Lxr(2).Email & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Xm) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Zw) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Dh) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Sj) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Qq) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Email) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Xm) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Zw) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Dh) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Sj) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Qq) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Email) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Xm) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Zw) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Dh) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Sj) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Qq) & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Email) & "'"
             SqlStr &= ")"
             CNmain.RunSql(SqlStr.ToString)
             If Add_Type <> "导入客户" Then
@@ -547,7 +553,7 @@ RollbackJob:
             SqlStr &= ",'" & Khxx.Dj_Val_type & "'"
             SqlStr &= ",'" & Khxx.Dj_Val_Yxjy & "'"
             SqlStr &= "," & 0
-            SqlStr &= ",'" & Khxx.Bz & "'"
+            SqlStr &= ",'" & Kh_SqlStr(Khxx.Bz) & "'"
             SqlStr &= ",'" & Khxx.Lxr(0).Xm & "'"
             SqlStr &= ",'" & Khxx.Lxr(0).Zw & "'"
             SqlStr &= ",'" & Khxx.Lxr(0).Dh & "'"
@@ -637,7 +643,7 @@ nextread:
             Khxx_From_In_Struct(i).Zyis = 0
             Khxx_From_In_Struct(i).Dj_Val_type = OC_DbFiledVal_Ret_StrVal(mddrdr_Read("单价取值"))
             Select Case Khxx_From_In_Struct(i).Dj_Val_type
-                Case "批发折扣1", "批发折扣2", "零售折扣"
+                Case "批发折扣1", "批发折扣2", "批发折扣3", "批发折扣4", "零售折扣"
                 Case Else
                     Khxx_From_In_Struct(i).Dj_Val_type = "批发折扣1"
             End Select
@@ -748,7 +754,7 @@ readlbdone:
 
                 Khxx_From_In_Struct(i).Dj_Val_type = OC_DbFiledVal_Ret_StrVal(row("单价取值"))
                 Select Case Khxx_From_In_Struct(i).Dj_Val_type
-                    Case "批发折扣1", "批发折扣2", "零售折扣"
+                    Case "批发折扣1", "批发折扣2", "批发折扣3", "批发折扣4", "零售折扣"
                     Case Else
                         Khxx_From_In_Struct(i).Dj_Val_type = "批发折扣1"
                 End Select
@@ -781,7 +787,7 @@ readlbdone:
         mdb_out_Reader = Nothing
         Dim out_khsum As Integer = 0 '导入客户计数
         Dim bl, bl_notin_Predictions As Boolean, strarr() As String
-        Dim frm As frmproc_in
+        Dim frm As frmproc_in = Nothing
         ReDim Khxx_From_In_Struct(0)
         ReDim strarr(0)
         bl_notin_Predictions = False
@@ -794,7 +800,7 @@ readlbdone:
                         Return -1
                     End If
                 Case Else
-                    If 导入excel_读取客户信息与类别(strarr) = -1 Then
+                    If 导入excel_读取客户信息与类别(strarr) <= 0 Then
                         MessageBox.Show("没能读取到客户，导入失败！")
                         Return -1
                     End If
@@ -833,7 +839,7 @@ readlbdone:
                         If SysVal_Khlb_name(i3) = strarr(I2) Then bl = True
                     Next i3
                     If bl = False And strarr(I2) <> "" Then
-                        CNmain.RunSql("insert into 类别 (顺序,类别,类别层次,项目) values (" & 10000 + Today.Year + Today.Month + Today.Day + Now.Hour + Now.Minute + Now.Second & ",'" & strarr(I2) & "',1,'客户')")
+                        CNmain.RunSql("insert into 类别 (顺序,类别,类别层次,项目) values (" & 10000 + Today.Year + Today.Month + Today.Day + Now.Hour + Now.Minute + Now.Second & ",'" & Kh_SqlStr(strarr(I2)) & "',1,'客户')")
                     End If
                 Next
             End If
@@ -847,6 +853,7 @@ readlbdone:
             MessageBox.Show("导入客户信息有误！" & vbCrLf & ex.Message)
             Return -1
         Finally
+            If Not IsNothing(frm) AndAlso Not frm.IsDisposed Then frm.Dispose()
             If Not IsNothing(mddrdr_Read) Then
                 mddrdr_Read.Close()
             End If
@@ -1117,20 +1124,24 @@ RollbackJob:
         N = N + 1 : CNdbjh_type(N) = "客户信息"
         N = N + 1 : CNdbjh_type(N) = "book批发折扣"
         CNdbCmd = New OleDb.OleDbCommand
+        CNmain.BeginTransaction()
         Try
             For CndbArrayNr = 0 To Khbh.GetUpperBound(0)
                 For FoNr = 1 To N
                     SqlStr = "delete * from  [" & CNdbjh_type(FoNr) & "]  where [客户编号]='" & Khbh(CndbArrayNr) & "'"
                     CNmain.RunSql(SqlStr.ToString)
-                    If LOA_Int_qcjz_flag = 1 Then
-                        If KH_Save_qc_dj(Khbh(CndbArrayNr), Khbh(CndbArrayNr), 0) = False Then
-                            Return False
-                        End If
-                    End If
                 Next
+                If LOA_Int_qcjz_flag = 1 Then
+                    If KH_Save_qc_dj(Khbh(CndbArrayNr), Khbh(CndbArrayNr), 0) = False Then
+                        CNmain.Rollback()
+                        Return False
+                    End If
+                End If
             Next CndbArrayNr
+            CNmain.Commit()
             Return True
         Catch ex As Exception
+            CNmain.Rollback()
             MsgBox("删除客户出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         End Try
@@ -1264,6 +1275,7 @@ SubERRhandle:
 
         cmbbh.Text = temp_prompt                '使用combobox进行联动时,如果直接用双击选择的方式，则返回了combobox后ByRef 参数丢失
         Cmbmc.Text = temp_title_text
+        frm1.Dispose()
         Return True
 NTSLIN:
         frm1.Dispose()
@@ -1476,7 +1488,9 @@ SubERRhandle:
             frm.Dispose()
             Return ""
         End If
-        Return frm.Select_kh_2(0)
+        Dim Ret_bh As String = frm.Select_kh_2(0)
+        frm.Dispose()
+        Return Ret_bh
     End Function
 
     Public Function Select_Mc() As String  '打开 客户 查找对话框 ,并返回用户选择的值， 只返回名称
@@ -1493,7 +1507,9 @@ SubERRhandle:
             frm.Dispose()
             Return ""
         End If
-        Return frm.Select_khmc_2(0)
+        Dim Ret_mc As String = frm.Select_khmc_2(0)
+        frm.Dispose()
+        Return Ret_mc
     End Function
 
     Public Function Get_Sqqk(ByVal khbh As String, ByVal Djbh As String, ByRef qk1 As Label, ByRef qk2 As Label) As String
