@@ -353,8 +353,9 @@ Partial Public Class Class_SP
     '更改商品库存数量,该函数已经可以调用盘点函数来调整库存数量,但是要服历史遗留的使用原来增加库存表的函数来调正商品的
     '数量，所以只要代码中调用该函数，就自动调取盘点函数更改库存
     Public Function SP_KCSL_Chg(ByVal Bkid As Int64, ByVal CK As String, ByVal NewSL As Decimal) As Boolean
+        Dim frmKcpd_tmp As frmkcpd = Nothing
         Try
-            Dim frmKcpd_tmp As New frmkcpd(True)
+            frmKcpd_tmp = New frmkcpd(True)
             ' If the form cannot enter the new-entry state, no stocktake document is created and
             ' the form is disposed.
             If frmKcpd_tmp.Set_Window_Work_State("新增", True) = False Then
@@ -366,11 +367,13 @@ Partial Public Class Class_SP
             ' An empty return means no stocktake document was made and the quantity was not
             ' changed.
             If frmKcpd_tmp.Cread_New_dj_ToChgSL(CK, Bkid, NewSL) = "" Then
+                frmKcpd_tmp.Dispose()
                 Return False
             End If
             frmKcpd_tmp.Dispose()
             Return True
         Catch ex As Exception
+            If frmKcpd_tmp IsNot Nothing Then frmKcpd_tmp.Dispose()
             MessageBox.Show("使用盘点方式更改数量失败SP_KCSL_Chg！" & vbCrLf & ex.Message)
             Return False
         End Try
