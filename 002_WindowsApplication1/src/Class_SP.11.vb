@@ -232,7 +232,7 @@ Partial Public Class Class_SP
             Return Ret.Trim(",")
         Catch excp As Exception
             MsgBox("读取商品的供应商名称时出错！" & vbNewLine & vbNewLine & excp.Message, MsgBoxStyle.Critical)
-            Return 0
+            Return ""
         Finally
             If Not IsNothing(MyDr) Then
                 MyDr.Close()
