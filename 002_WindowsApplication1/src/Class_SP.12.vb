@@ -245,7 +245,7 @@ Partial Public Class Class_SP
             End If
 
             ' 若找到显示书本信息
-            Dim F_Form As New frmDoc_splib(edit_flag)
+            Using F_Form As New frmDoc_splib(edit_flag)
             If F_Form Is Nothing OrElse F_Form.IsDisposed() Then
                 Return 0
             End If
@@ -263,6 +263,7 @@ Partial Public Class Class_SP
                 Return F_Form.Add_Ret_Bkid
             End If
             Return 0
+            End Using
 
         Catch ex As Exception
             MessageBox.Show("从书库获取信息失败-Check_Lib_Add!" & vbCrLf & ex.Message)
