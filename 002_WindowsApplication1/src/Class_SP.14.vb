@@ -293,6 +293,11 @@ Partial Public Class Class_SP
         End If
 
         ''{1}d2的指向商品d3拆借
+        '判断d3bkid是否为0，或等于d2bkid、d1bkid、d0bkid、原商品bkid
+        If d2dxbkid = 0 Or d2dxbkid = d1dxbkid Or d2dxbkid = d0dxbkid Or d2dxbkid = dxbkid Or d2dxbkid = Bkid Then
+
+            Return -1
+        End If
         Dim d3bkid As Long
         Dim final_d3_ps As Decimal = 0
         Dim d3kcsl As Decimal
@@ -450,9 +455,15 @@ Partial Public Class Class_SP
             End If
             ' Every plan is computed before anything is written, and all documents go into one
             ' transaction, so one failed item rolls back the splits of every item in the batch.
-            ' Each plan reads stock as it stood before any split in this batch.
+            ' Each plan is computed again inside the transaction, so it reads the stock left by
+            ' earlier splits in this batch.
             CNmain.BeginTransaction()
             For i As Integer = 0 To cmp_ret
+                cjspname(i).Ret_cmp_pds = SP_cmp_spcj(cjspname(i).bkid, CK, cjspname(i).pdsl, cjspname(i).pdbkid, False, 0)
+                If cjspname(i).Ret_cmp_pds = -1 Then
+                    '不能拆借，跳过此商品
+                    Continue For
+                End If
                 If SP_KCSL_cj_to_PDD(CK, cjspname(i).Ret_cmp_pds, cjspname(i).pdbkid, cjspname(i).pdsl) = "" Then
                     '生成拆借盘点单错误
                     CNmain.Rollback()
