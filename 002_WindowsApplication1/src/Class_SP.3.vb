@@ -69,8 +69,9 @@ Partial Public Class Class_SP
             Cncopy.RunSql("delete * from 单据")
 
             For OuSPDh = 0 To Bkid.GetUpperBound(0)
-                ' Zero ids are skipped and not counted.
+                ' Zero ids and repeated ids are skipped and not counted.
                 If Bkid(OuSPDh) = 0 Then Continue For
+                If Array.IndexOf(Bkid, Bkid(OuSPDh)) < OuSPDh Then Continue For
                 If Me.SP_Read(Bkid(OuSPDh)) = False Then
                     If MessageBox.Show("不能找到商品:" & Bkid(OuSPDh).ToString & " ，您要继续导出吗？", "提示", MessageBoxButtons.YesNo) = DialogResult.No Then
                         Return -1
@@ -134,13 +135,18 @@ Partial Public Class Class_SP
         If Me.Check_info() = False Then Return False
         Dim Reader As System.Data.OleDb.OleDbDataReader = Nothing
         Try
-            ' The category row is inserted before the duplicate check, so one is written on every
-            ' call, including for products already present.
+            ' The category row is inserted before the duplicate check, only when the file does not
+            ' already hold that category.
+            Dim Cn As OleDb.OleDbConnection = Nothing
+            CncopyDB.Get_Oledb(Cn)
+            Dim Cmd As New OleDb.OleDbCommand("select 类别 from 类别 where 项目='商品' and 类别=?", Cn)
+            Cmd.Parameters.AddWithValue("?", Me.Spxx.Lb)
+            Dim Lb_Exists As Boolean = Cmd.ExecuteScalar() IsNot Nothing
             SqlStr = "insert into 类别 (顺序,类别,类别层次,项目) values (0,'" & Replace(Me.Spxx.Lb, "'", "''") & "',1,'商品')"
-            CncopyDB.RunSql(SqlStr)
+            If Lb_Exists = False Then CncopyDB.RunSql(SqlStr)
             CncopyDB.RunSql("select bkid from bookinfo where bkid=" & Me.Spxx.Bkid, Reader)
-            ' A Bkid already in the file (an id listed twice) returns True without inserting
-            ' again, so the caller counts it once more.
+            ' A Bkid already in the file returns True without inserting again; the caller skips
+            ' repeated ids, so it is not counted twice.
             If Reader.HasRows Then Return True
 
             ' The column list and the values below must stay in the same order and count; adding a
