@@ -144,7 +144,7 @@ Partial Public Class Class_SP '暂时存放从文件读取到的信息，以判�
             ReDim Dj_Copyinfo(0)
             If Not IsNothing(rs) Then rs.Close()
             mdb.RunSql("select * from [单据] order by id", rs)
-            ' Dj_Copyinfo is Nothing when the order table has no rows.
+            ' Dj_Copyinfo is Nothing when the order table has no rows with a nonzero bkid.
             If Not rs.HasRows Then Dj_Copyinfo = Nothing
             While rs.Read
                 ' Order lines whose bkid is 0 are skipped and take no slot in Dj_Copyinfo.
@@ -160,6 +160,7 @@ Partial Public Class Class_SP '暂时存放从文件读取到的信息，以判�
                     Dj_Copyinfo(i).Bz = OC_DbFiledVal_Ret_StrVal(rs("备注"))       '备注
                 End If
             End While
+            If i = -1 Then Dj_Copyinfo = Nothing
 
             Return Rn + 1
 
