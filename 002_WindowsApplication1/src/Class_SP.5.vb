@@ -188,10 +188,10 @@ Partial Public Class Class_SP
                 Spxx_From_In_Struct(i).Ys = OC_Str_Rules(OC_DbFiledVal_Ret_StrVal(row("页数")))
                 Spxx_From_In_Struct(i).KcXx = OC_DbFiledVal_Ret_DecimalVal(row("库存下限"))
                 Spxx_From_In_Struct(i).Spjj = OC_DbFiledVal_Ret_StrVal(row("商品简介"))
-                ' Over 250 characters the text is cut to 249. For example, a 300-character intro
-                ' keeps its first 249 characters.
+                ' Over 250 characters the text is cut to 250. For example, a 300-character intro
+                ' keeps its first 250 characters.
                 If Spxx_From_In_Struct(i).Spjj.Length > 250 Then
-                    Spxx_From_In_Struct(i).Spjj = Spxx_From_In_Struct(i).Spjj.Substring(0, 249)
+                    Spxx_From_In_Struct(i).Spjj = Spxx_From_In_Struct(i).Spjj.Substring(0, 250)
                 End If
 
                 Spxx_From_In_Struct(i).Pic_Path_Filename = ""
