@@ -14,8 +14,10 @@ Partial Public Class Class_SP
         frm.Text = frm.LBmain.Text
         frm.Look_Find_PathFilename = examplefile
 
-        If frm.ShowDialog <> DialogResult.OK Then Return -1
+        Dim frm_result As DialogResult = frm.ShowDialog
         Dim Pathfile As String = frm.TxtPath_Filename.Text
+        frm.Dispose()
+        If frm_result <> DialogResult.OK Then Return -1
         Dim errinfo As String = ""
 
 
@@ -30,7 +32,9 @@ Partial Public Class Class_SP
         Try
 
             Dim frm_gn As New frmdoc_in_out_item_select
-            If frm_gn.ShowDialog = Windows.Forms.DialogResult.Cancel Then Return -1
+            Dim frm_gn_result As Windows.Forms.DialogResult = frm_gn.ShowDialog
+            frm_gn.Dispose()
+            If frm_gn_result = Windows.Forms.DialogResult.Cancel Then Return -1
 
             Dim dt As New DataTable
             dt = ReadExcelToDatatable(Pathfile)
