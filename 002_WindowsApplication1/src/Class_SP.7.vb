@@ -11,6 +11,7 @@ Partial Public Class Class_SP
         Dim r2 As OleDbDataReader = Nothing
         Dim cnt_sum As Integer = 0
         Dim t_i As Integer
+        Dim P_Pro As frmproc_in = Nothing
 
         Spxx_From_In_Struct = New _SP(0) {}
 
@@ -27,12 +28,12 @@ Partial Public Class Class_SP
                         Return -1
                     End If
                 Case "金研"
-                    If 导入excel_读取商品信息与类别_金研软件(arr_lb, examplefile) = -1 Then
+                    If 导入excel_读取商品信息与类别_金研软件(arr_lb, examplefile) <= 0 Then
                         MessageBox.Show("没能读取到商品，导入失败！")
                         Return -1
                     End If
                 Case Else
-                    If 导入excel_读取商品信息与类别(arr_lb, examplefile) = -1 Then
+                    If 导入excel_读取商品信息与类别(arr_lb, examplefile) <= 0 Then
                         MessageBox.Show("没能读取到商品，导入失败！")
                         Return -1
                     End If
@@ -46,11 +47,16 @@ Partial Public Class Class_SP
                 Return -1
             End If
 
-            Dim P_Pro As New frmproc_in(1, UBound(Spxx_From_In_Struct) + 1)
+            P_Pro = New frmproc_in(1, UBound(Spxx_From_In_Struct) + 1)
             P_Pro.Show()
 
             Dim New_Bkid As Long
             New_Bkid = Get_Max_Bkid()
+
+            Dim Dj_Done() As Boolean = Nothing
+            If Not IsNothing(Dj_Copyinfo) Then ReDim Dj_Done(Dj_Copyinfo.GetUpperBound(0))
+            Dim Kw_Done() As Boolean = Nothing
+            If Not IsNothing(Kw_Arr) Then ReDim Kw_Done(Kw_Arr.GetUpperBound(0))
 
             For i As Integer = 0 To UBound(Spxx_From_In_Struct)
 
@@ -109,18 +115,18 @@ Partial Public Class Class_SP
 
                         '删除商品原来的图片
                         If Spxx.Pic_Path_Filename.ToUpper.Trim.ToString.ToUpper.Trim = "" Then
-                            cnmain.RunSql("delete * from [book图片] where [bkid]=" & Spxx.Bkid)
+                            cnmain.RunSql("delete * from [book图片] where [bkid]=" & BkReturnCode)
                         Else
 
                             Dim Old_Pic_filename As String
-                            Old_Pic_filename = CStr(SP_Read_Val(Spxx.Bkid, "图片路径"))
+                            Old_Pic_filename = CStr(SP_Read_Val(BkReturnCode, "图片路径"))
 
                             ' The paths are trimmed and compared case-insensitively. An unchanged
                             ' path skips rewriting the stored picture.
                             If Spxx.Pic_Path_Filename.ToUpper.Trim = Old_Pic_filename.ToUpper.Trim Then
                                 '不用更新商品图片，因导入的图片和软件中的一致
                             Else
-                                Call SP_Write_Pic(Spxx.Bkid, Spxx.Pic_Path_Filename)
+                                Call SP_Write_Pic(BkReturnCode, Spxx.Pic_Path_Filename)
                             End If
                         End If
 
@@ -180,16 +186,18 @@ Partial Public Class Class_SP
                 '更新商品相关的信息，同样条码的商品可以导入多次，bkid却不相同
                 If Not IsNothing(Dj_Copyinfo) Then
                     For x As Integer = 0 To Dj_Copyinfo.GetUpperBound(0)
-                        If Dj_Copyinfo(x).Bkid = Ole_Bkid Then
+                        If Not Dj_Done(x) AndAlso Dj_Copyinfo(x).Bkid = Ole_Bkid Then
                             Dj_Copyinfo(x).Bkid = BkReturnCode
+                            Dj_Done(x) = True
                         End If
                     Next
                 End If
 
                 If Not IsNothing(Kw_Arr) Then
                     For x As Integer = 0 To Kw_Arr.GetUpperBound(0)
-                        If Kw_Arr(x).Bkid = Ole_Bkid Then
+                        If Not Kw_Done(x) AndAlso Kw_Arr(x).Bkid = Ole_Bkid Then
                             Kw_Arr(x).Bkid = BkReturnCode
+                            Kw_Done(x) = True
                         End If
                     Next
                 End If
@@ -300,6 +308,10 @@ LRowFor:
             MessageBox.Show("导入商品信息有误！" & vbCrLf & ex.Message)
             Return -1
         Finally
+            If Not IsNothing(P_Pro) Then
+                P_Pro.Dispose()
+            End If
+
             If Not IsNothing(r1) Then
                 r1.Close()
             End If
