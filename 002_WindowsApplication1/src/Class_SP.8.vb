@@ -247,7 +247,7 @@ xxxxxxxxxxxxxxx2000:
             SqlStr = "delete * from [book批发折扣] where [bkid]=" & Sou_bkid
             CNmain.RunSql(SqlStr.ToString)
 
-            KhDj_Save(NewAdd_Pfjg)
+            If Not KhDj_Save(NewAdd_Pfjg) Then Return False
             Return True
 
         Catch ex As Exception
