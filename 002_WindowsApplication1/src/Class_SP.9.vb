@@ -39,7 +39,7 @@ Partial Public Class Class_SP
 
                 SqlStr = "delete * from [book进货折扣] where [bkid]=" & Sou_bkid
                 CNmain.RunSql(SqlStr.ToString())
-                Gysdj_Save(NewAdd_jhjg)
+                If Not Gysdj_Save(NewAdd_jhjg) Then Return False
 
 
                 Return True
@@ -207,7 +207,7 @@ Partial Public Class Class_SP
                 End If
 
                 If LOA_Int_xskcbz_wsc_sd_no_check = 1 Then
-                    If HY_wxxcx.mdl_wxxcx_hy_para.SD_check_sp_wsc_sd_have_flag(bkid(i)) Then Return True
+                    If HY_wxxcx.mdl_wxxcx_hy_para.SD_check_sp_wsc_sd_have_flag(bkid(i)) Then Continue For
                 End If
 
                 If Spkcsl + SL(i) < 0 Then
@@ -219,7 +219,7 @@ Partial Public Class Class_SP
 
 
                         If SP_cmp_spcj(bkid(i), CK, SPKC_FKC_CheckResult, SPKC_FKC_CheckResult_BKID, True, Spkcsl + SL(i)) > -1 Then
-                            Return True
+                            Continue For
                         End If
 
                     End If
