@@ -10,7 +10,7 @@ Public Class Class_SQLRD_DT_DGV
     ''' <summary>
     ''' Sort direction for the next header click, toggled after each click.
     ''' </summary>
-    Private m_order As String = "ASC"
+    Private m_order As String = " ASC "
     Public T_Dgv As DataGridView = New DataGridView
     Public T_Dt As DataTable = New DataTable
     Public T_SQLreader As System.Data.OleDb.OleDbDataReader
@@ -377,6 +377,7 @@ Public Class Class_SQLRD_DT_DGV
                         Next
                     End If
                     T_Dt.Rows.RemoveAt(P)
+                    P -= 1
                 End If
             Next
         Next
@@ -629,6 +630,11 @@ Public Class Class_SQLRD_DT_DGV
                 Next
                 If isequal = True Then
                     For p As Integer = 0 To DT.Columns.Count - 1
+                        Dim iskey As Boolean = False
+                        For II As Integer = 0 To check_colname_arr.GetUpperBound(0)
+                            If DT.Columns(check_colname_arr(II)).Ordinal = p Then iskey = True
+                        Next
+                        If iskey Then Continue For
                         Console.WriteLine(DT.Columns(p).DataType.ToString)
                         Select Case DT.Columns(p).DataType
                             Case GetType(System.Int64)
