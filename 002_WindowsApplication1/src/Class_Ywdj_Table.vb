@@ -150,7 +150,11 @@ Public Class Class_Ywdj_Table
                 Case GetType(DateTime) ' 日期型给 DBNull
                     Dt_New_Dr.Item(DtCol.ColumnName) = DBNull.Value
                 Case Else ' 文本型给空
-                    Dt_New_Dr.Item(DtCol.ColumnName) = ""
+                    If DbTypeFullName Is GetType(String) Then
+                        Dt_New_Dr.Item(DtCol.ColumnName) = ""
+                    Else
+                        Dt_New_Dr.Item(DtCol.ColumnName) = DBNull.Value
+                    End If
             End Select
         Next
     End Function
@@ -216,6 +220,7 @@ Public Class Class_Ywdj_Table
             Dgv_XH_rewrite(DGV)
             Return True
         Catch ex As Exception
+            DGV.Enabled = True
             MessageBox.Show("删除所有空行失败！" & vbCrLf & ex.Message)
             Return False
         End Try
@@ -316,6 +321,7 @@ Public Class Class_Ywdj_Table
             Call Dgv_XH_rewrite(DGV)
             Return True
         Catch ex As Exception
+            DGV.Enabled = True
             MessageBox.Show("删除产品间的空行失败！" & vbCrLf & ex.Message)
             Return False
         End Try
