@@ -214,6 +214,8 @@ Public Class Class_djj
         Catch ex As Exception
             MsgBox("赠券活动读取失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
+        Finally
+            If Not IsNothing(Rd) Then Rd.Close()
         End Try
     End Function
 
@@ -330,6 +332,8 @@ Public Class Class_djj
         Catch ex As Exception
             MsgBox("赠券活动读取失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return -1
+        Finally
+            If Not IsNothing(Rd) Then Rd.Close()
         End Try
     End Function
 
@@ -433,6 +437,8 @@ Public Class Class_djj
         Catch ex As Exception
             MsgBox("赠券活动读取失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return -1
+        Finally
+            If Not IsNothing(Rd) Then Rd.Close()
         End Try
     End Function
 
@@ -704,7 +710,10 @@ Public Class Class_djj
         CNmain.BeginTransaction()
         Try
             CNmain.RunSql("delete * from 代金券 where 券号码='" & SqlEsc(Sou_Jhm) & "'")
-            Me.Djj_Add()
+            If Not Me.Djj_Add() Then
+                CNmain.Rollback() '出错,回滚
+                Return False
+            End If
             '成功记录日志
             Call Sysrec_Add(Now, OC_Curr_Gh, "更改代金券:原号码:" & Sou_Jhm & ",新号码:" & Me.Djj.Jhm)
 
@@ -1142,6 +1151,8 @@ Public Class Class_djj
         Catch ex As Exception
             MsgBox("领券活动读取失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
+        Finally
+            If Not IsNothing(Rd) Then Rd.Close()
         End Try
     End Function
 
@@ -1219,7 +1230,10 @@ Public Class Class_djj
             Me.Djj.Creat_Ls_djbh = ""
             ' Claimed vouchers are recorded as 零售赠送 and carry no creating sale number.
             Me.Djj.Creat_Sou = "零售赠送"
-            If Not Me.Djj_Add() Then Return False
+            If Not Me.Djj_Add() Then
+                ret_jhm = "代金券增加失败！"
+                Return False
+            End If
             ret_jhm = next_new_jhm
             Return True
         Catch ex As Exception
@@ -1390,6 +1404,8 @@ Public Class Class_djj
         Catch ex As Exception
             MsgBox("登录商城活动读取失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
+        Finally
+            If Not IsNothing(Rd) Then Rd.Close()
         End Try
     End Function
 
