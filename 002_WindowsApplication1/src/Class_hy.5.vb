@@ -34,28 +34,28 @@ Partial Public Class Class_hy
             Hyxx.Chg_Rq = Now.ToString(OC_format_DateTime)
             SqlStr = "update [会员信息] set "
             '这里不能更改 卡内余额，卡内余额只用系统进行更新：
-            SqlStr += "会员卡号='" & Hyxx.Hykh & "'"
-            SqlStr += " , 姓名='" & Hyxx.Xm & "'"
-            SqlStr += " , 拼音字母='" & Get_Py(Hyxx.Xm) & "'"
-            SqlStr += " , 证件号='" & Hyxx.Zjh & "'"
-            SqlStr += " , 联系电话='" & Hyxx.Dh & "'"
-            SqlStr += " , 手机='" & Hyxx.Sj & "'"
-            SqlStr += " , email='" & Hyxx.Email & "'"
+            SqlStr += "会员卡号='" & Replace(Hyxx.Hykh, "'", "''") & "'"
+            SqlStr += " , 姓名='" & Replace(Hyxx.Xm, "'", "''") & "'"
+            SqlStr += " , 拼音字母='" & Replace(Get_Py(Hyxx.Xm), "'", "''") & "'"
+            SqlStr += " , 证件号='" & Replace(Hyxx.Zjh, "'", "''") & "'"
+            SqlStr += " , 联系电话='" & Replace(Hyxx.Dh, "'", "''") & "'"
+            SqlStr += " , 手机='" & Replace(Hyxx.Sj, "'", "''") & "'"
+            SqlStr += " , email='" & Replace(Hyxx.Email, "'", "''") & "'"
             SqlStr += " , 微信会员='" & Hyxx.wxhy & "'"
             SqlStr += " , 微信openid='" & Hyxx.wxopenid & "'"
             SqlStr += " , 微信session_key='" & Hyxx.wxsession_key & "'"
             SqlStr += " , fwh_openid='" & Hyxx.fwh_openid & "'"
             SqlStr += " , 门店名称='" & Hyxx.StoreName & "'"
-            SqlStr += " , qq='" & Hyxx.Qq & "'"
+            SqlStr += " , qq='" & Replace(Hyxx.Qq, "'", "''") & "'"
             SqlStr += " , 出生日期='" & Hyxx.Sr_Disp & "'"
             SqlStr += " , 出生日期年=" & Hyxx.Sr_Year & ""
             SqlStr += " , 出生日期月=" & Hyxx.Sr_Month & ""
             SqlStr += " , 出生日期日=" & Hyxx.Sr_Day & ""
-            SqlStr += " , 联系地址='" & Hyxx.Dz & "'"
+            SqlStr += " , 联系地址='" & Replace(Hyxx.Dz, "'", "''") & "'"
             SqlStr += " , 会员类别='" & Hyxx.Lb & "'"
             SqlStr += " , 允许透支消费上限=" & Hyxx.JE_Allow_TzXf_Sx & ""
             SqlStr += " , 消费验证方式='" & Hyxx.Pass_Check_Mode & "'"
-            SqlStr += " , 卡密码='" & Hyxx.Pass & "'"
+            SqlStr += " , 卡密码='" & Replace(Hyxx.Pass, "'", "''") & "'"
             SqlStr += " , 不享受优惠=" & Hyxx.Noyh_Flag & ""
             SqlStr += " , 折扣=" & Hyxx.Zk & ""
             SqlStr += " , 最后变更日期='" & Hyxx.Chg_Rq.ToString(OC_format_DateTime) & "'"
@@ -77,10 +77,10 @@ Partial Public Class Class_hy
             SqlStr += " , 终止消费时间='" & Hyxx.Xfsj_End.ToString(OC_format_DateTime) & "'"
             SqlStr += " , 停用=" & Hyxx.Stop_Flag & ""
             SqlStr += " , 限购商品=" & Hyxx.Xgsp_Flag & ""
-            SqlStr += " , 推荐人='" & Hyxx.Tjr & "'"
-            SqlStr += " , 学校='" & Hyxx.Xx & "'"
-            SqlStr += " , 年级='" & Hyxx.Nj & "'"
-            SqlStr += " , 班级='" & Hyxx.Bj & "'"
+            SqlStr += " , 推荐人='" & Replace(Hyxx.Tjr, "'", "''") & "'"
+            SqlStr += " , 学校='" & Replace(Hyxx.Xx, "'", "''") & "'"
+            SqlStr += " , 年级='" & Replace(Hyxx.Nj, "'", "''") & "'"
+            SqlStr += " , 班级='" & Replace(Hyxx.Bj, "'", "''") & "'"
             If Hyxx.rqlx <> "农历" Then Hyxx.rqlx = "阳历"
             SqlStr += " , 日期类型='" & Hyxx.rqlx & "'"
 
@@ -111,7 +111,7 @@ Partial Public Class Class_hy
                 CNmain.RunSql(SqlStr.ToString)
             End If
 
-            Hy_Chg_Hykh(Sou_hykh, Hyxx.Hykh)
+            If Hy_Chg_Hykh(Sou_hykh, Hyxx.Hykh) = False Then Throw New Exception("会员卡号更改失败！")
 
             CNmain.Commit()
             Return True
