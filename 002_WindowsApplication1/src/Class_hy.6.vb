@@ -606,6 +606,7 @@ Partial Public Class Class_hy
             dbr.Read()
 
             Sng_Max_Id = OC_DbFiledVal_Ret_StrVal(dbr.Item("会员卡号")).Trim
+            dbr.Close()
 
             Sng_New_Id = OC_Bh_Add_1(Sng_Max_Id)
 
@@ -615,6 +616,12 @@ Partial Public Class Class_hy
                 MessageBox.Show("搜索到的最大卡号 " + Sng_Max_Id + " 的后面不是数字，不能生成新卡号！")
                 Return ""
             End If
+
+            ' The text-wise largest card may not be the numerically largest, so step past any
+            ' number that is already taken.
+            Do While is_Exist_hykh(Sng_New_Id)
+                Sng_New_Id = OC_Bh_Add_1(Sng_New_Id)
+            Loop
 
             Return Sng_New_Id
 
