@@ -406,6 +406,10 @@ Partial Public Class Class_hy
         Catch ex As Exception
             MessageBox.Show("会员的年级升级失败!" & ex.Message)
             Return False
+        Finally
+            If Not IsNothing(RecordReadObj) Then
+                RecordReadObj.Close()
+            End If
         End Try
     End Function
     ''' <summary>
