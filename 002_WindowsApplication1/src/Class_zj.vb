@@ -140,26 +140,26 @@ Public Class Class_zj
             ' Each statement is a separate RunSql call, and nothing here undoes earlier ones if a
             ' later one fails. The parameter texts must match the Case labels in Zjusergroup_read
             ' exactly, or the value reads back as its default.
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍默认借阅天数','" & zjusergroup.Book_default_jy_day.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊默认借阅天数','" & zjusergroup.Qk_default_jy_day.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍默认日租金','" & zjusergroup.Book_default_day_Zj.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊默认日租金','" & zjusergroup.Qk_default_day_Zj.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍非默认日租金折扣','" & zjusergroup.Book_Not_default_day_Zj_ZK.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊非默认日租金折扣','" & zjusergroup.Qk_Not_default_day_Zj_ZK.ToString & "'")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍默认借阅天数','" & zjusergroup.Book_default_jy_day.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊默认借阅天数','" & zjusergroup.Qk_default_jy_day.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍默认日租金','" & zjusergroup.Book_default_day_Zj.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊默认日租金','" & zjusergroup.Qk_default_day_Zj.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍非默认日租金折扣','" & zjusergroup.Book_Not_default_day_Zj_ZK.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊非默认日租金折扣','" & zjusergroup.Qk_Not_default_day_Zj_ZK.ToString & "')")
 
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍最多可借数量','" & zjusergroup.Book_Max_Jy_SL.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊最多可借数量','" & zjusergroup.Qk_Max_Jy_SL.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','合计可外借总数量','" & zjusergroup.Total_Jy_SL.ToString & "'")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍最多可借数量','" & zjusergroup.Book_Max_Jy_SL.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊最多可借数量','" & zjusergroup.Qk_Max_Jy_SL.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','合计可外借总数量','" & zjusergroup.Total_Jy_SL.ToString & "')")
 
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','归还书籍每过期一天罚款','" & zjusergroup.Book_Over_Day_fkje.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','归还期刊每过期一天罚款','" & zjusergroup.Qk_Over_Day_fkje.ToString & "'")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','归还书籍每过期一天罚款','" & zjusergroup.Book_Over_Day_fkje.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','归还期刊每过期一天罚款','" & zjusergroup.Qk_Over_Day_fkje.ToString & "')")
 
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','会员有效期','" & zjusergroup.Hy_valid_day.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','可续借次数','" & zjusergroup.Allow_XJ_times.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','会员可出借最低余额限制','" & zjusergroup.Hy_Min_knye.ToString & "'")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','会员有效期','" & zjusergroup.Hy_valid_day.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','可续借次数','" & zjusergroup.Allow_XJ_times.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','会员可出借最低余额限制','" & zjusergroup.Hy_Min_knye.ToString & "')")
 
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍丢失按原价倍数赔偿','" & zjusergroup.Book_lost_Dj_pc_bs.ToString & "'")
-            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊丢失按原价倍数赔偿','" & zjusergroup.Qk_lost_Dj_pc_bs.ToString & "'")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','书籍丢失按原价倍数赔偿','" & zjusergroup.Book_lost_Dj_pc_bs.ToString & "')")
+            CNmain.RunSql("insert into 租借用户组 (名称,参数,值) values ('" & group_mc & "','期刊丢失按原价倍数赔偿','" & zjusergroup.Qk_lost_Dj_pc_bs.ToString & "')")
 
             Return True
         Catch ex As Exception
