@@ -223,6 +223,7 @@ Public Class ComboBoxTreeView
         AddHandler _treeView.KeyDown, AddressOf treeView_keydown
         treeViewHost = New ToolStripControlHost(_treeView)
         dropDown = New ToolStripDropDown()
+        AddHandler dropDown.Closed, AddressOf dropDown_Closed
 
         dropDown.AutoSize = False
         dropDown.Items.Add(treeViewHost)
@@ -270,6 +271,12 @@ Public Class ComboBoxTreeView
         Me.dropDown.Close()
         disp_downitem_flag = False
     End Sub
+    Private Sub dropDown_Closed(sender As Object, e As ToolStripDropDownClosedEventArgs)
+        ' A click on the box itself keeps the flag so that click only closes the tree.
+        If Not Me.RectangleToScreen(Me.ClientRectangle).Contains(Control.MousePosition) Then
+            disp_downitem_flag = False
+        End If
+    End Sub
     Public Sub treeview_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs)
         Me.Text = TreeView.SelectedNode.Text
     End Sub
@@ -299,6 +306,7 @@ Public Class ComboBoxTreeView
                 RemoveHandler TreeView.AfterSelect, AddressOf treeview_AfterSelect
                 RemoveHandler TreeView.DoubleClick, AddressOf treeView_DoubleClick
                 RemoveHandler TreeView.KeyDown, AddressOf treeView_keydown
+                RemoveHandler dropDown.Closed, AddressOf dropDown_Closed
                 dropDown.Dispose()
                 ' Once this is Nothing, ShowDropDown does nothing.
                 dropDown = Nothing
