@@ -78,7 +78,6 @@ Public Class DBOleDB
             Else
                 Proc_DateSqlStr = SqlStr.Replace("###", "'")
             End If
-            Proc_DateSqlStr = SqlStr.Replace("###", "'")
             ' String.Replace is case-sensitive, so both spellings are listed and "TRUE" stays as
             ' written. It also matches inside names and values.
             Proc_DateSqlStr = Proc_DateSqlStr.Replace("True", "1")
