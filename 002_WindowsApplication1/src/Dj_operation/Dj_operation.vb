@@ -261,7 +261,7 @@ Label_Mark:
                         Sql = "select 结算方式,收取订金-已退订金 as 剩余订金,会员卡号 from 图书预订总表 where 单据编号='" & Djbh(i).Replace("'", "''") & "'"
 
                         CNmain.RunSql(Sql, Dr)
-                        If Not Dr.HasRows Then Return True
+                        If Not Dr.HasRows Then GoTo Label_Mark
                         Dr.Read()
 
                         hykh = OC_DbFiledVal_Ret_StrVal(Dr("会员卡号").ToString)
@@ -316,6 +316,7 @@ Label_Mark:
                     ' Header and detail rows are deleted only after the refund steps for this
                     ' number. Each DELETE runs on its own, so an error leaves earlier numbers
                     ' fully processed.
+Label_Mark:
                     CNmain.RunSql("delete * from  图书预订总表 where 单据编号='" & Djbh(i).Replace("'", "''") & "'")
                     CNmain.RunSql("delete * from  图书预订明细表 where 单据编号='" & Djbh(i).Replace("'", "''") & "'")
                 Next
@@ -703,11 +704,11 @@ Label_Mark:
                     Case YwDj_Type.Pf_zsd
                         query = "select 客户编号 from 批发总表 where 单据编号='" & djbh.Replace("'", "''") & "'"
                     Case YwDj_Type.Pf_ydd
-                        query = "select 客户编号 from 批发待审核单总表 where 单据编号='" & djbh.Replace("'", "''") & " '"
+                        query = "select 客户编号 from 批发待审核单总表 where 单据编号='" & djbh.Replace("'", "''") & "'"
                     Case YwDj_Type.Jh_zsd
-                        query = "select 供应商编号 from 进货总表 where 单据编号='" & djbh.Replace("'", "''") & " '"
+                        query = "select 供应商编号 from 进货总表 where 单据编号='" & djbh.Replace("'", "''") & "'"
                     Case YwDj_Type.Jh_ydd
-                        query = "select 供应商编号 from 进货待审核单总表 where 单据编号='" & djbh.Replace("'", "''") & " '"
+                        query = "select 供应商编号 from 进货待审核单总表 where 单据编号='" & djbh.Replace("'", "''") & "'"
                 End Select
                 CNmain.RunSql(query, dr)
                 If Not dr.HasRows Then Exit Sub
@@ -726,6 +727,8 @@ Label_Mark:
 
             Catch ex As Exception
                 MsgBox("获取单据的单位信息出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+            Finally
+                If Not IsNothing(dr) Then dr.Close()
             End Try
 
         End Sub
