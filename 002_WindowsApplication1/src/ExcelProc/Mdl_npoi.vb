@@ -22,9 +22,6 @@ Module Mdl_npoi
                 FN = SFD.FileName
             End If
 
-            ' FileMode.Create truncates any existing file as soon as it is opened, before the
-            ' sheet is built.
-            Dim FS As New FileStream(FN, FileMode.Create, FileAccess.Write)
             Dim workbook = New NPOI.HSSF.UserModel.HSSFWorkbook
             Dim ms As New System.IO.MemoryStream
 
@@ -69,9 +66,15 @@ Module Mdl_npoi
             workbook = Nothing
 
             Dim bytes As Byte() = ms.ToArray()
-            FS.Write(bytes, 0, bytes.Length)
-            FS.Flush()
-            FS.Close()
+            ' FileMode.Create truncates any existing file as soon as it is opened, after the
+            ' sheet is built.
+            Dim FS As New FileStream(FN, FileMode.Create, FileAccess.Write)
+            Try
+                FS.Write(bytes, 0, bytes.Length)
+                FS.Flush()
+            Finally
+                FS.Close()
+            End Try
             FS = Nothing
             Return FN
         Catch ex As Exception
@@ -89,10 +92,11 @@ Module Mdl_npoi
                 If OFD.ShowDialog <> DialogResult.OK Then Return Nothing
                 XlsFN = OFD.FileName
             End If
-            Dim fs As New FileStream(XlsFN, FileMode.Open)
+            Dim fs As New FileStream(XlsFN, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             Dim ext As String = Path.GetExtension(XlsFN)
 
             Dim workbook As NPOI.SS.UserModel.IWorkbook
+            Try
             Select Case ext.ToUpper
                 Case ".xls".ToUpper
                     workbook = New NPOI.HSSF.UserModel.HSSFWorkbook(fs) '2003
@@ -104,8 +108,10 @@ Module Mdl_npoi
                     fs.Close()
                     Return Nothing
             End Select
-            ' The workbook constructors read the stream fully, so the stream can be closed here.
-            fs.Close()
+            Finally
+                ' The workbook constructors read the stream fully, so the stream can be closed here.
+                fs.Close()
+            End Try
 
             Dim sheet As NPOI.SS.UserModel.ISheet = workbook.GetSheetAt(0)
             Dim table As New DataTable
@@ -115,7 +121,7 @@ Module Mdl_npoi
             For i As Integer = headerRow.FirstCellNum To cellCount - 1
                 ' Row 0 supplies the column names, and a duplicate name makes Columns.Add throw,
                 ' which returns Nothing.
-                Dim column As New DataColumn(headerRow.GetCell(i).StringCellValue)
+                Dim column As New DataColumn(If(headerRow.GetCell(i) Is Nothing, "", headerRow.GetCell(i).ToString()))
                 table.Columns.Add(column)
             Next
 
@@ -131,7 +137,7 @@ Module Mdl_npoi
                         If Not IsNothing(row.GetCell(r)) Then
                             ' All columns are created as String columns, so every cell value is
                             ' stored as its ToString text.
-                            dataRow(r) = row.GetCell(r).ToString()
+                            dataRow(r - headerRow.FirstCellNum) = row.GetCell(r).ToString()
                         End If
                     Next
                 End If
