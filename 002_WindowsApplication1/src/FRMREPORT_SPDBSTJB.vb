@@ -173,6 +173,7 @@ Public Class frmreport_spdbstjb
             ' product details are joined on. This gives one row per product.
             sqlstr &= " group by bkid"
             sqlstr = "select bookinfo.bkid,条形码,品名,类别,单位,bookinfo.单价,dbs.数量 from (" & sqlstr & ") as dbs left join bookinfo on  dbs.bkid=bookinfo.bkid "
+            GotWhere = False
             If Find_SP_Window_FLag = True Then
                 SQLquery_Find = UC_find_windows_sp1.Get_SQLstr("", "")
             End If
