@@ -51,8 +51,8 @@ Namespace Fastreport_Prn
 
                 Dim d As DataRow = DT.NewRow
 
-                For j = 0 To DT.Columns.Count - 1
-                    d(j) = dgv.Rows(i).Cells(j).FormattedValue
+                For j = 0 To dgv.Columns.Count - 1
+                    d(DT.Columns.Count - dgv.Columns.Count + j) = dgv.Rows(i).Cells(j).FormattedValue
                 Next
                 DT.Rows.Add(d)
             Next
