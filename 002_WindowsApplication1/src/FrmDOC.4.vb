@@ -188,11 +188,10 @@ Partial Public Class FrmDOC
         SP.Spxx.Kczx_bkid = OC_DbFiledVal_Ret_LongVal(lbkczxbkid.Text)
         SP.Spxx.Kcsl = 0
         With DGVkcsl
-            If .RowCount > 0 Then
+            If .RowCount > 1 Then
 
-                ' The loop stops at RowCount - 2, so the grid's last row is never copied. With
-                ' exactly one row the loop body does not run and SP.KcTable keeps whatever it held
-                ' before.
+                ' The loop stops at RowCount - 2, so the grid's last row is never copied. A grid
+                ' with exactly one row is treated like an empty one.
                 For i = 0 To .RowCount - 2
                     If i = 0 Then
                         ' The first row re-creates the array, dropping earlier contents; each
@@ -346,11 +345,11 @@ Partial Public Class FrmDOC
 
 
             _Bkid = SP.SP_Add("增加商品", True, 0)
-            UC_imglist1.save(_Bkid.ToString, _Bkid.ToString)
             If _Bkid = 0 Then
                 Me.Cursor = Cursors.Default
                 Return 0
             Else
+                UC_imglist1.save(_Bkid.ToString, _Bkid.ToString)
                 Dim tic As New oceanlib.Class_oceanlib
                 ' Runs only once the add has returned a nonzero Bkid.
                 tic.add_bk(SP.Spxx)
@@ -422,7 +421,7 @@ Partial Public Class FrmDOC
 #Region "选择商品"
 
     Private Sub BtnSelect_spbh_Click(sender As Object, e As EventArgs) Handles BtnSelect_spbh.Click
-        Dim LC_Form As frmDoc_Find
+        Dim LC_Form As frmDoc_Find = Nothing
         Try
             LC_Form = New frmDoc_Find
             If LC_Form Is Nothing OrElse LC_Form.IsDisposed Then
@@ -442,9 +441,12 @@ Partial Public Class FrmDOC
                 Call Load_Spxx(LC_Form.Select_SP_2(0), False)
                 Cur_skip()
             End If
-            LC_Form.Dispose()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         Finally
+            If LC_Form IsNot Nothing Then
+                LC_Form.Dispose()
+            End If
             TxtTxm.Focus()
         End Try
     End Sub
