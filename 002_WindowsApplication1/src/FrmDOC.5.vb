@@ -383,6 +383,7 @@ RESTART:
             Call Load_Spxx_dgvkcsl(bkid)
             Txtcbj.Text = frmDoc_Chgkcsl1.Txtcbj.Text
         End If
+        frmDoc_Chgkcsl1.Dispose()
     End Sub
     Private Sub Timelivdog_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timelivdog.Tick
         Call MyLiv.living.Check_Liv_Flag(True)
