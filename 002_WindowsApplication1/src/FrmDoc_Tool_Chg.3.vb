@@ -28,6 +28,8 @@ Partial Public Class FrmDoc_Tool_Chg
 
         cmbzk.Items.Add("批发折扣1")
         cmbzk.Items.Add("批发折扣2")
+        cmbzk.Items.Add("批发折扣3")
+        cmbzk.Items.Add("批发折扣4")
         cmbzk.Items.Add("最低批发折扣")
         cmbzk.Items.Add("进货折扣")
         cmbzk.Items.Add("会员折扣")
@@ -338,9 +340,8 @@ Partial Public Class FrmDoc_Tool_Chg
                             MsgBox("单价录入有误！", MsgBoxStyle.Critical)
                             Exit Sub
                         End If
-                        ' Only negative values are rejected; zero passes and sets the target price
-                        ' to 0.
-                        If CDec(txtchgdj_zk.Text) < 0 Then
+                        ' Zero and negative values are rejected.
+                        If CDec(txtchgdj_zk.Text) <= 0 Then
                             MessageBox.Show("折扣要求大于0")
                             Exit Sub
                         End If
