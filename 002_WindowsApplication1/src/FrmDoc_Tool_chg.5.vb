@@ -96,6 +96,7 @@ Partial Public Class FrmDoc_Tool_Chg
 
         frm_find.WindowState = FormWindowState.Normal
         frm_find.ShowDialog()
+        frm_find.Dispose()
     End Sub
 
     '按品名中的内容替换
@@ -276,7 +277,9 @@ int_next:
         frmsel = New Frmselect_window
         frmsel.btnall.Text = "所有商品"
         frmsel.btnselect.Text = "选中的商品"
-        Return frmsel.ShowDialog()
+        Dim sel_result As Integer = CInt(frmsel.ShowDialog())
+        frmsel.Dispose()
+        Return sel_result
     End Function
 
     ''' <summary>
