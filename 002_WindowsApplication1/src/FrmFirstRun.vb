@@ -29,6 +29,7 @@ Public Class FrmFirstRun
         ' information part of the form.
         MyFrm.Height = MyFrm.Height - MyFrm.PanJQBH.Height - MyFrm.PanDbType.Height
         MyFrm.ShowDialog()
+        MyFrm.Dispose()
     End Sub
     Private Sub btnsetgsxx_db_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsetgsxx_db.Click
 
@@ -61,6 +62,7 @@ Public Class FrmFirstRun
     Private Sub BtnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAbout.Click
         Dim ShowStoreInfo As New frmabout
         ShowStoreInfo.ShowDialog()
+        ShowStoreInfo.Dispose()
     End Sub
 
     Public Close_Exit_System_Flag As Boolean = False '关闭窗体时，关闭整个系统的标志
