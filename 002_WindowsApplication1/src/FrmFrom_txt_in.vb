@@ -133,9 +133,9 @@ Public Class FrmFrom_txt_in
                     ' Split takes Char separators, so only the first character of jgf is used. All
                     ' three choices are one character long.
                     ArrayLine = line.Split(jgf)
-                    ' Lines with fewer than two fields, blank lines included, are skipped and do
-                    ' not advance Rec_num.
-                    If ArrayLine.GetUpperBound(0) < 1 Then
+                    ' Lines with fewer than two fields are skipped and do not advance Rec_num,
+                    ' except in the barcode-only layout. Blank lines are always skipped.
+                    If ArrayLine.GetUpperBound(0) < 1 AndAlso Not (Cmbstyle.Text = "条形码" AndAlso line <> "") Then
                     Else
                         Rec_num = Rec_num + 1
                         ReDim Preserve Bkid(Rec_num)
