@@ -166,6 +166,7 @@ Public Class FrmFrom_xls_in
             ' passed to it.
             frm.Disp_Excel_Pre_Read(Rec_num, Txm, SL, ZK)
             frm.ShowDialog()
+            frm.Dispose()
 
         End If
 
