@@ -174,7 +174,7 @@ Public Class FrmKcpd_Find
     Private Sub DGV_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Then
             If BtnSelect_djbh.Visible Then
-
+                If Not Check_Btn_Allow() Then Exit Sub
                 If Ret_djbh() Then
                     DialogResult = Windows.Forms.DialogResult.OK
                 Else
@@ -664,6 +664,7 @@ Public Class FrmKcpd_Find
     Private Sub btnprn_mult_Click(sender As Object, e As EventArgs) Handles btnprn_mult.Click
         Dim frmprndj_mult As New Frmprndj_mult()
         frmprndj_mult.ShowDialog()
+        frmprndj_mult.Dispose()
     End Sub
 
     Private Sub btnchgbz_Click(sender As Object, e As EventArgs) Handles btnchgbz.Click
@@ -673,8 +674,12 @@ Public Class FrmKcpd_Find
         If Not Check_JZ_Date(Select_rq(0)) Then Exit Sub
 
         Dim F_frm_input_chg_bz As New frminput_chg_bz()
-        If Not F_frm_input_chg_bz.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) Then Exit Sub
+        If Not F_frm_input_chg_bz.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) Then
+            F_frm_input_chg_bz.Dispose()
+            Exit Sub
+        End If
         If F_frm_input_chg_bz.ShowDialog = Windows.Forms.DialogResult.OK Then Find_sp("sql")
+        F_frm_input_chg_bz.Dispose()
 
     End Sub
 
@@ -690,6 +695,7 @@ Public Class FrmKcpd_Find
                 Find_sp("sql")
 
             End If
+            F.Dispose()
 
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
