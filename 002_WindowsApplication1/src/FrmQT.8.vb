@@ -4,9 +4,9 @@ Partial Public Class frmqt
     Inherits System.Windows.Forms.Form
 
     Private Function Chg_JYZK() As Boolean
-        Dim frmZk As frmqt_chg_zdzk
+        Dim frmZk As frmqt_chg_zdzk = Nothing
         Dim oldJe, oldSl, newZk As Decimal
-        Dim frmPwd As frmenter
+        Dim frmPwd As frmenter = Nothing
         Dim row As DataGridViewRow
         Try
             ' Without the right, a password dialog must return OK or nothing changes.
@@ -59,15 +59,17 @@ Partial Public Class frmqt
             MessageBox.Show("整单打折失败！" & vbCrLf & ex.Message)
             Return False
         Finally
+            If frmZk IsNot Nothing Then frmZk.Dispose()
+            If frmPwd IsNot Nothing Then frmPwd.Dispose()
             txtbhtm.Focus()
         End Try
     End Function
 
     Private Sub btnjygq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnjygq.Click, MnuJygq.Click
-        Dim frmGq As frmqt_jygq
+        Dim frmGq As frmqt_jygq = Nothing
         Dim recNum As Long
         Dim rec As MyQTLS.Mdl_QTLS._JYGQ_REC
-        Dim frmPwd As frmenter
+        Dim frmPwd As frmenter = Nothing
         Dim i As Integer
         Try
             ' An empty sale is never parked, so the array below always has at least one slot.
@@ -87,6 +89,9 @@ Partial Public Class frmqt
             frmGq = New frmqt_jygq
             frmGq.lbhjje.Text = txthjje.Text
             frmGq.lbhjsl.Text = txthjsl.Text
+            If Not (frmGq.ShowDialog() = DialogResult.OK) Then
+                Exit Sub
+            End If
             rec = New MyQTLS.Mdl_QTLS._JYGQ_REC
             ' Upper bound Count - 1 gives one slot per grid row.
             ReDim rec.Add_Row_Field(DGV.Rows.Count - 1)
@@ -125,13 +130,15 @@ Partial Public Class frmqt
             Clear_Val(False)
         Catch ex As Exception
         Finally
+            If frmGq IsNot Nothing Then frmGq.Dispose()
+            If frmPwd IsNot Nothing Then frmPwd.Dispose()
             ' Focus returns to the entry box only when the form and box can take it.
             If Me.Visible And txtbhtm.Enabled And txtbhtm.Visible Then txtbhtm.Focus()
         End Try
     End Sub
 
     Private Sub btnjytc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnjytc.Click, Mnujytc.Click
-        Dim frmTc As frmqt_jytc
+        Dim frmTc As frmqt_jytc = Nothing
         Dim recNum As Long
         Dim rec As MyQTLS.Mdl_QTLS._JYGQ_REC
         Dim recNumCancel As Long
@@ -176,13 +183,14 @@ Partial Public Class frmqt
             Str_Jygq_Num = "有" & recNum.ToString() & "笔挂单"
         Catch ex As Exception
         Finally
+            If frmTc IsNot Nothing Then frmTc.Dispose()
             If Me.Visible And txtbhtm.Enabled And txtbhtm.Visible Then txtbhtm.Focus()
         End Try
     End Sub
 
     Private Sub BtnRe_Prn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRe_Prn.Click, MnuRe_Prn.Click
-        Dim frmRePrn As frmqt_RePrn
-        Dim frmPwd As frmenter
+        Dim frmRePrn As frmqt_RePrn = Nothing
+        Dim frmPwd As frmenter = Nothing
         Dim idx As Integer
         Try
             If Not MyYgxx.Mdl_相关函数_员工.OC_Check_Ygqx("零售_重复打印小票", False, "") Then
@@ -203,6 +211,8 @@ Partial Public Class frmqt
             Next
         Catch ex As Exception
         Finally
+            If frmRePrn IsNot Nothing Then frmRePrn.Dispose()
+            If frmPwd IsNot Nothing Then frmPwd.Dispose()
             If Me.Visible And txtbhtm.Enabled And txtbhtm.Visible Then txtbhtm.Focus()
         End Try
     End Sub
