@@ -279,6 +279,8 @@ Public Class FrmReport_StoreName_Run_State
             Me.Cursor = Cursors.Default
             MessageBox.Show("统计出错！" & vbCrLf & vbCrLf & ex.Message)
             Disp_Kdl = False
+        Finally
+            If Not IsNothing(My_DataReader) Then My_DataReader.Close()
         End Try
 
     End Function
@@ -552,6 +554,8 @@ Public Class FrmReport_StoreName_Run_State
             Me.Cursor = Cursors.Default
             MessageBox.Show("统计出错！" & vbCrLf & vbCrLf & ex.Message)
             Disp_splb_simp = False
+        Finally
+            If Not IsNothing(My_DataReader) Then My_DataReader.Close()
         End Try
 
     End Function
@@ -669,6 +673,8 @@ Public Class FrmReport_StoreName_Run_State
             Me.Cursor = Cursors.Default
             MessageBox.Show("统计出错！" & vbCrLf & vbCrLf & ex.Message)
             Disp_splb = False
+        Finally
+            If Not IsNothing(My_DataReader) Then My_DataReader.Close()
         End Try
 
     End Function
@@ -774,11 +780,15 @@ Public Class FrmReport_StoreName_Run_State
         Dim Kdl_Sp_Sql As String = ""
 
         Dim Frmsp As FrmDoc_Select = New FrmDoc_Select
-        If Not Frmsp.ShowDialog = Windows.Forms.DialogResult.OK Then Exit Sub
+        If Not Frmsp.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Frmsp.Dispose()
+            Exit Sub
+        End If
 
         ' The returned condition is placed after "where" on bookinfo in Disp_Kdl. An empty result
         ' makes Disp_Kdl sum whole documents instead.
         Kdl_Sp_Sql = Frmsp.UC_find_windows_sp1.Get_SQLstr(cmbStoreName.Text, "")
+        Frmsp.Dispose()
 
         Call Disp_Kdl(Kdl_Sp_Sql)
 
