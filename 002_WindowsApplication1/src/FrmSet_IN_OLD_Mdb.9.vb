@@ -18,7 +18,7 @@ Partial Public Class FrmSet_In_old_mdb
         Try
             If Not IsNothing(OleDr_Mx) Then OleDr_Mx.Close()
             ' The count uses the same status and date filter as the row query, so 总数 matches the
-            ' rows read unless the join below repeats headers.
+            ' rows read.
             olddb.RunSql("select count(*) as spnum from 进货预订单总表  where 状态 = '有效' and  日期 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###", OleDr_Mx)
             OleDr_Mx.Read()
             dr = dt.NewRow
@@ -30,11 +30,10 @@ Partial Public Class FrmSet_In_old_mdb
             dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - 1).Cells(0)
 
             '记录单号的分发仓库
-            Endstr = "select distinct 进货单编号,分发仓库 from 进货预订单明细表 "
-            ' The left join pairs each header with every distinct 分发仓库 used by its lines. A header
-            ' whose lines use two warehouses is read and added twice, so 进度 can end above the 总数
-            ' counted from the header table alone.
-            Endstr = "select zb.*,mx.分发仓库 from 进货预订单总表 as zb left join (" & Endstr & ") as mx on zb.进货单编号 = mx.进货单编号  where zb.状态 = '有效' and  zb.日期 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###"
+            Endstr = "select 进货单编号,min(分发仓库) as ffck from 进货预订单明细表 group by 进货单编号 "
+            ' The left join pairs each header with one 分发仓库 of its lines, the lowest name, so a
+            ' header whose lines use two warehouses is still read and added once.
+            Endstr = "select zb.*,mx.ffck as 分发仓库 from 进货预订单总表 as zb left join (" & Endstr & ") as mx on zb.进货单编号 = mx.进货单编号  where zb.状态 = '有效' and  zb.日期 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###"
             If Not IsNothing(OleDr_Mx) Then OleDr_Mx.Close()
             olddb.RunSql(Endstr, OleDr_Mx)
             While OleDr_Mx.Read
@@ -51,7 +50,7 @@ Partial Public Class FrmSet_In_old_mdb
                     Dim kcd As New MyDJ._DJStruct_Jhd_ZB
                     kcd.djbh = OleDr_Mx("进货单编号").ToString
                     kcd.ck = ""
-                    kcd.ck = OleDr_Mx("分发仓库")
+                    kcd.ck = OleDr_Mx("分发仓库").ToString
                     kcd.djbz = OleDr_Mx("备注").ToString
                     kcd.drlsh = OC_DbFiledVal_Ret_IntegetVal(OleDr_Mx("当日流水号"))
                     kcd.fkqx_date = OleDr_Mx("付款期限")
@@ -253,11 +252,11 @@ Partial Public Class FrmSet_In_old_mdb
             dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - 1).Cells(0)
 
             '记录单号的所用仓库
-            Endstr = "select distinct 批发单编号,仓库 from 批发明细表 "
-            ' The left join pairs each header with every distinct 仓库 used by its lines. A header
-            ' spread over two warehouses is added twice, and a header with no lines gets an empty
-            ' ck through ToString.
-            Endstr = "select zb.*,mx.仓库 from 批发总表 as zb left join (" & Endstr & ") as mx on zb.批发单编号 = mx.批发单编号  where  zb.状态 = '有效' and  zb.日期 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###"
+            Endstr = "select 批发单编号,min(仓库) as ffck from 批发明细表 group by 批发单编号 "
+            ' The left join pairs each header with one 仓库 of its lines, the lowest name, so a header
+            ' spread over two warehouses is added once, and a header with no lines gets an empty ck
+            ' through ToString.
+            Endstr = "select zb.*,mx.ffck as 仓库 from 批发总表 as zb left join (" & Endstr & ") as mx on zb.批发单编号 = mx.批发单编号  where  zb.状态 = '有效' and  zb.日期 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###"
 
             If Not IsNothing(OleDr_Mx) Then OleDr_Mx.Close()
             olddb.RunSql(Endstr, OleDr_Mx)
