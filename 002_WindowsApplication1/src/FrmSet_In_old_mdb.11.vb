@@ -173,7 +173,7 @@ Partial Public Class FrmSet_In_old_mdb
             Dim old_book_id As Long = -1
 
             If Not IsNothing(dr02) Then dr02.Close()
-            olddb.RunSql("select 单据编号,时间,时间time,仓库,内容,会员卡号,结算方式,工号,机器编号,合计成本价,合计码洋,合计金额,客户给付,找零金额,备注 from 零售记录 where 时间 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###  ", dr02)
+            olddb.RunSql("select 单据编号,时间,时间time,仓库,内容,会员卡号,结算方式,工号,机器编号,合计成本价,合计码洋,合计金额,客户给付,找零金额,备注 from 零售记录 where 时间 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###  order by 单据编号", dr02)
 
             Dim djno As String = ""
 
@@ -387,9 +387,9 @@ Labnext:
                 DJ.Pdqsl = CDec(dr03("盘点前"))
                 DJ.Pdqmy = bkid * DJ.Pdqsl
                 DJ.Pdqsy = DJ.Cbdj * DJ.Pdqsl
-                ' Difference is before minus counted. For example, 10 before and 8 counted give
-                ' Yksl 2 and Yksy 2 × Cbdj.
-                DJ.Yksl = DJ.Pdqsl - DJ.sl
+                ' Difference is counted minus before. For example, 10 before and 8 counted give
+                ' Yksl -2 and Yksy -2 × Cbdj.
+                DJ.Yksl = DJ.sl - DJ.Pdqsl
                 DJ.Ykmy = bkid * DJ.Yksl
                 DJ.Yksy = DJ.Cbdj * DJ.Yksl
                 DJ.bz = ""
