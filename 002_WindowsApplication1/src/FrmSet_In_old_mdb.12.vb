@@ -229,7 +229,7 @@ Partial Public Class FrmSet_In_old_mdb
                 T_sp.Kcdtb.StoreName = Mdl_全局变量.OC_Curr_StoreName
                 T_sp.Kcdtb.Jqbh = Mdl_全局变量.OC_Curr_jqbh
                 T_sp.Kcdtb.Zk = 1
-                T_sp.Kcdtb.Zhdj = o1.bysy
+                T_sp.Kcdtb.Zhdj = o1.Cbdj
 
 
                 T_sp.kcdtb_add(T_sp.Kcdtb)
