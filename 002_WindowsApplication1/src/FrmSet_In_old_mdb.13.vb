@@ -66,12 +66,16 @@ Partial Public Class FrmSet_In_old_mdb
         ' supplier wins.
         sql = "select zk.bkid,gys.供应商 as gysmc from book进货折扣 as zk left join 供应商信息 as gys on zk.供应商编号=gys.供应商编号 order by zk.id"
         CNmain.RunSql(sql, dr)
-        While dr.Read
-            gysmc = OC_DbFiledVal_Ret_StrVal(dr("gysmc"))
+        Try
+            While dr.Read
+                gysmc = OC_DbFiledVal_Ret_StrVal(dr("gysmc"))
 
-            ' Doubling quotes keeps the name inside the SQL literal.
-            CNmain.RunSql("update bookinfo set 其它属性2='" & Replace(gysmc, "'", "''") & "' where bkid=" & dr("bkid"))
-        End While
+                ' Doubling quotes keeps the name inside the SQL literal.
+                CNmain.RunSql("update bookinfo set 其它属性2='" & Replace(gysmc, "'", "''") & "' where bkid=" & dr("bkid"))
+            End While
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+        End Try
 
     End Sub
 
