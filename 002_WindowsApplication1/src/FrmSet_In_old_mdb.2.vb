@@ -230,6 +230,8 @@ Partial Public Class FrmSet_In_old_mdb
             Me.Cursor = Cursors.Default
             MessageBox.Show("导入操作失败！" & vbCrLf & ex.Message)
         Finally
+            Me.Cursor = Cursors.Default
+            btnStartIn.Enabled = True
             If IsNothing(RD1) = False Then RD1.Close()
             ' Finally still runs after an Exit Sub inside Try, so the old database is closed on
             ' every path, including the early exits.
