@@ -158,6 +158,7 @@ Partial Public Class FrmSet_In_old_mdb
                 End If
             Loop
 
+            If Not IsNothing(dr) Then dr.Close()
             olddb.RunSql("select count(*) as spnum from 进出货方式 ", dr)
             dr.Read()
             Me.dr = dt.NewRow
