@@ -184,8 +184,7 @@ Partial Public Class FrmSet_In_old_mdb
         Try
 
             If Not IsNothing(dr_jhzb) Then dr_jhzb.Close()
-            ' Headers are counted alone. The row query below can give one header more than once,
-            ' once per warehouse.
+            ' Headers are counted alone. The row query below gives each header once.
             olddb.RunSql("select count(*) as spnum from 进货总表  where 状态 = '有效' and  日期 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###", dr_jhzb)
             dr_jhzb.Read()
             dr = dt.NewRow
@@ -196,10 +195,10 @@ Partial Public Class FrmSet_In_old_mdb
             dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - 1).Cells(0)
 
 
-            sqlstr2 = "select distinct 进货单编号,分发仓库 from 进货明细表 "
-            ' The warehouse comes from the header's distinct lines. A header with lines in two
-            ' warehouses gives two rows.
-            sqlstr2 = "select zb.*,mx.分发仓库 from 进货总表 as zb left join (" & sqlstr2 & ") as mx on zb.进货单编号 = mx.进货单编号  where zb.状态 = '有效' and  zb.日期 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###"
+            sqlstr2 = "select 进货单编号,min(分发仓库) as ffck from 进货明细表 group by 进货单编号 "
+            ' The warehouse comes from the header's lines. A header with lines in two warehouses
+            ' still gives one row, with the lowest warehouse name.
+            sqlstr2 = "select zb.*,mx.ffck as 分发仓库 from 进货总表 as zb left join (" & sqlstr2 & ") as mx on zb.进货单编号 = mx.进货单编号  where zb.状态 = '有效' and  zb.日期 >= ###" & DTPrq.Value.ToString(OC_format_DateTime) & "###"
 
             If Not IsNothing(dr_jhzb) Then dr_jhzb.Close()
             olddb.RunSql(sqlstr2, dr_jhzb)
@@ -221,9 +220,7 @@ Partial Public Class FrmSet_In_old_mdb
                     zbstr.djbh = dr_jhzb.Item("进货单编号").ToString
 
                     zbstr.ck = ""
-                    ' A header with no lines gets a null here from the left join. That throws, so
-                    ' the header is logged and skipped.
-                    zbstr.ck = dr_jhzb("分发仓库")
+                    zbstr.ck = dr_jhzb("分发仓库").ToString
 
                     zbstr.djbz = dr_jhzb.Item("备注").ToString
                     zbstr.drlsh = OC_DbFiledVal_Ret_IntegetVal(dr_jhzb.Item("当日流水号"))
