@@ -104,23 +104,6 @@ Public Class FrmSet_gsxx
             Exit Sub
         End If
 
-
-        LOC_Str_gsmc = Me.txtgsmc.Text
-        LOC_Str_gslxr = Me.txtlxr.Text
-        LOC_Str_gsdh = Me.txtdh.Text
-        LOC_Str_gssj = Me.txtsj.Text
-        LOC_Str_gscz = Me.txtcz.Text
-        LOC_Str_gshttp = Me.txthttp.Text
-        LOC_Str_gse_mail = Me.txtemail.Text
-        LOC_Str_gskhh = Me.txtkhh.Text
-        LOC_Str_gszh = Me.txtzh.Text
-        LOC_Str_gssh = Me.txtsh.Text
-        LOC_Str_gsdz = Me.txtdz.Text
-
-
-        OC_Curr_jqbh = Me.cmbjqbh.Text
-
-
         Cur_DbType = LOC_Str_DbType
         New_DbType = ""
         If Me.optdbtype_MDB.Checked Then
@@ -137,6 +120,23 @@ Public Class FrmSet_gsxx
                 Exit Sub
             End If
         End If
+
+
+        LOC_Str_gsmc = Me.txtgsmc.Text
+        LOC_Str_gslxr = Me.txtlxr.Text
+        LOC_Str_gsdh = Me.txtdh.Text
+        LOC_Str_gssj = Me.txtsj.Text
+        LOC_Str_gscz = Me.txtcz.Text
+        LOC_Str_gshttp = Me.txthttp.Text
+        LOC_Str_gse_mail = Me.txtemail.Text
+        LOC_Str_gskhh = Me.txtkhh.Text
+        LOC_Str_gszh = Me.txtzh.Text
+        LOC_Str_gssh = Me.txtsh.Text
+        LOC_Str_gsdz = Me.txtdz.Text
+
+
+        OC_Curr_jqbh = Me.cmbjqbh.Text
+
         ' Assigned before write_gsxx so that the new type is the one written out.
         LOC_Str_DbType = New_DbType
         If LOC_Int_first_run = 0 Then
