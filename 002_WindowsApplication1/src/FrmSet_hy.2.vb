@@ -227,8 +227,8 @@ Partial Public Class frmset_hy
 
 
             cmbjffb_month_num.Items.Clear()
-            ' The month list offers 1 to 30.
-            For i = 1 To 30
+            ' The month list offers 1 to 31.
+            For i = 1 To 31
                 cmbjffb_month_num.Items.Add(i.ToString())
             Next
             cmbjffb_month_num.Text = "1"
