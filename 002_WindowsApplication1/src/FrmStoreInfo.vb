@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports System
+Imports System.Collections.Generic
 Imports System.Drawing.Printing
 Imports System.Text
 Imports System.Data.OleDb
@@ -110,7 +111,12 @@ Public Class FrmStoreInfo
         Dim ColName As String = DGV.Columns(e.ColumnIndex).Name.ToString
         Select Case ColName
             Case "名称", "编号"
-                DGV.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString()) '检验是否有中英文逗号，隔开的逗号 ， ,
+                ' The adjusted text goes to the editor while editing, since the commit takes the editor's text.
+                If DGV.IsCurrentCellInEditMode AndAlso DGV.EditingControl IsNot Nothing Then
+                    DGV.EditingControl.Text = OC_Str_Rules(e.FormattedValue.ToString())
+                Else
+                    DGV.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString()) '检验是否有中英文逗号，隔开的逗号 ， ,
+                End If
         End Select
 
 
@@ -156,6 +162,7 @@ Public Class FrmStoreInfo
 
     Private Function _Save(ByVal Prompt_Falg As Boolean) As Boolean
         Dim Bh As String, Mc As String, OldMc As String
+        Dim PendingSql As New List(Of String)
         Dim SQLreader As OleDb.OleDbDataReader = Nothing
 
         Me.Cursor = Cursors.WaitCursor
@@ -183,7 +190,7 @@ Public Class FrmStoreInfo
                     '--删除门店
                     If Not IsNothing(SQLreader) Then SQLreader.Close()
                     SqlStr = New System.Text.StringBuilder
-                    SqlStr.Append("delete * from [门店信息] where [名称]='").Append(SqlText(OldMc)).Append("'")
+                    SqlStr.Append("delete * from [门店信息] where [名称]='").Append(SqlText(OldMc)).Append("' and [顺序]=-1")
                     CNmain.RunSql(SqlStr.ToString())
                     SqlStr = New System.Text.StringBuilder
                     SqlStr.Append("delete * from [分店价格表] where [门店名称]='").Append(SqlText(OldMc)).Append("'")
@@ -241,24 +248,34 @@ Public Class FrmStoreInfo
                     TableCount += 1 : TableNames(TableCount) = "会员积分表"
                     TableCount += 1 : TableNames(TableCount) = "仓库信息"
 
+                    ' Related records first move to a per-row placeholder name; the new names are
+                    ' set after all rows are processed, so swapped or chained names stay apart.
+                    Dim TempMc As String = ChrW(1) & I.ToString()
                     For J As Integer = 1 To TableCount
                         SqlStr = New System.Text.StringBuilder
                         ' Every listed table must have a [门店名称] column, or the whole save rolls
                         ' back.
-                        SqlStr.Append("update [").Append(TableNames(J)).Append("] set [门店名称]='").Append(SqlText(Mc)).Append("' where [门店名称]='").Append(SqlText(OldMc)).Append("'")
+                        SqlStr.Append("update [").Append(TableNames(J)).Append("] set [门店名称]='").Append(SqlText(TempMc)).Append("' where [门店名称]='").Append(SqlText(OldMc)).Append("'")
                         CNmain.RunSql(SqlStr.ToString())
+                        PendingSql.Add("update [" & TableNames(J) & "] set [门店名称]='" & SqlText(Mc) & "' where [门店名称]='" & SqlText(TempMc) & "'")
                     Next
 
                     SqlStr = New System.Text.StringBuilder
                     ' Only a range that is exactly one store wrapped in colons, e.g. ":A:", is
                     ' rewritten. Ranges naming several stores are left as they are.
-                    SqlStr.Append("update [").Append("零售活动").Append("] set [活动范围]=':").Append(SqlText(Mc)).Append(":' where [活动范围]=':").Append(SqlText(OldMc)).Append(":'")
+                    SqlStr.Append("update [").Append("零售活动").Append("] set [活动范围]=':").Append(SqlText(TempMc)).Append(":' where [活动范围]=':").Append(SqlText(OldMc)).Append(":'")
                     CNmain.RunSql(SqlStr.ToString())
+                    PendingSql.Add("update [零售活动] set [活动范围]=':" & SqlText(Mc) & ":' where [活动范围]=':" & SqlText(TempMc) & ":'")
 
                     SqlStr = New System.Text.StringBuilder
-                    SqlStr.Append("update [").Append("新系统设置").Append("] set [值]=':").Append(SqlText(Mc)).Append(":' where [参数名]='促销门店' and 值=':").Append(SqlText(OldMc)).Append(":'")
+                    SqlStr.Append("update [").Append("新系统设置").Append("] set [值]=':").Append(SqlText(TempMc)).Append(":' where [参数名]='促销门店' and 值=':").Append(SqlText(OldMc)).Append(":'")
                     CNmain.RunSql(SqlStr.ToString())
+                    PendingSql.Add("update [新系统设置] set [值]=':" & SqlText(Mc) & ":' where [参数名]='促销门店' and 值=':" & SqlText(TempMc) & ":'")
                 End If
+            Next
+
+            For Each PSql As String In PendingSql
+                CNmain.RunSql(PSql)
             Next
 
             CNmain.Commit()
