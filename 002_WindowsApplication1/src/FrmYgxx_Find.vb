@@ -106,6 +106,7 @@ Public Class FrmYgxx_Find
                 lastxlchoise = Ygxx.CmbXL.Text
                 Ygxx.Dispose()
             Else
+                Ygxx.Dispose()
                 Exit While
             End If
         End While
