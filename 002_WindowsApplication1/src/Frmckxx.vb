@@ -88,8 +88,12 @@ Public Class Frmckxx
     Private Sub DGV_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DGV.CellValidating
         Dim ColName As String = DGV.Columns(e.ColumnIndex).Name.ToString
         If ColName = "名称" Then
-            ' The adjusted text is written back to the cell before the edit is committed.
-            DGV.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
+            ' The adjusted text is written back to the editor (or the cell) before the edit is committed.
+            If DGV.IsCurrentCellInEditMode AndAlso DGV.EditingControl IsNot Nothing Then
+                DGV.EditingControl.Text = OC_Str_Rules(e.FormattedValue.ToString)
+            Else
+                DGV.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
+            End If
         End If
     End Sub
 
@@ -132,14 +136,17 @@ Public Class Frmckxx
             CNmain.RunSql(SqlStr.ToString)
 
             Dim OLD_NAME, NEW_NAME As String
+            Dim FROM_NAME, TO_NAME As String
             Dim st() As String
 
+            ' Pass 1 moves references to a temporary name per row, pass 2 moves them to the new name.
+            For pass As Integer = 1 To 2 Step 1
             For i = 0 To DGV.Rows.Count - 1 Step 1
                 OLD_NAME = DGV.Rows(i).Cells("原名称").Value.ToString
                 NEW_NAME = DGV.Rows(i).Cells("名称").Value.ToString
                 ' An original name with an emptied 名称 means delete. A blank row with no original
                 ' name is skipped.
-                If OLD_NAME <> "" And NEW_NAME = "" Then '删除
+                If pass = 1 And OLD_NAME <> "" And NEW_NAME = "" Then '删除
                     ' The previous reader is closed before the next command on the same
                     ' connection.
                     If Not IsNothing(SQlreader) Then SQlreader.Close()
@@ -157,7 +164,7 @@ Public Class Frmckxx
 
                     If Not IsNothing(SQlreader) Then SQlreader.Close()
                     SqlStr = New StringBuilder
-                    SqlStr.Append("delete * from [仓库信息] where [名称]='").Append(OLD_NAME.Replace("'", "''")).Append("'")
+                    SqlStr.Append("delete * from [仓库信息] where [名称]='").Append(OLD_NAME.Replace("'", "''")).Append("' and [顺序]=-1")
                     CNmain.RunSql(SqlStr.ToString)
 
                     SqlStr = New StringBuilder
@@ -166,7 +173,7 @@ Public Class Frmckxx
                     SqlStr.Append("delete * from [book仓库] where [仓库]='").Append(OLD_NAME.Replace("'", "''")).Append("'")
                     CNmain.RunSql(SqlStr.ToString)
 
-                ElseIf OLD_NAME = "" And NEW_NAME <> "" Then '新增
+                ElseIf pass = 1 And OLD_NAME = "" And NEW_NAME <> "" Then '新增
                     SqlStr = New StringBuilder
                     ' 顺序 is the grid row index, so the order follows grid position. Blank rows in
                     ' between leave gaps, e.g. rows 0, 1 and 4 are stored as 0, 1 and 4.
@@ -179,13 +186,20 @@ Public Class Frmckxx
                     CNmain.RunSql(SqlStr.ToString)
 
                 ElseIf OLD_NAME <> "" And NEW_NAME <> "" Then  '修改
+                    If pass = 1 Then
                     SqlStr = New StringBuilder
                     SqlStr.Append("update [仓库信息] set [名称]='").Append(NEW_NAME.ToUpper.Replace("'", "''")).Append("',[顺序]=").Append(i) _
                         .Append(" where [名称]='").Append(OLD_NAME.Replace("'", "''")).Append("' and [顺序]=-1")
                     CNmain.RunSql(SqlStr.ToString)
+                    End If
                     ' A case-only change, e.g. "a" to "A", is stored above but not carried over to
                     ' the other tables.
                     If OLD_NAME.ToUpper = NEW_NAME.ToUpper Then Continue For
+                    If pass = 1 Then
+                        FROM_NAME = OLD_NAME : TO_NAME = ChrW(1) & i.ToString
+                    Else
+                        FROM_NAME = ChrW(1) & i.ToString : TO_NAME = NEW_NAME
+                    End If
 
                     ReDim st(100)
                     Dim j As Integer = 0
@@ -210,38 +224,39 @@ Public Class Frmckxx
                     ' st(0) is never set, so the loop starts at 1 and j is the count of names.
                     For x = 1 To j Step 1
                         SqlStr = New StringBuilder
-                        SqlStr.Append("update [").Append(st(x)).Append("] set [仓库]='").Append(NEW_NAME.Replace("'", "''")) _
-                           .Append("' where [仓库]='").Append(OLD_NAME.Replace("'", "''")).Append("'")
+                        SqlStr.Append("update [").Append(st(x)).Append("] set [仓库]='").Append(TO_NAME.Replace("'", "''")) _
+                           .Append("' where [仓库]='").Append(FROM_NAME.Replace("'", "''")).Append("'")
                         CNmain.RunSql(SqlStr.ToString)
                     Next
 
                     SqlStr = New StringBuilder
-                    SqlStr.Append("update [转仓单] set [转出仓库]='").Append(NEW_NAME.Replace("'", "''")) _
-                        .Append("' where [转出仓库]='").Append(OLD_NAME.Replace("'", "''")).Append("'")
+                    SqlStr.Append("update [转仓单] set [转出仓库]='").Append(TO_NAME.Replace("'", "''")) _
+                        .Append("' where [转出仓库]='").Append(FROM_NAME.Replace("'", "''")).Append("'")
                     CNmain.RunSql(SqlStr.ToString)
 
                     SqlStr = New StringBuilder
-                    SqlStr.Append("update [转仓单] set [转入仓库]='").Append(NEW_NAME.Replace("'", "''")) _
-                        .Append("' where [转入仓库]='").Append(OLD_NAME.Replace("'", "''")).Append("'")
+                    SqlStr.Append("update [转仓单] set [转入仓库]='").Append(TO_NAME.Replace("'", "''")) _
+                        .Append("' where [转入仓库]='").Append(FROM_NAME.Replace("'", "''")).Append("'")
                     CNmain.RunSql(SqlStr.ToString)
 
                     SqlStr = New StringBuilder
-                    SqlStr.Append("update [默认机器信息] set [零售仓库]='").Append(NEW_NAME.Replace("'", "''")) _
-                        .Append("' where [零售仓库]='").Append(OLD_NAME.Replace("'", "''")).Append("'")
+                    SqlStr.Append("update [默认机器信息] set [零售仓库]='").Append(TO_NAME.Replace("'", "''")) _
+                        .Append("' where [零售仓库]='").Append(FROM_NAME.Replace("'", "''")).Append("'")
                     CNmain.RunSql(SqlStr.ToString)
 
                     SqlStr = New StringBuilder
-                    SqlStr.Append("update [默认机器信息] set [批发仓库]='").Append(NEW_NAME.Replace("'", "''")) _
-                        .Append("' where [批发仓库]='").Append(OLD_NAME.Replace("'", "''")).Append("'")
+                    SqlStr.Append("update [默认机器信息] set [批发仓库]='").Append(TO_NAME.Replace("'", "''")) _
+                        .Append("' where [批发仓库]='").Append(FROM_NAME.Replace("'", "''")).Append("'")
                     CNmain.RunSql(SqlStr.ToString)
 
                     SqlStr = New StringBuilder
-                    SqlStr.Append("update [默认机器信息] set [进货仓库]='").Append(NEW_NAME.Replace("'", "''")) _
-                        .Append("' where [进货仓库]='").Append(OLD_NAME.Replace("'", "''")).Append("'")
+                    SqlStr.Append("update [默认机器信息] set [进货仓库]='").Append(TO_NAME.Replace("'", "''")) _
+                        .Append("' where [进货仓库]='").Append(FROM_NAME.Replace("'", "''")).Append("'")
                     CNmain.RunSql(SqlStr.ToString)
 
 
                 End If
+            Next
             Next
 
             CNmain.Commit()
