@@ -116,9 +116,7 @@ Public Class frmhyxx_GetHykh
         If LOC_Str_Qtls_hykh_input_mode <> "手工录入" Then
             Try
                 Dim Dateold As DateTime = Now
-                Dim Num As Integer = DateDiff("s", DS, Dateold)
-                Dim Jg_Ms As Integer = Dateold.Millisecond - DS.Millisecond
-                Dim Ms As Integer = Num * 1000 + Jg_Ms
+                Dim Ms As Integer = CInt((Dateold - DS).TotalMilliseconds)
                 If Ms > LOC_Int_Qtls_hykh_input_time Then
                     MsgBox("请使用刷卡或扫描的方式录入！")
                     txthykh.Text = ""
@@ -193,6 +191,7 @@ Public Class frmhyxx_GetHykh
             Card = Rd("会员卡号")
 
         Loop
+        Rd.Close()
 
         If I = 0 Then
 
