@@ -95,7 +95,7 @@ Public Class frmhyxx_lb
                 ' reaches the cell.
                 DGV.CurrentCell.Value = TB.Text
             Case "类别名称"
-                DGV.CurrentCell.Value = OC_Str_Rules(DGV.CurrentCell.Value.ToString)
+                DGV.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
         End Select
     End Sub
 
@@ -139,6 +139,8 @@ Public Class frmhyxx_lb
             Dim B As String, C As Decimal
             Dim E As Integer
             Dim F As Integer
+            Dim T As String
+            Dim pending As New System.Collections.Generic.List(Of String())
             For i = 0 To DGV.Rows.Count - 1
                 A = OC_DbFiledVal_Ret_StrVal(DGV.Rows(i).Cells("原名称").Value.ToString)
                 B = DGV.Rows(i).Cells("类别名称").Value.ToString
@@ -164,14 +166,24 @@ Public Class frmhyxx_lb
                         E += 1
                         names(E) = "book会员折扣"
                         '类别名称修改，同时修改相关表里对应的会员类别
+                        T = ChrW(1) & i.ToString
+                        pending.Add(New String() {T, B})
                         For F = 1 To E
                             SqlStr = New System.Text.StringBuilder
-                            SqlStr.Append("update [").Append(names(F)).Append("] set [会员类别]='").Append(B.Replace("'", "''")) _
+                            SqlStr.Append("update [").Append(names(F)).Append("] set [会员类别]='").Append(T.Replace("'", "''")) _
                            .Append("' where [会员类别]='").Append(A.Replace("'", "''")).Append("'")
                             CNmain.RunSql(SqlStr.ToString)
                         Next
                     End If
                 End If
+            Next
+            For Each P As String() In pending
+                For F = 1 To E
+                    SqlStr = New System.Text.StringBuilder
+                    SqlStr.Append("update [").Append(names(F)).Append("] set [会员类别]='").Append(P(1).Replace("'", "''")) _
+                   .Append("' where [会员类别]='").Append(P(0).Replace("'", "''")).Append("'")
+                    CNmain.RunSql(SqlStr.ToString)
+                Next
             Next
             CNmain.Commit()
             SysVal_read("会员类别")
