@@ -5,6 +5,7 @@ Public Class Frminput_Chg_val_Touch
     Sub New(Byval default_val As String)
         ' This call is required by the designer.
         InitializeComponent()
+        Me.KeyPreview = True
         txtval.Text = default_val
         ' Reassigned here because the field initializer runs before InitializeComponent, when
         ' txtval is still Nothing.
