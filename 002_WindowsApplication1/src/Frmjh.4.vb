@@ -135,6 +135,7 @@ Partial Public Class Frmjh
             End If
             ' Ordering by the line id keeps the lines in entry order.
             Sql &= " order by dj.djid"
+            If IsNothing(Dtl_Reader) = False Then Dtl_Reader.Close()
             CNmain.RunSql(Sql, Dtl_Reader)
             Do While Dtl_Reader.Read = True
                 Ret.Bkid = Dtl_Reader("djbkid")
