@@ -119,7 +119,7 @@ Partial Public Class Frmjh
     ''' the print dialog, and _Edit_Flag opens the designer on _FrxFilename without printing.
     ''' </summary>
     Public Sub Prn_Dj(ByVal Djtype As String, Optional ByVal _PrinterName As String = "", Optional ByVal _Edit_Flag As Boolean = False, Optional ByVal _FrxFilename As String = "")
-        Dim Report As FastReport.Report = New FastReport.Report
+        Using Report As FastReport.Report = New FastReport.Report
         Dim Loc_Ds As DataSet = New DataSet
 
         Dim Dt_Gsxx As New DataTable
@@ -194,7 +194,7 @@ Partial Public Class Frmjh
             Report.Load(Application.StartupPath & "\" & IIf(Cur_Dj_Type = Mdl_全局变量.YwDj_Type.jh_cjtzd, Mdl_全局变量.LOC_Str_PrnFile_jhtk, IIf(Not Me.TH_Flag, Mdl_全局变量.LOC_Str_PrnFile_jh, Mdl_全局变量.LOC_Str_PrnFile_jhth)))
             Report.PrintSettings.ShowDialog = False
             If _PrinterName = "" Then
-                Dim frm_prn As New frmprndj(Me.DGV, IIf(Cur_Dj_Type = Mdl_全局变量.YwDj_Type.jh_cjtzd, Mdl_全局变量.LOC_Str_PrnFile_jhtk, IIf(Me.TH_Flag, Mdl_全局变量.LOC_Str_PrnFile_jhth, Mdl_全局变量.LOC_Str_PrnFile_jh)), Cur_Dj_Type)
+                Using frm_prn As New frmprndj(Me.DGV, IIf(Cur_Dj_Type = Mdl_全局变量.YwDj_Type.jh_cjtzd, Mdl_全局变量.LOC_Str_PrnFile_jhtk, IIf(Me.TH_Flag, Mdl_全局变量.LOC_Str_PrnFile_jhth, Mdl_全局变量.LOC_Str_PrnFile_jh)), Cur_Dj_Type)
                 If frm_prn.ShowDialog <> Windows.Forms.DialogResult.OK Then Return
                 ' The template picked in the dialog replaces the one loaded above.
                 Report.Load(Application.StartupPath & "\" & frm_prn.cmbprnfilename.Text)
@@ -206,12 +206,14 @@ Partial Public Class Frmjh
                     ' counted.
                     Exit Sub
                 End If
+                End Using
             Else
                 Report.PrintSettings.Printer = _PrinterName
             End If
             Call MyDJ.Mdl_金额_收款单_付款单.Ywdj_Prn_Flag_Set(YwDj_Type.Jh_zsd, Me.Txtdjbh.Text)
             Report.Print()
         End If
+        End Using
     End Sub
 
     ''' <summary>

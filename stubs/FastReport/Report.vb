@@ -11,6 +11,7 @@ Imports System.Xml.Linq
 Namespace Global.FastReport
 
     Public Class Report
+        Inherits System.ComponentModel.Component
         Private ReadOnly _tables As New List(Of DataTable)
         Private Shared _printCount As Integer
 
