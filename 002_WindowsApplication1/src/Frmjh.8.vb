@@ -324,6 +324,7 @@ Err1:
                         If DGV.Rows(i).Cells("折扣").Value = DGV.Rows(ii).Cells("折扣").Value Then
 
                             DGV.Rows(i).Cells("数量").Value += DGV.Rows(ii).Cells("数量").Value
+                            DGV.Rows(i).Cells("码洋").Value += DGV.Rows(ii).Cells("码洋").Value
                             DGV.Rows(i).Cells("实洋").Value += DGV.Rows(ii).Cells("实洋").Value
                             DGV.Rows(ii).Cells("bkid").Value = 0
                             Cnt += 1
