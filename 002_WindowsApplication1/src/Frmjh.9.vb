@@ -34,6 +34,7 @@ Partial Public Class Frmjh
         If IsNothing(f3) Then Exit Sub
         If f3.IsDisposed Then Exit Sub
         f3.ShowDialog()
+        f3.Dispose()
 
     End Sub
 
