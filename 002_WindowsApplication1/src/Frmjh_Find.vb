@@ -156,6 +156,7 @@ Public Class Frmjh_Find
     Private Sub DGV_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Then
             If BtnSelect_djbh.Visible = True Then
+                If Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() Then
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
@@ -857,6 +858,7 @@ Public Class Frmjh_Find
     Private Sub 批量打印指定单据编号范围内的单据ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 批量打印指定单据编号范围内的单据ToolStripMenuItem.Click
         Dim frmPrnDJ_mult As New Frmprndj_mult
         frmPrnDJ_mult.ShowDialog()
+        frmPrnDJ_mult.Dispose()
     End Sub
 
     Private Sub 打印表格中选中的单据ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打印表格中选中的单据ToolStripMenuItem.Click
@@ -882,8 +884,9 @@ Public Class Frmjh_Find
         If Ret_djbh() = False Then Exit Sub
         If Not Check_JZ_Date(Select_rq(0)) Then Exit Sub
         Dim Frm_bz As New frminput_chg_bz
-        If Frm_bz.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then Exit Sub
+        If Frm_bz.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then Frm_bz.Dispose() : Exit Sub
         If Frm_bz.ShowDialog() = Windows.Forms.DialogResult.OK Then Call Find_sp("sql")
+        Frm_bz.Dispose()
     End Sub
 
     Private Sub BtnDjsh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDjsh.Click
@@ -896,6 +899,7 @@ Public Class Frmjh_Find
             ' type.
             Dim frm As New Frmdjsh(YwDj_Type.Jh_zsd, select_djbh)
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then Call Find_sp("sql")
+            frm.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
         End If
