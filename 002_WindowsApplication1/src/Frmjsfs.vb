@@ -224,6 +224,9 @@ Public Class frmjsfs
         Dim JSFSMC As String
         Dim JSFSYL As String
         Dim SQLreader As OleDb.OleDbDataReader = Nothing
+        Dim JSFS_Default_PF_Old As String = LOC_Str_JSFS_Default_PF
+        Dim JSFS_Default_JH_Old As String = LOC_Str_JSFS_Default_JH
+        Dim Pending_Jsfs_Sql As New System.Collections.Generic.List(Of String)
 
 
         ' 顺序 is set to -1 for every row first, and the rename below only matches rows still at -1.
@@ -262,11 +265,11 @@ Public Class frmjsfs
                     End If
 
 
-                    If LOC_Str_JSFS_Default_PF = JSFSYL Then  '如果刚才修改的是默认的批发结算方式，那么要更新全局变量
+                    If JSFS_Default_PF_Old = JSFSYL Then  '如果刚才修改的是默认的批发结算方式，那么要更新全局变量
                         LOC_Str_JSFS_Default_PF = JSFSMC
                     End If
 
-                    If LOC_Str_JSFS_Default_JH = JSFSYL Then '如果刚才修改的是默认的采购结算方式，那么要更新全局变量
+                    If JSFS_Default_JH_Old = JSFSYL Then '如果刚才修改的是默认的采购结算方式，那么要更新全局变量
                         LOC_Str_JSFS_Default_JH = JSFSMC
                     End If
                     ' Both defaults are rewritten on every real rename, even if neither one
@@ -324,17 +327,24 @@ Public Class frmjsfs
 
                     '进行各个表的结算方式变更，由JSFSYL-->>JSFSMC
                     For j As Integer = 1 To arr_index
-                        SqlStr = "update [" & TableNameArr(j) & "] set [结算方式]='" + JSFSMC.Replace("'", "''") + "' where [结算方式]='" & JSFSYL.Replace("'", "''") & "'"
+                        SqlStr = "update [" & TableNameArr(j) & "] set [结算方式]='" & ChrW(1) & i & "' where [结算方式]='" & JSFSYL.Replace("'", "''") & "'"
                         CNmain.RunSql(SqlStr.ToString())
+                        Pending_Jsfs_Sql.Add("update [" & TableNameArr(j) & "] set [结算方式]='" + JSFSMC.Replace("'", "''") + "' where [结算方式]='" & ChrW(1) & i & "'")
                     Next
 
 
                 ElseIf JSFSYL = "" And JSFSMC = "" Then '原来没有有，现在也没有，或者原来的是－1，不做任何处理
                 End If
             Next i
+            For Each PendingSql As String In Pending_Jsfs_Sql
+                CNmain.RunSql(PendingSql)
+            Next
             ' Opening amounts are written after the commit, outside the transaction.
             CNmain.Commit()
-            QC_JE_Save()
+            If Not QC_JE_Save() Then
+                SysVal_read("结算方式")
+                Return False
+            End If
 
             If Prompt_Falg Then
                 MsgBox("信息已保存！", MsgBoxStyle.OkOnly)
