@@ -370,6 +370,7 @@ Partial Public Class frmkcpd
         If MyForm Is Nothing OrElse MyForm.IsDisposed Then
         Else
             MyForm.ShowDialog()
+            MyForm.Dispose()
         End If
     End Sub
 End Class
