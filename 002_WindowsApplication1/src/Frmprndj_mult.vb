@@ -278,6 +278,7 @@ Public Class Frmprndj_mult
 
                 ' Each pair of types shares one form class, and the cast must match the form
                 ' Look_YWDJ returns for that type.
+                Try
                 Select Case djtype
                     Case YwDj_Type.Pf_zsd, YwDj_Type.Pf_ydd
                         Dim frm_D = DirectCast(F_D, frmpf)
@@ -302,9 +303,11 @@ Public Class Frmprndj_mult
                         Call frm_D.Prn_Dj(djtype, CmbPrinter.Text, False, "")
                 End Select
 
+                Finally
                 ' Each form is closed right after printing, so only one document form is open at a
                 ' time.
                 F_D.Close()
+                End Try
             Next
 
             Close_Window_Prompt_Flag = Tp_Close_Window_Prompt_Flag
@@ -320,6 +323,6 @@ Public Class Frmprndj_mult
 
     Private Sub Frmprndj_mult_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' The print permission is checked again every time the dialog is activated.
-        btnprn.Enabled = MyYgxx.Mdl_相关函数_员工.OC_Check_Ygqx("打印、导出", False, "")
+        btnprn.Enabled = MyYgxx.Mdl_相关函数_员工.OC_Check_Ygqx("打印、导出", False, "") AndAlso System.Drawing.Printing.PrinterSettings.InstalledPrinters.Count > 0
     End Sub
 End Class
