@@ -78,12 +78,13 @@ Public Class Frmqt_Hy_Lsqk_Js
     Private Sub BtnJs_All_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnJs_All.Click
         If Not Check_Save() Then Exit Sub
 
-        Dim fm1 As New frmqt_find()
-        ' The form closes only when settlement reports success; otherwise it stays open.
-        If fm1.Lsqk_Js_ALL(txthykh.Text) Then
-            MessageBox.Show("欠款已全部结清！")
-            Me.Close()
-        End If
+        Using fm1 As New frmqt_find()
+            ' The form closes only when settlement reports success; otherwise it stays open.
+            If fm1.Lsqk_Js_ALL(txthykh.Text) Then
+                MessageBox.Show("欠款已全部结清！")
+                Me.Close()
+            End If
+        End Using
     End Sub
     Private Sub BtnJs_Bf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnJs_Bf.Click
         If Not Check_Save() Then Exit Sub
