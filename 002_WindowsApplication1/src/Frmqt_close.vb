@@ -53,7 +53,7 @@ Public Class Frmqt_close
             Exit Sub
         End If
 
-        Dim m_frmreport_jbbb As New frmreport_jbbb(False)
+        Using m_frmreport_jbbb As New frmreport_jbbb(False)
 
         '强制对帐退出
         m_frmreport_jbbb.Set_ExitLS_DZ()
@@ -67,6 +67,7 @@ Public Class Frmqt_close
             ' cancelled.
             Me.Close()
         End If
+        End Using
 
     End Sub
 End Class
