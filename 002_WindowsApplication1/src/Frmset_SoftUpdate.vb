@@ -133,6 +133,7 @@ Public Class FrmSet_SoftUpdate
 
             If updateXMl(OCEAN_ftp_LocalVerInfoFileName) = False Then
                 TextBox1.AppendText("下载文件失败，更新失败..." + vbCrLf)
+                Return False
             Else
                 TextBox1.AppendText("开始执行升级包..." + vbCrLf)
                 System.Diagnostics.Process.Start(OCEAN_ftp_updatepath & "\" & Get_New_UpdateFileName(OCEAN_ftp_LocalVerInfoFileName))
@@ -147,6 +148,7 @@ Public Class FrmSet_SoftUpdate
 
             Return True
         Catch ex As Exception
+            If Only_Check_NewVer <> True Then MsgBox("更新失败！" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         Finally
             btnok.Enabled = True
@@ -157,13 +159,15 @@ Public Class FrmSet_SoftUpdate
 
     Private Function downfile(ByVal filepath As String, ByVal savepath As String, ByVal Prog As ProgressBar, ByVal downname As String) As Boolean
         TextBox1.AppendText("开始下载:" + downname)
+        Dim responseStream As Stream = Nothing, fs As FileStream = Nothing
+        Dim response As FtpWebResponse = Nothing
         Try
             reqftp = FtpWebRequest.Create(New Uri(filepath))
             reqftp.Method = WebRequestMethods.Ftp.DownloadFile
             reqftp.UseBinary = True
             reqftp.Credentials = New NetworkCredential(OCEAN_ftp_userid, OCEAN_ftp_ftppw)
-            Dim ftpfilesize As Long, responseStream As Stream, fs As FileStream
-            Dim response As FtpWebResponse = reqftp.GetResponse
+            Dim ftpfilesize As Long
+            response = reqftp.GetResponse
             ftpfilesize = getFileSize(filepath)
             Prog.Maximum = ftpfilesize
             Dim contentLen As Long = 0
@@ -174,7 +178,7 @@ Public Class FrmSet_SoftUpdate
             Dim datalen As Integer = responseStream.Read(buffer, 0, bufferSize)
             Do While datalen > 0
                 contentLen = datalen + contentLen
-                Prog.Value = contentLen
+                If contentLen <= Prog.Maximum Then Prog.Value = contentLen
                 fs.Write(buffer, 0, datalen)
                 datalen = responseStream.Read(buffer, 0, bufferSize)
             Loop
@@ -184,6 +188,9 @@ Public Class FrmSet_SoftUpdate
             TextBox1.AppendText(" OK!" & vbCrLf)
             Return True
         Catch ex As Exception
+            If fs IsNot Nothing Then fs.Close()
+            If responseStream IsNot Nothing Then responseStream.Close()
+            If response IsNot Nothing Then response.Close()
             TextBox1.AppendText(" 失败!" & vbCrLf)
             Return False
         End Try
