@@ -57,8 +57,9 @@ Public Class frmsystem_prompt
 
     Private Sub Btnupsoft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnupsoft.Click
         '软件升级
-        Dim FRM As New FrmSet_SoftUpdate
-        FRM.ShowDialog()
+        Using FRM As New FrmSet_SoftUpdate
+            FRM.ShowDialog()
+        End Using
         ' This runs whatever the update dialog returns, so opening it is enough to stop the
         ' notice.
         Call Ocean_Soft_DelPrompt()
