@@ -149,6 +149,7 @@ Public Class Frmtalk
         Dim retstr As String = ""
         retstr = InputBox("录入显示的记录数", "录入显示的记录数", DGV.Rows.Count)
         If IsNumeric(retstr) = False Then Exit Sub
+        If CDbl(retstr) > Integer.MaxValue OrElse CDbl(retstr) < Integer.MinValue Then Exit Sub
         ' CInt rounds to even, e.g. "2.5" becomes 2.
         Ans = CInt(retstr)
         If Ans <= 0 Then Exit Sub
