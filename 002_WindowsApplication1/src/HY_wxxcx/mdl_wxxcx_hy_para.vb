@@ -1682,6 +1682,7 @@ Namespace HY_wxxcx
                 rds.Read()
                 currid = rds("id")
             Else
+                If Not IsNothing(rds) Then rds.Close()
                 Exit Sub
             End If
 
@@ -1720,6 +1721,7 @@ Namespace HY_wxxcx
                 rds.Read()
                 currid = rds("id")
             Else
+                If Not IsNothing(rds) Then rds.Close()
                 Exit Sub
             End If
 
@@ -1734,6 +1736,7 @@ Namespace HY_wxxcx
                 rds.Read()
                 currid2 = rds("id")
             Else
+                If Not IsNothing(rds) Then rds.Close()
                 Exit Sub
             End If
 
@@ -2549,6 +2552,7 @@ Namespace HY_wxxcx
                 If IsNothing(Zt_address_info) Then Return True
 
 
+                ' frmset_hyxcx_order_chg_sj_address passes the mobile (手机) in storename.
                 str = "update 微商城_订单总表 set 省='" & SqlText(Zt_address_info.she) & "',市='" & SqlText(Zt_address_info.shi) & "',区='" &
                     SqlText(Zt_address_info.qu) & "',收件地址='" & SqlText(Zt_address_info.address) & "',收件电话='" & SqlText(Zt_address_info.tel) & "',收件手机='" &
                     SqlText(Zt_address_info.storename) & "',收件人='" & SqlText(Zt_address_info.lxr) & "'" &
