@@ -96,18 +96,20 @@ Module mdl_url
             Dim uri As New Uri("http://ip.chinaz.com/getip.aspx")
             Dim request As HttpWebRequest = HttpWebRequest.Create(uri)
             request.Method = "get"
-            Dim response As HttpWebResponse = request.GetResponse()
+            Using response As HttpWebResponse = request.GetResponse()
             Dim mystream As Stream
             Dim readstream As StreamReader
             mystream = response.GetResponseStream()
             readstream = New StreamReader(mystream)
             Dim strIP = readstream.ReadToEnd()
+            readstream.Close()
             Dim i = strIP.IndexOf("'")
             If i <= 1 Then Return ""
             Dim y = strIP.IndexOf("'", i + 1)
             If y <= 1 Then Return ""
             localIPAddress = strIP.Substring(i + 1, y - i - 1)
             Return localIPAddress
+            End Using
         Catch ex As Exception
             localIPAddress = ""
             Return localIPAddress
@@ -120,12 +122,13 @@ Module mdl_url
             Dim uri As New Uri("http://ip.xpcha.com/")
             Dim request As HttpWebRequest = HttpWebRequest.Create(uri)
             request.Method = "get"
-            Dim response As HttpWebResponse = request.GetResponse()
+            Using response As HttpWebResponse = request.GetResponse()
             Dim mystream As Stream
             Dim readstream As StreamReader
             mystream = response.GetResponseStream()
             readstream = New StreamReader(mystream)
             Dim strIP = readstream.ReadToEnd()
+            readstream.Close()
             Dim i = strIP.IndexOf("您的IP地址是")
             If i <= 1 Then Return ""
             i = strIP.IndexOf(">", i + 1)
@@ -133,6 +136,7 @@ Module mdl_url
             If y <= 1 Then Return ""
             localIPAddress = strIP.Substring(i + 1, y - i - 1)
             Return localIPAddress
+            End Using
         Catch ex As Exception
             localIPAddress = ""
             Return localIPAddress
