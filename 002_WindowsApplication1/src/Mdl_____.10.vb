@@ -53,7 +53,7 @@ Partial Module Mdl_读系统表
             Else
                 ' Only the first matching row is used for other names.
                 ODR.Read()
-                Return CStr(ODR("值"))
+                Return OC_DbFiledVal_Ret_StrVal(ODR("值"))
             End If
             Return ""
         Catch ex As Exception
