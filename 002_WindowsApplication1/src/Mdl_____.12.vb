@@ -48,6 +48,10 @@ Partial Module Mdl_软件更新
             ' Updates already run before a failure stay written.
             MessageBox.Show("更新会员的累计积分失败!" & vbCrLf & ex.Message)
             Return False
+        Finally
+            If Not IsNothing(dbread) AndAlso Not dbread.IsClosed Then
+                dbread.Close()
+            End If
         End Try
 
     End Function
