@@ -17,6 +17,7 @@ Partial Module Mdl_软件更新
         ' The form is created outside the Try so that the Finally block can always reach it to
         ' close it.
         Dim myfm As New FrmDbUpdate
+        Dim rs As OleDbDataReader = Nothing
         Dim StrMainTabName As String = ""
         Try
             ' Show is modeless and returns at once. The database work after it runs on the UI
@@ -25,7 +26,6 @@ Partial Module Mdl_软件更新
             ' Without this DoEvents the window would not paint until the whole update finished,
             ' because nothing below yields to the message loop.
             Application.DoEvents()
-            Dim rs As OleDbDataReader
             ' The path comes from the shared setting, and only that file is opened here.
             StrMainTabName = Sys_Mdb_PathFilename
             ' When the settings file is missing, every step is skipped without any message. The
@@ -920,6 +920,7 @@ Partial Module Mdl_软件更新
         Finally
             ' This runs on every path, whether the update succeeded or threw, the file was
             ' missing, or the open failed. The progress window never stays on screen.
+            If Not IsNothing(rs) Then rs.Close()
             myfm.Close()
         End Try
     End Sub
