@@ -22,10 +22,10 @@ Partial Module Mdl_读系统表
             i = 0
             While myre.Read
                 i = i + 1
-                ' CStr on a database NULL throws InvalidCastException, so a row whose 值 is NULL
-                ' ends the whole load in the Catch before any setting is assigned.
+                ' A row whose 值 is NULL is stored as Con_NotStr, so that parameter gets its
+                ' default like a missing one.
                 Para_Item_name(i) = CStr(myre("参数名"))
-                Para_Item_val(i) = CStr(myre("值"))
+                Para_Item_val(i) = If(IsDBNull(myre("值")), Con_NotStr, CStr(myre("值")))
             End While
             ' Para_Item_n is set only after all rows are read. With an empty table it is 0. It is
             ' not updated when the loop throws, so it may still hold an earlier count.
