@@ -21,7 +21,7 @@ Partial Module Mdl_读系统表
             End If
 
         Catch ex As Exception
-            Return ""
+            Throw
         Finally
             ' Runs after each Return, so the reader closes on every path.
             If Not IsNothing(RS) Then
