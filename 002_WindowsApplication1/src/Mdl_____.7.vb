@@ -28,7 +28,7 @@ Partial Module Mdl_读系统表
             Do While rs.Read
                 i = i + 1
                 Para_Item_name(i) = rs("参数名")
-                Para_Item_val(i) = rs("值")
+                Para_Item_val(i) = If(IsDBNull(rs("值")), Con_NotStr, CStr(rs("值")))
             Loop
             ' Para_Item_n is the number of rows read from the table. The extra entry appended
             ' further down is not counted in it.
@@ -343,9 +343,9 @@ Partial Module Mdl_读系统表
             LOA_Int_Zj_hy_no_yj = Val(IIf(Str_para_val <> Con_NotStr, CInt(Str_para_val), 0))
 
             Str_para_val = Get_para_val("租借会员卡内余额")
-            ' The amount goes through CInt, so any fraction is rounded half to even: "99.5"
-            ' becomes 100 and "100.5" becomes 100.
-            LOA_Sng_Zj_hy_min_kyje = Val(IIf(Str_para_val <> Con_NotStr, CInt(Str_para_val), 100))
+            ' The amount goes through CSng, so any fraction is kept: "99.5" stays 99.5 and
+            ' "100.5" stays 100.5.
+            LOA_Sng_Zj_hy_min_kyje = Val(IIf(Str_para_val <> Con_NotStr, CSng(Str_para_val), 100))
 
             Str_para_val = Get_para_val("前台零售录入会员不存在提示新增快速创建")
             LOA_Int_Qtls_inputHYKH_noexist_creat = Val(IIf(Str_para_val <> Con_NotStr, CInt(Str_para_val), 0))
