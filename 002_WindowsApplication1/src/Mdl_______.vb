@@ -297,8 +297,11 @@ Module Mdl_业务单据表格
             dlg.Allow_From_Splib_Down = Allow_From_Splib_Down_Flag
             If dlg.ShowDialog = DialogResult.OK Then
                 ' Only the first selected product is returned.
-                Return dlg.Select_SP_2(0)
+                Dim sel_bkid As Long = dlg.Select_SP_2(0)
+                dlg.Dispose()
+                Return sel_bkid
             End If
+            dlg.Dispose()
             Return 0
         Catch ex As Exception
             Return 0
@@ -365,6 +368,7 @@ Module Mdl_业务单据表格
                 ReDim ret_bkid(0)
                 ret_bkid(0) = OC_DbFiledVal_Ret_StrVal(sqlrd("bkid"))
             Loop
+            sqlrd.Close()
             If CurEnumDataRowCount = 1 Then
                 Return ret_bkid
             ElseIf CurEnumDataRowCount > 1 Then
@@ -442,6 +446,7 @@ Module Mdl_业务单据表格
         If Not IsNothing(sqlrd) Then sqlrd.Close()
         CNmain.RunSql(curSQlstr.ToString, sqlrd)
         If Not sqlrd.HasRows Then
+            sqlrd.Close()
             Return Nothing
         Else
             CurEnumDataRowCount = 0
@@ -450,6 +455,7 @@ Module Mdl_业务单据表格
                 ReDim ret_bkid(0)
                 ret_bkid(0) = OC_DbFiledVal_Ret_StrVal(sqlrd("bkid"))
             Loop
+            sqlrd.Close()
             If CurEnumDataRowCount = 1 Then
                 Return ret_bkid
             Else
@@ -474,7 +480,11 @@ Module Mdl_业务单据表格
 
 
                 curSQlstr = New StringBuilder
-                curSQlstr.Append(OC_Get_find_sqlstr(FindStr))
+                If Compare_mode = "like" Then
+                    curSQlstr.Append(OC_Get_find_sqlstr(FindStr))
+                Else
+                    curSQlstr.Append(" (bookinfo.[条形码]='" & Replace(FindStr, "'", "''") & "' or bookinfo.书号='" & Replace(FindStr, "'", "''") & "')")
+                End If
                 If YW = "减少" Then
                     If NoDisp_ZeroKC_Sp_Flag Then
                         '不显示0库存商品
