@@ -17,7 +17,7 @@ Module Mdl_单据打开_删除
     Function Gys_Save_qc_dj(ByVal Sougysbh As String, ByVal gysbh As String, ByVal je As Decimal) As Boolean
 
         Dim Frm As New Frmjh(YwDj_Type.Jh_zsd, False)
-        If Frm.Save_QC_DJ(Sougysbh, gysbh, je) = False Then Return False
+        If Frm.Save_QC_DJ(Sougysbh, gysbh, je) = False Then Frm.Dispose() : Return False
         Frm.Dispose()
         Return True
     End Function
@@ -27,7 +27,7 @@ Module Mdl_单据打开_删除
         If (Frm Is Nothing) OrElse (Frm.IsDisposed) Then
             Return False
         End If
-        Frm.Save_QC_DJ(Soukhbh, khbh, je)
+        If Frm.Save_QC_DJ(Soukhbh, khbh, je) = False Then Frm.Dispose() : Return False
         Frm.Dispose()
         Return True
     End Function
