@@ -73,7 +73,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr.Append(",").Append(PDD.HjYksl)
 			SqlStr.Append(",").Append(PDD.HjYkmy)
 			SqlStr.Append(",").Append(PDD.HjYksy)
-			SqlStr.Append(",'").Append(PDD.DjBz).Append("'")
+			SqlStr.Append(",'").Append(Replace(PDD.DjBz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(PDD.Jqbh).Append("'")
 
 			SqlStr.Append(",").Append(PDD.Bkid)
@@ -88,7 +88,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr.Append(",").Append(PDD.Yksl)
 			SqlStr.Append(",").Append(PDD.Ykmy)
 			SqlStr.Append(",").Append(PDD.Yksy)
-			SqlStr.Append(",'").Append(PDD.bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(PDD.bz, "'", "''")).Append("'")
 			SqlStr.Append(")")
 			CNmain.RunSql(SqlStr.ToString)
 			Return True
@@ -159,7 +159,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr.Append(",").Append(ZCD.Hjsl)
 			SqlStr.Append(",").Append(ZCD.Hjmy)
 			SqlStr.Append(",").Append(ZCD.Hjsy)
-			SqlStr.Append(",'").Append(ZCD.DjBz).Append("'")
+			SqlStr.Append(",'").Append(Replace(ZCD.DjBz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(ZCD.Jqbh).Append("'")
 
 			SqlStr.Append(",").Append(ZCD.Bkid)
@@ -168,7 +168,7 @@ Module Mdl_金额_收款单_付款单
 
 			SqlStr.Append(",").Append(ZCD.zcmy)
 			SqlStr.Append(",").Append(ZCD.zcsy)
-			SqlStr.Append(",'").Append(ZCD.bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(ZCD.bz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(ZCD.ShSJ_text).Append("'")
 			SqlStr.Append(",").Append(ZCD.RecSL)
 			SqlStr.Append(",'").Append(ZCD.RecSJ_text).Append("'")
@@ -231,7 +231,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr += "," & ZB.hjmlje
 			SqlStr += "," & ZB.hjmll
 
-			SqlStr += ",'" & ZB.djbz & "'"
+			SqlStr += ",'" & Replace(ZB.djbz, "'", "''") & "'"
 
 			SqlStr += "," & ZB.HY_QK_Flag
 
@@ -335,7 +335,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr.Append(",'").Append(ZB.gh).Append("'")
 			SqlStr.Append(",'").Append(ZB.Jsr).Append("'")
 			SqlStr.Append(",'").Append(ZB.StoreName).Append("'")
-			SqlStr.Append(",'").Append(ZB.djbz).Append("'")
+			SqlStr.Append(",'").Append(Replace(ZB.djbz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(ZB.Lhdh).Append("'")
 			SqlStr.Append(",'").Append(ZB.jhfs).Append("'")
 			SqlStr.Append(",'").Append(ZB.pc).Append("'")
@@ -383,7 +383,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr.Append(",").Append(djmx.jhmy)
 			SqlStr.Append(",").Append(djmx.jhsy)
 			SqlStr.Append(",'").Append("").Append("'")
-			SqlStr.Append(",'").Append(djmx.bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(djmx.bz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(djmx.thrq).Append("'")
 			SqlStr.Append(")")
 			CNmain.RunSql(SqlStr.ToString)
@@ -430,7 +430,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr.Append(",'").Append(ZB.gh).Append("'")
 			SqlStr.Append(",'").Append(ZB.jsr).Append("'")
 			SqlStr.Append(",'").Append(ZB.StoreName).Append("'")
-			SqlStr.Append(",'").Append(ZB.djbz).Append("'")
+			SqlStr.Append(",'").Append(Replace(ZB.djbz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(ZB.Chfs).Append("'")
 			SqlStr.Append(",'").Append(ZB.Pc).Append("'")
 			SqlStr.Append(",'").Append(ZB.th).Append("'")
@@ -499,7 +499,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr.Append(",").Append(djmx.zkdj)
 			SqlStr.Append(",").Append(djmx.pfmy)
 			SqlStr.Append(",").Append(djmx.pfsy)
-			SqlStr.Append(",'").Append(djmx.bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(djmx.bz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(djmx.Bh).Append("'")
 
 			SqlStr.Append(",").Append(djmx.cbdj)
@@ -534,6 +534,7 @@ Module Mdl_金额_收款单_付款单
 	Public Function Fkd_djbz_add(ByVal djbh As String, ByVal new_djbz As String) As Boolean
 		Try
 			Dim strSql As String = ""
+			new_djbz = Replace(new_djbz, "'", "''")
 			strSql = "update 付款单 set 单据备注=单据备注 + ' " + new_djbz + "' where 单据编号='" + djbh + "'"
 			CNmain.RunSql(strSql)
 
@@ -559,6 +560,7 @@ Module Mdl_金额_收款单_付款单
 	Public Function Skd_djbz_add(ByVal djbh As String, ByVal new_djbz As String) As Boolean
 		Try
 			Dim strSql As String = ""
+			new_djbz = Replace(new_djbz, "'", "''")
 			strSql = "update 收款单 set 单据备注=单据备注 + ' " + new_djbz + "' where 单据编号='" + djbh + "'"
 			CNmain.RunSql(strSql)
 
@@ -644,7 +646,7 @@ Module Mdl_金额_收款单_付款单
 			SqlStr.Append(",").Append(SKDZB.Dec_YSkje)
 			SqlStr.Append(",").Append(SKDZB.Qlje)
 			SqlStr.Append(",").Append(SKDZB.DjJe)
-			SqlStr.Append(",'").Append(SKDZB.Bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(SKDZB.Bz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(SKDZB.Jsfs).Append("'")
 			SqlStr.Append(",'").Append(SKDZB.DjType).Append("'")
 			SqlStr.Append(",'").Append(SKDZB.DjType_djbh).Append("'")
@@ -802,6 +804,8 @@ Module Mdl_金额_收款单_付款单
 			MessageBox.Show("检查预收款的作废操作失败!" & vbCrLf & ex.Message)
 
 			Return False
+		Finally
+			If IsNothing(RD) = False Then RD.Close()
 		End Try
 
 		'作废处理
@@ -909,6 +913,8 @@ ZF_ERR:
 		Catch ex As Exception
 			MessageBox.Show("检查预付款的作废操作失败!" & vbCrLf & ex.Message)
 			Return False
+		Finally
+			If IsNothing(RD) = False Then RD.Close()
 		End Try
 
 		'作废处理
@@ -1071,6 +1077,10 @@ ZF_ERR:
 		Catch ex As Exception
 			MessageBox.Show("检查收款明细里的单据失败!" & vbCrLf & ex.Message)
 			Return False
+		Finally
+			If IsNothing(RD) = False Then RD.Close()
+			If IsNothing(RD1) = False Then RD1.Close()
+			If IsNothing(RD2) = False Then RD2.Close()
 		End Try
 
 		Dim rec_num As Integer = -1
@@ -1272,6 +1282,10 @@ ZF_ERR:
 		Catch ex As Exception
 			MessageBox.Show("检查付款明细里的单据失败!" & vbCrLf & ex.Message)
 			Return False
+		Finally
+			If IsNothing(RD) = False Then RD.Close()
+			If IsNothing(RD1) = False Then RD1.Close()
+			If IsNothing(RD2) = False Then RD2.Close()
 		End Try
 
 		Dim rec_num As Integer = -1
@@ -1424,7 +1438,7 @@ ZF_ERR:
 			SqlStr.Append(",").Append(FKDZB.Dec_YFkje)
 			SqlStr.Append(",").Append(FKDZB.Qlje)
 			SqlStr.Append(",").Append(FKDZB.DjJe)
-			SqlStr.Append(",'").Append(FKDZB.Bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(FKDZB.Bz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(FKDZB.Jsfs).Append("'")
 			SqlStr.Append(",'").Append(FKDZB.DjType).Append("'")
 			SqlStr.Append(",'").Append(FKDZB.DjType_djbh).Append("'")
@@ -1520,10 +1534,10 @@ ZF_ERR:
 				SqlStr.Append(",").Append(QTSLD(i).Qlje)
 				SqlStr.Append(",").Append(QTSLD(i).YSkje)
 				SqlStr.Append(",'").Append(QTSLD(i).fpdh).Append("'")
-				SqlStr.Append(",'").Append(QTSLD(i).djbz).Append("'")
+				SqlStr.Append(",'").Append(Replace(QTSLD(i).djbz, "'", "''")).Append("'")
 				SqlStr.Append(",'").Append(QTSLD(i).jsfs).Append("'")
 				SqlStr.Append(",'").Append(QTSLD(i).sllb).Append("'")
-				SqlStr.Append(",'").Append(QTSLD(i).bz).Append("'")
+				SqlStr.Append(",'").Append(Replace(QTSLD(i).bz, "'", "''")).Append("'")
 				SqlStr.Append(",").Append(QTSLD(i).je)
 				'2013.05.30加入机器编号
 				SqlStr.Append(",'").Append(QTSLD(i).Jqbh).Append("'")
@@ -1766,7 +1780,7 @@ Err_And_End:
 			SqlStr.Append(",").Append(BSD.Hjsl)
 			SqlStr.Append(",").Append(BSD.Hjmy)
 			SqlStr.Append(",").Append(BSD.Hjsy)
-			SqlStr.Append(",'").Append(BSD.DjBz).Append("'")
+			SqlStr.Append(",'").Append(Replace(BSD.DjBz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(BSD.Jqbh).Append("'")
 
 			SqlStr.Append(",").Append(BSD.Bkid)
@@ -1775,7 +1789,7 @@ Err_And_End:
 
 			SqlStr.Append(",").Append(BSD.bsmy)
 			SqlStr.Append(",").Append(BSD.bssy)
-			SqlStr.Append(",'").Append(BSD.bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(BSD.bz, "'", "''")).Append("'")
 
 
 			SqlStr.Append(")")
@@ -1810,7 +1824,7 @@ Err_And_End:
 			SqlStr.Append(",").Append(BYD.Hjsl)
 			SqlStr.Append(",").Append(BYD.Hjmy)
 			SqlStr.Append(",").Append(BYD.Hjsy)
-			SqlStr.Append(",'").Append(BYD.DjBz).Append("'")
+			SqlStr.Append(",'").Append(Replace(BYD.DjBz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(BYD.Jqbh).Append("'")
 
 			SqlStr.Append(",").Append(BYD.Bkid)
@@ -1819,7 +1833,7 @@ Err_And_End:
 
 			SqlStr.Append(",").Append(BYD.bymy)
 			SqlStr.Append(",").Append(BYD.bysy)
-			SqlStr.Append(",'").Append(BYD.bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(BYD.bz, "'", "''")).Append("'")
 
 			SqlStr.Append(")")
 			CNmain.RunSql(SqlStr.ToString)
@@ -1863,7 +1877,7 @@ Err_And_End:
 			SqlStr.Append(",").Append(DBD.Dbmy)
 			SqlStr.Append(",").Append(DBD.Dbsy)
 
-			SqlStr.Append(",'").Append(DBD.Bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(DBD.Bz, "'", "''")).Append("'")
 			SqlStr.Append(")")
 			CNmain.RunSql(SqlStr.ToString)
 
@@ -1904,10 +1918,10 @@ Err_And_End:
 				SqlStr.Append(",").Append(FYZCD(i).YFkje)
 
 				SqlStr.Append(",'").Append(FYZCD(i).fpdh).Append("'")
-				SqlStr.Append(",'").Append(FYZCD(i).djbz).Append("'")
+				SqlStr.Append(",'").Append(Replace(FYZCD(i).djbz, "'", "''")).Append("'")
 				SqlStr.Append(",'").Append(FYZCD(i).jsfs).Append("'")
 				SqlStr.Append(",'").Append(FYZCD(i).zclb).Append("'")
-				SqlStr.Append(",'").Append(FYZCD(i).bz).Append("'")
+				SqlStr.Append(",'").Append(Replace(FYZCD(i).bz, "'", "''")).Append("'")
 				SqlStr.Append(",").Append(FYZCD(i).je)
 				'2013.05.30加入机器编号
 				SqlStr.Append(",'").Append(FYZCD(i).Jqbh).Append("'")
@@ -2149,7 +2163,7 @@ Err_And_End:
 			SqlStr.Append(",'").Append(crjjr.gh).Append("'")
 			SqlStr.Append(",'").Append(crjjr.StoreName).Append("'")
 			SqlStr.Append(",'").Append(crjjr.Jsfs).Append("'")
-			SqlStr.Append(",'").Append(crjjr.Bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(crjjr.Bz, "'", "''")).Append("'")
 			SqlStr.Append(",'").Append(crjjr.Ywy).Append("'")
 			SqlStr.Append(",'").Append(crjjr.Hykh).Append("'")
 			SqlStr.Append(",'").Append(crjjr.Jqbh).Append("'")
@@ -2425,7 +2439,7 @@ Err_And_End:
 
 			SqlStr.Append(",'").Append(ZJ.ZJck).Append("'")
 			SqlStr.Append(",'").Append(ZJ.ZJstorename).Append("'")
-			SqlStr.Append(",'").Append(ZJ.Bz).Append("'")
+			SqlStr.Append(",'").Append(Replace(ZJ.Bz, "'", "''")).Append("'")
 			If ZJ.GHrq Is Nothing Then
 				ZJ.GHrq = ""
 			End If
