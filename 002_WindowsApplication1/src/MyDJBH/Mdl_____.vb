@@ -17,6 +17,10 @@ Module Mdl_单据编号
     ''' statement, so no text carries over between calls.
     ''' </summary>
     Dim SqlStr As New StringBuilder
+    ''' <summary>
+    ''' Set by Check_Djbh_Exist when its query fails, cleared at the start of each call.
+    ''' </summary>
+    Private Djbh_Check_Failed As Boolean = False
 
     ''' <summary>
     ''' Returns 1 when the type has no row or the read fails, so a missing definition starts
@@ -215,6 +219,7 @@ Module Mdl_单据编号
                 ' Check_Djbh_Exist returns True only when no row holds the number, so this retries
                 ' with a fresh timestamp until one is free.
                 Do Until Check_Djbh_Exist(ywlx, Real_New_Djbh) = True
+                    If Djbh_Check_Failed Then Return ""
 
                     Real_New_Djbh = New_Djbh_First_Mid_Str & LSD_creat_datetime_lsh()
                 Loop
@@ -259,9 +264,10 @@ Module Mdl_单据编号
                         Return ""
                     End If
 
-                    ' False means the number is already used (or could not be checked). Remember
-                    ' it and step the counter. True means it is free, so stop.
+                    ' False means the number is already used (if it could not be checked, give
+                    ' up). Remember it and step the counter. True means it is free, so stop.
                     If Check_Djbh_Exist(ywlx, LSH) = False Then
+                        If Djbh_Check_Failed Then Return ""
                         New_Djbh = LSH
                         DJ_Currlsh += 1
                     Else
@@ -407,7 +413,7 @@ Module Mdl_单据编号
         Dim Sys_lsh_Format = "yyMMddHHmmss"
 
         Dim rnd As Object = New Random
-        Return String.Format("{0}{1} ", DateTime.Now.ToString(Sys_lsh_Format) & Now.Millisecond.ToString("000"), rnd.Next(999))
+        Return String.Format("{0}{1}", DateTime.Now.ToString(Sys_lsh_Format) & Now.Millisecond.ToString("000"), rnd.Next(999))
     End Function
 
     ''' <summary>
@@ -491,13 +497,14 @@ Module Mdl_单据编号
     End Function
     ''' <summary>
     ''' Returns True when NO row holds NewDjbh, meaning the number is free. It returns False when
-    ''' the number exists, when the type is unmapped, or when the query fails, so callers treat all
-    ''' three as taken.
+    ''' the number exists, when the type is unmapped, or when the query fails, so callers that test
+    ''' only the result treat all three as taken. A failed query also sets Djbh_Check_Failed.
     ''' </summary>
     Private Function Check_Djbh_Exist(ByVal ywlx As String, ByVal NewDjbh As String) As Boolean
         Dim DR As OleDbDataReader = Nothing
         Dim sq As String = ""
 
+        Djbh_Check_Failed = False
         Try
             NewDjbh = Replace(NewDjbh, "'", "''")
 
@@ -560,6 +567,7 @@ Module Mdl_单据编号
 
         Catch ex As Exception
             MessageBox.Show("检测单据编号是否存在失败！" & vbCrLf & ex.Message)
+            Djbh_Check_Failed = True
             Return False
         Finally
             If Not IsNothing(DR) Then DR.Close()
