@@ -253,7 +253,7 @@ Module Mdl_零售活动
         Dim now_week As Integer
         Dim month_end As DateTime, month_start As DateTime
         If check_now_flag Then
-            If IsNothing(hdtime) Then Return False
+            If String.IsNullOrEmpty(hdtime.hdzxtype) Then Return False
             ' Daily windows are compared as formatted strings. The check depends on OC_format_Time
             ' giving fixed-width text whose string order is time order. Both ends of a window
             ' count as inside it.
@@ -287,8 +287,8 @@ Module Mdl_零售活动
                     month_end = hdtime.month_cxrq_end
                     month_end = month_end.AddMonths(1)
                     ' With month_cxrq_end on the 15th of a 30-day month, adding one month and then
-                    ' going back 15 days lands on the 30th.
-                    month_end = month_end.AddDays(-hdtime.month_cxrq_end.Day)
+                    ' going back by the new date's day lands on the 30th, the last day of that month.
+                    month_end = month_end.AddDays(-month_end.Day)
                     month_end = CDate(month_end.ToString(OC_format_Date) & " 23:59:59")
                     month_start = CDate(hdtime.month_cxrq_start.ToString(OC_format_yyyy_MM) & "-01 00:00:01")
                     If month_start > Now Or month_end < Now Then Return False
@@ -1347,6 +1347,7 @@ Module Mdl_零售活动
         Hd = HD_GDZHXS_Read_ALL(HDBH, OC_Curr_StoreName, True, False)
         If IsNothing(Hd) Then Return False
         If Check_HD_GDZHXS_Allow_Flag(Fqt, Hd(0), True) = False Then Return False
+        If IsNothing(Hd(0).HDbkid) Then Return False
         ' IN_Rec_num gets the upper bound, which is one less than the item count.
         IN_Rec_num = Hd(0).HDbkid.GetUpperBound(0)
         ReDim IN_bkid(Hd(0).HDbkid.GetUpperBound(0))
@@ -1530,7 +1531,7 @@ Module Mdl_零售活动
             ' first. The row that crosses valid_sl is split.
             For k = 0 To row_num
                 k_row = row_arr(k)
-                If valid_sl = 0 Then Exit For '可参加，用过了
+                If valid_sl <= 0 Then Exit For '可参加，用过了
                 k_bkid = Fqt.DGV.Rows(k_row).Cells("bkid").Value
                 k_sl = Fqt.DGV.Rows(k_row).Cells("数量").Value.ToString
                 If valid_sl < k_sl Then '可参加的数量--等于行数的一部分
@@ -1554,7 +1555,7 @@ Module Mdl_零售活动
             Dim need_bkid As Long, need_sl As Decimal
             For k = 0 To row_num
                 k_row = row_arr(k)
-                If valid_sl = 0 Then Exit For '可参加，用过了
+                If valid_sl <= 0 Then Exit For '可参加，用过了
 
                 need_bkid = Fqt.DGV.Rows(k_row).Cells("bkid").Value
                 need_sl = Fqt.DGV.Rows(k_row).Cells("数量").Value.ToString
@@ -2158,7 +2159,7 @@ Module Mdl_零售活动
             LS_HD_Table.HDbkid = 0
             LS_HD_Table.HDspsl = HD_DPZK.HDspzl
             LS_HD_Table.Splb = ""
-            LS_HD_Table.HDspsl = 0
+            LS_HD_Table.HdJe = 0
             LS_HD_Table.SaleJe = HD_DPZK.OnlyHY_Flagaa
             LS_HD_Table.Stop_Flag = HD_DPZK.Stop_Flag
             If IsNothing(HD_DPZK.HDbkid) Then
@@ -2513,9 +2514,12 @@ Module Mdl_零售活动
             End If
             ' HDtime_read looks the schedule up by type and name, so hdtime.hdtype and hdtime.mc
             ' must equal this promotion's type and name. HDtime_save shows its own message and
-            ' returns False rather than throwing, so a failed schedule write does not reach the
-            ' Rollback below.
-            Call HDtime_save(LS_HD_Table.hdtime)
+            ' returns False rather than throwing, so a failed schedule write is rolled back
+            ' here.
+            If Not HDtime_save(LS_HD_Table.hdtime) Then
+                CNmain.Rollback()
+                Return False
+            End If
             CNmain.Commit()
             Return True
 
@@ -2555,7 +2559,7 @@ Module Mdl_零售活动
 
         Catch ex As Exception
             MessageBox.Show("根据活动名称，返回活动类型失败！" & vbCrLf & ex.Message)
-            Return False
+            Return ""
         Finally
             If Not IsNothing(rec) Then rec.Close()
         End Try
@@ -2670,7 +2674,7 @@ Module Mdl_零售活动
                 Case LSHD.DPZK
                     ' Reads by name with no store, time or stop filter, so the rule stored with
                     ' the promotion still applies after it ends.
-                    Dim DPZA() As _HD_DPZK = HD_DPZK_Read_ALL(HDmc_str(j), "", "", False, False, False)
+                    Dim DPZA() As _HD_DPZK = HD_DPZK_Read_ALL(HDmc_str(j), "", "", False, True, False)
                     If FQt.lbhykh.Text = "" And DPZA(0).OnlyHY_Flagaa = 1 Then '只会员才可以使用
                         GoTo Prompt_Not_OK
                     End If
@@ -2678,7 +2682,7 @@ Module Mdl_零售活动
                         GoTo Prompt_HY_Not_OK
                     End If
                 Case LSHD.GDZHXS
-                    Dim gdzhxs() As _HD_GDZHXS = HD_GDZHXS_Read_ALL(HDmc_str(j), "", False, False)
+                    Dim gdzhxs() As _HD_GDZHXS = HD_GDZHXS_Read_ALL(HDmc_str(j), "", False, True)
                     If FQt.lbhykh.Text = "" And gdzhxs(0).OnlyHY_Flagaa = 1 Then '只会员才可以使用
                         GoTo Prompt_Not_OK
                     End If
@@ -2686,7 +2690,7 @@ Module Mdl_零售活动
                         GoTo Prompt_HY_Not_OK
                     End If
                 Case LSHD.GSPZSP
-                    Dim gsp() As _HD_GSPZSP = HD_GSPZSP_Read_ALL(HDmc_str(j), "", "", False, False)
+                    Dim gsp() As _HD_GSPZSP = HD_GSPZSP_Read_ALL(HDmc_str(j), "", "", False, True)
                     If FQt.lbhykh.Text = "" And gsp(0).OnlyHY_Flagaa = 1 Then '只会员才可以使用
                         GoTo Prompt_Not_OK
                     End If
@@ -2694,7 +2698,7 @@ Module Mdl_零售活动
                         GoTo Prompt_HY_Not_OK
                     End If
                 Case LSHD.KBXS
-                    Dim kc() As _HD_KBXS = HD_KBXS_Read_ALL(HDmc_str(j), "", "", False, False)
+                    Dim kc() As _HD_KBXS = HD_KBXS_Read_ALL(HDmc_str(j), "", "", False, True)
                     If FQt.lbhykh.Text = "" And kc(0).OnlyHY_Flagaa = 1 Then '只会员才可以使用
                         GoTo Prompt_Not_OK
                     End If
@@ -2702,7 +2706,7 @@ Module Mdl_零售活动
                         GoTo Prompt_HY_Not_OK
                     End If
                 Case LSHD.RXSPZH
-                    Dim RXSPZH() As _HD_RXSPZH = HD_RXSPZH_Read_ALL(HDmc_str(j), "", "", False, False)
+                    Dim RXSPZH() As _HD_RXSPZH = HD_RXSPZH_Read_ALL(HDmc_str(j), "", "", False, True)
                     If FQt.lbhykh.Text = "" And RXSPZH(0).OnlyHY_Flagaa = 1 Then '只会员才可以使用
                         GoTo Prompt_Not_OK
                     End If
