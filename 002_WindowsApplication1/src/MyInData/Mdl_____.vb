@@ -110,7 +110,10 @@ Module Mdl_导入数据
         IN_Rec_num = -1
         Dim fm As New frmselect_tempsave(Ywlx)
         If fm Is Nothing OrElse fm.IsDisposed Then Return False
-        If fm.ShowDialog <> Windows.Forms.DialogResult.OK Then Return False
+        If fm.ShowDialog <> Windows.Forms.DialogResult.OK Then
+            fm.Dispose()
+            Return False
+        End If
 
         Dim SqlStr As String = ""
         Dim DR As OleDb.OleDbDataReader = Nothing
@@ -157,6 +160,7 @@ Module Mdl_导入数据
             If IsNothing(DR) = False Then
                 DR.Close()
             End If
+            fm.Dispose()
         End Try
     End Function
 
@@ -182,6 +186,7 @@ Module Mdl_导入数据
         IN_DJ = fm.Dj
         IN_ZK = fm.ZK
         IN_Sou_Text = fm.Sou_Text
+        fm.Dispose()
 
         ' The dialog can return OK with no lines. Rec_num -1 is then reported as failure.
         If IN_Rec_num = -1 Then Return False
@@ -215,6 +220,7 @@ Module Mdl_导入数据
         IN_DJ = fm.Dj
         IN_ZK = fm.ZK
         IN_Sou_Text = fm.Sou_Text
+        fm.Dispose()
         If IN_Rec_num = -1 Then Return False
         Return True
     End Function
@@ -241,6 +247,7 @@ Module Mdl_导入数据
         IN_DJ = fm.Dj
         IN_ZK = fm.ZK
         IN_Sou_Text = fm.Sou_Text
+        fm.Dispose()
         If IN_Rec_num = -1 Then Return False
         Return True
     End Function
@@ -255,7 +262,11 @@ Module Mdl_导入数据
         ' The dialog fills IN_Rec_num and the IN_ arrays from the chosen document's lines.
         Dim fm As New frmselect_djbh
         fm.Set_DjType = DjType
-        If fm.ShowDialog <> Windows.Forms.DialogResult.OK Then Return False
+        If fm.ShowDialog <> Windows.Forms.DialogResult.OK Then
+            fm.Dispose()
+            Return False
+        End If
+        fm.Dispose()
 
         Return True
     End Function
