@@ -84,7 +84,7 @@ Partial Module Mdl_公共子程序
     Public Function OC_Cmb_val_ExistAndSetValAndRetTrue_NoexistRetFalse(ByRef cmb As ComboBox, ByVal Val As String) As Boolean
         Dim i As Integer
         For i = 0 To cmb.Items.Count - 1
-            If cmb.Text.ToUpper = cmb.Items.Item(i).ToString.ToUpper Then
+            If Val.ToUpper = cmb.Items.Item(i).ToString.ToUpper Then
                 ' On a case-insensitive match the text is replaced with the item's own spelling.
                 cmb.Text = cmb.Items.Item(i).ToString
                 Return True
@@ -107,7 +107,7 @@ Partial Module Mdl_公共子程序
             ' The default of -1 matches no row index, so every row is checked. Pass a row index to
             ' leave that row out of the comparison.
             If Row.Index <> NoCheck_RowNum Then
-                If Row.Cells.Item(Colname).Value.ToString.ToUpper = Val.ToUpper Then
+                If Convert.ToString(Row.Cells.Item(Colname).Value).ToUpper = Val.ToUpper Then
                     Return True
                 End If
             End If
