@@ -153,7 +153,7 @@ Namespace MyProg
                     CurSP.Kcdtb_Arr(Last_I).cbje = OC_DbFiledVal_Ret_DecimalVal(dr("数量")) * OC_DbFiledVal_Ret_DecimalVal(dr("成本单价"))
                     CurSP.Kcdtb_Arr(Last_I).gh = ""
 
-                    CurSP.Kcdtb.StoreName = ""
+                    CurSP.Kcdtb_Arr(Last_I).StoreName = ""
 
                 Loop
 
@@ -348,7 +348,7 @@ Namespace MyProg
                     dr.Close()
                 End If
 
-                CNmain.RunSql(Strsql, dr)
+                CurDB.RunSql(Strsql, dr)
 
                 Do While dr.Read
                     Strsql = "insert into " & TableName & "("
@@ -366,7 +366,7 @@ Namespace MyProg
                             ' Integers, decimals and booleans are written as bare text without
                             ' quotes.
                             Case GetType(Int32), GetType(Decimal), GetType(Boolean)
-                                Strsql = Strsql & " " & dr(MdbFN_field(i)) & " ,"
+                                Strsql = Strsql & " " & If(IsDBNull(dr(MdbFN_field(i))), "NULL", dr(MdbFN_field(i)).ToString()) & " ,"
                             Case GetType(DateTime)
                                 ' Dates go in with the ### delimiter in OC_format_DateTime form,
                                 ' not as quoted text.
@@ -410,12 +410,6 @@ Namespace MyProg
 
 
             Try
-                If Del_Owner_ALL_Rec_Flag Then
-                    ' Rows are deleted before the source file is opened or its fields compared, so
-                    ' a later failure does not bring the deleted rows back.
-                    CNmain.RunSql(" delete * from " & TableName)
-                End If
-
                 CN.OpenDb("access", FN, "admin", Mdb_Pass, "")
 
                 MdbFN_field = Get_MdbFN_ALL_Fields_Name(CN, TableName)
@@ -426,6 +420,11 @@ Namespace MyProg
                 If Compare_Arr_Samp(CNmaim_field, MdbFN_field) = False Then
                     MessageBox.Show("表:" & TableName & " 不相同，请检查数据库是否是相同版本的软件生成的！")
                     Return False
+                End If
+
+                If Del_Owner_ALL_Rec_Flag Then
+                    ' Rows are deleted only after the source file is opened and its fields compared.
+                    CNmain.RunSql(" delete * from " & TableName)
                 End If
 
 
@@ -449,7 +448,7 @@ Namespace MyProg
 
                         Select Case dr.GetFieldType(dr.GetOrdinal(CNmaim_field(i)))
                             Case GetType(Int32), GetType(Decimal), GetType(Boolean)
-                                Sql_Str = Sql_Str & " " & dr(CNmaim_field(i)) & " ,"
+                                Sql_Str = Sql_Str & " " & If(IsDBNull(dr(CNmaim_field(i))), "NULL", dr(CNmaim_field(i)).ToString()) & " ,"
                             Case GetType(DateTime)
                                 Sql_Str = Sql_Str & "###" & CDate(dr(CNmaim_field(i))).ToString(OC_format_DateTime) & "###,"
                             Case Else
