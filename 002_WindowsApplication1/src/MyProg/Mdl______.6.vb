@@ -223,9 +223,14 @@ Err_Rtn:
     Public Function Check_JZ_Date(ByVal Ywdj_Date As DateTime) As Boolean
         '判断Ywdj_Date是否已结帐过了
         Dim Up_JZ_Date As DateTime
-        Up_JZ_Date = Get_Up_Jz_Date()
+        Try
+            Up_JZ_Date = Get_Up_Jz_Date()
+        Catch ex As Exception
+            MessageBox.Show("获取上次结帐日期有误! " & vbCrLf & ex.Message)
+            Return False
+        End Try
         ' A DateTime compared with Nothing is compared with DateTime.MinValue, the value returned
-        ' when there are no rows or the query fails.
+        ' when there are no rows.
         If Up_JZ_Date = Nothing Then
             Return True
         End If
@@ -254,9 +259,8 @@ Err_Rtn:
             End If
 
         Catch ex As Exception
-            ' A failed query also returns Nothing (MinValue), so Check_JZ_Date treats a read error
-            ' like "never closed".
-            Return Nothing
+            ' A failed query is passed on to the caller, so Check_JZ_Date can refuse the edit.
+            Throw
         Finally
             If Not IsNothing(Rd) Then Rd.Close()
         End Try
