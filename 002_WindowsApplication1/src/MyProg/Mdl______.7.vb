@@ -312,6 +312,7 @@ Partial Module Mdl_公共子程序
         WindowsApplication1.Fastreport_Prn.Mdl_prn.Prn_Fill_Dgv_To_DataTable(Dt, Dgv, True, True)
 
         myrpt = New FastReport.Report()
+        Try
         myrpt.RegisterData(Ds)
         myrpt.PrintSettings.ShowDialog = False
         ' Edit mode only opens the designer on the given template and never prints.
@@ -340,6 +341,9 @@ Partial Module Mdl_公共子程序
             myrpt.PrintSettings.ShowDialog = False
             myrpt.Print()
         End If
+        Finally
+            myrpt.Dispose()
+        End Try
 
     End Sub
 
