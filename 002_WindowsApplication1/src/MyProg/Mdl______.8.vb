@@ -39,7 +39,7 @@ Partial Module Mdl_公共子程序
                 Return True
             End If
             ' When the database opens, it is accepted only if it contains the 分店价格表 table.
-            Return True
+            Return False
         Catch ex As Exception
             WinForms.MessageBox.Show("检查数据库合法性失败,不可以使用！" + vbCrLf + ex.Message, "错误", WinForms.MessageBoxButtons.OK, WinForms.MessageBoxIcon.Error)
             Return False
@@ -117,6 +117,10 @@ Partial Module Mdl_公共子程序
         Catch ex As Exception
             WinForms.MessageBox.Show("添加信息:" + LbType + " 失败！" + vbCrLf + ex.Message)
             Return False
+        Finally
+            If Not IsNothing(Dr) Then
+                Dr.Close()
+            End If
         End Try
 
     End Function
