@@ -194,7 +194,7 @@ Partial Module Mdl_公共子程序
                   datatype = GetType(Boolean) Then
                         ' Numbers and booleans are written unquoted. Text gets single quotes with
                         ' inner apostrophes doubled.
-                        Strsql = Strsql & " " & dr.Item(flds_name_newtab(i)) & " ,"
+                        Strsql = Strsql & " " & If(IsDBNull(dr.Item(flds_name_newtab(i))), "NULL", Convert.ToString(dr.Item(flds_name_newtab(i)))) & " ,"
                     ElseIf datatype = GetType(Date) Then
                         Strsql = Strsql + "###" + CDate(dr.Item(flds_name_newtab(i))).ToString(OC_format_DateTime) + "###,"
                     Else
