@@ -25,9 +25,10 @@ Partial Module Mdl_公共子程序
             ' With no code passed in, the cashier scans or types it in a dialog. Cancelling that
             ' dialog returns "" and nothing is charged.
             If WX_ZFB_skm = "" Then
-                Dim frm As New frmpay_input_fkm(zfje.ToString("0.00"))
-                If frm.ShowDialog <> DialogResult.OK Then Return ""
-                strCardNo = frm.txtfkm.Text
+                Using frm As New frmpay_input_fkm(zfje.ToString("0.00"))
+                    If frm.ShowDialog <> DialogResult.OK Then Return ""
+                    strCardNo = frm.txtfkm.Text
+                End Using
 
             Else
                 strCardNo = WX_ZFB_skm
@@ -119,13 +120,14 @@ Partial Module Mdl_公共子程序
     ''' without OK.
     ''' </summary>
     Public Function Selct_btn_info_RetMC(ByVal Mc() As String, ByVal TitleName As String, Optional ByVal Font_Bold_Mc As String = "") As String
-        Dim frm As New frmselect_Btn
-        frm.Disp_Info(Mc, TitleName, Font_Bold_Mc)
-        If frm.ShowDialog = DialogResult.OK Then
-            Return frm.Ret_Mc
-        Else
-            Return ""
-        End If
+        Using frm As New frmselect_Btn
+            frm.Disp_Info(Mc, TitleName, Font_Bold_Mc)
+            If frm.ShowDialog = DialogResult.OK Then
+                Return frm.Ret_Mc
+            Else
+                Return ""
+            End If
+        End Using
 
     End Function
     Sub SetIcon(ByRef F As Form)
@@ -221,15 +223,16 @@ Partial Module Mdl_公共子程序
         ' With only the Case Else branch, every info type opens Frminfo in select mode.
         Select Case InfoType
             Case Else
-                Dim frm As New Frminfo
-                If frm Is Nothing OrElse frm.IsDisposed Then Return ""
-                frm.Set_Item_Type = InfoType
-                frm.Set_Select_Mode()
-                If frm.ShowDialog() = DialogResult.OK Then
-                    Return frm.get_select_val()
-                Else
-                    Return ""
-                End If
+                Using frm As New Frminfo
+                    If frm Is Nothing OrElse frm.IsDisposed Then Return ""
+                    frm.Set_Item_Type = InfoType
+                    frm.Set_Select_Mode()
+                    If frm.ShowDialog() = DialogResult.OK Then
+                        Return frm.get_select_val()
+                    Else
+                        Return ""
+                    End If
+                End Using
 
         End Select
     End Function
