@@ -99,6 +99,7 @@ Module Mdl_QTLS
             ' th_flag and the numeric totals are written unquoted, while the text fields go
             ' through Sql_Str.
             strsql = strsql & "," & JYGQ.hjsl & "," & JYGQ.hjje & ",'" & Sql_Str(JYGQ.hykh) & "','" & Sql_Str(JYGQ.hy_info) & "','" & Sql_Str(JYGQ.ck) & "','" & Sql_Str(JYGQ.djbz) & "'," & JYGQ.th_flag & ",'" & Sql_Str(JYGQ.ywy) & "'," & JYGQ.jyzk & ",'" & Sql_Str(JYGQ.gh) & "')"
+            CNmain.BeginTransaction()
             CNmain.RunSql(strsql)
 
             ' Each item row reuses djbh_curr so that 挂单明细表 rows join back to this header.
@@ -107,8 +108,10 @@ Module Mdl_QTLS
                 strsql = strsql & "'" & djbh_curr & "'," & JYGQ.Add_Row_Field(i).Bkid & "," & JYGQ.Add_Row_Field(i).sl & "," & JYGQ.Add_Row_Field(i).Dj & "," & JYGQ.Add_Row_Field(i).Zk & ",'" & Sql_Str(JYGQ.Add_Row_Field(i).HDname) & "','" & Sql_Str(JYGQ.Add_Row_Field(i).HDtype) & "')"
                 CNmain.RunSql(strsql)
             Next
+            CNmain.Commit()
             Return True
         Catch ex As Exception
+            CNmain.Rollback()
             MessageBox.Show("挂单操作失败!" & vbCrLf & vbCrLf & ex.Message)
             Return False
         End Try
