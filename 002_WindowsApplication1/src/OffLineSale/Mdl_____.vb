@@ -305,6 +305,8 @@ Module Mdl_断网销售
         Catch ex As Exception
             MessageBox.Show("读下载状态失败！" & vbCrLf & ex.Message)
             Return False
+        Finally
+            If Not IsNothing(local_rd) Then local_rd.Close()
         End Try
 
     End Function
@@ -455,6 +457,7 @@ Module Mdl_断网销售
             Else
                 TmpStr_Last_uptime = ""
             End If
+            If Not IsNothing(local_rd) Then local_rd.Close()
 
             TmpStr_selectUnique = ""
             TmpStrArr_table_importance = New String() {"bookinfo", "分店价格表", "book会员折扣", "book图片"}
@@ -807,7 +810,7 @@ EndLine:
                                     SelectLocalCmd = SelectLocalCmd & "'" & TmpDS_Down.Tables(0).Rows(TmpInt_j).Item(TmpInt_i) & "',"
                                 End Try
                             Case Else
-                                SelectLocalCmd = SelectLocalCmd & "" & TmpDS_Down.Tables(0).Rows(TmpInt_j).Item(TmpInt_i) & ","
+                                SelectLocalCmd = SelectLocalCmd & "" & IIf(IsDBNull(TmpDS_Down.Tables(0).Rows(TmpInt_j).Item(TmpInt_i)), "Null", TmpDS_Down.Tables(0).Rows(TmpInt_j).Item(TmpInt_i)) & ","
                         End Select
 
                     End If
@@ -1222,12 +1225,16 @@ EndLine:
             ' the server has accepted them.
             SouDB.Commit()
             dsgdb.Commit()
+            SouDB.Close()
+            dsgdb.Close()
 
             Return True
         Catch ex As Exception
             Cur_OfflineSale_UploadingOR_Downing_Flag = False
             SouDB.Rollback()
             dsgdb.Rollback()
+            SouDB.Close()
+            dsgdb.Close()
             MessageBox.Show("上传数据库到服务器失败！" & vbCrLf & ex.Message)
             Return False
         Finally
@@ -1369,12 +1376,12 @@ qxos:
                 TmpInt_i += 1
                 If TmpInt_i / 10 = Int(TmpInt_i / 10) Then Application.DoEvents()
 
-                ' If this one update fails, the error is swallowed and the loop continues with the
-                ' last-sale time.
+                ' If this one update fails, the error is passed on and the whole upload is rolled
+                ' back.
                 Try
-                    DsgDb.RunSql("update bookinfo set 总销售数量=总销售数量 + " & TmpsourceHR.Item("总销售数量") & " where bkid=" & TmpsourceHR.Item("bkid") & "")
+                    DsgDb.RunSql("update bookinfo set 总销售数量=总销售数量 + " & OC_DbFiledVal_Ret_DecimalVal(TmpsourceHR.Item("总销售数量")) & " where bkid=" & TmpsourceHR.Item("bkid") & "")
                 Catch ex As Exception
-
+                    Throw
                 End Try
                 ' Only moves the server's last-sale time later, never earlier.
                 DsgDb.RunSql("update bookinfo set 最后销售时间='" & TmpsourceHR.Item("最后销售时间") & "' where bkid=" & TmpsourceHR.Item("bkid") & " and 最后销售时间<'" & TmpsourceHR.Item("最后销售时间") & "'")
@@ -1653,7 +1660,7 @@ qxos:
                 TmpSqlStr = TmpSqlStr & "," & IIf(TmpDjstr.HY_QK_Flag = False, 0, 1)
                 TmpSqlStr = TmpSqlStr & ",'" & Sql_Text(TmpDjstr.ZL_Mode) & "'"
                 TmpSqlStr = TmpSqlStr & ",'" & Sql_Text(TmpDjstr.ZL_Hykh) & "'"
-                TmpSqlStr = TmpSqlStr & "," & TmpDjstr.Prn_Flag
+                TmpSqlStr = TmpSqlStr & "," & IIf(TmpDjstr.Prn_Flag = False, 0, 1)
                 TmpSqlStr = TmpSqlStr & ",'" & TmpDjstr.Prn_DateTime_Str & "'"
                 TmpSqlStr = TmpSqlStr & ")"
 
@@ -1927,7 +1934,7 @@ qxos:
             TmpsourceHR.Read()
 
             If TmpsourceHR.Item("RecNum") = 0 Then
-                Return True
+                GoTo Hy_Totals
             End If
 
             FofflineSale_down.Rec_Display_CurRow(CurTableNum)
@@ -1968,6 +1975,7 @@ qxos:
             End If
             SouDB.RunSql(SqlStr.ToString)
 
+Hy_Totals:
             '更新 消费累计金额 最新消费日期 最高消费金额
 
             If Not IsNothing(TmpsourceHR) Then TmpsourceHR.Close()
