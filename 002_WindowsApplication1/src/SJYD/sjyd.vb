@@ -38,14 +38,13 @@ Module sjyd
             f_sydj = f_dj - f_ytui
 
 
-            ' The first matching branch wins. Example: 合计数量 10, 已取数量 4, 收取订金 50, 已退订金 50 gives
-            ' f_ssum 6 and f_sydj 0, so "部分取书，订金未退". With 已退订金 0 the same counts match no branch,
-            ' and jd_str keeps 新增.
+            ' The first matching branch wins. Example: 合计数量 10, 已取数量 4, 收取订金 50 gives f_ssum 6,
+            ' so "部分取书，订金未退" with 已退订金 0 (f_sydj 50) as with 已退订金 50 (f_sydj 0).
             If f_yq = 0 And f_ytui = 0 Then
                 jd_str = "新增"
             ElseIf f_ssum = 0 And f_sydj = 0 Then
                 jd_str = "全部完成"
-            ElseIf f_yq > 0 And f_sydj = 0 Then
+            ElseIf f_yq > 0 And (f_ssum > 0 Or f_sydj = 0) Then
                 jd_str = "部分取书，订金未退"
             ElseIf f_ssum = 0 And f_sydj > 0 Then
                 jd_str = "取书完成，订金未退"
