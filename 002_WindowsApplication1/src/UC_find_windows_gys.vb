@@ -97,11 +97,13 @@ Public Class UC_find_windows_gys
             Dim row As DataRow = _Table.NewRow
             row("name") = ""
             row("bh") = ""
+            _Table.Rows.InsertAt(row, 0)
             Cmbbh.DataSource = _Table
             Cmbbh.DisplayMember = "name"
             Cmbbh.ValueMember = "bh"
             Cmbbh.SelectedIndex = -1
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         Finally
             If Not IsNothing(_Reader) Then
