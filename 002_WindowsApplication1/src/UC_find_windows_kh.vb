@@ -108,11 +108,13 @@ Public Class UC_find_windows_kh
             Dim dr As DataRow = DT_KH.NewRow()
             dr("name") = ""
             dr("bh") = ""
+            DT_KH.Rows.InsertAt(dr, 0)
             Cmbbh.DataSource = DT_KH
             Cmbbh.DisplayMember = "name"
             Cmbbh.ValueMember = "bh"
             Cmbbh.SelectedIndex = -1
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             If Not IsNothing(CMDmain) Then
                 CMDmain.Close()
