@@ -262,7 +262,8 @@ Public Class UC_find_windows_sp
                     Case "小于等于"
                         sqlstr_out += " and [bookinfo].[单价]<= " & Loc_min_dec
                     Case "价格区间"
-                        sqlstr_out += " and [bookinfo].[单价]>= " & Loc_min_dec & " and [bookinfo].[单价]<= " & Loc_max_dec
+                        sqlstr_out += " and [bookinfo].[单价]>= " & Loc_min_dec
+                        If IsNumeric(txtLSJ2.Text) Then sqlstr_out += " and [bookinfo].[单价]<= " & Loc_max_dec
                     Case Else
 
                 End Select
@@ -287,7 +288,8 @@ Public Class UC_find_windows_sp
                     Case "小于等于"
                         LOC_Sqlstr += " and [单价]<= " & Loc_min_dec
                     Case "价格区间"
-                        LOC_Sqlstr += " and [单价]>= " & Loc_min_dec & " and [单价]<= " & Loc_max_dec
+                        LOC_Sqlstr += " and [单价]>= " & Loc_min_dec
+                        If IsNumeric(txtLSJ2.Text) Then LOC_Sqlstr += " and [单价]<= " & Loc_max_dec
                     Case Else
 
                 End Select
@@ -452,7 +454,7 @@ Public Class UC_find_windows_sp
     End Sub
 
     Private Sub btnkw_select_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnkw_select.Click
-        Dim frm As New frmkw_info(True)
+        Using frm As New frmkw_info(True)
         If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If frm.Ret_ckname = "" Then
@@ -465,6 +467,7 @@ Public Class UC_find_windows_sp
             End If
             txtkw.Text = frm.Ret_kwmc(0)
         End If
+        End Using
     End Sub
 
     Private Sub Btnqtsx1_GEt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnqtsx1_GEt.Click
@@ -489,7 +492,7 @@ Public Class UC_find_windows_sp
 
     Private Sub BtnSelect_spbh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSelect_spbh.Click
         Try
-            Dim frm As New frmDoc_Find
+            Using frm As New frmDoc_Find
             If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
             frm.Set_Window_Work_State("单选")
             frm.PanTv.Visible = True
@@ -501,8 +504,9 @@ Public Class UC_find_windows_sp
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Txttxm.Text = frm.Select_SP_txm2(0)
             End If
-            frm.Dispose()
+            End Using
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         Finally
             Txttxm.Focus()
