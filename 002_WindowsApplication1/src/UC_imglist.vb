@@ -170,8 +170,10 @@ Public Class UC_imglist
 
                 If picfn.Length > 5 Then
                     If picfn.Substring(0, 4).ToUpper = "http".ToUpper Then
-                        pic.Image = System.Drawing.Image.FromStream(System.Net.WebRequest.Create(picfn).GetResponse().GetResponseStream())
-                        Exit Sub
+                        Using web As New System.Net.WebClient
+                            Dgvr.Cells("图片").Value = System.Drawing.Image.FromStream(New System.IO.MemoryStream(web.DownloadData(picfn)))
+                        End Using
+                        Continue For
                     End If
                 End If
 
@@ -196,6 +198,7 @@ Public Class UC_imglist
 
                 '保存到内存
                 pic.Image.Save(_MemoryStream, System.Drawing.Imaging.ImageFormat.Png)
+                _MemoryStream.Position = 0
 
                 '先判断内存是否有图片
                 If _MemoryStream Is Nothing Then
@@ -768,6 +771,7 @@ disp:
             DtSource.Rows.InsertAt(sou_row, r_rowindex + 1)
 
             DGV.DataSource = DtSource
+            dgv_disp_pic(r_rowindex + 1)
 
             DGV.ClearSelection()
 
@@ -855,6 +859,7 @@ disp:
             DtSource.Rows.InsertAt(sou_row, r_rowindex - 1)
 
             DGV.DataSource = DtSource
+            dgv_disp_pic(r_rowindex - 1)
 
             DGV.ClearSelection()
 
