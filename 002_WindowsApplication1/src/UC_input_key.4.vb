@@ -196,6 +196,7 @@ Partial Public Class UC_input_key
                     Dim win As New frmprompt_nosp
                     win.lbtext.Text = "查不到该商品，请检查编码输入是否有误!"
                     win.ShowDialog()
+                    win.Dispose()
                     If Loc_int_input_text_no_find_save_text = 0 Then '0不保存，1保存
                         txtbhtm.Text = ""
                     Else
@@ -232,7 +233,9 @@ a100:
         ' there means nothing to add; otherwise the row is committed through Btnok_Click.
         Dim Mult_Sp_SL_Ret_Inpt_Val() As _Ret_Input_Val = Nothing
         Dim Win_doc_yw_newadd = New frmdoc_yw_newadd(DjType, Dwbh, txtbhtm.Text, CkName, PanZk.Visible, Panspbz.Visible)
-        If Win_doc_yw_newadd.ShowDialog <> Windows.Forms.DialogResult.OK Then
+        Dim Dlg_Ret As Windows.Forms.DialogResult = Win_doc_yw_newadd.ShowDialog
+        Win_doc_yw_newadd.Dispose()
+        If Dlg_Ret <> Windows.Forms.DialogResult.OK Then
             Exit Sub
         Else
             Already_Find_bkid = Ret_Input_Val(0).Bkid
