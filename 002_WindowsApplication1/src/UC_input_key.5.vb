@@ -478,14 +478,18 @@ next_i:
         ' other discount sources are cleared first.
         Dim tsmTemp As ToolStripMenuItem = DirectCast(sender, ToolStripMenuItem)
 
-        If tsmTemp.Name.ToUpper = ("优先使用记忆的上次进货单价ToolStripMenuItem").ToUpper Then
+        If tsmTemp Is 优先使用记忆的上次进货折扣ToolStripMenuItem Then
             tsmTemp.Checked = Not tsmTemp.Checked
         Else
             MenuZk_Cancel_Select()
             tsmTemp.Checked = True
         End If
         ' The shown discount is recomputed at once for the current Already_Find_bkid.
-        txtzk.Text = Get_zk.ToString(OC_format_ZK_Xsd)
+        If 折扣录入方式单价方式ToolStripMenuItem.Checked Then
+            txtzk.Text = (Get_zk * SP.Get_Sp_Dj(Already_Find_bkid)).ToString(LOA_Str_dj_xsd)
+        Else
+            txtzk.Text = Get_zk.ToString(OC_format_ZK_Xsd)
+        End If
         ' The choice is stored as a system setting for the document type, so it persists across
         ' sessions.
         Select Case DjType
@@ -493,7 +497,7 @@ next_i:
                 Loc_str_input_ZK_pfd = tsmTemp.Text
                 write_gsxx_simp_para("单据录入商品_批发单_单价取值", Loc_str_input_ZK_pfd)
             Case YwDj_Type.Jh_zsd, YwDj_Type.jh_cjtzd  '"进货折零售单"
-                If tsmTemp.Name.ToUpper = ("优先使用记忆的上次进货单价ToolStripMenuItem").ToUpper Then
+                If tsmTemp Is 优先使用记忆的上次进货折扣ToolStripMenuItem Then
                     Loc_int_input_ZK_jhd_YXJY = IIf(tsmTemp.Checked, 1, 0)
                     write_gsxx_simp_para("单据录入商品_进货单_单价取值_优先取记忆价", Loc_int_input_ZK_jhd_YXJY)
                 Else
@@ -538,7 +542,7 @@ next_i:
         End If
         If DjType = YwDj_Type.Jh_zsd Or DjType = YwDj_Type.jh_cjtzd Then
             Loc_str_input_zk_input_Mode_jhd = IIf(tsmTemp.Text = "单价方式", "单价", "折扣")
-            write_gsxx_simp_para("单据录入商品_批发单_折扣录入方式", Loc_str_input_zk_input_Mode_jhd.ToString)
+            write_gsxx_simp_para("单据录入商品_进货单_折扣录入方式", Loc_str_input_zk_input_Mode_jhd.ToString)
         End If
         Select Case DjType
             ' Retail promotion types keep their own saved input mode.
