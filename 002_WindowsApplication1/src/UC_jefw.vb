@@ -46,8 +46,8 @@ Public Class UC_jefw
         If ChkFind_je.Checked = True And IsNumeric(txtje1.Text) Then
             Dim je1 As Decimal = txtje1.Text
             Dim je2 As Decimal = 0
-            ' A missing or non-numeric second amount becomes 0, so the range case then reads
-            ' "between je1 and 0".
+            ' A missing or non-numeric second amount stays 0, and the range case then applies
+            ' only the lower bound je1.
             If IsNumeric(txtje2.Text) Then je2 = txtje2.Text
             Dim jemk As String = cmbje_Gs.Text
 
@@ -64,7 +64,8 @@ Public Class UC_jefw
                 Case "小于等于"
                     sql = sql & " and " & sql_fieldname & " <= " & je1
                 Case "价格区间"
-                    sql = sql & " and " & sql_fieldname & " >= " & je1 & " and " & sql_fieldname & " <= " & je2
+                    sql = sql & " and " & sql_fieldname & " >= " & je1
+                    If IsNumeric(txtje2.Text) Then sql = sql & " and " & sql_fieldname & " <= " & je2
                 Case Else
 
             End Select
