@@ -46,9 +46,11 @@ Public Class UC_ywdj_pic_list
         ' Clearing piclist makes get_pic_num return 0; picnum is kept, so later tiles continue
         ' from the old index.
         piclist = Nothing
-        For Each ct In Me.Controls
-            If TypeOf (ct) Is UC_ywdj_picfn Then
-                Me.Controls.Remove(ct)
+        For i As Integer = Me.Controls.Count - 1 To 0 Step -1
+            Dim c As Control = Me.Controls(i)
+            If TypeOf (c) Is UC_ywdj_picfn Then
+                Me.Controls.Remove(c)
+                c.Dispose()
             End If
         Next
         For Each ct In Me.Controls
@@ -223,6 +225,8 @@ Public Class UC_ywdj_pic_list
                 End While
             Catch ex As Exception
 
+            Finally
+                If DR IsNot Nothing Then DR.Close()
             End Try
     End Sub
 
