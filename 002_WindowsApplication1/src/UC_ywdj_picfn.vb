@@ -76,7 +76,9 @@ Public Class UC_ywdj_picfn
             s_frm.Location = New Point(myTop, myLeft)
         End If
         ' initval must run first so memoryStream holds the picture.
+        Dim oldImg As Image = s_frm.PicDoc.Image
         s_frm.PicDoc.Image = New Bitmap(Me.memoryStream)
+        If oldImg IsNot Nothing Then oldImg.Dispose()
 
     End Sub
 
