@@ -201,6 +201,7 @@ Public Class WxPayApi
     ''' <returns>成功时返回，其他抛异常</returns>
     Public Shared Function Report(inputObj As WxPayData, Optional timeOut As Integer = 1) As WxPayData
         Dim url As String = "https://api.mch.weixin.qq.com/payitil/report"
+        inputObj.SetValue("user_ip", "8.8.8.8")           '终端ip
         '检测必填参数
         If Not inputObj.IsSet("interface_url") Then
             Throw New WxPayException("接口URL，缺少必填参数interface_url！")
@@ -216,7 +217,6 @@ Public Class WxPayApi
 
         inputObj.SetValue("appid", WxPayConfig.APPID)     '公众账号ID
         inputObj.SetValue("mch_id", WxPayConfig.MCHID)    '商户号
-        inputObj.SetValue("user_ip", "8.8.8.8")           '终端ip
         ' This is local time as 14 digits.
         inputObj.SetValue("time", DateTime.Now.ToString("yyyyMMddHHmmss"))   '商户上报时间 	
         inputObj.SetValue("nonce_str", GenerateNonceStr())   '随机字符串
