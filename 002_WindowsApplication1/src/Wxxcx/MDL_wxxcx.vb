@@ -108,10 +108,10 @@ Module MDL_wxxcx
             CNmain.RunSql(strsql, rs)
 
 
-            ' Starts at -1 so the first item lands at index 0. When at least one item row exists,
-            ' the first ReDim Preserve trims djmx to one entry, dropping items from an earlier
-            ' order.
+            ' Starts at -1 so the first item lands at index 0. djmx is cleared first, so an order
+            ' with no item rows leaves it Nothing.
             recnum = -1
+            DJinfo.djmx = Nothing
             Do While rs.Read()
                 recnum = recnum + 1
                 ReDim Preserve DJinfo.djmx(recnum)
@@ -126,7 +126,7 @@ Module MDL_wxxcx
                     .my = rs("码洋")
                     .sy = rs("金额")
 
-                    .bz = rs("备注")
+                    .bz = OC_DbFiledVal_Ret_StrVal(rs("备注"))
                     .sl2 = rs("数量2")
                 End With
             Loop
