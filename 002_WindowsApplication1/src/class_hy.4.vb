@@ -322,7 +322,7 @@ Partial Public Class Class_hy
         Dim KHLB() As String
         Dim Already_do_flag As Boolean
 
-        Dim pn As frmproc_in
+        Dim pn As frmproc_in = Nothing
 
         Dim Hy_index As Integer
 
@@ -352,7 +352,7 @@ Partial Public Class Class_hy
                         Exit Function
                     End If
                 Case Else
-                    If 导入excel_读取会员信息与类别(KHLB) = -1 Then
+                    If 导入excel_读取会员信息与类别(KHLB) <= 0 Then
                         MessageBox.Show("没能读取到会员，导入失败！")
                         从文件导入会员 = -1
                         Exit Function
@@ -470,6 +470,7 @@ Partial Public Class Class_hy
         Finally
             If Not IsNothing(Hy_Open_Dr) Then Hy_Open_Dr.Close()
             If Not IsNothing(Hylb_Open_Dr) Then Hylb_Open_Dr.Close()
+            If Not IsNothing(pn) Then pn.Dispose()
         End Try
 
     End Function
