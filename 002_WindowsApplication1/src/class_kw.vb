@@ -208,7 +208,9 @@ Public Class class_kw
                 ' rows. True is returned even if nothing was inserted.
                 ssql = "select * from 库位表 where bkid=" & bkid(k) & " and 名称='" & Replace(kwmc, "'", "''") & "'"
                 Call CNmain.RunSql(ssql, rd)
-                If Not rd.HasRows Then
+                Dim exist_flag As Boolean = rd.HasRows
+                rd.Close()
+                If Not exist_flag Then
                     ' Each statement runs on its own. After a failure, rows already inserted for
                     ' earlier bkid values stay.
                     ssql = "insert into 库位表 (bkid,名称,变更时间) values (" & bkid(k) & ",'" & Replace(kwmc, "'", "''") & "','" & Now.ToString(OC_format_DateTime) & "')"
