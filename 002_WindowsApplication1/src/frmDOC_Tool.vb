@@ -377,8 +377,9 @@ Public Class frmDOC_Tool
         frm.WindowState = FormWindowState.Normal
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' A zero first id is taken as an empty selection.
-            If frm.Select_SP_2(0) = 0 Then Exit Sub
-            Call 批量增加行(frm.Select_SP_2, Nothing)
+            If frm.Select_SP_2(0) <> 0 Then
+                Call 批量增加行(frm.Select_SP_2, Nothing)
+            End If
         End If
         Call frm.Dispose()
     End Sub
@@ -499,6 +500,7 @@ Public Class frmDOC_Tool
         ' receives a non-empty grid.
         If Frm Is Nothing OrElse Frm.IsDisposed = True Then Exit Sub
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub BtnPrnSpbq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrnSpbq.Click
@@ -545,7 +547,7 @@ Public Class frmDOC_Tool
         Dim tstr_prnum As String = InputBox("输入标签打印个数:", "标签数量", "1")
         Dim prnum As Integer = 0
 
-        If Not IsNumeric(tstr_prnum) Then
+        If Not IsNumeric(tstr_prnum) OrElse Math.Abs(CDbl(tstr_prnum)) > Integer.MaxValue Then
             MessageBox.Show("请录入数值！")
             Exit Sub
         Else
@@ -595,6 +597,7 @@ Public Class frmDOC_Tool
                 new_dt.Rows.Add(DR.ItemArray)
             End If
         Next
+        Dt = new_dt
         DGV.DataSource = new_dt
         If k > 0 Then
             Class_Dgv.OC_Dgv_XH_rewrite()
