@@ -412,7 +412,7 @@ Public Class frmDOC_TouchScreen_SP
         Find_fm.WindowState = FormWindowState.Normal
         If Find_fm.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' A first element of 0 is taken to mean that nothing was selected.
-            If Find_fm.Select_SP_2(0) = 0 Then Exit Sub
+            If Find_fm.Select_SP_2(0) = 0 Then Find_fm.Dispose() : Exit Sub
 
             批量增加行(Find_fm.Select_SP_2)
         End If
@@ -533,6 +533,7 @@ Public Class frmDOC_TouchScreen_SP
         Dim frm As New FrmDoc_Tool_Chg(DGV)
         If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
