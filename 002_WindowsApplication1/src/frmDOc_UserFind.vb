@@ -219,6 +219,7 @@ Public Class frmDOc_UserFind
         ' Flow.Controls inside its own For Each would change the collection being enumerated.
         For n = u To 0 Step -1
             Flow.Controls.Remove(ctl_Arr(n))
+            ctl_Arr(n).Dispose()
             ctl_Arr(n) = Nothing
         Next
         Me.ResizeRedraw = True
