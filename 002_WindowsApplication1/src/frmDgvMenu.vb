@@ -75,6 +75,7 @@ Public Class frmDgvMenu
             t.Top = MousePosition.Y
             t.ShowDialog()
             t.Dispose()
+            State_Close_Flag = True
         End If
     End Sub
     Private Sub btnset_auto_colwidth_Click(sender As Object, e As EventArgs) Handles btnset_auto_colwidth.Click
