@@ -258,6 +258,7 @@ Public Class frmDjj_enterhd_add
             ' editing.
             Return TmpEnt.Enterhd_Save(_SouHdmc)
         Catch ex As Exception
+            MsgBox("保存失败！" + vbCrLf + vbCrLf + ex.Message, MsgBoxStyle.Critical)
             Return False
         End Try
 
