@@ -92,6 +92,7 @@ Public Class frmDjj_enterhd_find
 
         End Select
 
+        If Findstr <> "" Then SqlStr.Append(" and (" & Findstr & ")")
         SqlStr.Append(" order by [活动名称] ")
 
         myrd = Nothing
