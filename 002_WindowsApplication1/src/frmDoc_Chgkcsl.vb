@@ -39,6 +39,7 @@ Public Class frmDoc_Chgkcsl
       Txtcbj.Text = SP.Spxx.Cbj.ToString(OC_CBJ_Xsd)
 
       Load_Spxx_dgv(Bkid)
+      Call Cmp_JE()
 
     Catch ex As Exception
       MsgBox("读取商品信息失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
@@ -192,7 +193,7 @@ Public Class frmDoc_Chgkcsl
         Quan = 0
       End If
       If Quan > OC_Max_Val Then
-        MessageBox.Show("第 " & I.ToString & " 行的数量过大！")
+        MessageBox.Show("第 " & (I + 1).ToString & " 行的数量过大！")
         Exit Sub
       End If
 
@@ -241,7 +242,10 @@ Public Class frmDoc_Chgkcsl
       ' fails, the later rows and the cost price are not written.
       If Quan <> Dec_Old Then
         '增加一条计入手工出入库单的记录（调整性质）
-        If Not SP.SP_KCSL_Chg(CLng(lbbkid.Text), DGV.Rows(I).Cells("仓库名称").Value, Quan) Then Exit Sub
+        If Not SP.SP_KCSL_Chg(CLng(lbbkid.Text), DGV.Rows(I).Cells("仓库名称").Value, Quan) Then
+          Me.Cursor = Cursors.Default
+          Exit Sub
+        End If
       End If
     Next
 
