@@ -258,12 +258,12 @@ Partial Public Class frmDoc_Find
     Private Sub BtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFind.Click
         Try
             ' The button stays disabled during the search so it cannot be started twice. Finally
-            ' re-enables it even if the search throws, and the exception is discarded.
+            ' re-enables it even if the search throws, and the error message is shown to the user.
             BtnFind.Enabled = False
             Cur_Find_Type = "sql"
             Call Find_sp(Cur_Find_Type, "")
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             BtnFind.Enabled = True
         End Try
