@@ -41,7 +41,9 @@ Partial Public Class frmDoc_Find
         Dim frm As Frmselect_window = New Frmselect_window()
         frm.btnall.Text = "所有商品"
         frm.btnselect.Text = "选中的商品"
-        Return frm.ShowDialog()
+        Dim Ret As Integer = frm.ShowDialog()
+        Call frm.Dispose()
+        Return Ret
     End Function
     Private Sub 导出为mdb文件ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 导出为mdb文件ToolStripMenuItem.Click
         Dim Cls_Flag As Integer = Select_Sp_Proc(True)
@@ -363,6 +365,7 @@ Partial Public Class frmDoc_Find
                 Dgvr.Cells("供应商").Value = CLs.Get_SpJh_ALLGys_Mc_Jhj_Text(OC_DbFiledVal_Ret_StrVal(Dgvr.Cells("bkid").Value))
             Next
         Catch ex As Exception
+            MessageBox.Show("显示供应商失败！" & vbCrLf & ex.Message)
         Finally
             Me.Cursor = Cursors.Default
         End Try
