@@ -57,6 +57,7 @@ Partial Public Class frmDoc_Find
             Find_sp("outform_in_sqlstr", outform_in_sqlstr)
 
         Catch ex As Exception
+            MessageBox.Show("查询出错" & vbCrLf & ex.Message)
         Finally
             LOC_Str_default_DOC_FIND_Sort_Main = temp_Str_default_DOC_FIND_Sort_Main
             LOC_Str_default_DOC_FIND_Sort_Sec = temp_Str_default_DOC_FIND_Sort_Sec
@@ -122,6 +123,11 @@ Partial Public Class frmDoc_Find
             ' Sequence numbers are rewritten because rows were removed.
             CLass_Dgv.OC_Dgv_XH_rewrite()
         Catch ex As Exception
+            Dim LOC_src_dt As DataTable = TryCast(DGV.DataSource, DataTable)
+            If LOC_src_dt IsNot Nothing AndAlso LOC_src_dt.Columns.Contains("reflag") Then
+                LOC_src_dt.Columns.Remove("reflag")
+            End If
+            MessageBox.Show("操作失败!" & vbCrLf & ex.Message)
         Finally
             Cursor = Cursors.Default
         End Try
@@ -259,10 +265,10 @@ Partial Public Class frmDoc_Find
     End Sub
 
     Sub Prn_Dj(ByVal PrnCopies As Integer, ByVal _Edit_Flag As Boolean, ByVal _FrxFilename As String, ByVal Prn_Test_Page_Flag As Boolean)
+        Dim rep As FastReport.Report = Nothing
         Try
             Dim dt_DISP As New DataTable '打印数据
             '---------------------------
-            Dim rep As FastReport.Report
             Dim repDataSet1 As New DataSet
             Dim gsxx_dt As New DataTable '公司信息
             gsxx_dt.TableName = "公司信息"
@@ -319,9 +325,12 @@ Partial Public Class frmDoc_Find
             '            ----------------------
 
 
+            rep.Dispose()
             rep = Nothing
         Catch ex As Exception
             MessageBox.Show("打印出错" & vbCrLf & ex.Message)
+        Finally
+            If rep IsNot Nothing Then rep.Dispose()
         End Try
     End Sub
 
@@ -423,9 +432,14 @@ Partial Public Class frmDoc_Find
             ' Pending layout and the tree expansion are processed before TopNode is set.
             Application.DoEvents()
 
-            ' The string indexer looks up keys only among root-level nodes. An error here is
+            ' The saved name is looked up at every level of the tree. An error here is
             ' swallowed by the Catch.
-            Me.TVLB.TopNode = Me.TVLB.Nodes(doc_find_tree_top_node_name)
+            If doc_find_tree_top_node_name <> "" Then
+                Dim LOC_top_nodes() As TreeNode = Me.TVLB.Nodes.Find(doc_find_tree_top_node_name, True)
+                If LOC_top_nodes.Length > 0 Then
+                    Me.TVLB.TopNode = LOC_top_nodes(0)
+                End If
+            End If
             DGV.Focus()
         Catch ex As Exception
         End Try
