@@ -38,6 +38,7 @@ Partial Public Class frmhyxx_find
         If (frm_add.ShowDialog = Windows.Forms.DialogResult.OK) Then
             Find_hy(Cur_Find_Type, "")
         End If
+        frm_add.Dispose()
     End Sub
 
     Private Sub txthykh_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles NUDsr_day_start.KeyDown, NUDsr_month_start.KeyDown, txtzjh.KeyDown, txthykh.KeyDown, CmbLb.KeyDown, TxTxm.KeyDown, txtdz.KeyDown, txtdh.KeyDown, txtsj.KeyDown, chkfindsr.KeyDown, chkcreat_rq.KeyDown, DTPcreat_rq1.KeyDown, DTPcreat_rq2.KeyDown, NUDsr_month_end.KeyDown, NUDsr_day_end.KeyDown
@@ -93,6 +94,7 @@ Partial Public Class frmhyxx_find
         frm1 = New frmselect_zk
 
         If frm1.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then
+            frm1.Dispose()
             Exit Sub
         End If
         Try
@@ -109,6 +111,7 @@ Partial Public Class frmhyxx_find
         Catch ex As Exception
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
         End Try
+        frm1.Dispose()
     End Sub
 
     Private Sub 批量更改类别ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 批量更改类别ToolStripMenuItem.Click
@@ -117,7 +120,7 @@ Partial Public Class frmhyxx_find
         End If
         If Not check_val_pl() Then Exit Sub
         Try
-            Dim frm1 = New frmselect_lb
+            Using frm1 As New frmselect_lb
             If (frm1.Set_Window_Work_State("会员") = False) Then
                 frm1.Dispose()
                 Exit Sub
@@ -132,6 +135,7 @@ Partial Public Class frmhyxx_find
             Next
             MsgBox("操作完成！" & vbCrLf & "共有:" & CStr(DGV.Rows.Count) & " 个会员被更改", MsgBoxStyle.Information)
             Find_hy(Cur_Find_Type, "")
+            End Using
         Catch ex As Exception
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
         End Try
@@ -143,7 +147,7 @@ Partial Public Class frmhyxx_find
         End If
         If Not check_val_pl() Then Exit Sub
         Try
-            Dim frm1 = New frmselect_zt
+            Using frm1 As New frmselect_zt
 
             ' Only these two flag columns are offered, and the chosen text becomes the column name
             ' in the update.
@@ -161,6 +165,7 @@ Partial Public Class frmhyxx_find
             Next
             MsgBox("操作完成！" & vbCrLf & "共有:" & CStr(DGV.Rows.Count) & " 个会员被更改", MsgBoxStyle.Information)
             Find_hy(Cur_Find_Type, "")
+            End Using
         Catch ex As Exception
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
         End Try
@@ -171,7 +176,7 @@ Partial Public Class frmhyxx_find
             Exit Sub
         End If
         If Not check_val_pl() Then Exit Sub
-        Dim frm1 = New frmSelect_hyjf
+        Using frm1 As New frmSelect_hyjf
         frm1.cmbdjbz.Text = "批量增加积分"
 
         If frm1.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then
@@ -199,6 +204,7 @@ Partial Public Class frmhyxx_find
         Catch ex As Exception
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
         End Try
+        End Using
     End Sub
 
     Private Sub 批量修改允许消费上限ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 批量修改允许消费上限ToolStripMenuItem.Click
@@ -232,7 +238,7 @@ Partial Public Class frmhyxx_find
         End If
         If Not check_val_pl() Then Exit Sub
         Try
-            Dim frm1 = New frmSelect_hyjf
+            Using frm1 As New frmSelect_hyjf
             frm1.optczbfb.Visible = False
             frm1.Panczbfb.Visible = False
             frm1.Text = "批量使用积分"
@@ -250,6 +256,7 @@ Partial Public Class frmhyxx_find
             Next
             MsgBox("操作完成！" & vbCrLf & "共有:" & CStr(DGV.Rows.Count) & " 个会员被更改", MsgBoxStyle.Information)
             Find_hy(Cur_Find_Type, "")
+            End Using
         Catch ex As Exception
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
         End Try
@@ -261,7 +268,7 @@ Partial Public Class frmhyxx_find
         End If
         If Not check_val_pl() Then Exit Sub
         Try
-            Dim frm1 = New frmSelect_hyjf
+            Using frm1 As New frmSelect_hyjf
             frm1.panjf.Visible = False
             frm1.Text = "批量使用积分-积分全部置0"
             frm1.cmbdjbz.Text = "批量使用积分-积分全部置0"
@@ -282,6 +289,7 @@ Partial Public Class frmhyxx_find
             Next
             MsgBox("操作完成！" & vbCrLf & "共有:" & CStr(DGV.Rows.Count) & " 个会员被更改", MsgBoxStyle.Information)
             Find_hy(Cur_Find_Type, "")
+            End Using
         Catch ex As Exception
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
         End Try
@@ -293,7 +301,7 @@ Partial Public Class frmhyxx_find
         End If
         If Not check_val_pl() Then Exit Sub
         Try
-            Dim frm1 = New frmSelect_hyjf
+            Using frm1 As New frmSelect_hyjf
             frm1.optczbfb.Visible = False
             frm1.Panczbfb.Visible = False
             frm1.Text = "批量撤消使用积分"
@@ -311,6 +319,7 @@ Partial Public Class frmhyxx_find
             Next
             MsgBox("操作完成！" & vbCrLf & "共有:" & CStr(DGV.Rows.Count) & " 个会员被更改", MsgBoxStyle.Information)
             Find_hy(Cur_Find_Type, "")
+            End Using
         Catch ex As Exception
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
         End Try
@@ -415,7 +424,7 @@ Partial Public Class frmhyxx_find
                 Exit Sub
             End If
             If Not check_val_pl() Then Exit Sub
-            Dim frm1 As New frmhyxx_mult_cz(True)
+            Using frm1 As New frmhyxx_mult_cz(True)
             If frm1.ShowDialog = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
             ' The whole top-up runs in one transaction. tran_flag stays True until Commit, so
             ' Finally rolls back every row on an exception and also on the Exit Sub below.
@@ -458,6 +467,7 @@ Partial Public Class frmhyxx_find
             tran_flag = False
             MsgBox("操作完成！" & vbCrLf & "共有:" & CStr(DGV.Rows.Count) & " 个会员被充值", MsgBoxStyle.Information)
             Find_hy(Cur_Find_Type, "")
+            End Using
         Catch ex As Exception
             MessageBox.Show("批量充值失败！" & vbCrLf & ex.Message)
         Finally
@@ -474,6 +484,7 @@ Partial Public Class frmhyxx_find
         Dim frm_bk_hk As New Frmhyxx_bk_hk(True)
         If frm_bk_hk Is Nothing OrElse frm_bk_hk.IsDisposed Then Exit Sub
         frm_bk_hk.ShowDialog()
+        frm_bk_hk.Dispose()
     End Sub
 
 End Class
