@@ -35,7 +35,7 @@ Partial Public Class frmkczc_admin
                 Case "完成" : SqlStr += " and 合计数量= 合计接收数 + 合计拒收数"
                 Case "完成_全部接收" : SqlStr += " and 合计数量=合计接收数 and 合计拒收数=0"
                 Case "完成_有拒收" : SqlStr += " and 合计数量=合计接收数 + 合计拒收数  and 合计拒收数<>0"
-                Case "等待接收" : SqlStr += " and 合计数量<>合计接收数"
+                Case "等待接收" : SqlStr += " and 合计数量<>合计接收数 + 合计拒收数"
             End Select
 
             ' "sql" takes the item conditions from the search control, and "outform_in_sqlstr"
@@ -69,7 +69,7 @@ Partial Public Class frmkczc_admin
             CLass_Dgv.T_Add_NO = True
             CLass_Dgv.T_RowHeadersVisible = True
 
-            CLass_Dgv.T_table_Name = Get_Tab_Dgv_Name_temp()
+            CLass_Dgv.T_table_Name = Get_Tab_Dgv_Name_all()
             CLass_Dgv.OC_DT_Add_SumRow()
             CLass_Dgv.OC_Dt_To_Dgv()
             Check_Qx()
@@ -108,7 +108,7 @@ Partial Public Class frmkczc_admin
                 Case "完成" : SqlStr += " and 数量= 接收数量 + 拒收数量"
                 Case "完成_全部接收" : SqlStr += " and 数量=接收数量 and 拒收数量=0"
                 Case "完成_有拒收" : SqlStr += " and 数量=接收数量 + 拒收数量  and 拒收数量<>0"
-                Case "等待接收" : SqlStr += " and 数量<>接收数量"
+                Case "等待接收" : SqlStr += " and 数量<>接收数量 + 拒收数量"
             End Select
 
 
