@@ -186,15 +186,16 @@ Public Class frmMoveORDel_DJ
                 If Me.Uc_kh1.GetBh <> "" Then Strsql = Strsql & " and [客户编号]='" & Replace(Me.Uc_kh1.GetBh, "'", "''") & "'"
                 CNmain.RunSql(Strsql)
 
-                ' 收款单 and 收款单明细 are removed for the whole range; the customer filter is not
-                ' applied to them.
+                ' 收款单 and 收款单明细 follow the same customer filter.
                 Strsql = "select 单据编号 from 收款单 "
                 Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
+                If Me.Uc_kh1.GetBh <> "" Then Strsql = Strsql & " and [单位类型]='客户' and [单位类型_单位编号]='" & Replace(Me.Uc_kh1.GetBh, "'", "''") & "'"
                 Strsql = "delete * from 收款单明细 where 单据编号 in (" & Strsql & ")"
                 CNmain.RunSql(Strsql)
 
                 Strsql = "delete * from 收款单 "
                 Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
+                If Me.Uc_kh1.GetBh <> "" Then Strsql = Strsql & " and [单位类型]='客户' and [单位类型_单位编号]='" & Replace(Me.Uc_kh1.GetBh, "'", "''") & "'"
                 CNmain.RunSql(Strsql)
 
                 Strssq = "delete * from 库存动态表 "
@@ -216,15 +217,16 @@ Public Class frmMoveORDel_DJ
                 If Me.Uc_Gys1.GetBh <> "" Then Strsql = Strsql & " and [供应商编号]='" & Replace(Me.Uc_Gys1.GetBh, "'", "''") & "'"
                 CNmain.RunSql(Strsql)
 
-                ' 付款单 and 付款单明细 are removed for the whole range; the supplier filter is not
-                ' applied to them.
+                ' 付款单 and 付款单明细 follow the same supplier filter.
                 Strsql = "select 单据编号 from 付款单 "
                 Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
+                If Me.Uc_Gys1.GetBh <> "" Then Strsql = Strsql & " and [单位类型]='供应商' and [单位类型_单位编号]='" & Replace(Me.Uc_Gys1.GetBh, "'", "''") & "'"
                 Strsql = "delete * from 付款单明细 where 单据编号 in (" & Strsql & ")"
                 CNmain.RunSql(Strsql)
 
                 Strsql = "delete * from 付款单 "
                 Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
+                If Me.Uc_Gys1.GetBh <> "" Then Strsql = Strsql & " and [单位类型]='供应商' and [单位类型_单位编号]='" & Replace(Me.Uc_Gys1.GetBh, "'", "''") & "'"
                 CNmain.RunSql(Strsql)
 
                 Strssq = "delete * from 库存动态表 "
@@ -372,6 +374,8 @@ jump:
             Cursor = Cursors.Default
             Call MessageBox.Show("操作失败!" & Chr(13) & Chr(10) & ex.Message)
             Return False
+        Finally
+            If Not IsNothing(Dr) Then Dr.Close()
         End Try
     End Function
 
@@ -406,18 +410,17 @@ jump:
             Strsql = Strsql & " and  单据编号 in (" & Strssq & ")"
             CNmain.RunSql(Strsql)
 
-            Strsql = "delete * from 零售总表 " _
-                & " where 单据编号 in (" & Strssq & ")"
-            CNmain.RunSql(Strsql)
-
-
-            ' Replace rewrites every occurrence of 单据编号 in the subquery text. Any condition later
-            ' added to Strssq that names that column would be rewritten too.
-            Strssq = Strssq.Replace("单据编号", "单据类型_单据编号")
+            ' The alias keeps the subquery reading 单据编号 from 零售总表. The 出入金记录 rows go before
+            ' the headers, because this subquery matches nothing once the headers are deleted.
+            Strssq = Strssq.Replace("select 单据编号 ", "select 单据编号 as 单据类型_单据编号 ")
             Strsql = "delete * from 出入金记录 "
             Strsql = Strsql & " where  单据类型 in ('" & YwDj_Type.Lsd & "','" & YwDj_Type.Lsthd & "')"
             Strsql = Strsql & " and  单据类型_单据编号 in (" & Strssq & ")"
 
+            CNmain.RunSql(Strsql)
+
+            Strsql = "delete * from 零售总表 " _
+                & " where 单据编号 in (" & Strssq & ")"
             CNmain.RunSql(Strsql)
             Me.Cursor = Cursors.Default
             Call MessageBox.Show("删除操作完成！")
@@ -564,6 +567,17 @@ jump:
                 If Me.Uc_kh1.GetBh <> "" Then Strsql = Strsql & " and [客户编号]='" & Replace(Me.Uc_kh1.GetBh, "'", "''") & "'"
                 If Not MyProg.Mdl_公共子程序.Table_Copy_To_MdbFN(CNmain, strFileName, Strsql, "批发总表") Then GoTo Err_dispose
 
+                Strsql = "select 单据编号 from 收款单 "
+                Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
+                If Me.Uc_kh1.GetBh <> "" Then Strsql = Strsql & " and [单位类型]='客户' and [单位类型_单位编号]='" & Replace(Me.Uc_kh1.GetBh, "'", "''") & "'"
+                Strsql = "select * from 收款单明细 where 单据编号 in (" & Strsql & ")"
+                If Not MyProg.Mdl_公共子程序.Table_Copy_To_MdbFN(CNmain, strFileName, Strsql, "收款单明细") Then GoTo Err_dispose
+
+                Strsql = "select * from 收款单 "
+                Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
+                If Me.Uc_kh1.GetBh <> "" Then Strsql = Strsql & " and [单位类型]='客户' and [单位类型_单位编号]='" & Replace(Me.Uc_kh1.GetBh, "'", "''") & "'"
+                If Not MyProg.Mdl_公共子程序.Table_Copy_To_MdbFN(CNmain, strFileName, Strsql, "收款单") Then GoTo Err_dispose
+
                 sxtj = "select * from 库存动态表 "
                 sxtj = sxtj & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
                 sxtj = sxtj & " and  业务 in ('" & YwDj_Type.Pf_zsd & "','" & YwDj_Type.Pf_cjtzd & "')"
@@ -581,6 +595,17 @@ jump:
                 Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
                 If Me.Uc_Gys1.GetBh <> "" Then Strsql = Strsql & " and [供应商编号]='" & Replace(Me.Uc_Gys1.GetBh, "'", "''") & "'"
                 If Not MyProg.Mdl_公共子程序.Table_Copy_To_MdbFN(CNmain, strFileName, Strsql, "进货总表") Then GoTo Err_dispose
+
+                Strsql = "select 单据编号 from 付款单 "
+                Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
+                If Me.Uc_Gys1.GetBh <> "" Then Strsql = Strsql & " and [单位类型]='供应商' and [单位类型_单位编号]='" & Replace(Me.Uc_Gys1.GetBh, "'", "''") & "'"
+                Strsql = "select * from 付款单明细 where 单据编号 in (" & Strsql & ")"
+                If Not MyProg.Mdl_公共子程序.Table_Copy_To_MdbFN(CNmain, strFileName, Strsql, "付款单明细") Then GoTo Err_dispose
+
+                Strsql = "select * from 付款单 "
+                Strsql = Strsql & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
+                If Me.Uc_Gys1.GetBh <> "" Then Strsql = Strsql & " and [单位类型]='供应商' and [单位类型_单位编号]='" & Replace(Me.Uc_Gys1.GetBh, "'", "''") & "'"
+                If Not MyProg.Mdl_公共子程序.Table_Copy_To_MdbFN(CNmain, strFileName, Strsql, "付款单") Then GoTo Err_dispose
 
                 sxtj = "select * from 库存动态表 "
                 sxtj = sxtj & " where [日期] between ###" & DTPrq1.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "### and ###" & DTPrq2.Value.ToString(Mdl_全局变量.OC_format_DateTime) & "###"
@@ -603,7 +628,7 @@ jump:
 
             ' Deletes with the same ticks and range as the copies above, inside the same
             ' transaction. Passing False keeps Del_Dj from writing its own log entry and message.
-            Del_Dj(False)
+            If Not Del_Dj(False) Then GoTo Err_dispose
             CNmain.Commit()
             Call Sysrec_Add(Now(), Mdl_全局变量.OC_Curr_Gh, "移出单据，起始:" & DTPrq1.Value.ToString & "  终止:" & DTPrq2.Value.ToString)
 
@@ -620,8 +645,8 @@ jump:
         End Try
         ' Both branches of the Try return, so Err_dispose is reached only through GoTo.
         Exit Function
-' Reached when a table copy returns False. Nothing has been deleted yet, since Del_Dj runs only
-' after all copies.
+' Reached when a table copy or Del_Dj returns False. The rollback undoes any deletes Del_Dj
+' had already run.
 Err_dispose:
         Cursor = Cursors.Default
         CNmain.Rollback()
