@@ -1375,20 +1375,24 @@ errproc:
         Tmptab(N) = "供应商信息"
         N += 1
         Tmptab(N) = "book进货折扣"      '商品的各供应商进货折扣表
+        CNmain.BeginTransaction()
         Try
-            ' Gys_Save_qc_dj is called inside the table loop, so it runs once per table for each
-            ' supplier, and its result is ignored.
             For j = 0 To gysbh.GetUpperBound(0)
                 For i = 1 To N
                     SqlStr = "delete * from  [" & Tmptab(i) & "]  where [供应商编号]='" & SqlText(gysbh(j)) & "'"
                     CNmain.RunSql(SqlStr.ToString)
-                    If LOA_Int_qcjz_flag = 1 Then
-                        Gys_Save_qc_dj(gysbh(j), gysbh(j), 0)
-                    End If
                 Next
+                If LOA_Int_qcjz_flag = 1 Then
+                    If Not Gys_Save_qc_dj(gysbh(j), gysbh(j), 0) Then
+                        CNmain.Rollback()
+                        Return False
+                    End If
+                End If
             Next
+            CNmain.Commit()
             Return True
         Catch ex As Exception
+            CNmain.Rollback()
             MsgBox("删除供应商出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         End Try
