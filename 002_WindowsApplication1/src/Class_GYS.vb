@@ -1746,7 +1746,9 @@ errproc:
             Return ""                  '已点了关闭钮
         End If
         If Select_Window.ShowDialog() = DialogResult.OK Then
-            Return Select_Window.Select_gys_2(0)
+            Dim Ret As String = Select_Window.Select_gys_2(0)
+            Select_Window.Dispose()
+            Return Ret
         Else
             Select_Window.Dispose()
             Return ""
@@ -1769,7 +1771,9 @@ errproc:
             Return ""                  '已点了关闭钮
         End If
         If Select_Window.ShowDialog() = DialogResult.OK Then
-            Return Select_Window.Select_gysmc_2(0)
+            Dim Ret As String = Select_Window.Select_gysmc_2(0)
+            Select_Window.Dispose()
+            Return Ret
         Else
             Select_Window.Dispose()
             Return ""
