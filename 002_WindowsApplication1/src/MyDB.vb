@@ -32,6 +32,7 @@ Public Class MyDB
         Dim sUid = DBUser
         Dim sPwd = DBPwd
         Dim sSvr = DBServer
+        Dim oldDb As DBInterface = odb
         ' 创建数据库操作实例
         Select Case sDbType
             Case "access"
@@ -56,13 +57,13 @@ Public Class MyDB
 
                 ' Unlike sqlserveroledb, PWD is written even when empty, and DBSqlServer rather
                 ' than DBOleDB does the work.
-                sConnString = String.Format("Provider=SQLOLEDB.1;Data Source={0};UID={1};PWD={2};Initial Catalog={3};connect Timeout=" & TimeOut_Connect.ToString & ";", sSvr, sUid, sPwd, sData)
+                sConnString = String.Format("Data Source={0};UID={1};PWD={2};Initial Catalog={3};connect Timeout=" & TimeOut_Connect.ToString & ";", sSvr, sUid, sPwd, sData)
 
                 odb = New DBSqlServer(sConnString, sDbType)
             Case "SQLExpress", "mdf"
                 ' SSPI uses the Windows login, so DBUser and DBPwd are not used. |DataDirectory|
                 ' resolves to the application's data folder.
-                sConnString = String.Format("Server={0};Initial Catalog=|DataDirectory|\{1};Integrated Security=SSPI;connect Timeout=" & TimeOut_Connect.ToString & ";", sSvr, sData)
+                sConnString = String.Format("Server={0};AttachDbFilename=|DataDirectory|\{1};Integrated Security=SSPI;connect Timeout=" & TimeOut_Connect.ToString & ";", sSvr, sData)
                 odb = New DBSqlServer(sConnString, sDbType)
             Case "Excel"
                 Try
@@ -82,6 +83,9 @@ Public Class MyDB
 
                 End Try
         End Select
+        If Not IsNothing(oldDb) AndAlso Not Object.ReferenceEquals(oldDb, odb) Then
+            oldDb.Close()
+        End If
         ' 直接打开
         Return True
 
