@@ -78,7 +78,7 @@ Public Class frmdoc_disp_kw
     End Sub
 
     Private Sub Btnkw_add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnkw_add.Click
-        Dim frm As New frmkw_info(True)
+        Using frm As New frmkw_info(True)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If frm.Ret_ckname = "" Then Exit Sub
             If IsNothing(frm.Ret_kwmc) Then Exit Sub
@@ -88,6 +88,7 @@ Public Class frmdoc_disp_kw
             class_kw.SP_add_kwmc(arg_id, frm.Ret_kwmc(0), True)
             disp_info(_bkid)
         End If
+        End Using
     End Sub
 
     Private Sub btnkw_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnkw_del.Click
