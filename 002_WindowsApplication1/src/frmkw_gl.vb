@@ -244,7 +244,7 @@ Public Class frmkw_gl
         Get_slect_bkid()
         If IsNothing(select_bkid) Then Exit Sub
 
-        Dim Frmkw As New frmkw_info(True)
+        Using Frmkw As New frmkw_info(True)
 
         If Frmkw.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Nothing is added unless both a warehouse name and at least one location come back;
@@ -253,6 +253,7 @@ Public Class frmkw_gl
             If IsNothing(Frmkw.Ret_kwmc) Then Exit Sub
             class_kw.SP_add_kwmc(select_bkid, Frmkw.Ret_kwmc(0), True)
         End If
+        End Using
 
 
     End Sub
