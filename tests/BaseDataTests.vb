@@ -621,6 +621,32 @@ Public Class BaseDataTests
     End Sub
 
     <Fact>
+    Public Sub Customers_ASecondClickOnAColumnHeaderSortsItDescending()
+        Run(Sub()
+                Menu("客户信息")
+                Dim f = Opened(Of frmkh_Find)()
+                Using u As New User()
+                    u.On("frmkh", Sub(k)
+                                      For Each bh In {"K001", "K002"}
+                                          Type_(k, "Txtbh", bh)
+                                          Type_(k, "TxtMc", "客户" & bh)
+                                          Press(k, "BtnAdd")
+                                      Next
+                                      Press(k, "Btnclose")
+                                  End Sub)
+                    Press(f, "BtnAdd")
+                End Using
+                Press(f, "BtnFind")
+                Dim dgv = Grid(f)
+                Dim header = New DataGridViewCellMouseEventArgs(dgv.Columns("客户编号").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                For Each expected In {"K001", "K002"}
+                    GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", ToolForms.Hidden).Invoke(dgv, {header})
+                    Assert.Equal(expected, GridValues(f, "DGV", "客户编号")(0))
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Suppliers_AddedFoundAndDeleted_RefuseARepeatedName()
         Run(Sub()
                 Menu("供应商信息")
@@ -646,6 +672,37 @@ Public Class BaseDataTests
                     Press(f, "BtnDel")
                 End Using
                 Assert.Null(Read("select 供应商 from 供应商信息 where 供应商编号='G001'"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Suppliers_CodeAndNameChanged_CarryTheNewNameToStockRows()
+        Run(Sub()
+                Menu("供应商信息")
+                Dim f = Opened(Of frmgys_Find)()
+                Using u As New User()
+                    u.On("frmgys", Sub(k)
+                                       Type_(k, "Txtbh", "G001")
+                                       Type_(k, "TxtMc", "供应商一")
+                                       Press(k, "BtnAdd")
+                                       Press(k, "Btnclose")
+                                   End Sub)
+                    Press(f, "BtnAdd")
+                End Using
+                SystemTests.Exec(Bkdata, "insert into 库存动态表 (业务,单位编号,单位名称) values ('进货单',@a,@b)", "G001", "供应商一")
+                Press(f, "BtnFind")
+                ClickRow(f, "DGV", "供应商编号", "G001")
+                Using u As New User()
+                    u.Replies.Enqueue("Yes")
+                    u.On("frmgys", Sub(k)
+                                       Type_(k, "Txtbh", "G002")
+                                       Type_(k, "TxtMc", "供应商甲")
+                                       Press(k, "BtnChg")
+                                       Press(k, "Btnclose")
+                                   End Sub)
+                    Press(f, "BtnLook")
+                End Using
+                Assert.Equal("供应商甲", Read("select 单位名称 from 库存动态表 where 单位编号='G002'"))
             End Sub)
     End Sub
 

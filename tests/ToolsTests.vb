@@ -278,6 +278,26 @@ Public Class ToolsTests
         Assert.Equal("0571-1234", ToolForms.ReadOne(MainMdb, "select 电话 from 客户信息 where 客户编号=@p", "K01"))
     End Sub
 
+    ''' <summary>A customer's quote in its text and its pricing tier 批发折扣3 come in as written.</summary>
+    <Fact>
+    Public Sub ImportCustomers_KeepTheirPricingTierAndAQuoteInTheirText()
+        Dim said = Import("从excel文件导入客户信息",
+            "客户编号 客户 类别 联系人 电话 手机 传真 email http qq 邮编 地址 开户行1 开户行2 开户行3 开户行4 帐号1 帐号2 帐号3 帐号4 税号 欠款期限 欠款上限 货款结算方式 发货方式 经营范围 信用等级 单价取值 优先使用记忆的单价 备注",
+            New Dictionary(Of String, String) From {{"客户编号", "K01"}, {"客户", "书店"}, {"传真", "0571'1234"}, {"单价取值", "批发折扣3"}})
+        Assert.Contains("导入操作完成，共读取到1 个客户，导入成功了 1 个客户!", said)
+        Assert.Equal("批发折扣3", ToolForms.ReadOne(MainMdb, "select 单价取值 from 客户信息 where 传真=@p", "0571'1234"))
+    End Sub
+
+    ''' <summary>A workbook whose rows all lack a supplier code reads no supplier, and nothing is imported.</summary>
+    <Fact>
+    Public Sub ImportSuppliers_RowsWithoutACodeReadNoSupplier()
+        Dim said = Import("从excel文件导入供应商信息",
+            "供应商编号 供应商 类别 联系人 电话 手机 传真 email http qq 邮编 地址 开户行1 开户行2 开户行3 开户行4 帐号1 帐号2 帐号3 帐号4 税号 付款期限 货款结算方式 发货方式 经营范围 信用等级 备注",
+            New Dictionary(Of String, String) From {{"供应商", "出版社"}})
+        Assert.Equal("没能读取到供应商，导入失败！", said.Last())
+        Assert.Equal(0L, ToolForms.ReadOne(MainMdb, "select count(*) from 供应商信息"))
+    End Sub
+
     ''' <summary>工具 > 批量导入数据 > 从excel文件导入供应商信息: a workbook's supplier becomes a supplier.</summary>
     <Fact>
     Public Sub ImportSuppliers_FromAWorkbook()
