@@ -87,6 +87,37 @@ Public Class MemberJobsTests
     End Sub
 
     <Fact>
+    Public Sub MemberChange_NameWithAnApostropheIsSaved()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("H001", "O'Neil", 0D, 0D)
+            Dim hy As New Class_hy
+            Assert.True(hy.HY_Read("H001"))
+            hy.Hyxx.Dh = "12345"
+            Using u As New User()
+                Assert.True(hy.HY_Chg("H001"))
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("12345", Member("H001", "联系电话"))
+    End Sub
+
+    <Fact>
+    Public Sub NewCardNumber_StepsPastNumbersAlreadyTaken()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("HY99", "张三", 0D, 0D)
+            AddMember("HY100", "李四", 0D, 0D)
+            Assert.Equal("HY101", New Class_hy().Get_HY_New_hykh())
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MemberCategories_AreSavedFromTheGrid()
         TestData.ResetDataFiles()
         Dim f = Program002.StartMain()

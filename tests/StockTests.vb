@@ -104,6 +104,29 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
+    ''' Shortage refused (销售库存不足提醒 3) with goods of a current 书单 left unchecked: 书甲 is passed
+    ''' over and 书乙, short after it, is still refused.
+    ''' </summary>
+    <Fact>
+    Public Sub StockCheck_BookListGoodsAreSkippedTheRestStillChecked()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Exec("insert into 新系统设置 (参数名,值) values ('销售库存不足提醒','3')",
+             "insert into 新系统设置 (参数名,值) values ('LOA_Int_xskcbz_wsc_sd_no_check','1')",
+             "insert into 书单总表 (单据编号,活动起始时间,活动终止时间) values ('SD1','2000-01-01 00:00:00','2099-12-31 23:59:59')",
+             "insert into 书单明细表 (单据编号,bkid) values ('SD1',1)")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                Assert.False(New Class_SP().SPKC_Check_FKC({1L, 2L}, {-9D, -9D}, "总店仓库", True))
+                Assert.StartsWith("库存不足！", u.Messages.Single())
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' 库存转仓's new document from 总店仓库 into the given warehouse, 书甲 2, saved with 保存并结算;
     ''' returns the messages shown.
     ''' </summary>
