@@ -58,6 +58,22 @@ Public Class SalesTests
                 End Sub)
     End Sub
 
+    ''' <summary>An advance whose remark holds a quote is saved with the remark as typed.</summary>
+    <Fact>
+    Public Sub AdvanceWithAQuoteInItsRemarkIsKept()
+        Session(Sub(f, u)
+                    Program002.ClickMenu(f, "商品销售", "预收")
+                    Dim w = Opened(Of frmsk_ys)()
+                    ToolForms.Ctl(w, "cmbkh").Text = "K1"
+                    ToolForms.Ctl(w, "txtje").Text = "100"
+                    ToolForms.Ctl(w, "cmbdjbz").Text = "K1's"
+                    Save(u, w)
+                    w.Close()
+                    Assert.Equal(100D, Customer("已预收"))
+                    Assert.Equal("K1's", ToolForms.ReadOne(Data, "select 备注 from 出入金记录"))
+                End Sub)
+    End Sub
+
     ''' <summary>
     ''' 商品销售 > 收款 (#46) on two sales: 列出单据 lists both (a union of sales, other income and
     ''' expenses, issue 17); 点击结清 on the first and saving collects it, the second stays owed.

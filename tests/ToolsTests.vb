@@ -87,6 +87,37 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>移出单据 of one customer's sales: that customer's receipts go into the file, another customer's stay.</summary>
+    <Fact>
+    Public Sub MoveOut_OfOneCustomer_TakesItsReceiptsOnly()
+        TestData.ResetDataFiles()
+        For Each k In {"K1", "K2"}
+            SystemTests.Exec(MainMdb, "insert into [收款单] ([单据编号],[日期],[单位类型],[单位类型_单位编号]) values (@a,'2024-01-05 09:00:00','客户',@b)", "SK" & k, k)
+        Next
+        Dim f = Program002.StartMain()
+        Dim movedTo As String = Nothing
+        Try
+            Using u As New User()
+                SystemTests.Password(u)
+                Program002.ClickMenu(f, "工具", "移出单据、删除单据")
+                Dim w = SystemTests.Opened(Of frmMoveORDel_DJ)()
+                CType(ToolForms.Ctl(w, "DTPrq1"), DateTimePicker).Value = #1/1/2024#
+                CType(ToolForms.Ctl(w, "DTPrq2"), DateTimePicker).Value = #1/31/2024 11:59:59 PM#
+                CType(ToolForms.Ctl(w, "chkpfd"), CheckBox).Checked = True
+                ToolForms.Ctl(w, "cmbkh").Text = "K1"
+                u.Replies.Enqueue("Yes")
+                ToolForms.Click(w, "btnmove")
+                movedTo = u.Messages.Last().Split({vbCrLf}, StringSplitOptions.None).Last().Replace("\", "/")
+                w.Close()
+            End Using
+            Assert.Equal("SKK2", ToolForms.ReadOne(MainMdb, "select group_concat(单据编号) from 收款单"))
+            Assert.Equal("SKK1", ToolForms.ReadOne(movedTo, "select group_concat(单据编号) from 收款单"))
+        Finally
+            Program002.CloseMain(f)
+            If movedTo IsNot Nothing AndAlso File.Exists(movedTo) Then File.Delete(movedTo)
+        End Try
+    End Sub
+
     ''' <summary>
     ''' 工具 > 移出单据、删除单据: the expenses of the chosen dates go into a new file and leave the
     ''' main file; 移回单据 with that file brings them back.
