@@ -136,6 +136,30 @@ Public Class MemberJobsTests
     End Sub
 
     <Fact>
+    Public Sub MemberCategories_SwappedNamesKeepEachMemberInItsCategory()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("G001", "张三", 0D, 0D)
+            AddMember("Y001", "李四", 0D, 0D)
+            Exec("insert into 会员类别 (类别名称,折扣) values ('金卡',0.8)", "insert into 会员类别 (类别名称,折扣) values ('银卡',0.9)",
+                 "update 会员信息 set 会员类别='金卡' where 会员卡号='G001'", "update 会员信息 set 会员类别='银卡' where 会员卡号='Y001'")
+            Dim said = RunDialog(f, "会员类别", "frmhyxx_lb", Sub(w)
+                                                             For Each r As DataGridViewRow In CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows
+                                                                 Dim old = r.Cells("原名称").Value.ToString
+                                                                 If old <> "" Then r.Cells("类别名称").Value = If(old = "金卡", "银卡", "金卡")
+                                                             Next
+                                                             ToolForms.Click(w, "BtnSave")
+                                                         End Sub)
+            Assert.Equal({"信息已保存！"}, said)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("银卡", Member("G001", "会员类别"))
+        Assert.Equal("金卡", Member("Y001", "会员类别"))
+    End Sub
+
+    <Fact>
     Public Sub MemberMerge_OldCardsBalanceAndPointsGoToTheNewCard()
         TestData.ResetDataFiles()
         Dim f = Program002.StartMain()

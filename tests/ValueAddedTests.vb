@@ -509,4 +509,28 @@ Public Class ValueAddedTests
             Program002.CloseMain(f)
         End Try
     End Sub
+    ''' <summary>A handed-in document whose lines carry no 备注 opens with its lines.</summary>
+    <Fact>
+    Public Sub MiniProgramDocuments_ADocumentWithoutRemarksOpens()
+        Goods()
+        Dim f = StartBehindCheck()
+        Try
+            Post("{""opertype"": ""dj_newadd"", ""dj"": {""业务类型"": ""批发销售单"", ""单位编号"": ""K001"", ""仓库"": ""总店仓库"", ""传入帐号"": ""管理员""}, ""goods"": [" &
+                 "{""bkid"": 1, ""条形码"": ""9787000000011"", ""数量"": 3, ""单价"": 12.5, ""折扣"": 0.8, ""码洋"": 37.5, ""金额"": 30, ""数量2"": 0}]}")
+            Using u As New User()
+                Program002.ClickMenu(f, "【增值服务】", "商家-微信小程序", "微信商家小程序传入的单据")
+                Dim w = Application.OpenForms.OfType(Of frmreport_wxxcx)().Single()
+                Dim staff = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                staff.CurrentCell = staff.Rows(0).Cells("单据编号")
+                GetType(Control).GetMethod("OnDoubleClick", ToolForms.Hidden).Invoke(staff, {EventArgs.Empty})
+                Assert.Empty(u.Messages)
+                Dim shown = Application.OpenForms.OfType(Of frmFrom_Report)().Single()
+                Assert.Equal(3D, CDec(CType(ToolForms.Ctl(shown, "DGV"), DataGridView).Rows(0).Cells("数量").Value))
+                shown.Close()
+                w.Close()
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
 End Class
