@@ -143,6 +143,37 @@ Public Class OtherBusinessTests
         Assert.Equal(-30D, CDec(One("select sum(金额) from 出入金记录 where 单据类型_单据编号='YD1' and 金额<0")))
     End Sub
 
+    ''' <summary>取书 with one of the two books taken off the sale and the deposit kept: the booking is partly picked up, its deposit not refunded.</summary>
+    <Fact>
+    Public Sub Booking_PartPickUpKeepsTheDeposit()
+        TestData.ResetDataFiles()
+        AddGoods()
+        AddBooking()
+        Exec("update [book仓库] set 数量=5 where bkid=2")
+        WithProgram(Sub(f, u)
+                        Choose(u, "YD1")
+                        u.Replies.Enqueue("Yes")
+                        Program002.ClickMenu(f, "其它业务", "图书预订管理", "取书")
+                        Dim qt = Application.OpenForms.OfType(Of frmqt)().Single()
+                        Dim g = CType(ToolForms.Ctl(qt, "DGV"), DataGridView)
+                        g.CurrentCell = g.Rows(0).Cells("品名")
+                        g.ClearSelection()
+                        g.Rows(0).Selected = True
+                        u.Replies.Enqueue("Yes")
+                        CType(ToolForms.Ctl(qt, "btndel"), Button).PerformClick()
+                        u.Replies.Enqueue("Yes")
+                        u.On("frmqt_jywc", Sub(w)
+                                               ToolForms.Ctl(w, "txtje1").Text = "55"
+                                               CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                           End Sub)
+                        u.On("frmqt_zl", Sub(w) Key(w, Keys.Enter))
+                        u.On("frmSjyd_Tui_Dj", Sub(w) CType(ToolForms.Ctl(w, "btnclose"), Button).PerformClick())
+                        CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
+                        qt.Dispose()
+                    End Sub)
+        Assert.Equal("0,部分取书，订金未退", One("select cast(已退订金 as int)||','||进度 from 图书预订总表 where 单据编号='YD1' and 已取数量 between 1 and 2"))
+    End Sub
+
     ''' <summary>退订金: nothing is refunded for 0; 20.00 of the 30.00 deposit goes back in cash and leaves the till.</summary>
     <Fact>
     Public Sub Booking_RefundBooksTheMoney()

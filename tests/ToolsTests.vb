@@ -255,7 +255,7 @@ Public Class ToolsTests
     ''' importer reads): the file is chosen in the program's file window and the import confirmed.
     ''' Returns the program's messages.
     ''' </summary>
-    Private Shared Function Import(ByVal item As String, ByVal headers As String, ByVal values As Dictionary(Of String, String), Optional ByVal itemChoice As String = Nothing) As List(Of String)
+    Private Shared Function Import(ByVal item As String, ByVal headers As String, ByVal values As Dictionary(Of String, String), Optional ByVal itemChoice As String = Nothing, Optional ByVal firstColumn As Integer = 0) As List(Of String)
         Dim workbook = Path.Combine(Path.GetTempPath(), "import_" & Guid.NewGuid().ToString("N") & ".xlsx")
         Dim book As New NPOI.XSSF.UserModel.XSSFWorkbook()
         Dim sheet = book.CreateSheet("Sheet1")
@@ -263,8 +263,8 @@ Public Class ToolsTests
         Dim head = sheet.CreateRow(0)
         Dim row = sheet.CreateRow(1)
         For c = 0 To names.Length - 1
-            head.CreateCell(c).SetCellValue(names(c))
-            row.CreateCell(c).SetCellValue(If(values.ContainsKey(names(c)), values(names(c)), ""))
+            head.CreateCell(c + firstColumn).SetCellValue(names(c))
+            row.CreateCell(c + firstColumn).SetCellValue(If(values.ContainsKey(names(c)), values(names(c)), ""))
         Next
         Using fs = File.Create(workbook)
             book.Write(fs)
@@ -327,6 +327,16 @@ Public Class ToolsTests
             New Dictionary(Of String, String) From {{"供应商", "出版社"}})
         Assert.Equal("没能读取到供应商，导入失败！", said.Last())
         Assert.Equal(0L, ToolForms.ReadOne(MainMdb, "select count(*) from 供应商信息"))
+    End Sub
+
+    ''' <summary>The same import from a sheet whose table starts in column B: each value stays under its header.</summary>
+    <Fact>
+    Public Sub ImportCustomers_FromASheetStartingInColumnB()
+        Dim said = Import("从excel文件导入客户信息",
+            "客户编号 客户 类别 联系人 电话 手机 传真 email http qq 邮编 地址 开户行1 开户行2 开户行3 开户行4 帐号1 帐号2 帐号3 帐号4 税号 欠款期限 欠款上限 货款结算方式 发货方式 经营范围 信用等级 单价取值 优先使用记忆的单价 备注",
+            New Dictionary(Of String, String) From {{"客户编号", "K01"}, {"客户", "书店"}, {"电话", "0571-1234"}}, Nothing, 1)
+        Assert.Contains("导入操作完成，共读取到1 个客户，导入成功了 1 个客户!", said)
+        Assert.Equal("0571-1234", ToolForms.ReadOne(MainMdb, "select 电话 from 客户信息 where 客户编号=@p", "K01"))
     End Sub
 
     ''' <summary>工具 > 批量导入数据 > 从excel文件导入供应商信息: a workbook's supplier becomes a supplier.</summary>
