@@ -172,6 +172,24 @@ Public Class SystemTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The start reads every setting though one is stored with no value, which counts as unset, and
+    ''' keeps the fraction of a stored amount.
+    ''' </summary>
+    <Fact>
+    Public Sub Start_SettingWithNoValueIsUnsetAndAmountsKeepTheirFraction()
+        TestData.ResetDataFiles()
+        Exec(SysMdb, "insert into 新系统信息 (参数名,值) values ('传真',NULL),('公司名称','新华书店')")
+        Exec(MainMdb, "insert into 新系统设置 (参数名,值) values ('提示',NULL),('租借会员卡内余额','99.5')")
+        Using u As New User()
+            Program002.StartAndLogIn()
+            Program002.CloseDatabases()
+            Assert.Empty(u.Messages)
+        End Using
+        Assert.Equal("新华书店", CType(Program002.Member("LOC_Str_gsmc"), Reflection.FieldInfo).GetValue(Nothing))
+        Assert.Equal(99.5D, CType(Program002.Member("LOA_Sng_Zj_hy_min_kyje"), Reflection.FieldInfo).GetValue(Nothing))
+    End Sub
+
     ''' <summary>系统 > 员工信息与权限: an operator added in the staff window is listed and can log in.</summary>
     <Fact>
     Public Sub Staff_AddedOperatorIsListed()
