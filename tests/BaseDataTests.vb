@@ -207,6 +207,22 @@ Public Class BaseDataTests
             End Sub)
     End Sub
 
+    ''' <summary>商品查询 with 零售价 价格区间 and only its lower price given.</summary>
+    <Fact>
+    Public Sub ProductSearch_PriceRangeWithOnlyALowerBound()
+        Run(Sub()
+                AddProducts("甲书")
+                Menu("商品查询")
+                Dim f = Opened(Of frmDoc_Find)()
+                Dim find = Own(f, "UC_find_windows_sp1")
+                CType(find.Controls.Find("ChkFind_LSJ", True).Single(), CheckBox).Checked = True
+                find.Controls.Find("cmbLsj_Gs", True).Single().Text = "价格区间"
+                find.Controls.Find("txtLSJ1", True).Single().Text = "5"
+                Press(f, "BtnFind")
+                Assert.Contains("甲书", GridValues(f, "DGV", "品名"))
+            End Sub)
+    End Sub
+
     ''' <summary>
     ''' 商品查询 > 表格式录入商品: a unit picked with the cell's magnifier stays in the cell and is saved.
     ''' </summary>

@@ -474,6 +474,22 @@ Public Class QueryReportTests
         End Try
     End Sub
 
+    ''' <summary>进货单 query with 单据金额范围 价格区间 and only its lower amount given.</summary>
+    <Fact>
+    Public Sub PurchaseQuery_AmountRangeWithOnlyALowerBound()
+        Dim f = StartWithDocuments()
+        Try
+            Dim find = OpenTab(f, "采购报表", "进货单")
+            Dim range = ToolForms.Ctl(find, "UC_jefwdj")
+            CType(range.Controls.Find("ChkFind_je", True).Single(), CheckBox).Checked = True
+            range.Controls.Find("cmbje_Gs", True).Single().Text = "价格区间"
+            range.Controls.Find("txtje1", True).Single().Text = "50"
+            Assert.Equal({"JH1"}, Texts(Search(find), "单据编号"))
+        Finally
+            CloseAll(f)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SalespersonReports_Commission()
         Dim f = StartWithDocuments()
