@@ -2614,7 +2614,7 @@ Err_And_End:
 
 
 			'移动到临时单表中
-			Table_Copy_Cnmain_Table("转仓单", "转仓待审核单", "select * from 转仓单 where 单据编号='" & djbh & "' order by id")
+			If Not Table_Copy_Cnmain_Table("转仓单", "转仓待审核单", "select * from 转仓单 where 单据编号='" & djbh & "' order by id") Then Return False
 			CNmain.RunSql("delete * from 转仓单  WHERE 单据编号='" & djbh & "'")
 
 			'更新临时单状态信息
