@@ -427,7 +427,7 @@ Err_Rtn:
         If DgvTotalRow > 40 Then
             Tmp_Str = InputBox("选择图表显示的表格行数（从第1行起,最大行数到:" & DgvTotalRow & "):", "选择行数", DgvTotalRow)
 
-            If Not IsNumeric(Tmp_Str) Then
+            If Not IsNumeric(Tmp_Str) OrElse Math.Abs(CDbl(Tmp_Str)) > Integer.MaxValue Then
                 Return Nothing
             End If
             NewDgvTotalRow = CInt(Tmp_Str)
