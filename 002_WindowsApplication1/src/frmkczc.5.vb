@@ -365,8 +365,8 @@ Save_Er_1:
             Exit Sub
         End If
 
-        ' Merging adds 数量 and 实洋 of later duplicates into the first row with the same bkid, then
-        ' marks the duplicates with bkid 0.
+        ' Merging adds 数量, 码洋 and 实洋 of later duplicates into the first row with the same bkid,
+        ' then marks the duplicates with bkid 0.
         Dim I, j As Integer
         Dim di_count As Integer = 0
 
@@ -374,6 +374,7 @@ Save_Er_1:
             For j = I + 1 To DGV.Rows.Count - 1
                 If DGV.Rows(I).Cells("bkid").Value = DGV.Rows(j).Cells("bkid").Value AndAlso DGV.Rows(I).Cells("bkid").Value <> 0 Then
                     DGV.Rows(I).Cells("数量").Value += DGV.Rows(j).Cells("数量").Value
+                    DGV.Rows(I).Cells("码洋").Value += DGV.Rows(j).Cells("码洋").Value
                     DGV.Rows(I).Cells("实洋").Value += DGV.Rows(j).Cells("实洋").Value
                     DGV.Rows(j).Cells("bkid").Value = 0
                     di_count += 1
