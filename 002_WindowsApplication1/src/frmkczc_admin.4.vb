@@ -57,7 +57,7 @@ Partial Public Class frmkczc_admin
             ''处理状态:
             Com_Text = cmbjszt_zc.Text
             ' Status rules: a line is done when 数量 = 接收数量 + 拒收数量. For example, 10 sent, 7 received
-            ' and 3 rejected is done. "等待接收" compares 数量 with 接收数量 only.
+            ' and 3 rejected is done; "等待接收" is every line that is not.
             Select Case Com_Text
                 Case "所有"
                 Case "完成"
@@ -67,7 +67,7 @@ Partial Public Class frmkczc_admin
                 Case "完成_有拒收"
                     SqlStr &= " and 数量=接收数量 + 拒收数量  and 拒收数量<>0"
                 Case "等待接收" '未完成
-                    SqlStr &= " and 数量<>接收数量"
+                    SqlStr &= " and 数量<>接收数量 + 拒收数量"
             End Select
             '-----------------------------------
             Select Case Find_Type.ToLower
@@ -384,7 +384,7 @@ Partial Public Class frmkczc_admin
                     SqlStr &= " and dj.数量=dj.接收数量 + dj.拒收数量  and dj.拒收数量<>0"
 
                 Case "等待接收" '未完成
-                    SqlStr &= " and dj.数量<>接收数量"
+                    SqlStr &= " and dj.数量<>dj.接收数量 + dj.拒收数量"
             End Select
             '-----------------------------------
             Select Case Find_Type.ToLower
