@@ -207,6 +207,7 @@ Public Class frmpf_find
         If e.KeyCode = Keys.Enter Then
 
             If BtnSelect_djbh.Visible = True Then
+                If Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() = False Then
                     Exit Sub
                 End If
