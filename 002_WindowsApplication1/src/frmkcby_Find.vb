@@ -139,6 +139,7 @@ Public Class frmkcby_Find
         ' Enter acts only in select mode.
         If e.KeyCode = Keys.Enter Then
             If BtnSelect_djbh.Visible = True Then
+                If Check_Btn_Allow() = False Then Return
                 If Ret_djbh() Then
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
