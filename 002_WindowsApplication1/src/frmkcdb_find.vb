@@ -178,6 +178,7 @@ Public Class frmkcdb_find
     Private Sub DGV_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Then
             If Me.BtnSelect_djbh.Visible = True Then
+                If Not Check_Btn_Allow() Then Exit Sub
                 If Ret_djbh() Then Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         End If
