@@ -167,6 +167,7 @@ Public Class frmkcbs_Find
     Private Sub DGV_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV.KeyDown
         If e.KeyCode = Keys.Enter Then
             If BtnSelect_djbh.Visible = True Then
+                If Check_Btn_Allow() = False Then Exit Sub
                 If Ret_djbh() = True Then
                     Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 End If
