@@ -765,4 +765,24 @@ Public Class BaseDataTests
                 Assert.NotNull(Read("select 顺序 from 结算方式 where 名称='现金'"))
             End Sub)
     End Sub
+
+    ''' <summary>Two methods' names swapped in one save: each record follows its own method to the new name.</summary>
+    <Fact>
+    Public Sub PaymentMethods_SwappedNamesKeepEachRecordsMethod()
+        Run(Sub()
+                Read("insert into 出入金记录 (结算方式,金额) values ('微信代金券',1),('会员积分',2)")
+                Using u As New User()
+                    u.On("frmjsfs", Sub(f)
+                                        Dim a = Grid(f).Rows.Cast(Of DataGridViewRow)().First(Function(r) Text_(r.Cells("名称").Value) = "微信代金券")
+                                        Dim b = Grid(f).Rows.Cast(Of DataGridViewRow)().First(Function(r) Text_(r.Cells("名称").Value) = "会员积分")
+                                        a.Cells("名称").Value = "会员积分"
+                                        b.Cells("名称").Value = "微信代金券"
+                                        Press(f, "BtnSave")
+                                        Press(f, "Btnclose")
+                                    End Sub)
+                    Menu("结算方式")
+                End Using
+                Assert.Equal("会员积分;微信代金券", Read("select group_concat(结算方式,';') from (select 结算方式 from 出入金记录 order by 金额)"))
+            End Sub)
+    End Sub
 End Class

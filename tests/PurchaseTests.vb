@@ -130,6 +130,25 @@ Public Class PurchaseTests
                 End Sub)
     End Sub
 
+    ''' <summary>相同商品进行合并: the same goods entered twice are saved as one line with the quantity and both amounts of the two.</summary>
+    <Fact>
+    Public Sub MergedLinesKeepTheirListAmount()
+        Session(Sub(f, u)
+                    Program002.ClickMenu(f, "采购进货", "采购进货")
+                    Dim w = Opened(Of Frmjh)()
+                    ToolForms.Ctl(w, "cmbgys").Text = "G1"
+                    EnterGoods(w, "1")
+                    u.On("frminput_samp_sp_proc", Sub(s) ToolForms.Click(s, "BtnNewRow"))
+                    EnterGoods(w, "2")
+                    Assert.Equal(2, CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows.Count)
+                    u.Replies.Enqueue("Yes")
+                    CType(w.GetType().GetProperty("相同商品进行合并ToolStripMenuItem", ToolForms.Hidden).GetValue(w), ToolStripItem).PerformClick()
+                    Save(u, w, "BtnSave")
+                    w.Close()
+                    Assert.Equal("3,30,30", ToolForms.ReadOne(Data, "select group_concat(cast(数量 as int)||','||cast(码洋 as int)||','||cast(实洋 as int)) from 进货明细表"))
+                End Sub)
+    End Sub
+
     ''' <summary>采购进货 > 退货 (#36): the return takes the goods back out of stock and is stored negative.</summary>
     <Fact>
     Public Sub ReturnTakesGoodsOutOfStock()

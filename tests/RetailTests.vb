@@ -265,6 +265,27 @@ Public Class RetailTests
         Assert.Equal("微信,8", One("select group_concat(结算方式||','||cast(金额 as int)) from 出入金记录"))
     End Sub
 
+    ''' <summary>
+    ''' 交易挂起: the park window takes the customer; the parked sale keeps it with its goods, and the
+    ''' screen is cleared for the next guest.
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_ParkedSaleKeepsWhatTheParkWindowTakes()
+        WithGoods(Sub(f, u)
+                      Dim qt = OpenRetail(f)
+                      Scan(qt, "9787000000011", "2")
+                      u.Replies.Enqueue("Yes")
+                      u.On("frmqt_jygq", Sub(w)
+                                             ToolForms.Ctl(w, "txtkhmc").Text = "客户甲"
+                                             CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                         End Sub)
+                      ToolForms.Click(qt, "btnjygq")
+                      Assert.Equal(0, Rows(qt))
+                      qt.Dispose()
+                  End Sub)
+        Assert.Equal("客户甲,1,2", One("select z.客户名称||','||m.bkid||','||cast(m.数量 as int) from 挂单总表 z join 挂单明细表 m on m.单据编号=z.单据编号"))
+    End Sub
+
     <Fact>
     Public Sub Retail_UnknownBarcode_IsNotFound()
         WithGoods(Sub(f, u)
