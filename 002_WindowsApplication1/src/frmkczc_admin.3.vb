@@ -354,7 +354,7 @@ Partial Public Class frmkczc_admin
         Case "完成_有拒收"
           SqlStr += " and dj.数量=dj.接收数量 + dj.拒收数量  and dj.拒收数量<>0"
         Case "等待接收"
-          SqlStr += " and dj.数量<>接收数量"
+          SqlStr += " and dj.数量<>dj.接收数量 + dj.拒收数量"
       End Select
 
       Select Case Find_Type.ToLower
@@ -465,7 +465,7 @@ Partial Public Class frmkczc_admin
         Case "完成_有拒收"
           SqlStr += " and 合计数量=合计接收数 + 合计拒收数  and 合计拒收数<>0"
         Case "等待接收"
-          SqlStr += " and 合计数量<>合计接收数"
+          SqlStr += " and 合计数量<>合计接收数 + 合计拒收数"
       End Select
 
       Select Case Find_Type.ToLower

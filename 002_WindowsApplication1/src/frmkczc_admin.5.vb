@@ -76,7 +76,7 @@ Partial Public Class frmkczc_admin
                 Case "完成_有拒收"
                     SqlStr = SqlStr & " and 合计数量=合计接收数 + 合计拒收数  and 合计拒收数<>0"
                 Case "等待接收"
-                    SqlStr = SqlStr & " and 合计数量<>合计接收数"
+                    SqlStr = SqlStr & " and 合计数量<>合计接收数 + 合计拒收数"
             End Select
 
 
@@ -189,7 +189,7 @@ Partial Public Class frmkczc_admin
                 Case "完成_有拒收"
                     SqlStr = SqlStr & " and 数量=接收数量 + 拒收数量  and 拒收数量<>0"
                 Case "等待接收"
-                    SqlStr = SqlStr & " and 数量<>接收数量"
+                    SqlStr = SqlStr & " and 数量<>接收数量 + 拒收数量"
             End Select
 
             '图书的查询条件

@@ -354,7 +354,7 @@ Partial Public Class frmkczc_admin
                     SqlStr = SqlStr & " and dj.数量=dj.接收数量 + dj.拒收数量  and dj.拒收数量<>0"
 
                 Case "等待接收"
-                    SqlStr = SqlStr & " and dj.数量<>接收数量"
+                    SqlStr = SqlStr & " and dj.数量<>dj.接收数量 + dj.拒收数量"
 
             End Select
 
