@@ -24,6 +24,7 @@ Public Class frmdjj_find
         MyBase.New()
         '调用窗体设计器所必需的。
         InitializeComponent()
+        Me.KeyPreview = True
         '添加所有的初始化代码放在InitializeComponent()调用后面。
 
         SetIcon(Me)

@@ -29,6 +29,7 @@ Partial Public Class frmqt_hd_input_kbxs
 
     Public Sub New(ByVal HDtype As String)
         InitializeComponent()
+        Me.KeyPreview = True
         SetIcon(Me)
 
         UC_input_key1.Set_Windows_state(HDtype)
