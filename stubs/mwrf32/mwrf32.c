@@ -86,9 +86,15 @@ short rf_card(int icdev, short mode, unsigned char *snr)
     return 0;
 }
 
+/* Two digits a byte and no terminator: under Mono a Declare's ByVal String holds only as many
+   bytes as the string has characters (class_ic passes 8 for 4 bytes). */
 short hex_a(const unsigned char *hex, char *a, short len)
 {
-    for (int i = 0; i < len; i++) sprintf(a + 2 * i, "%02x", hex[i]);
+    static const char digits[] = "0123456789abcdef";
+    for (int i = 0; i < len; i++) {
+        a[2 * i] = digits[hex[i] >> 4];
+        a[2 * i + 1] = digits[hex[i] & 15];
+    }
     return 0;
 }
 
