@@ -17,4 +17,12 @@ Public Class EndWithoutFinalizersAttribute
         Hooked = True
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() End_Process(Environment.ExitCode)
     End Sub
+
+    ' libgdiplus deletes a finalized font's family without a lock, so a font finalized while a test draws
+    ' ended runs in a double free: finalizers run between tests, while the test's thread waits, and
+    ' run.sh's large nursery leaves few collections within a test.
+    Public Overrides Sub After(ByVal methodUnderTest As System.Reflection.MethodInfo)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
 End Class

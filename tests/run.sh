@@ -16,7 +16,7 @@ cp -r "$root/install/." "$root/tests/run/"
 cp -r "$root/tests/bin/." "$root/tests/run/"
 cp "$root"/install/*.mdb "$root/tests/run/pristine/"
 cd "$root/tests/run"
-LD_PRELOAD="$root/tests/run/libwindrive.so" MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -noappdomain -xml results.xml "$@" 2>&1 | tee console.txt
+LD_PRELOAD="$root/tests/run/libwindrive.so" MONO_GC_PARAMS=nursery-size=256m MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout 900 xvfb-run -a mono xunit.console.exe Tests.dll -parallel none -noshadow -noappdomain -xml results.xml "$@" 2>&1 | tee console.txt
 status=${PIPESTATUS[0]}
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
