@@ -119,6 +119,8 @@ Partial Public Class frmqt
         Next
         For c = ci To 0 Step -1
             FlowLayoutDoc.Controls.Remove(allDoc(c))
+            RemoveHandler allDoc(c).Event_click, AddressOf DOC_Click
+            allDoc(c).Dispose()
             allDoc(c) = Nothing
         Next
         Me.ResizeRedraw = True
