@@ -589,7 +589,7 @@ Partial Public Class frmqt
             Try
 
 
-                ' CDec throws on a non-numeric total. The Catch below swallows it, and nothing is
+                ' CDec throws on a non-numeric total. The Catch below shows the error, and nothing is
                 ' settled.
                 If CDec(txthjje.Text) <= 0 Then
                     MessageBox.Show("收款金额要求大于0 !")
@@ -606,6 +606,7 @@ Partial Public Class frmqt
                 txtbhtm.Focus()
                 Exit Sub
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             Finally
                 MnuJs_Cash.Enabled = True
             End Try
