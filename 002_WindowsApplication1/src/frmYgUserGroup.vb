@@ -535,6 +535,7 @@ Public Class frmYgUserGroup
             NewUserGroupName = txtname.Text.Trim
             ' A blank name is rejected before anything is deleted.
             If NewUserGroupName = "" Then
+                Call Mdl_prompt.Prompt_Proc_Close()  '关闭等待窗口
                 MessageBox.Show("请先录入用户组名称！")
                 Return False
             End If
