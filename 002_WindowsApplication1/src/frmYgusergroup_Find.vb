@@ -87,6 +87,7 @@ Public Class frmYgusergroup_Find
     End Sub
 
     Private Sub DGV_DoubleClick(sender As Object, e As EventArgs) Handles DGV.DoubleClick
+        If Btnchg.Visible = False Then Exit Sub
         Chg_ygxx(False)
     End Sub
 
@@ -163,7 +164,9 @@ Public Class frmYgusergroup_Find
             Return Sqlreader.HasRows
         Catch ex As Exception
             MessageBox.Show("检测员工使用【用户组】失败！" & vbNewLine & ex.Message)
-            Return False
+            Return True
+        Finally
+            If IsNothing(Sqlreader) = False Then Sqlreader.Close()
         End Try
     End Function
 
