@@ -12,12 +12,13 @@ Public Class frmabort
 
     ''' <summary>
     ''' Load and Activated both run when the window is first shown, so the query runs twice then and
-    ''' again on every reactivation.
+    ''' again on every reactivation unless the last query failed.
     ''' </summary>
     Private Sub frmabort_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         '为什么要设置活动事件中?原因和导航中一样,为第一次看时可以看到内容,否则只看到标题
-        Call Find_sp()
+        If Not Find_err Then Call Find_sp()
     End Sub
+    Dim Find_err As Boolean
 
     Private Sub my_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Find_sp() '第一次读取到变量
@@ -44,6 +45,7 @@ Public Class frmabort
         Try
             ' DISTINCT gives one grid row per date, type and warehouse, however many records share
             ' them.
+            Find_err = False
             SqlStr = "select distinct 生成日期,业务类型,仓库  from  临时单据   order by 生成日期"
             CNsys.RunSql(SqlStr, SQLreader)
 
@@ -60,6 +62,7 @@ Public Class frmabort
             CLass_Dgv.OC_SQLreader_fill_DT()
             CLass_Dgv.OC_Dt_To_Dgv()
         Catch ex As Exception
+            Find_err = True
             MsgBox("查找临时单据出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             ' The reader is closed even when filling fails.
@@ -121,10 +124,10 @@ Public Class frmabort
             ' Walk backwards so that RemoveAt does not shift the rows still to be checked.
             For I = DGV.Rows.Count - 1 To 0 Step -1
                 If DGV.Rows(I).Selected Or ALL_FLag Then
-                    ' Rows are matched on 生成日期 alone, so every saved record with that date is
-                    ' removed, whatever its 业务类型 or 仓库. Single quotes are doubled to keep the SQL
+                    ' Rows are matched on 生成日期, 业务类型 and 仓库, so only the records behind
+                    ' the selected row are removed. Single quotes are doubled to keep the SQL
                     ' literal intact.
-                    CNsys.RunSql("delete * from 临时单据 where 生成日期='" & Replace(DGV.Rows(I).Cells("生成日期").Value & "", "'", "''") & "'")
+                    CNsys.RunSql("delete * from 临时单据 where 生成日期='" & Replace(DGV.Rows(I).Cells("生成日期").Value & "", "'", "''") & "' and 业务类型='" & Replace(DGV.Rows(I).Cells("业务类型").Value & "", "'", "''") & "' and 仓库='" & Replace(DGV.Rows(I).Cells("仓库").Value & "", "'", "''") & "'")
                     DGV.Rows.RemoveAt(I) '移除行
                     IsDel_flag = True '有没删除的行
                 End If
@@ -132,7 +135,7 @@ Public Class frmabort
             ' If no row is selected, fall back to the current row.
             If Not IsDel_flag Then
                 If DGV.CurrentRow IsNot Nothing Then
-                    CNsys.RunSql("delete * from 临时单据 where 生成日期='" & Replace(DGV.CurrentRow.Cells("生成日期").Value & "", "'", "''") & "'")
+                    CNsys.RunSql("delete * from 临时单据 where 生成日期='" & Replace(DGV.CurrentRow.Cells("生成日期").Value & "", "'", "''") & "' and 业务类型='" & Replace(DGV.CurrentRow.Cells("业务类型").Value & "", "'", "''") & "' and 仓库='" & Replace(DGV.CurrentRow.Cells("仓库").Value & "", "'", "''") & "'")
                     DGV.Rows.Remove(DGV.CurrentRow) '移除行
                     IsDel_flag = True '有没删除的行
                 End If
