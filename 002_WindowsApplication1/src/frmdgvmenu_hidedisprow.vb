@@ -38,8 +38,13 @@ Public Class frmdgvmenu_hidedisprow
         ' The current cell is cleared first because the grid will not hide the row that holds it,
         ' which is usually the first row.
         Dgv.CurrentCell = Nothing '强制取消表格当前光标，主要针对第一行。
+        Dim colIndex As Integer = -1
+        For Each col As DataGridViewColumn In Dgv.Columns
+            If colIndex < 0 AndAlso col.Visible AndAlso col.HeaderText = cmbcolname.Text Then colIndex = col.Index
+        Next
         For Each Row In Dgv.Rows
-            str = Row.Cells(cmbcolname.Text).FormattedValue.ToString
+            If Row.IsNewRow Then Continue For
+            str = Row.Cells(colIndex).FormattedValue.ToString
             Dim flag As Boolean = False
             If optfind_like.Checked Then
                 ' Partial matching is case-sensitive, and empty search text matches every row.
