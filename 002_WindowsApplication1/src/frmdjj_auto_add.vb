@@ -268,7 +268,7 @@ Public Class frmdjj_auto_add
     ''' <summary>
     ''' Copies every control into a new Class_djj and then validates it. The first failing check
     ''' shows a message, focuses its control and returns False, which keeps the form open. Any
-    ''' exception also returns False, without a message.
+    ''' exception shows its message and also returns False.
     ''' </summary>
     Private Function Save() As Boolean
         Try
@@ -375,6 +375,7 @@ Public Class frmdjj_auto_add
             Return _CL_zjhd.Zjhd_Save(_SouHdmc)
 
         Catch ex As Exception
+            MsgBox("保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         End Try
 
