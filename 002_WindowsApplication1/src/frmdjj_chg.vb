@@ -163,7 +163,8 @@ Public Class frmdjj_chg
             Return CL.Djj_Chg(_Sou_Jhm)
 
         Catch ex As Exception
-            ' Any failure returns False with no message, and the dialog stays open.
+            ' Any failure shows its message and returns False, and the dialog stays open.
+            MsgBox("保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         End Try
     End Function
