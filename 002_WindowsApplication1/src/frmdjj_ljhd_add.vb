@@ -248,6 +248,7 @@ Public Class frmdjj_ljhd_add
             ' given.
             Return cls_djj.Ljhd_Save(_SouHdmc)
         Catch ex As Exception
+            MsgBox("保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         End Try
     End Function
