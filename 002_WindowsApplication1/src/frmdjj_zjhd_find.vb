@@ -26,6 +26,7 @@ Public Class frmdjj_zjhd_find
 
         ' 此调用是 Windows 窗体设计器所必需的。
         InitializeComponent()
+        Me.KeyPreview = True
         ' 在 InitializeComponent() 调用之后添加任何初始化。
         SetIcon(Me)
 
@@ -46,7 +47,7 @@ Public Class frmdjj_zjhd_find
 
     End Sub
 
-    Private Sub frmhyxx_find_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmhyxx_find_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F1
                 If txthdmc.Visible Then
