@@ -63,6 +63,9 @@ Public Class frmdoc_disp_kw
             CLass_Dgv.OC_Dt_Add_No()
             CLass_Dgv.OC_Dt_To_Dgv()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        Finally
+            If DR IsNot Nothing Then DR.Close()
         End Try
     End Sub
 
