@@ -39,6 +39,7 @@ Public Class frmdoc_kcxx_ck
         Dim Wherestr As String = ""
         Dim WhereFlag As Boolean = False
         Dim rd As OleDb.OleDbDataReader = Nothing
+        Dim rd_kcxx_1 As OleDb.OleDbDataReader = Nothing
         ' Both the stock query and the limit query are filtered by this warehouse name.
         If Cmbck.Text = "" Then MessageBox.Show("请先选择一个仓库！") : Exit Sub
         Me.Cursor = Cursors.WaitCursor
@@ -107,7 +108,7 @@ Public Class frmdoc_kcxx_ck
 
             ' Each Replace removes only the first match, compared as text. The pattern must match
             ' the select list exactly, spacing included, or the column stays in the result.
-            Dim strsql2 As String = Replace(SQL_Find.ToString, ",[停用]", "", 1, 1, CompareMethod.Text)
+            Dim strsql2 As String = Replace(SQL_Find.ToString, ", [停用]", "", 1, 1, CompareMethod.Text)
             strsql2 = Replace(strsql2.ToString, ",[拼音编号]", "", 1, 1, CompareMethod.Text)
             strsql2 = Replace(strsql2.ToString, ",[删除]", "", 1, 1, CompareMethod.Text)
 
@@ -137,7 +138,6 @@ Public Class frmdoc_kcxx_ck
                 query_kcxx_1 = query_kcxx_1 & " and bkid in (" & SQL_Findbkid & ")"
             End If
 
-            Dim rd_kcxx_1 As OleDb.OleDbDataReader = Nothing
             CNmain.RunSql(query_kcxx_1, rd_kcxx_1)
             While (rd_kcxx_1.Read)
 
@@ -148,7 +148,7 @@ Public Class frmdoc_kcxx_ck
                         dr("库存下限") = rd_kcxx_1("库存下限")
                         ' Shortfall is limit minus stock, never negative: limit 10 and stock 4
                         ' gives 6, while limit 10 and stock 12 gives 0.
-                        Dim jq_sl As Decimal = dr("库存下限") - dr("库存数")
+                        Dim jq_sl As Decimal = dr("库存下限") - OC_DbFiledVal_Ret_DecimalVal(dr("库存数"))
                         dr("欠缺数量") = 0
                         If jq_sl > 0 Then dr("欠缺数量") = jq_sl
                     End If
@@ -222,6 +222,7 @@ Public Class frmdoc_kcxx_ck
         Finally
             Prompt_Proc_Close()
             If IsNothing(rd) = False Then rd.Close()
+            If IsNothing(rd_kcxx_1) = False Then rd_kcxx_1.Close()
             Me.Cursor = Cursors.Default
         End Try
     End Sub
