@@ -773,8 +773,8 @@ Public Class frmdoc_table_input
         SP.Spxx.Qtsx1 = OC_Str_Rules(dr.Cells("其它属性1").Value.ToString)
         SP.Spxx.Qtsx2 = OC_Str_Rules(dr.Cells("其它属性2").Value.ToString)
 
-        If IsNumeric(dr.Cells("库存上限").Value.ToString) Then SP.Spxx.KcXx = CDec(dr.Cells("库存上限").Value.ToString) Else SP.Spxx.KcXx = 0
-        If IsNumeric(dr.Cells("库存下限").Value.ToString) Then SP.Spxx.KcSx = CDec(dr.Cells("库存下限").Value.ToString) Else SP.Spxx.KcSx = 0
+        If IsNumeric(dr.Cells("库存下限").Value.ToString) Then SP.Spxx.KcXx = CDec(dr.Cells("库存下限").Value.ToString) Else SP.Spxx.KcXx = 0
+        If IsNumeric(dr.Cells("库存上限").Value.ToString) Then SP.Spxx.KcSx = CDec(dr.Cells("库存上限").Value.ToString) Else SP.Spxx.KcSx = 0
 
         If IsNumeric(dr.Cells("成本单价").Value.ToString) Then SP.Spxx.Cbj = CDec(dr.Cells("成本单价").Value.ToString) Else SP.Spxx.Cbj = 0
         If IsNumeric(dr.Cells("最后进货价").Value.ToString) Then SP.Spxx.Zhjhj = CDec(dr.Cells("最后进货价").Value.ToString) Else SP.Spxx.Zhjhj = 0
@@ -848,13 +848,13 @@ Public Class frmdoc_table_input
     End Sub
     Private Sub 删除产品间的空行ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除产品间的空行ToolStripMenuItem.Click
         With YwDjTable
-            .Dgv_Del_Cp_Bettwen_Empty_Row(DGV, "产品编号")
+            .Dgv_Del_Cp_Bettwen_Empty_Row(DGV, "条形码")
         End With
     End Sub
 
     Private Sub 删除所有空行ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除所有空行ToolStripMenuItem.Click
         With YwDjTable
-            .Dgv_Del_ALL_Empty_Row(DGV, "产品编号", True)
+            .Dgv_Del_ALL_Empty_Row(DGV, "条形码", True)
         End With
 
     End Sub
