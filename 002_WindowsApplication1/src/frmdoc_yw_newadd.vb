@@ -105,7 +105,7 @@ Public Class frmdoc_yw_newadd
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             Me.Cursor = Cursors.Default
             Btnok.Enabled = True
@@ -541,6 +541,7 @@ Public Class frmdoc_yw_newadd
 
         ' A return of 0 is treated as a failed add.
         Already_Find_bkid = Enity_Splr.SP.SP_Add("增加商品", False, 0)
+        Enity_Splr.Dispose()
 
         If Already_Find_bkid = 0 Then Return False
 
@@ -659,6 +660,7 @@ Public Class frmdoc_yw_newadd
         End If
 
         Enity.ShowDialog()
+        Enity.Dispose()
 
     End Sub
 
