@@ -17,7 +17,7 @@ Public Class frmenter_sqm
         ' The code is deleted only after both lookups succeed, so a failed lookup leaves it usable
         ' for another try.
         If sqm_get_gh_pwd(txtsqm.Text) = False Then Exit Sub
-        sqm_delete(txtsqm.Text)
+        If sqm_delete(txtsqm.Text) = False Then Exit Sub
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
