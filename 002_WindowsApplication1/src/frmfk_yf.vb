@@ -151,7 +151,7 @@ Public Class Frmfk_yf
             save_dj()
 
         Catch ex As Exception
-
+            MsgBox("单据保存操作失败！" + ControlChars.CrLf + ControlChars.CrLf + ex.Message, MsgBoxStyle.Critical)
         Finally
             BtnSave.Enabled = True
         End Try
@@ -235,16 +235,20 @@ Public Class Frmfk_yf
             ' succeeded.
             CNmain.Commit()
 
-            ' This runs only after the commit, so the source record is removed only once the
-            ' voucher is saved.
-            If wxxcx_in_djbh <> "" Then
-                WindowsApplication1.Wxxcx.MDL_wxxcx.deldj(wxxcx_in_djbh)
-            End If
-            MsgBox("单据保存操作成功！")
+            Try
+                ' This runs only after the commit, so the source record is removed only once the
+                ' voucher is saved.
+                If wxxcx_in_djbh <> "" Then
+                    WindowsApplication1.Wxxcx.MDL_wxxcx.deldj(wxxcx_in_djbh)
+                End If
+                MsgBox("单据保存操作成功！")
 
-            If MsgBox("您现在要打印当前单据吗？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                Prn_Dj("", False, "")
-            End If
+                If MsgBox("您现在要打印当前单据吗？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    Prn_Dj("", False, "")
+                End If
+            Catch ex As Exception
+                MsgBox("单据已保存，但后续操作失败！" + ControlChars.CrLf + ControlChars.CrLf + ex.Message, MsgBoxStyle.Exclamation)
+            End Try
 
             ' Clearing runs only after the print prompt, because Prn_Dj reads the form fields;
             ' clearing first would print an empty voucher.
@@ -409,7 +413,7 @@ Public Class Frmfk_yf
         Dt_Add_ColAndVal_Str(d_main, "门店名称", OC_Curr_StoreName)
         Dt_Add_ColAndVal_Str(d_main, "机器编号", OC_Curr_jqbh)
 
-        Dim rpt As New FastReport.Report
+        Using rpt As New FastReport.Report
         rpt.RegisterData(ds)
         rpt.PrintSettings.ShowDialog = False
         ' With the edit flag the given template opens in the designer instead of printing.
@@ -427,6 +431,7 @@ Public Class Frmfk_yf
             rpt.PrintSettings.ShowDialog = False
             rpt.Print()
         End If
+        End Using
 
     End Sub
 
