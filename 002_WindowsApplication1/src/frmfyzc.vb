@@ -889,7 +889,7 @@ Add_fylb:
 
             Prn_Fill_Dgv_To_DataTable(Dt_Mx, DGV, True, True)
 
-            Dim reportl As New FastReport.Report()
+            Using reportl As New FastReport.Report()
             reportl.RegisterData(Ls_Ds)
             reportl.PrintSettings.ShowDialog = False
             If _Edit_Flag = True Then
@@ -899,7 +899,7 @@ Add_fylb:
                 reportl.Load(Application.StartupPath & "\" & LOC_Str_PrnFile_fyzc)
                 reportl.PrintSettings.ShowDialog = False
                 If _PrinterName = "" Then
-                    Dim prndj As New frmprndj(DGV, LOC_Str_PrnFile_fyzc, YwDj_Type.Fyzc)
+                    Using prndj As New frmprndj(DGV, LOC_Str_PrnFile_fyzc, YwDj_Type.Fyzc)
                     If prndj.ShowDialog <> Windows.Forms.DialogResult.OK Then
                         GoTo Refill_Rows
                     End If
@@ -915,11 +915,13 @@ Add_fylb:
                         reportl.Show(True)
                         GoTo Refill_Rows
                     End If
+                    End Using
                 Else
                     reportl.PrintSettings.Printer = _PrinterName
                 End If
                 reportl.Print()
             End If
+            End Using
 
 ' Every print path ends here, including cancel and preview, so the grid is padded back to Row_Num.
 ' Example: 3 filled rows, Row_Num 50, adds rows numbered 4 to 50.
