@@ -518,12 +518,16 @@ Public Class frmgys_Find
             Cur_select_lb.Dispose()
             Exit Sub
         End If
-        If Cur_select_lb.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Cur_select_lb.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+            Cur_select_lb.Dispose()
+            Exit Sub
+        End If
 
         For Cur_index = 0 To DGV.Rows.Count - 1
             ' Single quotes are doubled so names containing ' stay inside the SQL literals.
             CNmain.RunSql("update 供应商信息 set 类别='" & Replace(Cur_select_lb.cmblb.Text, "'", "''") & "' where 供应商编号='" & Replace(DGV.Rows(Cur_index).Cells("供应商编号").Value & "", "'", "''") & "'")
         Next
+        Cur_select_lb.Dispose()
         MsgBox("操作完成！" & vbCrLf & "共有:" & DGV.Rows.Count.ToString & " 个供应商被更改", MsgBoxStyle.Information)
         ' Re-runs the last search type so the grid shows the new values.
         Call Find_gys(Cur_Find_Type)
@@ -629,11 +633,15 @@ Public Class frmgys_Find
             Call Fill_StoreName(.cmblb, True, False, True)
         End With
      
-        If Cur_select_lb.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If Cur_select_lb.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+            Cur_select_lb.Dispose()
+            Exit Sub
+        End If
 
         For Cur_index = 0 To DGV.Rows.Count - 1
             CNmain.RunSql("update 供应商信息 set 门店名称='" & Replace(Cur_select_lb.cmblb.Text, "'", "''") & "' where 供应商编号='" & Replace(DGV.Rows(Cur_index).Cells("供应商编号").Value & "", "'", "''") & "'")
         Next
+        Cur_select_lb.Dispose()
         MsgBox("操作完成！" & vbCrLf & "共有:" & DGV.Rows.Count.ToString & " 个供应商被更改", MsgBoxStyle.Information)
         Call Find_gys(Cur_Find_Type)
 
