@@ -198,6 +198,7 @@ Public Class frmhjh
                 ' The cleaned text is written back into the cell being validated, so whatever is
                 ' stored and saved has passed OC_Str_Rules.
                 DGV_lc.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
+                If DGV_lc.IsCurrentCellInEditMode Then DGV_lc.EditingControl.Text = OC_Str_Rules(e.FormattedValue.ToString)
 
         End Select
 
@@ -215,6 +216,7 @@ Public Class frmhjh
 
             Case "名称"
                 DGV_ps.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
+                If DGV_ps.IsCurrentCellInEditMode Then DGV_ps.EditingControl.Text = OC_Str_Rules(e.FormattedValue.ToString)
 
         End Select
 
@@ -231,6 +233,7 @@ Public Class frmhjh
 
             Case "名称"
                 DGV_ls.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
+                If DGV_ls.IsCurrentCellInEditMode Then DGV_ls.EditingControl.Text = OC_Str_Rules(e.FormattedValue.ToString)
 
         End Select
 
@@ -431,7 +434,7 @@ Public Class frmhjh
     Public Sub btnselect_click(ByVal sender As Object, ByVal e As EventArgs) Handles Btnselect.Click
         ' The selected value string is returned to the caller through get_select_val after the
         ' dialog closes with OK.
-        If get_select_val() <> "" Then
+        If get_select_val() <> ",," Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
