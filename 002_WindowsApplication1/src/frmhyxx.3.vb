@@ -131,6 +131,9 @@ Partial Public Class frmhyxx
 
             Me.txtqq.Text = ""
             Me.CmbLb.Text = ""
+            Me.cmbxx.Text = ""
+            Me.cmbnj.Text = ""
+            Me.cmbbj.Text = ""
 
             Me.txtpass.Text = ""
             Me.chkstop.Checked = False
@@ -150,6 +153,7 @@ Partial Public Class frmhyxx
             Me.txtMaxJe.Text = "0.00"
             Me.chknochg.Checked = True
             Me.txtjfds.Text = "0"
+            Me.txtljjf.Text = "0"
             Me.chkqtjsje_zf_xz.Checked = False
             ' 100 is the default percentage for a new card.
             Me.nudqtdjsje_zf_bfb_val.Value = 100
@@ -348,6 +352,7 @@ Partial Public Class frmhyxx
 
             ' A product id list takes priority over a category string. Only one of the two is
             ' shown.
+            Dt.Rows.Clear()
             If IsNothing(HY.Hyxx.Xgsp_bkid) = False Then
                 Me.Optxgsp_sp.Checked = True
 
