@@ -110,6 +110,12 @@ Public Class frmhyxx_chg_hykh
                 newhykh(k) = ""
                 bz(k) = "新卡号与现在卡号会重复"
             End If
+            For j As Integer = 0 To k - 1
+                If newhykh(k) <> "" AndAlso newhykh(j) = newhykh(k) Then
+                    newhykh(k) = ""
+                    bz(k) = "新卡号与其他新卡号会重复"
+                End If
+            Next
             If newhykh(k) <> "" Then ok_hyknum += 1
         Next
         If ok_hyknum = -1 Then
@@ -148,12 +154,16 @@ Public Class frmhyxx_chg_hykh
                 If newhykh(i) <> "" Then
                     ' This stops at the first failed change, and members already changed stay
                     ' changed.
-                    If HY.Hy_Chg_Hykh(souhykh(i), newhykh(i)) = False Then Exit Sub
+                    If HY.Hy_Chg_Hykh(souhykh(i), newhykh(i)) = False Then
+                        Prompt_Proc_Close()
+                        Exit Sub
+                    End If
                 End If
             Next
             Prompt_Proc_Close()
             MsgBox("操作完成！" & vbCrLf & "共有:" & (ok_hyknum + 1).ToString & " 个会员被更改", vbInformation)
         Catch ex As Exception
+            Prompt_Proc_Close()
             MessageBox.Show("更改失败！" & vbCrLf & ex.Message)
         End Try
     End Sub
