@@ -496,7 +496,10 @@ Partial Public Class frmhyxx_find
         ' before HY_Del runs.
         If mark_del = True Then
             For i1 As Integer = 0 To get_hykh.GetUpperBound(0)
-                If hy.HY_check_sotrename_allow_use(get_hykh(i1), True) = False Then Exit Sub
+                If hy.HY_check_sotrename_allow_use(get_hykh(i1), True) = False Then
+                    Find_hy(Cur_Find_Type, "")
+                    Exit Sub
+                End If
             Next
         End If
 
