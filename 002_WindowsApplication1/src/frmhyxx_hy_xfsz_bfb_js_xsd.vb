@@ -20,8 +20,8 @@ Public Class frmhyxx_hy_xfsz_bfb_js_xsd
 
   
     Private Sub frmhyxx_hy_xfsz_bfb_js_xsd_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        write_sysinfo_simp_para("LOA_Str_hy_xfsz_bfb_js_xsd", LOA_Str_hy_xfsz_bfb_js_xsd)
         LOA_Str_hy_xfsz_bfb_js_xsd = Read_sysinfo_simp_para("LOA_Str_hy_xfsz_bfb_js_xsd")
+        write_sysinfo_simp_para("LOA_Str_hy_xfsz_bfb_js_xsd", LOA_Str_hy_xfsz_bfb_js_xsd)
 
         ' The designer already adds these items; clearing first keeps them from appearing twice.
         cmbhy_xfsz_bfb_js_xsd.Items.Clear()
