@@ -94,8 +94,8 @@ Public Class frmhyxx_jf_add
     ''' <remarks></remarks>
     Private Sub btnok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnok.Click
 
-        ' This checks the current time, not the date chosen in DTPrq.
-        If Not Check_JZ_Date(Now) Then Exit Sub
+        ' This checks the date chosen in DTPrq.
+        If Not Check_JZ_Date(DTPrq.Value) Then Exit Sub
 
         If Not HY.HY_check_sotrename_allow_use(txthykh.Text, True) Then
             Exit Sub
