@@ -160,7 +160,8 @@ Public Class frmhyxx_jf_use
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("保存出错" & vbCrLf & ex.Message)
+            Exit Sub
         Finally
             ' The Finally block re-enables the button, so every early Exit Sub leaves the form
             ' open for a retry. After a success the button is disabled again below.
@@ -560,6 +561,9 @@ Public Class frmhyxx_jf_use
     Private Sub btnnew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnew.Click
         Me.txthykh.Text = ""
         Call clear_val()
+        If OC_Check_Ygqx("录入单据时制单日期允许更改", False, "") = False Then
+            DTPrq.Enabled = False
+        End If
         ' Focus is set only when the form is shown and the card box is enabled.
         If Me.Visible = True And Me.txthykh.Enabled = True Then
             Me.txthykh.Focus()
