@@ -157,13 +157,14 @@ Public Class frmhyxx_mult_cz_from_excel
 
     End Function
     Private Function hycz()
+        Dim f As frmproc_in = Nothing
         Try
             Dim ok_Count As Integer = 0
             Dim hy As New Class_hy
 
 
 
-            Dim f As New frmproc_in(1, hycz_From_In_Struct.GetUpperBound(0) + 1)
+            f = New frmproc_in(1, hycz_From_In_Struct.GetUpperBound(0) + 1)
             f.Show()
 
             For i As Integer = 0 To hycz_From_In_Struct.GetUpperBound(0)
@@ -212,6 +213,7 @@ Public Class frmhyxx_mult_cz_from_excel
 
             Return ok_Count
         Catch ex As Exception
+            If f IsNot Nothing Then f.Dispose()
             MessageBox.Show("导入有误！" & vbCrLf & ex.Message)
             Return -1
         End Try
