@@ -28,9 +28,9 @@ Public Class frmimg_disp
     '显示网络上的图片,需传入url完整路径
     Public Sub disp_pic_from_http(ByVal picurl As String, ByVal remark As String, Optional sectitle As String = "")
         Try
-            ' The response stream is not closed here, because GDI+ needs the source stream open
-            ' for as long as the image is drawn.
-            Me.pic.Image = System.Drawing.Bitmap.FromStream(System.Net.WebRequest.Create(picurl).GetResponse().GetResponseStream)
+            ' The picture is copied into its own bitmap, so the response and its stream can be
+            ' closed at once.
+            show_http_image(picurl)
             Me.Panleft.Visible = False
             Me.Panright.Visible = False
             Me.lbmain.Text = remark
@@ -47,6 +47,26 @@ Public Class frmimg_disp
     ''' </summary>
     Dim _dgv_curr_row_index As Integer = 0
     Dim _UC_imglist1 As UC_imglist
+    Dim _http_img As System.Drawing.Image
+
+    Private Sub show_http_image(ByVal url As String)
+        Dim newimg As System.Drawing.Image
+        Using resp As System.Net.WebResponse = System.Net.WebRequest.Create(url).GetResponse()
+            Using s As IO.Stream = resp.GetResponseStream()
+                Using tmp As System.Drawing.Image = System.Drawing.Image.FromStream(s)
+                    newimg = New System.Drawing.Bitmap(tmp)
+                End Using
+            End Using
+        End Using
+        Me.pic.Image = newimg
+        If _http_img IsNot Nothing Then _http_img.Dispose()
+        _http_img = newimg
+    End Sub
+
+    Private Sub frmimg_disp_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
+        If _http_img IsNot Nothing Then _http_img.Dispose()
+        _http_img = Nothing
+    End Sub
     '加载UC_imglist控件中的内容
     Public Sub disp_pic(ByRef UC_imglist1 As UC_imglist, ByVal dgv_curr_row_index As Integer)
         Try
@@ -67,7 +87,7 @@ Public Class frmimg_disp
             If _tmp_fn.Length > 5 Then
                 If _tmp_fn.Substring(0, 4).ToUpper = "http".ToUpper Then
                     '说明是以http开头的网络穿过来的图片的路径和文件名
-                    Me.pic.Image = System.Drawing.Bitmap.FromStream(System.Net.WebRequest.Create(_tmp_fn).GetResponse().GetResponseStream)
+                    show_http_image(_tmp_fn)
                     Exit Sub
                 End If
             End If
@@ -187,6 +207,7 @@ Public Class frmimg_disp
         Else
             Exit Sub
         End If
+        If Me.pic.Image Is Nothing Then Exit Sub
         ' The picture is always written as JPEG, whatever its source format.
         Me.pic.Image.Save(strfn, System.Drawing.Imaging.ImageFormat.Jpeg)
         MessageBox.Show("图表已保存为图片文件！" & vbNewLine & strfn)
