@@ -32,10 +32,11 @@ Public Class frminput_chg_shdzxx
                 txtshxx_lxr.Text = OC_DbFiledVal_Ret_StrVal(rd("收件联系人"))
                 ' The customer number is set only when the document is found; otherwise it stays
                 ' empty.
-                khbh = rd("客户编号")
+                khbh = OC_DbFiledVal_Ret_StrVal(rd("客户编号"))
             End If
         Catch ex As Exception
-
+            MessageBox.Show("读取收件信息失败！" & vbCrLf & ex.Message)
+            BtnOk.Enabled = False
         Finally
             If IsNothing(rd) = False Then rd.Close()
         End Try
@@ -60,10 +61,14 @@ Public Class frminput_chg_shdzxx
             dr("地址") = rd("收件地址").ToString
             dt.Rows.Add(dr)
         End While
+        rd.Close()
 
         Dim f As New frmselect_dgv("选择客户的收件历史", dt)
         ' On cancel the fields keep whatever the user had typed.
-        If f.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If f.ShowDialog <> Windows.Forms.DialogResult.OK Then
+            f.Dispose()
+            Exit Sub
+        End If
         txtshxx_lxr.Text = f.DGV.Rows(f.cur_rowindex).Cells("联系人").Value.ToString
         txtshxx_dh.Text = f.DGV.Rows(f.cur_rowindex).Cells("电话").Value.ToString
         txtshxx_sj.Text = f.DGV.Rows(f.cur_rowindex).Cells("手机").Value.ToString
