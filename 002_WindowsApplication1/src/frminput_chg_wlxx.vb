@@ -30,11 +30,12 @@ Public Class frminput_chg_wlxx
                     Me.txtwl_bz.Text = OC_DbFiledVal_Ret_StrVal(dr.Item("发货说明"))
                     Me.txtwl_qssj.Text = OC_DbFiledVal_Ret_StrVal(dr.Item("签收日期"))
                     Me.txtwl_qsr.Text = OC_DbFiledVal_Ret_StrVal(dr.Item("签收人"))
-                    khbh = dr.Item("客户编号")
+                    khbh = OC_DbFiledVal_Ret_StrVal(dr.Item("客户编号"))
                 End If
             End With
         Catch ex As Exception
-
+            Me.BtnOk.Enabled = False
+            MessageBox.Show("读取物流信息失败！" & vbCrLf & ex.Message)
         Finally
             ' dr is still Nothing when the query fails, so it is closed only if it was assigned.
             If IsNothing(dr) = False Then
