@@ -19,6 +19,9 @@ Public Class frminput_samp_sp_proc
         Me.bkid = _bkid
         Me.SL = _SL
         Call disp_info()
+        If Not Add_NewRow_Flag Then
+            Call Hide_AddNew_Btn()
+        End If
 
 
     End Sub
