@@ -434,7 +434,7 @@ Public Class frmjh_bh
                 LBhjsl.Text = (sl - Sousl + je).ToString(OC_format_Num)
 
             Case 2 '删除行
-                je = CDec(dr.Cells("单据数量").Value)
+                je = OC_DbFiledVal_Ret_DecimalVal(dr.Cells("单据数量").Value)
                 LBhjsl.Text = (sl - je).ToString(OC_format_Num)
 
             Case 4 '全部删除
@@ -609,14 +609,14 @@ Public Class frmjh_bh
         ' Selected rows are removed from the end. The total is reduced before each row disappears.
         For i = DGV.Rows.Count - 1 To 0 Step -1
             If DGV.Rows(i).Selected = True Then
-                JE_Row_Chg(2, DGV.Rows(i), DGV.Rows(i).Cells("单据数量").Value)
+                JE_Row_Chg(2, DGV.Rows(i), OC_DbFiledVal_Ret_DecimalVal(DGV.Rows(i).Cells("单据数量").Value))
                 DGV.Rows.RemoveAt(i)
                 del_yes = True
             End If
         Next
         If del_yes = False Then
             If Not DGV.CurrentRow Is Nothing Then
-                JE_Row_Chg(2, DGV.CurrentRow, DGV.CurrentRow.Cells("单据数量").Value)
+                JE_Row_Chg(2, DGV.CurrentRow, OC_DbFiledVal_Ret_DecimalVal(DGV.CurrentRow.Cells("单据数量").Value))
                 DGV.Rows.Remove(DGV.CurrentRow)
                 del_yes = True
             End If
@@ -630,7 +630,7 @@ Public Class frmjh_bh
     End Sub
 
     Private Sub BtnSelect_Gys_Click(sender As System.Object, e As System.EventArgs) Handles BtnSelect_Gys.Click
-        Dim frm As FrmSelect_gys = New FrmSelect_gys(False, "")
+        Using frm As FrmSelect_gys = New FrmSelect_gys(False, "")
         If frm.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         ' MsgBox returns 6 for Yes, 7 for No and 2 for Cancel.
         Dim msb As Integer = MsgBox("选择的商品:" & vbCrLf & "是(Yes):所有商品" & vbCrLf & "否(No ):选中的商品" & vbCrLf & "取消(Cancel):返回", MsgBoxStyle.YesNoCancel)
@@ -641,6 +641,7 @@ Public Class frmjh_bh
                 dr_tmp.Cells("供应商").Value = frm.Uc_Gys1.Getmc
             End If
         Next
+        End Using
     End Sub
 
     Private Sub btnreload_Click(sender As System.Object, e As System.EventArgs) Handles btnreload.Click
@@ -673,7 +674,7 @@ Public Class frmjh_bh
         Chg_SL()
     End Sub
     Private Sub Chg_SL()
-        Dim frm As New Frminput_Chg_SL(YwDj_Type.Jh_zsd)
+        Using frm As New Frminput_Chg_SL(YwDj_Type.Jh_zsd)
         If IsNothing(frm) OrElse frm.IsDisposed = True Then Exit Sub
 
         If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
@@ -739,6 +740,7 @@ Public Class frmjh_bh
         ' This is reached only when every row succeeded. With no rows collected, the upper bound
         ' is -1 and the message reports 0.
         MessageBox.Show("已对 " & (row_arr.GetUpperBound(0) + 1) & " 行的商品做了数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
 
     End Sub
 
