@@ -132,7 +132,7 @@ Public Class frmjz
 
                 strsql = "select ck.bkid,ck.数量,dtb.动态数量,ck.金额,dtb.动态成本金额 from (" & strsql & ") as ck left join (" & str & ") as dtb on ck.bkid=dtb.bkid"
 
-                If IsNothing(tmprs) = False Then tmprs.Close() '避免rs reader fanhui关闭状态
+                If IsNothing(rs) = False Then rs.Close() '避免rs reader fanhui关闭状态
                 CNmain.RunSql(strsql, rs)
 
                 Do While rs.Read
@@ -195,6 +195,7 @@ Public Class frmjz
             Loop
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show("结帐失败！" & vbCrLf & ex.Message)
             Return False
         Finally
