@@ -57,10 +57,12 @@ Public Class frmkcbs_Find
         End Set
     End Property
     ''' <summary>
-    ''' The panel follows the filter control's height whenever that control resizes.
+    ''' The panel follows the filter control's height whenever that control resizes while it is shown.
     ''' </summary>
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag = True Then
+            Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        End If
     End Sub
     ''' <summary>
     ''' When collapsed, the panel is as tall as Pandj (171). When expanded, it reaches the bottom of
@@ -720,6 +722,7 @@ Public Class frmkcbs_Find
     Private Sub btnprn_mult_Click(sender As Object, e As EventArgs) Handles btnprn_mult.Click
         Dim frmprn As New Frmprndj_mult
         frmprn.ShowDialog()
+        frmprn.Dispose()
     End Sub
 
     ''' <summary>
@@ -740,12 +743,14 @@ Public Class frmkcbs_Find
         End If
         Bz_frm = New frminput_chg_bz
         If Bz_frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then
+            Bz_frm.Dispose()
             Exit Sub
         End If
 
         If Bz_frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             Call Find_sp("sql", "")
         End If
+        Bz_frm.Dispose()
 
 
     End Sub
@@ -769,6 +774,7 @@ Public Class frmkcbs_Find
             If Frm_Djsh.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Call Find_sp("sql", "")
             End If
+            Frm_Djsh.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
         End If
