@@ -1720,6 +1720,7 @@ Dj_CXZF_Err_Pro:
 
         If (frm Is Nothing OrElse frm.IsDisposed) Then Exit Sub
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 End Class
