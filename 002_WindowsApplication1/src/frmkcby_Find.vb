@@ -590,6 +590,7 @@ Public Class frmkcby_Find
     Private Sub btnprn_mult_Click(sender As Object, e As EventArgs) Handles btnprn_mult.Click
         Dim frm As New Frmprndj_mult()
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnchgbz_Click(sender As Object, e As EventArgs) Handles btnchgbz.Click
@@ -599,10 +600,11 @@ Public Class frmkcby_Find
         If Check_JZ_Date(Select_rq(0)) = False Then Return
         Dim Frm As New frminput_chg_bz
         ' If the note cannot be loaded, the dialog is not shown.
-        If Frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then Return
+        If Frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) = False Then Frm.Dispose() : Return
         If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Find_sp("sql", "")
         End If
+        Frm.Dispose()
     End Sub
 
     Private Sub BtnDjsh_Click(sender As Object, e As EventArgs) Handles BtnDjsh.Click
@@ -615,6 +617,7 @@ Public Class frmkcby_Find
             Dim Frm = New Frmdjsh(Mdl_全局变量.YwDj_Type.By_zsd, Ary_Djbh)
 
             If Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then Me.Find_sp("sql", "")
+            Frm.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
         End If
