@@ -147,7 +147,7 @@ Partial Public Class frmkcdb
     End Sub
 
     Private Sub Chg_SL()
-        Dim frm As Frminput_Chg_SL = New Frminput_Chg_SL(YwDj_Type.Db_zsd)
+        Using frm As Frminput_Chg_SL = New Frminput_Chg_SL(YwDj_Type.Db_zsd)
         Dim i_row_index() As Integer
         Dim ii_pointer As Integer
         Dim Chg_Flag As Boolean
@@ -232,6 +232,7 @@ Partial Public Class frmkcdb
 
             MessageBox.Show("已对 " & (i_row_index.GetUpperBound(0) + 1) & " 行的商品做了调拨数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
+        End Using
     End Sub
 
     ''' <summary>
