@@ -121,6 +121,7 @@ Partial Public Class frmkcdb
             End If
         End If
         If _chk = True Then
+            JE_Row_Chg(5, Nothing, 0, 0, 0)
             Class_Dgv.OC_Dgv_XH_rewrite()
         Else
             MsgBox("您还没有选中商品，请点击表格选择商品")
@@ -206,6 +207,7 @@ Partial Public Class frmkcdb
         Fastreport_Prn.Mdl_prn.Prn_Fill_Dgv_To_DataTable(_DtDjmx, DGV, True, True)
 
         Rpt = New FastReport.Report
+        Try
 
         Rpt.RegisterData(DtS)
         Rpt.PrintSettings.ShowDialog = False
@@ -221,7 +223,7 @@ Partial Public Class frmkcdb
         ' An empty printer name means the print dialog is shown. The template, printer and copy
         ' count then come from that dialog and replace the default template loaded above.
         If _PrinterName = "" Then '判定为要显示打印设置窗口
-            Dim prnfrm As frmprndj = New frmprndj(DGV, LOC_Str_PrnFile_db, YwDj_Type.Db_zsd)
+            Using prnfrm As frmprndj = New frmprndj(DGV, LOC_Str_PrnFile_db, YwDj_Type.Db_zsd)
             ' Cancelling the dialog prints nothing.
             If prnfrm.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
             Rpt.Load(Application.StartupPath & "\" & prnfrm.cmbprnfilename.Text)
@@ -232,10 +234,14 @@ Partial Public Class frmkcdb
                 Rpt.Show(True)
                 Exit Sub
             End If
+            End Using
         Else
             Rpt.PrintSettings.Printer = _PrinterName
         End If
         Rpt.Print()
+        Finally
+            Rpt.Dispose()
+        End Try
     End Sub
     Private Sub Btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnclose.Click
         Me.Close()
@@ -278,7 +284,7 @@ Partial Public Class frmkcdb
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         Try
             ' The button is disabled during the save so a second click cannot start another save.
-            ' Finally re-enables it even when Save_dj throws, and the exception is then dropped.
+            ' Finally re-enables it even when Save_dj throws, and the exception is then shown.
             If BtnSave.Enabled = False Then Exit Sub
             BtnSave.Enabled = False
             Dim _djbh As String = Save_dj(False)
@@ -286,7 +292,7 @@ Partial Public Class frmkcdb
             ' The form is cleared only when Save_dj returns a document number.
             If _djbh <> "" Then Clear_val(False)
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         Finally
             BtnSave.Enabled = True
         End Try
