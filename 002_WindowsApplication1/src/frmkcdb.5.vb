@@ -295,6 +295,7 @@ Save_Table_Error:
         Dim dt As New DataTable
 
         Me.Cursor = Cursors.WaitCursor
+        CNmain.BeginTransaction()
         Try
             '取商品库存数量  ..........................................................
             SqlStr = New System.Text.StringBuilder
@@ -315,6 +316,7 @@ Save_Table_Error:
                 If dt.Rows(I).Item("作废") = YwDj_Zt.ZFDJ Then
                     '表明该单据已经是作废状态
                     Me.Cursor = Cursors.Default
+                    CNmain.Rollback()
                     MsgBox("单据已经是作废状态，不能再次作废！")
                     Return False
                 End If
@@ -334,11 +336,14 @@ Save_Table_Error:
 
             If MyProg.Mdl_公共子程序.Dj_Operation_History_Add(Mdl_全局变量.YwDj_Type.Db_zsd, djbh, "单据作废", "") = False Then GoTo Dj_ZF_Table_Error
 
+            CNmain.Commit()
+
             MsgBox("作废操作成功！")
             Return True
 
 Dj_ZF_Table_Error:
         Catch ex As Exception
+            CNmain.Rollback()
             MsgBox("单据作废操作失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         Finally
@@ -347,6 +352,7 @@ Dj_ZF_Table_Error:
         End Try
 
         '只有在作废操作出现异常时，才会执行到本行
+        CNmain.Rollback()
         If IsNothing(OLEReader) = False Then OLEReader.Close()
         Me.Cursor = Cursors.Default
         Return False
