@@ -131,7 +131,7 @@ Partial Public Class frmkcdb
         Next
         ' Rows are removed from the end so RemoveAt does not shift rows still to be visited.
         For j = DGV.Rows.Count - 1 To 0 Step -1
-            If DGV.Rows(j).Cells("码洋").Value = 0 Then DGV.Rows.RemoveAt(j)
+            If DGV.Rows(j).Cells("bkid").Value = 0 Then DGV.Rows.RemoveAt(j)
         Next
 
         ' Row numbers and the temp save are rewritten only when something was merged.
