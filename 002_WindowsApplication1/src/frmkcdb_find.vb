@@ -57,10 +57,10 @@ Public Class frmkcdb_find
     End Property
 
     ''' <summary>
-    ''' This keeps Pan_find tall enough to show the whole product filter when it changes size.
+    ''' While the product filter is shown, this keeps Pan_find tall enough to show all of it when it changes size.
     ''' </summary>
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
