@@ -150,7 +150,7 @@ Partial Public Class frmkcpd
         End If
 
         If _PrinterName = "" Then
-            Dim _frmprndj = New frmprndj(DGV, LOC_Str_PrnFile_pd, YwDj_Type.Pd_zsd)
+            Using _frmprndj As New frmprndj(DGV, LOC_Str_PrnFile_pd, YwDj_Type.Pd_zsd)
             If _frmprndj.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
             ' The template chosen in the dialog replaces the default one loaded above. Cancelling
             ' the dialog prints nothing, and preview shows the report instead of printing it.
@@ -158,6 +158,7 @@ Partial Public Class frmkcpd
             _Report.PrintSettings.Printer = _frmprndj.CmbPrinter.Text
             _Report.PrintSettings.Copies = _frmprndj.NUDcopierNum.Value
             If _frmprndj.Pre_Flag Then _Report.Show(True) : Exit Sub
+            End Using
         Else
             _Report.PrintSettings.Printer = _PrinterName
         End If
@@ -242,6 +243,7 @@ Partial Public Class frmkcpd
                 Clear_val(False)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         Finally
             BtnSave.Enabled = True
         End Try
