@@ -63,6 +63,7 @@ Partial Public Class frmkcpd
 
         Dim cSP As New Class_SP
         Dim cDr As OleDbDataReader = Nothing
+        Dim Committed As Boolean = False
 
         ' A transaction is started only when this function owns it. The same flag guards the
         ' commit and both rollbacks below.
@@ -199,6 +200,7 @@ Partial Public Class frmkcpd
                 ' Everything after the commit runs outside the transaction. A failure there can no
                 ' longer undo the saved sheet.
                 CNmain.Commit()
+                Committed = True
             End If
             If wxxcx_in_djbh <> "" Then
                 Wxxcx.MDL_wxxcx.deldj(wxxcx_in_djbh)
@@ -237,6 +239,10 @@ Partial Public Class frmkcpd
             Return Txtdjbh.Text
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Committed Then
+                MsgBox("单据编号:" & Txtdjbh.Text & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+                Return Txtdjbh.Text
+            End If
             ' When the caller owns the transaction, nothing is rolled back here. The caller must
             ' undo the partial writes.
             If Chg_Kcsl_Flag = False Then
