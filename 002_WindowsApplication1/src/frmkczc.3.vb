@@ -378,9 +378,9 @@ Partial Public Class frmkczc
                         Case Else
                             DTPrq.Value = rd("日期")
                     End Select
-                    ' Only "有效" marks the document as not void. This runs for copies too,
-                    ' replacing the False set above.
-                    ZF_Flag = IIf(rd("作废") = "有效", False, True)
+                    ' Only "有效" marks the document as not void. Copies keep the False set
+                    ' above.
+                    If Copy_Flag = False Then ZF_Flag = IIf(rd("作废") = "有效", False, True)
                     Get_Head = True
                 End If
                 _Ret_Field.Bkid = rd("bkid")
