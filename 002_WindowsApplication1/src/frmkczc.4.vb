@@ -149,15 +149,19 @@ Partial Public Class frmkczc
             ' prints nothing, and preview shows the report without printing.
             If _PrinterName = "" Then
                 F_Ptn_Set = New frmprndj(DGV, LOC_Str_PrnFile_zc, Mdl_全局变量.YwDj_Type.Zc_zsd)
-                If F_Ptn_Set.ShowDialog() <> DialogResult.OK Then Exit Sub
-                Rep.Load(Application.StartupPath & "\" & F_Ptn_Set.cmbprnfilename.Text)
-                Rep.PrintSettings.Printer = F_Ptn_Set.CmbPrinter.Text
-                Rep.PrintSettings.Copies = Convert.ToInt32(F_Ptn_Set.NUDcopierNum.Value)
+                Try
+                    If F_Ptn_Set.ShowDialog() <> DialogResult.OK Then Exit Sub
+                    Rep.Load(Application.StartupPath & "\" & F_Ptn_Set.cmbprnfilename.Text)
+                    Rep.PrintSettings.Printer = F_Ptn_Set.CmbPrinter.Text
+                    Rep.PrintSettings.Copies = Convert.ToInt32(F_Ptn_Set.NUDcopierNum.Value)
 
-                If F_Ptn_Set.Pre_Flag Then '如果点击的预览，就显示预览窗口
-                    Rep.Show(True)
-                    Exit Sub
-                End If
+                    If F_Ptn_Set.Pre_Flag Then '如果点击的预览，就显示预览窗口
+                        Rep.Show(True)
+                        Exit Sub
+                    End If
+                Finally
+                    F_Ptn_Set.Dispose()
+                End Try
             Else
                 Rep.PrintSettings.Printer = _PrinterName
             End If
@@ -250,6 +254,7 @@ Partial Public Class frmkczc
             ' The form is cleared only when Save_dj returns a slip number.
             If djbh <> "" Then Clear_val(False)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             BtnSave.Enabled = True
         End Try
