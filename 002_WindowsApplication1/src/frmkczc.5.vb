@@ -94,7 +94,8 @@ Partial Public Class frmkczc
 
         ' Numbering, rows, stock, cost records, totals and history are all written in this one
         ' transaction. Any step returning False jumps to Save_Er_1 and any exception goes to
-        ' Catch; both roll back.
+        ' Catch; both roll back unless Commit has already run.
+        Dim Save_Committed As Boolean = False
         CNmain.BeginTransaction()
         Try
             If Not Sou_djbh = "" Then
@@ -234,6 +235,7 @@ Partial Public Class frmkczc
             ' Everything after Commit runs outside the transaction, so a failed delete here cannot
             ' undo the saved slip.
             CNmain.Commit()
+            Save_Committed = True
             If Not wxxcx_in_djbh = "" Then
                 Wxxcx.MDL_wxxcx.deldj(wxxcx_in_djbh)
             End If
@@ -266,6 +268,10 @@ Partial Public Class frmkczc
             Return Txtdjbh.Text
         Catch ex As Exception
             Cursor = Cursors.Default
+            If Save_Committed Then
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                Return Txtdjbh.Text
+            End If
             CNmain.Rollback()
             MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return ""
@@ -457,6 +463,7 @@ Save_Er_1:
             Ret_Input_Val(i).sl = OC_DbFiledVal_Ret_StrVal(OleRd("数量"))
             Ret_Input_Val(i).Bz = ""
         Loop
+        OleRd.Close()
         If i > -1 Then
             批量增加行(True)
         Else
