@@ -16,7 +16,7 @@ Partial Public Class frmkczc
 #Region "事件"
     Private Sub Chg_SL()
         Dim num_new As Decimal
-        Dim Fom2 As New Frminput_Chg_SL(Mdl_全局变量.YwDj_Type.Zc_zsd)
+        Using Fom2 As New Frminput_Chg_SL(Mdl_全局变量.YwDj_Type.Zc_zsd)
         If Fom2 Is Nothing OrElse Fom2.IsDisposed = True Then Exit Sub
         If Fom2.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
         Dim DRow() As Integer
@@ -85,12 +85,14 @@ Partial Public Class frmkczc
         Next
 
         MessageBox.Show("已对 " & (DRow.GetUpperBound(0) + 1) & " 行的商品做了数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
     End Sub
 
     Private Sub 批量更改商品档案ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 批量更改商品档案ToolStripMenuItem.Click
-        Dim Fom2 As New FrmDoc_Tool_Chg(DGV)
+        Using Fom2 As New FrmDoc_Tool_Chg(DGV)
         If Fom2 Is Nothing OrElse Fom2.IsDisposed = True Then Exit Sub
         Fom2.ShowDialog()
+        End Using
     End Sub
 
 #End Region
