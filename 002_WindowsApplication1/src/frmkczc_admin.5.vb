@@ -357,6 +357,7 @@ Partial Public Class frmkczc_admin
 
             Dim frm As New frmkczc_input_nojssl(dj_No, sp_bkid)
             If frm.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
+                frm.Dispose()
                 Exit Sub
             End If
 
@@ -400,10 +401,12 @@ Partial Public Class frmkczc_admin
                             " where 单据编号='" & Replace(dj_No, "'", "''") & "'"
                 CNmain.RunSql(SqlStr)
             End If
+            exc_reader.Close()
 
             ' Old values come from the dialog (Sou_djsl, Sou_nojssl), so the log shows both before
             ' and after values.
             Dj_Operation_History_Add(YwDj_Type.Zc_zsd, dj_No, "更改单据数、拒收数", "bkid=" & sp_bkid.ToString & ",原单据数:" & frm.Sou_djsl.ToString(OC_format_Num) & " ,新单据数:" & new_dj_sl.ToString(OC_format_Num) & ",原拒收数:" & frm.Sou_nojssl.ToString(OC_format_Num) & " ,新拒收数:" & new_nojs_sl.ToString(OC_format_Num))
+            frm.Dispose()
             ' Only the grid the edit came from is searched again.
             Select Case DGV.Name
                 Case dgv_zc.Name
