@@ -370,6 +370,7 @@ Partial Public Class frmkh
                 Txtbh.Text = OC_Bh_Add_1(Old_bh)
             End If
         Catch ex As Exception
+            MsgBox("保存客户失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             Me.Cursor = Cursors.Default
             Txtbh.Focus()
@@ -401,6 +402,7 @@ Partial Public Class frmkh
             If Kh.KH_Chg(LbSou_bh.Text, LbSou_mc.Text) = False Then Exit Sub
             Call Me.Clear_Val()
         Catch ex As Exception
+            MsgBox("更改客户失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             Me.Cursor = Cursors.Default
             Txtbh.Focus()
