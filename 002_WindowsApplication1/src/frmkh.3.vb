@@ -24,6 +24,7 @@ Partial Public Class frmkh
                 Call Clear_Val()
             End If
         Catch ex As Exception
+            MsgBox("删除客户出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             ' Cursor and focus are reset whatever the outcome, including the early exits above.
             Me.Cursor = Cursors.Default
