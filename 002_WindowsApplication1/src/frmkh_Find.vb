@@ -30,7 +30,7 @@ Public Class frmkh_Find
         SetIcon(Me)
         ' Each import and export menu item is enabled from its own right, separate from the right
         ' to view customers.
-        If OC_Check_Ygqx("查看客户", True, "") = False Then Me.Close() : Ret_sp()
+        If OC_Check_Ygqx("查看客户", True, "") = False Then Me.Close() : Exit Sub
 
         从excel文件导入ToolStripMenuItem.Enabled = OC_Check_Ygqx("导入客户", False, "")
         从mdb文件导入ToolStripMenuItem.Enabled = OC_Check_Ygqx("导入客户", False, "")
@@ -202,6 +202,8 @@ Public Class frmkh_Find
             批量更改所属门店ToolStripMenuItem.Visible = False
             批量更改欠款期限ToolStripMenuItem.Visible = False
             批量更改欠款上限ToolStripMenuItem.Visible = False
+            批量更改客户定价方式.Visible = False
+            批量更改优先使用记忆的单价ToolStripMenuItem.Visible = False
         End If
     End Sub
     Private Sub BtnPrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrn.Click
@@ -552,11 +554,12 @@ Public Class frmkh_Find
             Exit Sub
         End If
 
-        If frlb.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If frlb.ShowDialog = Windows.Forms.DialogResult.Cancel Then frlb.Dispose() : Exit Sub
 
         For I As Integer = 0 To DGV.Rows.Count - 1
             CNmain.RunSql("update " & Item_Type & "信息 set 类别='" & Replace(frlb.cmblb.Text, "'", "''") & "' where " & Item_Type & "编号='" & Replace(DGV.Rows(I).Cells("客户编号").Value & "", "'", "''") & "'")
         Next
+        frlb.Dispose()
         MsgBox("操作完成！" & vbCrLf & "共有:" & DGV.Rows.Count.ToString & " 个" & Item_Type & "被更改", MsgBoxStyle.Information)
 
         ' Searching again with the last search type shows the changed values.
