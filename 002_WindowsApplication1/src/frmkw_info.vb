@@ -144,7 +144,9 @@ Public Class frmkw_info
         ' match on 名称 alone, so they rely on this uniqueness.
         Sql_Str = "select 名称  from 库位信息 where 名称='" & Sql_Quote(KWMC) & "'"
         CNmain.RunSql(Sql_Str, rd)
-        Return rd.HasRows
+        Dim has_rows As Boolean = rd.HasRows
+        rd.Close()
+        Return has_rows
     End Function
 
     Private Sub btnchg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnchg.Click
@@ -345,7 +347,9 @@ Public Class frmkw_info
         Dim tmp_frm As New Frmselect_window
         tmp_frm.btnall.Text = "所有库位"
         tmp_frm.btnselect.Text = "选中的库位"
-        Return tmp_frm.ShowDialog
+        Dim rtn As Integer = CInt(tmp_frm.ShowDialog())
+        tmp_frm.Dispose()
+        Return rtn
 
     End Function
 
