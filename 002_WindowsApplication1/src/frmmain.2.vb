@@ -117,7 +117,6 @@ Partial Public Class frmmain
 
         op = New frmenter("进入系统")
         If op.ShowDialog = Windows.Forms.DialogResult.OK Then
-            op.Dispose()
 
 
             Read_sysinfo()
@@ -133,6 +132,7 @@ Partial Public Class frmmain
             Loop
 
             Lbcurgh.Text = op.Cmbgh.Text
+            op.Dispose()
             LbStoreName.Text = OC_Curr_StoreName
             ' lbver.Text must hold {0} and {1} placeholders for the major and minor version. It is
             ' formatted only once, here.
