@@ -291,7 +291,7 @@ Partial Public Class frmmain
             If f.softUpdate("") Then
                 ' An empty new-version label means no version was read, so the method returns and
                 ' leaves the timer running.
-                If f.lbnewversion.Text = "" Then Exit Sub
+                If f.lbnewversion.Text = "" Then f.Dispose() : Exit Sub
                 ' ToUpper together with Option Compare Text makes this comparison
                 ' case-insensitive. Equal versions stop the blinking timer and close the form.
                 If f.lbnewversion.Text.ToUpper = f.lboldversion.Text.ToUpper Then
@@ -306,7 +306,7 @@ Partial Public Class frmmain
                 End If
             End If
             ' This is reached on every path except the early exit for an empty version label.
-            f.Close()
+            f.Dispose()
 
         End If
 
