@@ -38,14 +38,6 @@ Partial Public Class frmpf
         Dim UP_BKids_Index As Integer = -1
         Dim DjSub_Inserted_Flag As Boolean = False
 
-        ' Pf_cjtzd bills move no stock (their quantity and cost entries below are written as
-        ' 0), so only the other types need the stock check. This test uses Cur_Dj_Type as it
-        ' stands before the bill's own type is read further down.
-        If Cur_Dj_Type <> YwDj_Type.Pf_cjtzd Then
-            If Not Check_kc(djbh, "撤消作废") Then
-                Return (False)
-            End If
-        End If
         Dbdr = Nothing
         Cur_KH = ""
         Cur_KH_Mc = ""
@@ -101,6 +93,15 @@ Partial Public Class frmpf
             ' Everything after this point uses the type stored on the bill, not the form's
             ' current type.
             Cur_Dj_Type = dr.Rows(0).Item("业务类型")
+
+            ' Pf_cjtzd bills move no stock (their quantity and cost entries below are written as
+            ' 0), so only the other types need the stock check. This test uses the type stored
+            ' on the bill.
+            If Cur_Dj_Type <> YwDj_Type.Pf_cjtzd Then
+                If Not Check_kc(djbh, "撤消作废") Then
+                    GoTo Quit_Sub
+                End If
+            End If
 
             SqlStr = New StringBuilder
             ' The status changes before the receipt, balance and stock steps; if any of them
