@@ -165,9 +165,13 @@ Partial Public Class frmpf
             dr("地址") = reader.Item("收件地址").ToString
             dt.Rows.Add(dr)
         End While
+        reader.Close()
 
         f_Select_dgv = New frmselect_dgv("选择客户的收件历史", dt)
-        If f_Select_dgv.ShowDialog <> DialogResult.OK Then Exit Sub
+        If f_Select_dgv.ShowDialog <> DialogResult.OK Then
+            f_Select_dgv.Dispose()
+            Exit Sub
+        End If
 
         ' Values come from the row the dialog reports as chosen, not from the grid's current row.
         txtshxx_lxr.Text = f_Select_dgv.DGV.Rows(f_Select_dgv.cur_rowindex).Cells("联系人").Value.ToString
