@@ -302,10 +302,11 @@ Partial Public Class frmpf
         result = MyYgxx.Mdl_相关函数_员工.OC_Check_Ygqx("批发销售_录单不允许修改单价折扣", False, "")
 
         ' When this permission is set, discount entry is blocked both in the input box and in the
-        ' grid column.
+        ' grid columns.
         If result = True Then
             UC_input_key1.txtzk.Enabled = False
             DGV.Columns("折扣").ReadOnly = True
+            DGV.Columns("折后价").ReadOnly = True
         End If
     End Sub
 
