@@ -157,11 +157,11 @@ Partial Public Class frmpf
             ' wrapped so the outer query can still be named dj.
             If Me.cmbck.Text <> "" And Me.cmbck.Text <> "所有仓库" Then
                 Read_KC_Flag = True '指定仓库液读取
-                strsql = "select dj.* , ck.数量 as 当前仓库库存 from (" & strsql & ") as dj left join book仓库 as ck on  dj.bkid=ck.bkid  where  ck.仓库='" & Replace(Me.cmbck.Text, "'", "''") & "'"
+                strsql = "select dj.* , ck.数量 as 当前仓库库存 from (" & strsql & ") as dj left join (select bkid, 数量 from book仓库 where 仓库='" & Replace(Me.cmbck.Text, "'", "''") & "') as ck on  dj.bkid=ck.bkid "
             End If
-            ' Both query shapes name their source dj, so ordering by djid keeps grid rows in saved
-            ' line order either way.
-            strsql = strsql + " order by dj.djid"
+            ' Both query shapes name their source dj; the wrapped one exposes the line id as djid,
+            ' the plain one as dj.id, so grid rows keep saved line order either way.
+            strsql = strsql & IIf(Read_KC_Flag, " order by dj.djid", " order by dj.id")
             CNmain.RunSql(strsql, Dr2)
             While Dr2.Read = True
                 Ret_Val.Bkid = Dr2("djbkid")
