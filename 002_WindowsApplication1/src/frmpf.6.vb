@@ -128,16 +128,17 @@ Partial Public Class frmpf
                 Dim Is_Add_Ck As Boolean = False '是否在查询中添加了仓库选项，显示指定仓库的库存
 
                 ' With a specific warehouse chosen, the lines are wrapped in a query to add that
-                ' warehouse's stock. The where filter keeps only lines that have a stock record in
-                ' that warehouse.
+                ' warehouse's stock. Lines without a stock record in that warehouse are kept with
+                ' an empty stock value.
                 If cmbck.Text <> "" And cmbck.Text <> "所有仓库" Then
                     Is_Add_Ck = True
-                    Sqlstr1 = "select dj.* , ck.数量 as 当前仓库库存 from (" & Sqlstr1 & ") as dj left join book仓库 as ck on  dj.bkid=ck.bkid  where  ck.仓库='" & Replace(cmbck.Text, "'", "''") & "'"
+                    Sqlstr1 = "select dj.* , ck.数量 as 当前仓库库存 from (" & Sqlstr1 & ") as dj left join (select * from book仓库 where 仓库='" & Replace(cmbck.Text, "'", "''") & "') as ck on  dj.bkid=ck.bkid "
+                    Sqlstr1 &= " order by dj.djid"
                 Else
-
+                    Sqlstr1 &= " order by dj.id"
                 End If
-                Sqlstr1 &= " order by dj.djid"
 
+                If Not IsNothing(dbr) Then dbr.Close()
                 CNmain.RunSql(Sqlstr1, dbr)
 
                 Do While dbr.Read
