@@ -269,6 +269,7 @@ Partial Public Class frmpf
                 Clear_val(False)   '保存数据成功，不能更新本地缓存
             End If
         Catch ex As Exception
+            MessageBox.Show("保存失败：" & ex.Message)
 
         Finally
             BtnSave.Enabled = True
