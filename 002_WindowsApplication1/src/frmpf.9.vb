@@ -212,7 +212,7 @@ Partial Public Class frmpf
 
         Fastreport_Prn.Mdl_prn.Prn_Fill_Dgv_To_DataTable(DT_MX, DGV, True, True)
 
-        Dim Report As New FastReport.Report
+        Using Report As New FastReport.Report
         Report.RegisterData(ds)
         Report.PrintSettings.ShowDialog = False
 
@@ -253,6 +253,7 @@ Partial Public Class frmpf
             MyDJ.Mdl_金额_收款单_付款单.Ywdj_Prn_Flag_Set(YwDj_Type.Pf_zsd, Txtdjbh.Text)
             Report.Print()
         End If
+        End Using
     End Sub
 
 
