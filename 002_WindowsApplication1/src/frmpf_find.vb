@@ -1294,6 +1294,7 @@ Public Class frmpf_find
       
         Dim Frmprndj_mult1 As New Frmprndj_mult
         Frmprndj_mult1.ShowDialog()
+        Frmprndj_mult1.Dispose()
 
     End Sub
 
@@ -1345,6 +1346,7 @@ Public Class frmpf_find
             If frmdjsh1.ShowDialog() = DialogResult.OK Then
                 Call Find_sp("sql")
             End If
+            frmdjsh1.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
             Exit Sub
@@ -1400,12 +1402,15 @@ Public Class frmpf_find
         ' When Load_dj_bz fails the dialog is never shown and nothing changes.
         run_check_select_flag = frminput_chg_bz1.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE)
         If run_check_select_flag = False Then
+            frminput_chg_bz1.Dispose()
             Exit Sub
         End If
 
         If frminput_chg_bz1.ShowDialog() = DialogResult.OK Then
+            frminput_chg_bz1.Dispose()
             Call Find_sp("sql")
         Else
+            frminput_chg_bz1.Dispose()
             Exit Sub
         End If
     End Sub
