@@ -68,7 +68,7 @@ Partial Class frmpic
         'btnsave
         '
         Me.btnsave.AutoSize = True
-        Me.btnsave.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnsave.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnsave.Dock = System.Windows.Forms.DockStyle.Right
         Me.btnsave.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnsave.Location = New System.Drawing.Point(269, 5)
