@@ -79,6 +79,7 @@ Public Class frmprndgv
                                 Return False
                             End If
                             PrnRowNum = PrnRowNum + 1
+                            If PrnRowNum > PrnRow.GetUpperBound(0) Then ReDim Preserve PrnRow(PrnRowNum)
                             PrnRow(PrnRowNum) = i
                         Next
                     End If
@@ -94,6 +95,7 @@ Public Class frmprndgv
                         Return False
                     Else
                         PrnRowNum = PrnRowNum + 1
+                        If PrnRowNum > PrnRow.GetUpperBound(0) Then ReDim Preserve PrnRow(PrnRowNum)
                         PrnRow(PrnRowNum) = strrowary(j)
                     End If
                 End If
@@ -268,6 +270,7 @@ Public Class frmprndgv
             DGVPRNCOL.Columns("列name").ReadOnly = True
             DGVPRNCOL.Columns("列name").Visible = False
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             If Not IsNothing(rd) Then rd.Close()
         End Try
