@@ -77,6 +77,7 @@ Public Class frmprndj
             Exit Sub
         End If
         frmset.ShowDialog()
+        frmset.Dispose()
 
 
     End Sub
