@@ -26,8 +26,8 @@ Public Class frmprompt_Proc_Call
             Mono_Progress.Refresh()
             Exit Sub
         End If
-        Me.BackgroundWorker1.RunWorkerAsync()
         Disp_Text = _Disp_Text
+        Me.BackgroundWorker1.RunWorkerAsync()
     End Sub
 
     ''' <summary>
