@@ -113,6 +113,7 @@ Partial Public Class frmqt
             End If
 
             If DGV.CurrentRow Is Nothing Then
+                DGV.CurrentCell = DGV.Rows(DGV.Rows.Count - 1).Cells(0)
                 DGV.Rows(DGV.Rows.Count - 1).Selected = True
             End If
             frm = New frmqt_chg_sl
@@ -127,9 +128,9 @@ Partial Public Class frmqt
             Bkid = DGV.CurrentRow.Cells("bkid").Value
 
             If optxs.Checked Then
-                ' The limit check uses the new quantity plus the value Get_Sp_Dgv_hjSL returns for
-                ' this bkid. It runs only when optxs is checked.
-                If SP.SP_Check_xgsl(Bkid, Sl + Get_Sp_Dgv_hjSL(Bkid)) = False Then
+                ' The limit check uses the new quantity minus the row's old quantity plus the value
+                ' Get_Sp_Dgv_hjSL returns for this bkid. It runs only when optxs is checked.
+                If SP.SP_Check_xgsl(Bkid, Sl - CDec(Me.DGV.CurrentRow.Cells("数量").Value) + Get_Sp_Dgv_hjSL(Bkid)) = False Then
                     MessageBox.Show("此商品是限购的，您销售的数量超出了限购数，不可以销售！")
                     Return False
                 End If
@@ -150,7 +151,7 @@ Partial Public Class frmqt
             End If
 
             If LOA_Int_Qtls_Sysrec_ALL = 1 Then
-                Call Sysrec_Add(Now, Mdl_全局变量.OC_Curr_Gh, "前台零售-更改数量-品名:" + Me.DGV.CurrentRow.Cells("品名").Value.ToString + ",原数量:" + Me.DGV.CurrentRow.Cells("数量").Value.ToString()(CInt(LOA_Str_dj_xsd)) + ",新数量:" + Sl.ToString)
+                Call Sysrec_Add(Now, Mdl_全局变量.OC_Curr_Gh, "前台零售-更改数量-品名:" + Me.DGV.CurrentRow.Cells("品名").Value.ToString + ",原数量:" + CDec(Me.DGV.CurrentRow.Cells("数量").Value).ToString(LOA_Str_dj_xsd) + ",新数量:" + Sl.ToString)
             End If
 
             ' The quantity is written first, because the next three lines read it back from the
