@@ -241,6 +241,7 @@ Partial Public Class frmqt
                                 cmbck.Text = frm_cho.cmblb.Text
 
                             End If
+                            frm_cho.Dispose()
 
 
                         End If
@@ -253,6 +254,7 @@ Partial Public Class frmqt
                                 cmbdjbz.Text = frm_cho_bz.cmblb.Text
 
                             End If
+                            frm_cho_bz.Dispose()
 
                         End If
 
