@@ -293,7 +293,10 @@ Partial Public Class frmqt
         End Get
         Set(ByVal Value As String)
             _Str_Up_Dj_Info = Value
-            lbUp_Dj_info_And_Jygq.Text = _Str_Up_Dj_Info & _Str_Jygq_Num
+            lbUp_Dj_info_And_Jygq.Text = _Str_Up_Dj_Info & "," & _Str_Jygq_Num
+            If lbUp_Dj_info_And_Jygq.Text = "," Then
+                lbUp_Dj_info_And_Jygq.Text = ""
+            End If
             ' Keeps the label's right edge 30 px inside the form's width.
             lbUp_Dj_info_And_Jygq.Left = Width - lbUp_Dj_info_And_Jygq.Width - 30
 
@@ -521,6 +524,7 @@ Partial Public Class frmqt
 
         For i = Labels_Count To 0 Step -1
             Me.FlowLayoutDocSPLBmax.Controls.Remove(Control_Array(i))
+            Control_Array(i).Dispose()
             Control_Array(i) = Nothing
         Next
         Me.ResizeRedraw = True
@@ -541,6 +545,7 @@ Partial Public Class frmqt
 
         For i = Labels_Count To 0 Step -1
             Me.FlowLayoutDocSPLBmin.Controls.Remove(Control_Array(i))
+            Control_Array(i).Dispose()
             Control_Array(i) = Nothing
         Next
         Me.ResizeRedraw = True
