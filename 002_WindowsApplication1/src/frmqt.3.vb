@@ -200,9 +200,9 @@ Partial Public Class frmqt
             If c_j > 0 Then
                 Dim gtmp, x As Integer : gtmp = 0 : Dim htmp_val As Decimal = 0
                 For x = 0 To Me.DGV.Rows.Count - 1
-                    If Me.DGV.Rows(x).Cells("金额").Value > htmp_val Then gtmp = x
+                    If Me.DGV.Rows(x).Cells("金额").Value > htmp_val Then gtmp = x : htmp_val = CDec(Me.DGV.Rows(x).Cells("金额").Value)
                 Next
-                DGV.Rows(gtmp).Cells("金额").Value = DGV.Rows(DGV.Rows.Count - 1).Cells("金额").Value - c_j
+                DGV.Rows(gtmp).Cells("金额").Value = DGV.Rows(gtmp).Cells("金额").Value - c_j
             End If
 
 
@@ -326,7 +326,7 @@ Partial Public Class frmqt
             End If
 
         Next
-        Dim CurRow_Next = Me.DGV.Rows.Count + 1
+        Dim CurRow_Next = Me.DGV.Rows.Count
 
         Dim _Ry_inputexcel_Para As New _Ret_Input_Val
         For i As Integer = 0 To IN_Rec_num
