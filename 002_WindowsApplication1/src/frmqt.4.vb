@@ -66,8 +66,8 @@ Partial Public Class frmqt
                 txthjyhje.Text = "0"
             Case 5
         End Select
-        ' ZkjeA comes from the running total built by the Select Case, before the full recount
-        ' below replaces txthjje_sou.
+        ' ZkjeA is first read from the running total built by the Select Case, and is read again
+        ' after the full recount below replaces txthjje_sou.
         txthjje.Text = MyDJ.Mdl_金额_收款单_付款单.qtjelj_je_xs(txthjje_sou.Text)
         ZkjeA = 0
         If IsNumeric(txthjje.Text) Then ZkjeA = CDec(txthjje.Text)
@@ -110,6 +110,7 @@ Partial Public Class frmqt
         txthjje_sou.Text = hjjeZ
 
         txthjje.Text = MyDJ.Mdl_金额_收款单_付款单.qtjelj_je_xs(txthjje_sou.Text)
+        If IsNumeric(txthjje.Text) Then ZkjeA = CDec(txthjje.Text)
         txthjtcje.Text = hjallcje.ToString(LOA_Str_dj_xsd)
         txthjMy.Text = hjpzsl.ToString(LOA_Str_dj_xsd)
         txthjspzl.Text = Row_count.ToString(OC_format_Num)
@@ -171,6 +172,7 @@ Partial Public Class frmqt
             JYWC(1)
             txtbhtm.Focus()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
