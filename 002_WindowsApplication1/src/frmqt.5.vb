@@ -19,15 +19,15 @@ Partial Public Class frmqt
         Dim Ye_Str As String = ""
         Dim bkid_his() As Long = Nothing
         Dim bkid_his_flag As Integer = -1
-        ' Set before anything else is done. The Finally block clears it once the save attempt
-        ' ends.
+        ' Set before anything else is done. The Finally block or the Exit_save_lsdj label clears
+        ' it once the save attempt ends.
         OffLineSale.Mdl_断网销售.Cur_OfflineSale_UploadingOR_Downing_Flag = True
         Dim Qk_xz_Flag As Boolean = False
         Dim Enter_Transaction As Boolean = False
         ' Both checks run before any form or transaction exists, so a refusal here changes
         ' nothing.
-        If MyProg.Mdl_公共子程序.END_QCJZ(False) = False Then Exit Function
-        If Check_JZ_Date(Now) = False Then Exit Function
+        If MyProg.Mdl_公共子程序.END_QCJZ(False) = False Then GoTo Exit_save_lsdj
+        If Check_JZ_Date(Now) = False Then GoTo Exit_save_lsdj
 
         Dim Pd_Str As String = ""
         Dim Ys_He_Je As Decimal = 0
@@ -37,7 +37,7 @@ Partial Public Class frmqt
         Dim Sp_Check As New Class_SP
         ' Every grid row's bkid must exist before payment is taken. The stock and detail loops
         ' below read bkid from each row.
-        If Sp_Check.check_dgv_bkid_exist(DGV, True) = False Then Exit Function
+        If Sp_Check.check_dgv_bkid_exist(DGV, True) = False Then GoTo Exit_save_lsdj
         Dim Frm_qtjs As New frmqt_jywc(Me, txthjje.Text, lbhykh.Text, WX_ZFB_skm, False)
         Frm_qtjs.TH_Flag = TH_Flag
         Dim Fzl As New frmqt_zl(Me)
@@ -117,7 +117,7 @@ Partial Public Class frmqt
                 ' cancels the save.
                 Select Case (Frm_qtjs.ShowDialog)
                     Case DialogResult.OK
-                        If Check_Djj_jsje(Frm_qtjs) = False Then Exit Function
+                        If Check_Djj_jsje(Frm_qtjs) = False Then GoTo Exit_save_lsdj
                         Fzl.txtjelj.Text = Frm_qtjs.lbhjje.Text
                         Fzl.txtzlje.Text = Frm_qtjs.Lbzlje_Xj.Text
                         ' Amount tendered is change plus total. For example, total 87.50 with
@@ -173,9 +173,11 @@ SkipXzxwqk:
         If Admin_Flag = True Then Sysrec_Add(Now, OC_Curr_Gh, "零售单--保存--开始:" & Now.Millisecond.ToString)
         CNmain.BeginTransaction()
         Enter_Transaction = True
+        Try
         ' The number is taken inside the transaction. A "-off" suffix marks an offline sale and
         ' "-wsc" marks type 4.
         txtdjbh.Text = MyDJBH.Mdl_单据编号.GetORSet_New_Djbh(YwDj_Type.Lsd, True, True)
+        If txtdjbh.Text = "" Then Exit Function
         If OffLineSale.Mdl_断网销售.Cur_OffLine_State_Flag = True Then
             txtdjbh.Text = txtdjbh.Text & "-off"
         End If
@@ -183,7 +185,6 @@ SkipXzxwqk:
             txtdjbh.Text = txtdjbh.Text & "-wsc"
         End If
         If Admin_Flag = True Then Sysrec_Add(Now, OC_Curr_Gh, "零售单--保存--已获取新单据号:" & Now.Millisecond.ToString)
-        If txtdjbh.Text = "" Then Exit Function
         With JL_Lsdj_ZB
             .djbh = txtdjbh.Text
             .rq = Now
@@ -216,7 +217,6 @@ SkipXzxwqk:
             Dim Rtn_Htm As String = hy.Hy_CZ(hy.HYCZD, True, True)
             If Rtn_Htm = "" Then Exit Function
         End If
-        Try
             If Fzl.Visible = True Then
                 Fzl.lbreadme.Text = "正在保存零售明细，请稍侯。。。"
             End If
@@ -523,7 +523,7 @@ SkipXzxwqk:
                                 ReDim Preserve sp_fwh_czkl_b(sp_fwh_czkl_a_count)
                                 sp_fwh_czkl_b(sp_fwh_czkl_a_count) = Frm_qtjs.Qtjs(i).je.ToString("0.00")
                             Case Is = "IC卡"
-                                CNmain.RunSql("update IC卡 set 金额 = 金额 - " & Frm_qtjs.Qtjs(i).je & ",最新消费日期='" & JL_Lsdj_ZB.rq.ToString(OC_format_DateTime) & "' where 卡号='" & Replace(Frm_qtjs.Qtjs(i).hykh, "'", "''") & "'")
+                                CNmain.RunSql("update IC卡 set 金额 = 金额 " & IIf(optth.Checked = True, "+ ", "- ") & Frm_qtjs.Qtjs(i).je & ",最新消费日期='" & JL_Lsdj_ZB.rq.ToString(OC_format_DateTime) & "' where 卡号='" & Replace(Frm_qtjs.Qtjs(i).hykh, "'", "''") & "'")
                                 Ye_Str = Ye_Str & "I C 卡号 : " & Frm_qtjs.Qtjs(i).hykh & " , 余额 : " & class_craic.Get_IC_kh_je_From_DB(Frm_qtjs.Qtjs(i).hykh).ToString("0.00") & vbCrLf
                             Case Is = "代金券"
                                 If Not (JS_Type = 4) Then
@@ -605,6 +605,9 @@ SkipXzxwqk:
             ' Everything up to here is one transaction. Messages, stock recalculation, the drawer
             ' and printing all run only after commit.
             CNmain.Commit()
+            ' Must stay right after the commit. While it is True, the Finally block rolls back.
+            Enter_Transaction = False
+            Try
             For k As Integer = 0 To sp_fwh_czkl_a_count
                 If TH_Flag = False Then
                     HY_fwh.mdl_fwh.modelmessage_hyxf(sp_fwh_czkl_a(k), OC_Curr_StoreName, sp_fwh_czkl_b(k), JL_Lsdj_ZB.djbh)
@@ -617,11 +620,11 @@ SkipXzxwqk:
             For k As Integer = 0 To sp_fwh_jfkl_count
                 HY_fwh.mdl_fwh.modelmessage_hyjfchg(sp_fwh_jfkl_a(k), OC_Curr_StoreName, sp_fwh_jfkl_b(k), sp_fwh_jfkl_c(k))
             Next
+            Catch msgEx As Exception
+                If Admin_Flag = True Then Sysrec_Add(Now, OC_Curr_Gh, "零售单--保存--会员消息发送失败:" & msgEx.Message)
+            End Try
 
             If Admin_Flag = True Then Sysrec_Add(Now, OC_Curr_Gh, "零售单--保存--事务提交完成:" & Now.Millisecond.ToString)
-
-            ' Must stay right after the commit. While it is True, the Finally block rolls back.
-            Enter_Transaction = False
 
             '更新库存数量
             sp.SP_KCSL_cj_proc(bkid_his, cmbck.Text)
@@ -699,6 +702,7 @@ DbHsjjabc:
         End Try
 
 Exit_save_lsdj:
+        OffLineSale.Mdl_断网销售.Cur_OfflineSale_UploadingOR_Downing_Flag = False
     End Function
 
 End Class
