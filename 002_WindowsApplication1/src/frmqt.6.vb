@@ -254,7 +254,7 @@ Partial Public Class frmqt
                     _GridRow.Cells("金额").Value = je_to_zero(_GridRow.Cells("单价").Value * _GridRow.Cells("数量").Value * _GridRow.Cells("折扣").Value)
                     _GridRow.Cells("提成金额").Value = _GridRow.Cells("金额").Value * _GridRow.Cells("提成点数").Value
 
-                    SelRow_Index = DGV.CurrentRow.Index
+                    If DGV.CurrentRow IsNot Nothing Then SelRow_Index = DGV.CurrentRow.Index
 
                     Call JE_Row_Chg(3, _GridRow, Old_Zk, dj_old)
                 Next
@@ -376,7 +376,9 @@ Partial Public Class frmqt
         Dim frmenter As frmenter
 
         frmenter = New frmenter("零售_删除商品")
-        If frmenter.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+        Dim _dlg_ret As Windows.Forms.DialogResult = frmenter.ShowDialog()
+        frmenter.Dispose()
+        If _dlg_ret <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         ' Makes row r current and selected so Del_Row acts on it.
         DGV.CurrentCell = DGV.Rows(r).Cells(0)
@@ -398,7 +400,9 @@ Partial Public Class frmqt
         If zzsy_flag = False Then
             If OC_Check_Ygqx("零售_删除商品", False, "") = False Then
                 frmenter = New frmenter("零售_删除商品")
-                If frmenter.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+                Dim _dlg_ret As Windows.Forms.DialogResult = frmenter.ShowDialog()
+                frmenter.Dispose()
+                If _dlg_ret <> Windows.Forms.DialogResult.OK Then Exit Sub
             End If
 
             If MessageBox.Show("您确认要删除商品吗？", "删除提示", MessageBoxButtons.YesNo) = DialogResult.No Then
