@@ -60,11 +60,12 @@ Partial Public Class frmqt
             ' Without the staff right, the dialog for the same right must return OK before the
             ' change goes ahead.
             If OC_Check_Ygqx("零售_允许修改整单金额", False, "") = False Then
-                Dim mention As New frmenter("零售_允许修改整单金额")
-                If mention.ShowDialog() <> DialogResult.OK Then
-                    txtbhtm.Focus()
-                    Return False
-                End If
+                Using mention As New frmenter("零售_允许修改整单金额")
+                    If mention.ShowDialog() <> DialogResult.OK Then
+                        txtbhtm.Focus()
+                        Return False
+                    End If
+                End Using
             End If
 
 
@@ -198,6 +199,7 @@ Partial Public Class frmqt
                 ' amounts.
                 dgvr.Cells("折扣").Value = CDec((new_je / (maju_Count * hh_dj)).ToString(OC_format_ZK_Xsd))
                 dgvr.Cells("金额").Value = CDec(je_to_zero(CDec(dgvr.Cells("单价").Value * dgvr.Cells("数量").Value * dgvr.Cells("折扣").Value)))
+                dgvr.Cells("提成金额").Value = dgvr.Cells("金额").Value * dgvr.Cells("提成点数").Value
                 ' hh_je still holds the amount read before this row was changed.
                 JE_Row_Chg(3, dgvr, maju_Count, hh_je)
             End If
@@ -224,6 +226,7 @@ Partial Public Class frmqt
                 ' new amount.
                 maxrow.Cells("金额").Value = (maxrow.Cells("金额").Value - (allow_je - cha_je))
                 maxrow.Cells("折扣").Value = maxrow.Cells("金额").Value / (maxrow.Cells("单价").Value * maxrow.Cells("数量").Value)
+                maxrow.Cells("提成金额").Value = maxrow.Cells("金额").Value * maxrow.Cells("提成点数").Value
                 maju_Count = maxrow.Cells("数量").Value
                 hh_je = maxrow.Cells("金额").Value
 
@@ -332,7 +335,7 @@ Partial Public Class frmqt
 
             ' The floor price is the unit price times 最低零售折扣. For example, 50 × 0.8 gives a floor
             ' of 40.
-            Dim ZKfrm As New frmqt_DPZK(DGV.CurrentRow.Cells("数量").Value, DGV.CurrentRow.Cells("单价").Value, DGV.CurrentRow.Cells("折扣").Value, DGV.CurrentRow.Cells("金额").Value, DGV.CurrentRow.Cells("单价").Value * DGV.CurrentRow.Cells("最低零售折扣").Value, DGV.CurrentRow.Cells("最低零售折扣").Value)
+            Using ZKfrm As New frmqt_DPZK(DGV.CurrentRow.Cells("数量").Value, DGV.CurrentRow.Cells("单价").Value, DGV.CurrentRow.Cells("折扣").Value, DGV.CurrentRow.Cells("金额").Value, DGV.CurrentRow.Cells("单价").Value * DGV.CurrentRow.Cells("最低零售折扣").Value, DGV.CurrentRow.Cells("最低零售折扣").Value)
 
             If ZKfrm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' Quantity and amount are read before the cells are overwritten, so JE_Row_Chg
@@ -360,6 +363,7 @@ Partial Public Class frmqt
                 JE_Row_Chg(3, DGV.CurrentRow, maju_Count, hh_je)
                 Pd_Disp("商品", DGV.Rows(rowindex).Cells("品名").Value.ToString, DGV.Rows(rowindex).Cells("单价").Value, CDec(txthjje.Text), 0)
             End If
+            End Using
             txtbhtm.Focus()
             Return True
         Catch ex As Exception
