@@ -442,7 +442,7 @@ Public Class frmqt2
 
                 For j = 0 To DGV.Columns.Count - 1
                     Select Case DGV.Columns(j).Name
-                        Case "序号", "商品名称", "数量", "金额"
+                        Case "序号", "品名", "数量", "金额"
                         Case Else
                             DGV.Columns(j).Visible = False
                             Continue For
