@@ -87,7 +87,13 @@ Public Class frmqt_DPZK
 
 
     Private Sub nudzk_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles nudzk.Validating
-        nudje.Value = nuddj.Value * SL * nudzk.Value
+        Dim dTmp As Decimal = nuddj.Value * SL * nudzk.Value
+        If dTmp > OC_Max_Val Then
+            MessageBox.Show("数量乘以单价计算得出的金额过大，请修改小一些！")
+            e.Cancel = True
+        Else
+            nudje.Value = dTmp
+        End If
     End Sub
 
 
@@ -139,9 +145,9 @@ Public Class frmqt_DPZK
             Exit Sub
         End If
         Dim frmX As New frmqt_chg_dj
-        ' The price dialog starts from price × discount. Its result becomes the unit price, and
+        ' The price dialog starts from the unit price. Its result becomes the unit price, and
         ' the amount is recomputed.
-        frmX.txtsl.Text = (nuddj.Value * nudzk.Value).ToString(OC_format_Num)
+        frmX.txtsl.Text = nuddj.Value.ToString(OC_format_Num)
         If frmX.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Dim dblDJ As Decimal = CType(frmX.txtsl.Text, Decimal)
             Me.nuddj.Value = dblDJ
