@@ -15,7 +15,12 @@ Public Class frmqt_chg_dj
         End If
 
         ' Relies on the IsNumeric check above.
-        tmp_sl = txtsl.Text
+        Try
+            tmp_sl = txtsl.Text
+        Catch ex As OverflowException
+            MessageBox.Show("您录入的数值过大！")
+            Exit Sub
+        End Try
 
         If tmp_sl > OC_Max_Val Then
             MessageBox.Show("您录入的数值过大！")
