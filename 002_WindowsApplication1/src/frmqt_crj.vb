@@ -87,6 +87,7 @@ Public Class frmqt_crj
             Exit Sub
         End If
 
+        Dim Saved_Flag As Boolean = False
         Try
             ' Blocks a second submit while this runs. Finally turns it back on at every exit,
             ' including the early Exit Sub paths and exceptions.
@@ -160,6 +161,8 @@ Public Class frmqt_crj
                 Exit Sub
             End If
 
+            Saved_Flag = True
+
             ' The log is written only after the save succeeds and records the signed amount.
             Call Sysrec_Add(Now(), Mdl_全局变量.OC_Curr_Gh, Cur_YwType & ":" & djje.ToString("0.00"))
 
@@ -176,6 +179,10 @@ Public Class frmqt_crj
             Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            If Saved_Flag = True Then
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+            End If
         Finally
             btnok.Enabled = True
         End Try
