@@ -154,9 +154,9 @@ Partial Public Class frmqt_find
         Dim Da_Is_can_add_sp As Boolean = False
         Dim sumcol As String = "品名"
         ' These columns are summed into the totals row, and its label goes in the 品名 column. Stock
-        ' is summed too.
+        ' is not summed.
         Dim Str_Need_Add_Sum_col As String() = New String() {"数量", "金额", "码洋", "优惠金额", "提成金额", _
-                                                              "成本金额", "毛利金额", "库存数"}
+                                                              "成本金额", "毛利金额"}
         Dim Str_View_Is_Sp As String = ""
 
         Dim SQLreader As OleDb.OleDbDataReader = Nothing
