@@ -37,6 +37,7 @@ Partial Public Class frmqt_find
             '只有欠款且选择的才能被选中进行结清
             If DGV.Rows(i).Selected = True _
                 AndAlso Not IsNothing(DGV.Rows(i).Cells("欠款")) _
+                AndAlso DGV.Rows(i).Cells("欠款").Value IsNot DBNull.Value _
                 AndAlso DGV.Rows(i).Cells("欠款").Value = True Then
 
                 '只能选中同一个会员的欠款进行结清
