@@ -320,12 +320,14 @@ Public Class frmqt_hd
                 If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Load_HD(lbcurhdtype.Text)
                 End If
+                frm.Dispose()
             Case Else
                 Dim frm As New frmqt_hd_input
                 frm.Load_HD(lbcurhdtype.Text, "")
                 If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Load_HD(lbcurhdtype.Text)
                 End If
+                frm.Dispose()
         End Select
 
     End Sub
@@ -334,6 +336,7 @@ Public Class frmqt_hd
     ''' it only shows the message.
     ''' </summary>
     Private Sub btnchg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnchg.Click, DGV.DoubleClick
+        If Not btnchg.Enabled Then Exit Sub
         If IsNothing(DGV.CurrentRow) Then
             MessageBox.Show("请先选择表格中的活动！")
         Else
@@ -346,12 +349,14 @@ Public Class frmqt_hd
                     If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                         Load_HD(lbcurhdtype.Text)
                     End If
+                    frm.Dispose()
                 Case Else
                     Dim frm As New frmqt_hd_input
                     frm.Load_HD(lbcurhdtype.Text, DGV.CurrentRow.Cells("活动名称").Value.ToString)
                     If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                         Load_HD(lbcurhdtype.Text)
                     End If
+                    frm.Dispose()
             End Select
         End If
 
