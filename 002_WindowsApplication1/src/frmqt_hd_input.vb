@@ -267,12 +267,6 @@ Public Class frmqt_hd_input
             ' Editing works as delete then add, so renaming an activity does not leave its old
             ' record behind. This runs only after every check above has passed, so a form that is
             ' rejected never removes the stored activity.
-            If Cur_HDName <> "" Then
-                If Del_hdmc(Cur_HDName) = False Then
-                    Return False
-                End If
-            End If
-
             If OptAll.Checked = True Or Optsplb.Checked = True Then
                 HD.Salesp_fl_name = 0
             Else
@@ -280,7 +274,15 @@ Public Class frmqt_hd_input
             End If
             HD.Salesplb = Creat_Splb_String()
             HD.Stop_Flag = chkstop.Checked
+            Dim OldHd() As _HD_MJJE = Nothing
+            If Cur_HDName <> "" Then
+                OldHd = HD_MJJE_Read_ALL(Cur_HDName, "", False, True)
+                If Del_hdmc(Cur_HDName) = False Then
+                    Return False
+                End If
+            End If
             If HD_mjje_Add(HD) = False Then
+                If IsNothing(OldHd) = False AndAlso OldHd.Length > 0 Then HD_mjje_Add(OldHd(0))
                 Return False
             End If
             Return True
@@ -740,7 +742,7 @@ Public Class frmqt_hd_input
         Flb.Allow_Edit = False
         Flb.allow_mult_select_flag = True
         Flb.Set_node_select_state(node_select)
-        If Flb.ShowDialog <> DialogResult.OK Then Exit Sub
+        If Flb.ShowDialog <> DialogResult.OK Then Flb.Dispose() : Exit Sub
 
         Dim DT As New DataTable
         Dim DR As DataRow
@@ -755,6 +757,7 @@ Public Class frmqt_hd_input
             DT.Rows.Add(DR)
         Next
         dgv.DataSource = DT
+        Flb.Dispose()
     End Sub
     ''' <summary>
     ''' Same binding as Fill_All_Splb for dgvqtsx, keyed on the column name "其它属性".
@@ -806,7 +809,7 @@ Public Class frmqt_hd_input
         Flb.Allow_Edit = False
         Flb.allow_mult_select_flag = True
         Flb.Set_node_select_state(node_select)
-        If Flb.ShowDialog <> DialogResult.OK Then Exit Sub
+        If Flb.ShowDialog <> DialogResult.OK Then Flb.Dispose() : Exit Sub
 
         Dim DT As New DataTable
         Dim DR As DataRow
@@ -821,6 +824,7 @@ Public Class frmqt_hd_input
             DT.Rows.Add(DR)
         Next
         dgvqtsx.DataSource = DT
+        Flb.Dispose()
     End Sub
 
  
@@ -846,5 +850,6 @@ Public Class frmqt_hd_input
             Hdtime = Pub_HDtime
             txthdtime_readme.Text = Hdtime.readme
         End If
+        hdtimefrm.Dispose()
     End Sub
 End Class
