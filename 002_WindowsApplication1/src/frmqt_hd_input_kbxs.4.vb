@@ -11,8 +11,8 @@ Partial Public Class frmqt_hd_input_kbxs
             MessageBox.Show("请先录入【活动名称】！")
             Return False
         End If
-        ' A DPZK promotion can use categories instead of items, so its grid may be empty.
-        If Not Cur_HDType = LSHD.DPZK Then
+        ' A DPZK promotion in category mode uses categories instead of items, so its grid may be empty.
+        If Not Cur_HDType = LSHD.DPZK OrElse optdpzk_sp.Checked Then
             If DGV.Rows.Count = 0 Then
                 MessageBox.Show("请先录入活动的商品！")
                 Return False
@@ -420,7 +420,7 @@ Partial Public Class frmqt_hd_input_kbxs
         Chg_Zk()
     End Sub
     Private Sub Chg_Zk()
-        Dim FP As New Frminput_Chg_Zk
+        Using FP As New Frminput_Chg_Zk
         If FP Is Nothing OrElse FP.IsDisposed Then Exit Sub
         If FP.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
 
@@ -492,6 +492,7 @@ Partial Public Class frmqt_hd_input_kbxs
         Next
         MessageBox.Show("已对 " & (Ary_SelType_Row.GetUpperBound(0) + 1).ToString & " 行的商品做了折扣修改。", _
                  "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
 
     End Sub
 
