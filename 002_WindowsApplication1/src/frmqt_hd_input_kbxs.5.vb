@@ -76,6 +76,7 @@ Partial Public Class frmqt_hd_input_kbxs
                     dgvsplb.DataSource = dt
                 End If
             End With
+            frmlb.Dispose()
         End If
 
     End Sub
@@ -141,5 +142,6 @@ Partial Public Class frmqt_hd_input_kbxs
             Hdtime = MyHD.Mdl_零售活动.Pub_HDtime
             txthdtime_readme.Text = Hdtime.readme
         End If
+        frm.Dispose()
     End Sub
 End Class
