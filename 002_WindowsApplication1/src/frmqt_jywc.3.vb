@@ -84,7 +84,7 @@ Partial Public Class frmqt_jywc
         End If
 
 
-        If Lbjsfs1.Text = "会员卡" Then
+        If Lbjsfs1.Text = "会员卡" And QtHykh <> "" Then
             lbhykh1.Text = QtHykh
             lbknye1.Text = HY.HY_Read_knye(QtHykh).ToString("0.00")
             panhy1.Visible = True
@@ -203,12 +203,13 @@ Partial Public Class frmqt_jywc
 
     Private Sub btnqkxf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnqkxf.Click, BtnJsfs_QK.Click
         ' Both credit buttons stay disabled while the credit sale runs, so a second click cannot
-        ' start another. Errors are swallowed, and the buttons are always re-enabled.
+        ' start another. Errors are shown to the cashier, and the buttons are always re-enabled.
         Try
             btnqkxf.Enabled = False
             BtnJsfs_QK.Enabled = False
             Jsfs_QK()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             btnqkxf.Enabled = True
             BtnJsfs_QK.Enabled = True
