@@ -137,7 +137,6 @@ Partial Public Class frmqt_jywc
                 If wx_zfb_tz_je = 0 Then
                 Else
                     lb_fukuan += wx_zfb_tz_je
-                    lbhjje.Text = (OC_DbFiledVal_Ret_DecimalVal(lbhjje.Text) + wx_zfb_tz_je).ToString("0.00")
                 End If
             End If
             Select Case Zfmode
@@ -159,6 +158,7 @@ Partial Public Class frmqt_jywc
                         If Zzsy.mdlzzsy.Zzsy_use_flag Then Close()
                         Exit Sub
                     End If
+                    If wx_zfb_tz_je <> 0 Then lbhjje.Text = (OC_DbFiledVal_Ret_DecimalVal(lbhjje.Text) + wx_zfb_tz_je).ToString("0.00")
                     Pan_jsfs_5.Visible = True
                     Lbjsfs5.Text = "微信\支付宝"
                     txtje5.Text = lb_fukuan.ToString(LOA_Str_dj_xsd)
@@ -177,7 +177,10 @@ Partial Public Class frmqt_jywc
                 If Zzsy.mdlzzsy.Zzsy_use_flag Then Close()
                 Exit Sub
             End If
-            If Check_hy_SendSms() = False Then Exit Sub
+            If Check_hy_SendSms() = False Then
+                If Zzsy.mdlzzsy.Zzsy_use_flag Then Close()
+                Exit Sub
+            End If
             Dim T_Paym As String
             Dim kk As Integer
             Select Case Zfmode
@@ -252,7 +255,8 @@ Partial Public Class frmqt_jywc
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            If Zzsy.mdlzzsy.Zzsy_use_flag Then Close()
         Finally
             WX_ZFB_skm = ""
             btnok.Enabled = True
