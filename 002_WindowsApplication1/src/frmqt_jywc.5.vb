@@ -138,6 +138,7 @@ Partial Public Class frmqt_jywc
     ''' </summary>
     Private Sub Comput_ZLJE()
         Me.Lbzlje_Xj.Text = 0.ToString(LOA_Str_dj_xsd)
+        Me.Lbzlje_HYK.Text = 0.ToString(LOA_Str_dj_xsd)
         Dim Js = Get_JS(False)
         ''''''''''下面用于计算扣扣减的扣费--------
         Khgf = 0
@@ -220,11 +221,12 @@ Partial Public Class frmqt_jywc
         ' Staff without the cancel permission must pass the permission dialog. Any result other
         ' than OK keeps this form open.
         If OC_Check_Ygqx("零售_取消结算", False, "") = False Then
-            Dim pass As New frmenter("零售_取消结算")
-            pass.Text = "权限验证-零售_取消结算"
-            If pass.ShowDialog <> System.Windows.Forms.DialogResult.OK Then
-                Exit Sub
-            End If
+            Using pass As New frmenter("零售_取消结算")
+                pass.Text = "权限验证-零售_取消结算"
+                If pass.ShowDialog <> System.Windows.Forms.DialogResult.OK Then
+                    Exit Sub
+                End If
+            End Using
         End If
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
