@@ -71,11 +71,12 @@ Public Class frmqt_jywc_ZL_hyk
     End Sub
 
     Private Sub BtnSelectHykh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSelectHykh.Click
-        Dim ff As New frmhyxx_GetHykh(False, "消费", False, False)
-        If ff.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Me.lbhykh.Text = ff.txthykh.Text
-            Me.lbknye.Text = HY.HY_Read_knye(Me.lbhykh.Text).ToString(LOA_Str_dj_xsd)
-        End If
+        Using ff As New frmhyxx_GetHykh(False, "消费", False, False)
+            If ff.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Me.lbhykh.Text = ff.txthykh.Text
+                Me.lbknye.Text = HY.HY_Read_knye(Me.lbhykh.Text).ToString(LOA_Str_dj_xsd)
+            End If
+        End Using
     End Sub
 
     Private Sub txtje_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtje.KeyDown
