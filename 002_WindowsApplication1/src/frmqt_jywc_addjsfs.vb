@@ -37,6 +37,8 @@ Public Class frmqt_jywc_addjsfs
         panhy.Visible = False
         lbhykh.Text = ""
         lbknye.Text = ""
+        lbval.Text = "余额:"
+        lbjsje.Text = "结算金额:"
         txtje.ReadOnly = False
         '结算方式为"会员积分"
         If cmbjsfs.Text = "会员积分" Then
@@ -134,6 +136,7 @@ Public Class frmqt_jywc_addjsfs
         '结算方式为"IC卡"
         If cmbjsfs.Text = "IC卡" Then
             txtje.ReadOnly = True
+            txtje.Text = ""
             ' Declining here returns False but keeps the method text, so Validating keeps focus on
             ' the list.
             If MessageBox.Show("请将IC卡放在读卡器上,点击确定开始读卡扣款!" & vbCrLf & vbCrLf & "本次扣款 :【" & Jsje.ToString("0.00") & "】元", "IC卡_刷卡消费", MessageBoxButtons.OKCancel) = Windows.Forms.DialogResult.Cancel Then Return False
