@@ -39,10 +39,10 @@ Public Class frmqt_zl
                             fqt.Prn_Dj(Lsd_Djbh, 1, False, "", False, True) '2016-06-23 现金单双联打印
                         End If
 
-                        ' Leaving here keeps the dialog open after a reprint, and F2 is not passed
-                        ' back as a typed key.
-                        Exit Sub
                     End If
+                    ' Leaving here keeps the dialog open on F2, and F2 is not passed
+                    ' back as a typed key.
+                    Exit Sub
                 End If
 
                 If LOC_Int_qtls_ZL_input = 1 Then
