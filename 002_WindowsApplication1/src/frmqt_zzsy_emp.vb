@@ -31,7 +31,7 @@ Public Class frmqt_zzsy_emp
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnhyjs.Click
-        Dim frm As frmqt_zzsy_hy_input
+        Dim frm As frmqt_zzsy_hy_input = Nothing
         Dim frm_sp_input As frmqt_zzsy_sp_input
         Try
             btnhyjs.Enabled = False
@@ -46,6 +46,7 @@ Public Class frmqt_zzsy_emp
 
         Finally
             btnhyjs.Enabled = True
+            If frm IsNot Nothing Then frm.Dispose()
         End Try
     End Sub
 
