@@ -69,6 +69,11 @@ Public Class frmqt_zzsy_sp_input
     End Sub
     Private Sub disp_pansplist(init_flag As Boolean)
         pansplist.Controls.Clear()
+        If ucsp IsNot Nothing Then
+            For Each oldsp As uc_zzsy In ucsp
+                If oldsp IsNot Nothing Then oldsp.Dispose()
+            Next
+        End If
         ucsp = Nothing
         With fqt.DGV
             ' With no rows this is ReDim ucsp(-1), an empty array, and both loops are skipped.
@@ -171,6 +176,7 @@ Public Class frmqt_zzsy_sp_input
                 Me.Close()
             End If
         Catch ex As Exception
+            ZZSY.mdlzzsy.disp_prompt_window(ex.Message, 3000)
         Finally
             btnjs_hyk.Enabled = True
         End Try
@@ -193,6 +199,7 @@ Public Class frmqt_zzsy_sp_input
                 Me.Close()
             End If
         Catch ex As Exception
+            ZZSY.mdlzzsy.disp_prompt_window(ex.Message, 3000)
         Finally
             btnjs_wxzfb.Enabled = True
         End Try
