@@ -230,6 +230,9 @@ Public Class frmqtsr
 
         Fill_StoreName(cmbStoreName, False, True, True)
 
+        Optdwtype_gs.Visible = True
+        Optdwtype_gys.Visible = True
+        Optdwtype_kh.Visible = True
         Optdwtype_gs.Checked = True
 
         UC_ywdj_pic_list1.cls()
@@ -541,7 +544,7 @@ Public Class frmqtsr
             ' preview. With a printer name given, it prints straight to that printer using the
             ' default template.
             If _PrinterName = "" Then
-                Dim frmprndj As New frmprndj(DGV, LOC_Str_PrnFile_qtsr, YwDj_Type.Qtsr)
+                Using frmprndj As New frmprndj(DGV, LOC_Str_PrnFile_qtsr, YwDj_Type.Qtsr)
                 If frmprndj.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                     Rpt_prn.Load(Application.StartupPath & "\" & frmprndj.cmbprnfilename.Text)
@@ -555,6 +558,7 @@ Public Class frmqtsr
                 Else
                     GoTo Fill_Rows
                 End If
+                End Using
             Else
                 Rpt_prn.PrintSettings.Printer = _PrinterName
             End If
@@ -736,7 +740,7 @@ Fill_Rows:
 
         If cmbStoreName.Text = "" Then
             MessageBox.Show("您还没有选择门店！")
-            cmbjsfs.Focus()
+            cmbStoreName.Focus()
             Return False
         End If
         Return True
