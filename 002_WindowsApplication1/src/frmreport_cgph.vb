@@ -134,7 +134,7 @@ Public Class frmreport_cgph
                     ' barcode, name, category and unit. The TOP N limit is applied before this
                     ' join.
                     SQLStr = "select sp.bkid,sp.条形码,sp.品名,sp.类别,sp.单位,mx.采购数量,mx.采购码洋,mx.采购金额 " & _
-                    "  from (" & SQLStr & ") as mx left join bookinfo as sp on mx.bkid=sp.bkid"
+                    "  from (" & SQLStr & ") as mx left join bookinfo as sp on mx.bkid=sp.bkid order by mx.采购数量 desc"
                 Case Else
 
             End Select
