@@ -200,7 +200,7 @@ Public Class frmreport_gysghhzb
     End Sub
 
     Private Sub btnlook_xsmx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnlook_xsmx.Click
-        If DGV.CurrentRow Is Nothing Then
+        If DGV.CurrentRow Is Nothing OrElse DGV.CurrentRow.Index = DGV.Rows.Count - 1 Then
             MessageBox.Show("请先选择表格中的行!") : Exit Sub
         End If
         Dim Gys_bh As String = DGV.CurrentRow.Cells("供应商编号").Value.ToString
