@@ -206,7 +206,7 @@ Public Class frmreport_gysyfmx
                 Dt.Rows.Add(rowsum2)
 
                 '显示明细
-                Disp_djmx(Dt, rowsum2("业务类型"), rowsum2("单据编号"), rowsum2("日期"))
+                Disp_djmx(Dt, rowsum2("业务类型").ToString, rowsum2("单据编号").ToString, rowsum2("日期"))
 
             Loop
 
