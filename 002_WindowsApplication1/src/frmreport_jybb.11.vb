@@ -140,6 +140,7 @@ Partial Public Class frmreport_jybb
             rpt.PrintSettings.ShowDialog = False
             rpt.Print()
         End If
+        rpt.Dispose()
     End Sub
 
     Private Sub Tj_Pic()
@@ -373,8 +374,8 @@ Partial Public Class frmreport_jybb
                 drnew("品名") = bkpm(j)
                 drnew("单位") = bkdw(j)
                 drnew("单价") = bkdj(j)
-                drnew("最后销售时间") = IIf(IsDate(bkxs(j)) = False, "", bkxs(j).ToString(OC_format_DateTime))
-                drnew("最后进货时间") = IIf(IsDate(bkjhj(j)) = False, "", bkjhj(j).ToString(OC_format_DateTime))
+                drnew("最后销售时间") = IIf(bkxs(j) = Nothing, "", bkxs(j).ToString(OC_format_DateTime))
+                drnew("最后进货时间") = IIf(bkjhj(j) = Nothing, "", bkjhj(j).ToString(OC_format_DateTime))
                 drnew("bkid") = bkid(j)
                 dtzxsp.Rows.Add(drnew)
             Next
