@@ -142,10 +142,10 @@ Partial Public Class frmreport_jybb
             End If
 
 
-            ' This is written only on success, so after an error RetJe keeps the value the caller
-            ' passed in.
+            ' This is written on success. After an error RetJe is set to 0.
             RetJe = TmpJE
         Catch ex As Exception
+            RetJe = 0
             MsgBox("统计销售金额,毛利出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             If Not IsNothing(dr) Then dr.Close()
@@ -452,7 +452,6 @@ Partial Public Class frmreport_jybb
         myserie.LabelForeColor = System.Drawing.Color.Blue
         Chart1.ChartAreas.Add(myarea)
         Chart1.Series.Add(myserie)
-        myserie.Points.AddY(25.5)
     End Sub
 
 End Class
