@@ -277,7 +277,7 @@ Partial Public Class frmreport_jybb
                     CNmain.RunSql(ls_sql, dr_bd)
                     While dr_bd.Read
 
-                        sum_xse_store = dr_bd("hj")
+                        sum_xse_store = OC_DbFiledVal_Ret_DecimalVal(dr_bd("hj"))
 
                     End While
 
@@ -291,13 +291,13 @@ Partial Public Class frmreport_jybb
                     ' A method name absent from SysVal_Jsfs_name feeds no 总计【】 row, although it
                     ' still appears in the store's method rows.
                     For i = 0 To SysVal_Jsfs_name.GetUpperBound(0)
-                        If SysVal_Jsfs_name(i) = dr_jsfs("结算方式") Then
+                        If SysVal_Jsfs_name(i) = dr_jsfs("结算方式").ToString() Then
                             stoer_in_bank(i) = stoer_in_bank(i) + (sum_xse_store - sum_thk)
                         End If
                     Next
 
                     '实收金额
-                    If dr_jsfs("结算方式") <> "会员卡" Then
+                    If dr_jsfs("结算方式").ToString() <> "会员卡" Then
                         ' Only non-会员卡 methods count as money actually received, for the store row
                         ' and for the report-wide 实收总计.
                         sj_not_bank = sj_not_bank + sum_xse_store
@@ -421,6 +421,9 @@ Partial Public Class frmreport_jybb
             End If
             If Not IsNothing(dr_jsfs) Then
                 dr_jsfs.Close()
+            End If
+            If Not IsNothing(dr_jyjl) Then
+                dr_jyjl.Close()
             End If
         End Try
     End Sub
