@@ -130,7 +130,7 @@ Partial Public Class frmreport_jybb
 
                             str_sql = str_sql & " and [门店名称]='" & Replace(rd1("门店名称").ToString(), "'", "''") & "'"
                             str_sql = str_sql & " and [单据类型]='" & YwDj_Type.Hycz & "'"
-                            str_sql = str_sql & " and [备注] <> '积分换算充值金额'"
+                            str_sql = str_sql & " and ([备注] <> '积分换算充值金额' or [备注] is null)"
                             If Not IsNothing(rd4) Then rd4.Close()
                             Call CNmain.RunSql(str_sql, rd4)
                             If rd4.HasRows Then
@@ -279,6 +279,7 @@ Partial Public Class frmreport_jybb
             If Not IsNothing(rd1) Then rd1.Close()
             If Not IsNothing(rd3) Then rd3.Close()
             If Not IsNothing(rd2) Then rd2.Close()
+            If Not IsNothing(rd4) Then rd4.Close()
         End Try
     End Sub
 
