@@ -202,7 +202,7 @@ Partial Public Class frmreport_jybb
 
                 ' The store's row is added before the payment-method loop reuses ljxse, tje, thj,
                 ' xs and hycz.
-                dr("小计") = ljxse - tje - thj + xs + hycz + ICcz - Jh_zsd - Fyzc + Pf_zsd + Qtsr + Skd + Fkd + Qcjz
+                dr("小计") = ljxse - tje - thj + xs + hycz + ICcz - Jh_zsd - Fyzc + Pf_zsd + Qtsr + Skd - Fkd + Qcjz
                 ' All_ljtje is the grand total of the store subtotals and is compared with
                 ' All_ljxse at the end.
                 All_ljtje += dr("小计")
