@@ -81,10 +81,10 @@ Public Class frmreport_kcdbb
         'Dt 与 打印的表格对应
         Dim i, j As Integer
         ' Columns 10–14 show short texts under a span header. For printing they are swapped for
-        ' their column names and restored after the dialog. The grid needs at least 15 columns
-        ' here.
+        ' their column names and restored after the dialog. Columns past the grid's last column
+        ' are skipped.
         Dim k As Integer = 10
-        Dim Z As Integer = 14
+        Dim Z As Integer = Math.Min(14, DGV.Columns.Count - 1)
         Dim arrColHeadText(0 To DGV.Columns.Count - 1) As String
         For i = k To Z
             arrColHeadText(i) = DGV.Columns(i).HeaderText
@@ -163,7 +163,7 @@ Public Class frmreport_kcdbb
             '取 ck 、 salck 都有商品
             Dim SQLstr_hz1_p1 As String = "select sp.*,ckkc.数量 as 存货仓库的库存 from (" & SQLstr_Bookinfo_sp & ") sp left join book仓库 ckkc on sp.bkid=ckkc.bkid where 仓库='" & Replace(cmbck.Text, "'", "''") & "'"
             Dim SQLstr_hz1_p2 As String = "select ckkc.*,salekc.数量 as 销售仓库的库存 from (" & SQLstr_hz1_p1 & ") ckkc left join book仓库 salekc on ckkc.bkid=salekc.bkid where 仓库='" & Replace(cmbsaleck.Text, "'", "''") & "'"
-            Dim SQLstr_gys As String = "select top 1 jhdj.bkid,gysxx.供应商 from book进货折扣 jhdj left join 供应商信息 gysxx on jhdj.供应商编号=gysxx.供应商编号 order by 日期 desc "
+            Dim SQLstr_gys As String = "select jhdj.bkid,gysxx.供应商 from book进货折扣 jhdj left join 供应商信息 gysxx on jhdj.供应商编号=gysxx.供应商编号 where jhdj.日期=(select max(t.日期) from book进货折扣 t where t.bkid=jhdj.bkid) "
             '取最近的一个供应商
             Dim SQLstr_hz1_p4 As String = "select salekc.*,gys.供应商 from (" & SQLstr_hz1_p2 & ") salekc left join (" & SQLstr_gys & ") gys on salekc.bkid=gys.bkid  "
             '销售数量 
@@ -339,7 +339,7 @@ Public Class frmreport_kcdbb
     End Sub
     Private Sub Cread_Data()
 
-        Dim SelectInfo As New FrmSelect_Info("进货数:", "销售数量", New String() {"销售数量", "销售仓库对比销售数量的欠缺量", "存货仓库对比欠缺量的提货欠缺数"})
+        Using SelectInfo As New FrmSelect_Info("进货数:", "销售数量", New String() {"销售数量", "销售仓库对比销售数量的欠缺量", "存货仓库对比欠缺量的提货欠缺数"})
         If SelectInfo.ShowDialog = DialogResult.Cancel Then Exit Sub
         Dim YorN As Integer = MsgBox("选择的商品:" & vbCrLf & "是(Yes):所有商品" & vbCrLf & "否(No ):选中的商品" & vbCrLf & "取消(Cancel):返回", MsgBoxStyle.YesNoCancel)
 
@@ -370,9 +370,10 @@ Public Class frmreport_kcdbb
         Else
             Creat_New_Windows_jh_bh(bkid_arr, arr_sl, "")
         End If
+        End Using
     End Sub
     Private Function Creat_ZCD() As Boolean
-        Dim SelectInfo As New FrmSelect_Info("进货数:", "销售数量", New String() {"销售数量", "销售仓库对比销售数量的欠缺量", "存货仓库对比欠缺量的提货欠缺数"})
+        Using SelectInfo As New FrmSelect_Info("进货数:", "销售数量", New String() {"销售数量", "销售仓库对比销售数量的欠缺量", "存货仓库对比欠缺量的提货欠缺数"})
         If SelectInfo.ShowDialog = DialogResult.Cancel Then Return False
         Dim ColNameSL_str As String = SelectInfo.cmblb.Text
         If ColNameSL_str = "" Then Return False
@@ -390,6 +391,7 @@ Public Class frmreport_kcdbb
             frmkczc_inst.Dispose() : Return False
         End If
         Return True
+        End Using
     End Function
     Private Function GetSLColName() As String
 
