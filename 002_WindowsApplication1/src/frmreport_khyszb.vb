@@ -190,9 +190,9 @@ Public Class frmreport_khyszb
                         SQLStr = "select kh.客户编号, kh.客户,fkd.收款单金额 as 上期结存金额 "
                         SQLStr &= " from 客户信息 as kh left join (" & Qx1 & ") as fkd on kh.客户编号=fkd.客户编号"
                         If Uc_kh1.GetBh <> "" Then
-                            Qx1 &= " where kh.客户编号='" & Replace(Uc_kh1.GetBh, "'", "''") & "'"
+                            SQLStr &= " where kh.客户编号='" & Replace(Uc_kh1.GetBh, "'", "''") & "'"
                         ElseIf qtj_bh <> "" Then
-                            Qx1 &= " where kh.客户编号 in (" & qtj_bh & ")"
+                            SQLStr &= " where kh.客户编号 in (" & qtj_bh & ")"
                         End If
                     End If
                 End If
