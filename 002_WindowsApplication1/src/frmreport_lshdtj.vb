@@ -98,7 +98,7 @@ Public Class frmreport_lshdtj
         End Try
     End Sub
     Private Sub Check_Qx()
-        Dim cbm_Cols() As String = {"销售成本", "毛利金额"} '在模板中需要权限控制的列
+        Dim cbm_Cols() As String = {"销售成本", "销售毛利"} '在模板中需要权限控制的列
         Dim Qx_cols() As String = {}  '指定权限字符串的列
         Set_DGV_YgQx(DGV, cbm_Cols, Qx_cols)
     End Sub
