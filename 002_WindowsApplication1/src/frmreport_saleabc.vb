@@ -216,7 +216,7 @@ Public Class frmreport_saleabc
                     tmpval = tmpval * 100
                     Drsource("销售数量占比") = tmpval.ToString("0.00") & "%"
 
-                    tmpval = Drsource("销售金额") / Sum_sell_je
+                    If Sum_sell_je <> 0 Then tmpval = Drsource("销售金额") / Sum_sell_je Else tmpval = 0
                     tmpval = tmpval * 100
                     Drsource("销售金额占比") = tmpval.ToString("0.00") & "%"
 
