@@ -136,7 +136,7 @@ Public Class frmreport_spcghzb
         Dim Lmx As frmreport_spcgmxb
         Dim Uc As UC_find_windows_sp
         Dim UcMx As UC_find_windows_sp
-        If IsNothing(DGV.CurrentRow) OrElse DGV.CurrentRow.Index = DGV.Rows.Count - 1 Then
+        If IsNothing(DGV.CurrentRow) OrElse DGV.CurrentRow.Index = DGV.Rows.Count - 1 OrElse IsDBNull(DGV.CurrentRow.Cells("bkid").Value) Then
             Bkid = 0
         Else
             Bkid = CLng(DGV.CurrentRow.Cells("bkid").Value)
