@@ -75,6 +75,7 @@ Public Class frmreport_spjxmx
                 CNmain.RunSql(yunsql & court, reader)
                 If reader.HasRows = False Then
                     MessageBox.Show("录入的条码品名不能找到匹配的商品！")
+                    reader.Close()
                     Exit Sub
                 End If
                 Dim TX As Integer = -1
@@ -113,13 +114,21 @@ Public Class frmreport_spjxmx
 
                         txttxm.Text = frmfind.Select_SP_txm2(0)
                         txtspmc.Text = frmfind.Select_SP_spmc2(0)
+                    Else
+                        frmfind.Dispose()
+                        reader.Close()
+                        bkid = 0
+                        Exit Sub
                     End If
                     frmfind.Dispose()
 
                 End If
 
             Catch ex As Exception
-
+                If IsNothing(reader) = False Then reader.Close()
+                bkid = 0
+                MsgBox("统计出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+                Exit Sub
             End Try
         End If
 
