@@ -284,7 +284,7 @@ Public Class frmreport_spkc
             DGV.ClearSpanInfo()
             ' Fixed positions: 14/15 is the 库存数量/库存金额 pair and each warehouse pair follows in
             ' steps of two. Adding or removing a selected column shifts all of these indices.
-            If DGV.Columns.Count - 1 > 15 Then
+            If DGV.Columns.Count - 1 >= 15 Then
                 ' In the all-warehouse view 库存数量 is the bookinfo total, so it gets the same label
                 ' as 仓库合计.
                 If cmbck.Text = "仓库合计" Or cmbck.Text = "所有仓库" Then
@@ -295,7 +295,7 @@ Public Class frmreport_spkc
                 DGV.Columns(14).HeaderText = "数量"
                 DGV.Columns(15).HeaderText = "金额"
             End If
-            If DGV.Columns.Count - 1 > 17 Then
+            If DGV.Columns.Count - 1 >= 17 Then
                 Dim name_sp As String = DGV.Columns(16).HeaderText
                 ' Column names are "warehouse_数量", so the part before the first "_" is the
                 ' warehouse. A warehouse name that itself contains "_" is cut at that point.
@@ -303,25 +303,25 @@ Public Class frmreport_spkc
                 DGV.Columns(16).HeaderText = "数量"
                 DGV.Columns(17).HeaderText = "金额"
             End If
-            If DGV.Columns.Count - 1 > 19 Then
+            If DGV.Columns.Count - 1 >= 19 Then
                 Dim name_sp As String = DGV.Columns(18).HeaderText
                 DGV.AddSpanHeader(18, 2, name_sp.Split("_")(0))
                 DGV.Columns(18).HeaderText = "数量"
                 DGV.Columns(19).HeaderText = "金额"
             End If
-            If DGV.Columns.Count - 1 > 21 Then
+            If DGV.Columns.Count - 1 >= 21 Then
                 Dim name_sp As String = DGV.Columns(20).HeaderText
                 DGV.AddSpanHeader(20, 2, name_sp.Split("_")(0))
                 DGV.Columns(20).HeaderText = "数量"
                 DGV.Columns(21).HeaderText = "金额"
             End If
-            If DGV.Columns.Count - 1 > 23 Then
+            If DGV.Columns.Count - 1 >= 23 Then
                 Dim name_sp As String = DGV.Columns(22).HeaderText
                 DGV.AddSpanHeader(22, 2, name_sp.Split("_")(0))
                 DGV.Columns(22).HeaderText = "数量"
                 DGV.Columns(23).HeaderText = "金额"
             End If
-            If DGV.Columns.Count - 1 > 25 Then
+            If DGV.Columns.Count - 1 >= 25 Then
                 Dim name_sp As String = DGV.Columns(24).HeaderText
                 DGV.AddSpanHeader(24, 2, name_sp.Split("_")(0))
                 DGV.Columns(24).HeaderText = "数量"
@@ -329,7 +329,7 @@ Public Class frmreport_spkc
             End If
             ' Span headers stop at columns 26/27, so at most six warehouse pairs get a merged
             ' header.
-            If DGV.Columns.Count - 1 > 27 Then
+            If DGV.Columns.Count - 1 >= 27 Then
                 Dim name_sp As String = DGV.Columns(26).HeaderText
                 DGV.AddSpanHeader(26, 2, name_sp.Split("_")(0))
                 DGV.Columns(26).HeaderText = "数量"
@@ -351,8 +351,8 @@ Public Class frmreport_spkc
         If cmbck.Text = "所有仓库" Then
             Dim str_col As String = -1
             ' Two slots per warehouse plus two at the end for 单价 and 进货折扣. With 3 warehouses the
-            ' bound is 7: amounts go in 1, 3 and 5, the extras in 6 and 7, and slots 0, 2 and 4
-            ' stay Nothing.
+            ' bound is 7: amounts go in 1, 3 and 5, the extras in 6 and 7, slot 0 takes 库存金额,
+            ' and slots 2 and 4 stay Nothing.
             ReDim unVisi_cols(SysVal_Ck_Info.GetUpperBound(0) * 2 + 1 + 2)
             ' Only the even slots get quantity names; the odd slots stay Nothing.
             ReDim disp_cols(SysVal_Ck_Info.GetUpperBound(0) * 2 + 1)
@@ -364,6 +364,7 @@ Public Class frmreport_spkc
             Next
             unVisi_cols(unVisi_cols.GetUpperBound(0) - 1) = "单价"
             unVisi_cols(unVisi_cols.GetUpperBound(0)) = "进货折扣"
+            unVisi_cols(0) = "库存金额"
         Else
             unVisi_cols = {"单价", "库存金额", "进货折扣"}
             disp_cols = {"库存数量"}
@@ -457,7 +458,7 @@ Public Class frmreport_spkc
             DGV_TO_DT(DGV, dtMain)
 
 
-            Dim report As New FastReport.Report
+            Using report As New FastReport.Report
 
             report.RegisterData(ds_shiji)
             report.PrintSettings.ShowDialog = False
@@ -493,7 +494,7 @@ Public Class frmreport_spkc
                 report.Show(True)
             End If
 
-            report = Nothing
+            End Using
         Catch ex As Exception
             MessageBox.Show("打印出错" & vbCrLf & ex.Message)
         End Try
