@@ -70,11 +70,11 @@ Public Class frmreport_spkchzb
         Call Fill_Ck(Me.cmbck, YwDj_Type.Bs_zsd, True, True, True)
     End Sub
     Private Sub BtnPrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrn.Click
-        ' Columns 9 to 20 show their column Name instead of the grouped header text while printing
+        ' Columns 10 to 21 show their column Name instead of the grouped header text while printing
         ' and are restored after the dialog closes. Otherwise the printout would repeat "数量", "金额"
         ' and "码洋" under each group with no group title.
-        Dim sumcol_begin As Integer = 9
-        Dim sumcol_end As Integer = 20
+        Dim sumcol_begin As Integer = 10
+        Dim sumcol_end As Integer = 21
         ' Clamped to the last column so a grid with fewer columns, for example before any query,
         ' does not throw.
         If sumcol_end > Me.DGV.Columns.Count - 1 Then sumcol_end = Me.DGV.Columns.Count - 1
@@ -87,9 +87,10 @@ Public Class frmreport_spkchzb
         Dim Dgv_frm As New frmprndgv(Me.DGV, Me.Get_Tab_Dgv_Name, "商品库存汇总表", "起始时间:" & Me.DTPrq1.Text & vbCrLf & "终止时间:" & Me.DTPrq2.Text)
         ' The print form may already be closed or disposed by its own constructor, so it is never
         ' shown in that case.
-        If (Dgv_frm Is Nothing OrElse Dgv_frm.IsDisposed) Then Exit Sub
-        Dgv_frm.ShowDialog()
-        Dgv_frm.Dispose()
+        If Not (Dgv_frm Is Nothing OrElse Dgv_frm.IsDisposed) Then
+            Dgv_frm.ShowDialog()
+            Dgv_frm.Dispose()
+        End If
         For i = sumcol_begin To sumcol_end
             Me.DGV.Columns(i).HeaderText = strs(i)
         Next
