@@ -44,8 +44,10 @@ Public Class frmreport_spkcmxb
 
     Private Sub UC_find_windows_sp1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles UC_find_windows_sp1.Resize
         ' Keeps the panel just tall enough to hold the filter control whenever that control
-        ' changes size.
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        ' changes size while it is shown.
+        If Find_SP_Window_FLag = True Then
+            Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        End If
     End Sub
 
     Private Sub Find_SP_Windows_Disp()
