@@ -243,7 +243,7 @@ Public Class frmreport_spxsbj
                 sqlstr = sqlstr + " where 日期  between ###" + bdate + "### and ###" + edate + "###"
                 If Me.cmbStoreName.Text <> "" And Me.cmbStoreName.Text <> "所有门店" Then sqlstr = sqlstr + " and  门店名称 ='" + Replace(Me.cmbStoreName.Text, "'", "''") + "'"
                 sqlstr = sqlstr + " and bkid=" + Me.bkid.ToString
-                sqlstr = sqlstr + " and 业务 in ('" + YwDj_Type.Lsd + "','" + YwDj_Type.Pf_zsd + "')"
+                sqlstr = sqlstr + " and 业务 in ('" + YwDj_Type.Lsd + "','" + YwDj_Type.Pf_zsd + "','" + YwDj_Type.Pf_cjtzd + "')"
 
                 If Not IsNothing(Dreader) Then Dreader.Close()
                 Call CNmain.RunSql(sqlstr, Dreader)
@@ -315,7 +315,7 @@ Public Class frmreport_spxsbj
                 sqlstr = sqlstr + " where 日期  between ###" + bdate + "### and ###" + edate + "###"
                 If Me.cmbStoreName.Text <> "" And Me.cmbStoreName.Text <> "所有门店" Then sqlstr = sqlstr + " and  门店名称 ='" + Replace(Me.cmbStoreName.Text, "'", "''") + "'"
                 sqlstr = sqlstr + " and bkid=" + Me.bkid.ToString
-                sqlstr = sqlstr + " and 业务 in ('" + YwDj_Type.Lsd + "','" + YwDj_Type.Pf_zsd + "')"
+                sqlstr = sqlstr + " and 业务 in ('" + YwDj_Type.Lsd + "','" + YwDj_Type.Pf_zsd + "','" + YwDj_Type.Pf_cjtzd + "')"
 
                 If Not IsNothing(Dreader) Then Dreader.Close()
                 Call CNmain.RunSql(sqlstr, Dreader)
@@ -396,12 +396,12 @@ Public Class frmreport_spxsbj
     End Sub
     Private Sub look_Doc()
         Dim CLASS_sp As New Class_SP
-        ' A bkid kept from an earlier search wins over the text box. The barcode is looked up only
-        ' when no title has been resolved yet.
+        ' The barcode in the text box is always looked up again. A bkid kept from an earlier
+        ' search is used only when the box is empty.
         If bkid = 0 And Me.txttxm.Text = "" Then
             MessageBox.Show("请先录入条形码!")
             Exit Sub
-        ElseIf bkid = 0 And Me.txttxm.Text <> "" Then
+        ElseIf Me.txttxm.Text <> "" Then
             bkid = Get_bkid_simp_From_Txm(Me.txttxm.Text, "=", False)
             If bkid = 0 Then
                 MessageBox.Show("录入的条形码不能找到匹配的书籍，请重新录入条形码！")
