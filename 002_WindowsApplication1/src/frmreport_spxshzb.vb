@@ -311,7 +311,7 @@ Public Class frmreport_spxshzb
         ' is unchecked.
         If chkdisp_kcsl.Checked = False Then
             For i As Integer = 0 To cmbck.Items.Count - 1
-                DGV.Columns(cmbck.Items(i).ToString).Visible = False
+                If DGV.Columns.Contains(cmbck.Items(i).ToString) Then DGV.Columns(cmbck.Items(i).ToString).Visible = False
             Next
         End If
     End Sub
@@ -334,7 +334,7 @@ Public Class frmreport_spxshzb
         If IsNothing(DGV.CurrentRow) OrElse DGV.CurrentRow.Index = DGV.Rows.Count - 1 Then
             DJ_bh = 0
         Else
-            DJ_bh = DGV.CurrentRow.Cells("bkid").Value
+            DJ_bh = OC_DbFiledVal_Ret_IntegetVal(DGV.CurrentRow.Cells("bkid").Value)
         End If
 
         Dim myfrmReport_spxsmxb As New frmreport_spxsmxb
@@ -391,6 +391,7 @@ Public Class frmreport_spxshzb
                 myrow.Cells("供应商").Value = my_class_sp.Get_SpJh_ALLGys_Mc_Jhj_Text(OC_DbFiledVal_Ret_StrVal(myrow.Cells("bkid").Value))
             Next
         Catch ex As Exception
+            MsgBox("报表出错！" & vbCrLf & vbCrLf & ex.Message, vbCritical)
 
         Finally
             Me.Cursor = Cursors.Default
