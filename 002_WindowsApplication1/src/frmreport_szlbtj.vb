@@ -100,6 +100,7 @@ Public Class frmreport_szlbtj
             dr.Item("类别层次") = 1
             dr.Item("项目") = "费用"
             Dt.Rows.Add(dr)
+            If Not IsNothing(rd) Then rd.Close()
             CNmain.RunSql("select [类别],[类别层次] " &
                           " from [类别] where [项目]='费用' order by [顺序]", rd)
             Do While rd.Read()
@@ -112,7 +113,7 @@ Public Class frmreport_szlbtj
                 dr.Item("项目") = "费用"
                 Dt.Rows.Add(dr)
             Loop
-            If mrow = 0 Then
+            If mrow = 2 Then
                 MessageBox.Show("还没有收支类别")
                 Return
             End If
