@@ -105,13 +105,13 @@ Public Class frmreport_thtj
             '2017.11.29 添加筛选条件
             If Me.chkls.Checked = True And Me.chkpf.Checked = True Then
 
-                Sqlc = Sqlc & " and dtb.业务  in ('" & YwDj_Type.Pf_zsd & "','" & YwDj_Type.Lsd & "')"
+                Sqlc = Sqlc & " and dtb.业务  in ('" & YwDj_Type.Pf_zsd & "','" & YwDj_Type.Pf_cjtzd & "','" & YwDj_Type.Lsd & "')"
 
             ElseIf Me.chkls.Checked = True Then
                 Sqlc = Sqlc & " and dtb.业务  in ('" & YwDj_Type.Lsd & "')"
 
             ElseIf Me.chkpf.Checked = True Then
-                Sqlc = Sqlc & " and dtb.业务  in ('" & YwDj_Type.Pf_zsd & "')"
+                Sqlc = Sqlc & " and dtb.业务  in ('" & YwDj_Type.Pf_zsd & "','" & YwDj_Type.Pf_cjtzd & "')"
             End If
 
             ' "所有仓库" means no warehouse filter. cmbck is a drop-down list, so Text is always one
@@ -214,8 +214,8 @@ Public Class frmreport_thtj
             '2017.11.29 添加筛选条件
             If Me.chkls.Checked = True And Me.chkpf.Checked = True Then
 
-                ' The summary also counts Pf_cjtzd rows, which the detail query does not list, so
-                ' its totals can differ from the detail view for the same filters.
+                ' The summary also counts Pf_cjtzd rows, as the detail query does, so its totals
+                ' match the detail view for the same filters.
                 Sqlmx = Sqlmx & " and dtb.业务  in ('" & YwDj_Type.Pf_zsd & "','" & YwDj_Type.Pf_cjtzd & "','" & YwDj_Type.Lsd & "')"
 
             ElseIf Me.chkls.Checked = True Then
@@ -353,9 +353,14 @@ Public Class frmreport_thtj
         End If
 
         Dim CLass_SP As New Class_SP()
-        ' The selected row must hold a numeric bkid. CLng raises an error on empty text, for
-        ' example when bkid is null.
-        CLass_SP.OPEN_window_SP_Look(CLng(Me.DGV.Rows(Me.DGV.CurrentRow.Index).Cells("bkid").Value.ToString))
+        ' The selected row must hold a numeric bkid. Rows with an empty bkid, a movement whose
+        ' product is no longer in bookinfo, open nothing.
+        Dim Bkid_Text As String = Convert.ToString(Me.DGV.Rows(Me.DGV.CurrentRow.Index).Cells("bkid").Value)
+        If Bkid_Text = "" Then
+            MsgBox("请先在表格中选中商品！", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        CLass_SP.OPEN_window_SP_Look(CLng(Bkid_Text))
 
     End Sub
 
