@@ -222,7 +222,7 @@ Public Class frmreport_thtx
     End Sub
 
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        If Find_SP_Window_FLag Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
 
     Private Sub btnCreat_jhd_Click(sender As System.Object, e As System.EventArgs) Handles btnCreat_jhd.Click
@@ -249,6 +249,7 @@ Public Class frmreport_thtx
         fr.btnall.Text = "所有商品"
         fr.btnselect.Text = "选中的商品"
         sp_val = fr.ShowDialog()
+        fr.Dispose()
         Return sp_val
     End Function
     Private Sub Cread_Data()
