@@ -280,10 +280,11 @@ Public Class frmreport_wxssp
             If Prompt_Flag Then MessageBox.Show("请先在表格中查询出商品!")
             Return -1
         End If
-        Dim form As New Frmselect_window
-        form.btnall.Text = "所有商品"
-        form.btnselect.Text = "选中的商品"
-        Return form.ShowDialog
+        Using form As New Frmselect_window
+            form.btnall.Text = "所有商品"
+            form.btnselect.Text = "选中的商品"
+            Return form.ShowDialog
+        End Using
     End Function
     '置商品停用
     Private Sub btnSet_StopFlag_Click(sender As Object, e As EventArgs) Handles btnSet_StopFlag.Click
