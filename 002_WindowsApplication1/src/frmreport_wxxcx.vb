@@ -9,8 +9,8 @@ Imports Newtonsoft.Json
 Public Class frmreport_wxxcx
 
     ''' <summary>
-    ''' Shared by both grids. Each Find_* call rebinds it to its grid, so after re_load it points at
-    ''' DGVkh, and the header-click sort on DGV uses that state.
+    ''' Bound to DGV by Find_sp. Find_kh uses its own instance for DGVkh, so the header-click sort
+    ''' on DGV uses DGV's state.
     ''' </summary>
     Dim CLass_Dgv As New Class_SQLRD_DT_DGV
     Dim Dt As New DataTable
@@ -20,6 +20,7 @@ Public Class frmreport_wxxcx
         ' 此调用是Windows窗体设计器所必需的。
         InitializeComponent()
         ' 在 InitializeComponent() 调用后添加任何初始化。
+        oper_dgv = DGV
 
     End Sub
 
@@ -132,7 +133,7 @@ Public Class frmreport_wxxcx
 
     ''' <summary>
     ''' This is the grid that print, grid settings, delete, view, create and merge act on. It is set
-    ''' by re_load and by each grid's GotFocus, and is Nothing before either has happened.
+    ''' to DGV in New, and again by re_load and by each grid's GotFocus.
     ''' </summary>
     Dim oper_dgv As DataGridView = Nothing
     Private Sub BtnPrn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnPrn.Click
@@ -272,6 +273,7 @@ Public Class frmreport_wxxcx
 
         Dim Sumcol_Text As String = "业务类型" ''统计合计的，定位列首次出现的文本行的文本内容，如Sumcol_Text = 属性 统计属性列为"合计"的合计行
         Dim Sumcol_hjcols() As String = {"合计数量", "合计金额"}
+        Dim CLass_Dgv As New Class_SQLRD_DT_DGV
 
 
         Dim strSQL As String
@@ -902,8 +904,8 @@ Public Class frmreport_wxxcx
             dj = MyProg.Mdl_公共子程序.OC_DbFiledVal_Ret_DecimalVal(rsck1("单价"))
             zk = MyProg.Mdl_公共子程序.OC_DbFiledVal_Ret_DecimalVal(rsck1("折扣"))
             sl_new = MyProg.Mdl_公共子程序.OC_DbFiledVal_Ret_DecimalVal(rsck1("数量2"))
-            bz = rsck1("备注")
-            sp_txm = rsck1("条形码")
+            bz = rsck1("备注").ToString
+            sp_txm = rsck1("条形码").ToString
 
             If Not IsNothing(rsck1) Then rsck1.Close()
 
