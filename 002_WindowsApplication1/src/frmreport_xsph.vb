@@ -92,6 +92,7 @@ Public Class frmreport_xsph
         Else
             SQLstr_ck = "select bkid,数量 from bookinfo "
         End If
+        Try
         For Each dr As DataRow In dt.Rows
             ' An aggregate with no GROUP BY always returns exactly one row, so the Read below
             ' succeeds even when nothing matches. The sums are then null and go through
@@ -123,6 +124,9 @@ Public Class frmreport_xsph
             dr("仓库库存零售金额") = OC_DbFiledVal_Ret_DecimalVal(DBk_rd("仓库库存零售金额"))
             dr("仓库库存成本/零售") = Cmp_Mll(dr("仓库库存零售金额"), dr("仓库库存成本金额"))
         Next
+        Finally
+            If IsNothing(DBk_rd) = False Then DBk_rd.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Ranks the top Nudnum rows (10 to 1000) grouped by product, customer, category, publisher or
@@ -256,7 +260,7 @@ Public Class frmreport_xsph
                     End If
                     str_cgsl &= " group by 库存动态表.bkid"
 
-                    SQlstr = "select mx.bkid,mx.条形码,mx.品名,mx.类别,mx.单位,mx.单价,mx.销售数量,mx.销售码洋,mx.销售金额,mx.销售成本,cg.采购数量,cg.采购码洋,cg.采购实洋  from (" & SQlstr & ") as mx left join (" & str_cgsl & ") as cg on mx.bkid=cg.bkid"
+                    SQlstr = "select mx.bkid,mx.条形码,mx.品名,mx.类别,mx.单位,mx.单价,mx.销售数量,mx.销售码洋,mx.销售金额,mx.销售成本,cg.采购数量,cg.采购码洋,cg.采购实洋  from (" & SQlstr & ") as mx left join (" & str_cgsl & ") as cg on mx.bkid=cg.bkid order by mx.销售数量 desc"
                 Case "单位名称"
 
                 Case Else
