@@ -204,7 +204,9 @@ Public Class frmreport_xsrbb_hour
         ' A form must stop being top-level before it can be added to a panel's Controls.
         f.TopLevel = False '把窗体改为控件
         ' Clearing the panel first leaves only one chart shown at a time.
+        Dim olds(Tb.Controls.Count - 1) As Control : Tb.Controls.CopyTo(olds, 0)
         Tb.Controls.Clear()
+        For Each old As Control In olds : old.Dispose() : Next
         Tb.Controls.Add(f)
         f.Show()
     End Sub
