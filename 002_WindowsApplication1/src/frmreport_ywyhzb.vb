@@ -38,8 +38,8 @@ Public Class frmreport_ywyhzb
     End Property
 
     Private Sub UC_find_windows_sp1_Resize(sender As Object, e As EventArgs) Handles UC_find_windows_sp1.Resize
-        ' Pan_find keeps its height matched to the bottom of the product filter control.
-        Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
+        ' While the filters are shown, Pan_find keeps its height matched to the bottom of the product filter control.
+        If Find_SP_Window_FLag = True Then Pan_find.Height = UC_find_windows_sp1.Height + UC_find_windows_sp1.Top
     End Sub
     Private Sub Find_SP_Windows_Disp()
         If Find_SP_Window_FLag = False Then
@@ -84,7 +84,7 @@ Public Class frmreport_ywyhzb
     End Sub
 
     Private Sub btnchart_Click(sender As Object, e As EventArgs) Handles btnchart.Click
-        Call Chart_Disp(DGV, LBmain.Text, "品名", New String() {"销售数量", "销售码洋", "销售实洋", "返点金额", "销售毛利"}, DGV.Rows.Count - 1, False)
+        Call Chart_Disp(DGV, LBmain.Text, "品名", New String() {"销售数量", "销售码洋", "销售实洋", "提成金额", "销售毛利"}, DGV.Rows.Count - 1, False)
     End Sub
     Public Sub Find_sp()
         DGV.DataSource = Nothing
