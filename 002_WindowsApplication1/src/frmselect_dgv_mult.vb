@@ -7,13 +7,14 @@ Public Class frmselect_dgv_mult
     Dim Work_State_str As String = "多选"       '窗口工作状态"多选"或"单选"
 
     ''' <summary>
-    ''' The work mode is set through Set_Window_Work_State. The constructor keeps the default "多选".
+    ''' The work mode is set through the constructor or Set_Window_Work_State. The constructor defaults to "多选".
     ''' </summary>
     Public Sub New(ByVal _select_item As String, Optional ByVal _Work_State_str As String = "多选")
         MyBase.New()
         InitializeComponent()
 
         select_item = _select_item
+        Work_State_str = _Work_State_str
     End Sub
 
     Private Sub my_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
