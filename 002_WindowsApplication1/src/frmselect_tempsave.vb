@@ -64,7 +64,10 @@ Public Class frmselect_tempsave
     End Sub
 
     Private Sub DGV_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DGV.KeyDown
-        Select_Rec()
+        If e.KeyCode = Keys.Enter Then
+            e.Handled = True
+            Select_Rec()
+        End If
     End Sub
 
     Private Sub Select_Rec()
