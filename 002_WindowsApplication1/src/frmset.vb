@@ -118,7 +118,12 @@ Public Class frmset
         f.Dock = DockStyle.Fill
         ' Only one page is hosted at a time, so the previous page is removed before the new one is
         ' added.
+        Dim olds(panset.Controls.Count - 1) As Control
+        panset.Controls.CopyTo(olds, 0)
         panset.Controls.Clear()
+        For Each c As Control In olds
+            If c IsNot f Then c.Dispose()
+        Next
         ' A form must stop being top-level before it can be added to a panel's Controls; WinForms
         ' rejects a top-level form there.
         f.TopLevel = False
@@ -161,10 +166,11 @@ Public Class frmset
     ''' highlight.
     ''' </summary>
     Private Sub btnsp_auto_creat_spbh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsp_auto_creat_spbh.Click
-        Dim f As New frmset_sp_auto_creat_spbh
-        If f Is Nothing OrElse f.IsDisposed Then Return
+        Using f As New frmset_sp_auto_creat_spbh
+            If f Is Nothing OrElse f.IsDisposed Then Return
 
-        f.ShowDialog()
+            f.ShowDialog()
+        End Using
 
     End Sub
 End Class
