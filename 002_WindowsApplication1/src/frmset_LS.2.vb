@@ -17,8 +17,7 @@ Partial Public Class frmset_LS
    Inherits System.Windows.Forms.Form
 
    Private Sub Btnsave_Click(sender As System.Object, e As System.EventArgs) Handles Btnsave.Click
-      ' The confirmation appears only on success. Failures either show their own message or show
-      ' nothing.
+      ' The confirmation appears only on success. Failures show their own message.
       If Save() = True Then
          MessageBox.Show("保存完成！")
       End If
@@ -260,6 +259,7 @@ Partial Public Class frmset_LS
          Return True
       Catch ex As Exception
          Cursor = Cursors.Default
+         MessageBox.Show(ex.Message)
          Return False
       End Try
    End Function
