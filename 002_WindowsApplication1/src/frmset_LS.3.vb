@@ -35,7 +35,7 @@ Partial Public Class frmset_LS
         dt.Rows.Add(dr)
         rowIndex += 1
         dr = dt.NewRow
-        dr("功能名称") = "选择出货仓库" : dr("快捷键") = "Ctrl + K" : dr("显示方式") = "" : dr("显示文字") = "仓库:"
+        dr("功能名称") = "选择出货仓库" : dr("快捷键") = "Ctrl + R" : dr("显示方式") = "" : dr("显示文字") = "仓库:"
         dt.Rows.Add(dr)
         rowIndex += 1
         dr = dt.NewRow
@@ -79,7 +79,7 @@ Partial Public Class frmset_LS
         dt.Rows.Add(dr)
         rowIndex += 1
         dr = dt.NewRow
-        dr("功能名称") = "新增商品" : dr("快捷键") = "Ctrl + N" : dr("显示方式") = "按钮" : dr("显示文字") = "新增商品"
+        dr("功能名称") = "新增商品" : dr("快捷键") = "Alt + A" : dr("显示方式") = "按钮" : dr("显示文字") = "新增商品"
         dt.Rows.Add(dr)
         rowIndex += 1
         dr = dt.NewRow
