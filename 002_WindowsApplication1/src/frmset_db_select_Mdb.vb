@@ -257,7 +257,10 @@ Public Class frmset_db_select_Mdb
                 CNsys.Close()
                 System.IO.File.Copy(System.IO.Path.GetDirectoryName(openfiledialog.FileName) & "\bksys.bak", System.Windows.Forms.Application.StartupPath & "\bksys.mdb", True)
             End If
-            If Not DbSys_open() Then Me.Close()
+            If Not DbSys_open() Then
+                Me.Close()
+                Exit Sub
+            End If
 
             ' The restored settings may hold another machine's path, so the current path is
             ' written back. Quotes are doubled for the SQL literal, so "D:\a'b" becomes "D:\a''b".
