@@ -382,9 +382,8 @@ Partial Public Class frmset_hy
 
             LOC_Str_test = txtUp_hylb_ljjf1.Text
             If IsNumeric(LOC_Str_test) = True Then
-                ' Each points slot has its own floor equal to its index, and a value below it is
-                ' saved as 0. Slot 1 treats 0.5 as 0, and slot 3 treats 2 as 0.
-                If CDec(LOC_Str_test) < 1 Then
+                ' As in slot 0, a negative value is saved as 0.
+                If CDec(LOC_Str_test) < 0 Then
                     LOA_Sng_hy_vip_Up_ljjf(1) = 0 ' 累计积分
                 Else
                     LOA_Sng_hy_vip_Up_ljjf(1) = CDec(LOC_Str_test) ' 累计积分
@@ -394,7 +393,7 @@ Partial Public Class frmset_hy
 
             LOC_Str_test = txtUp_hylb_ljjf2.Text
             If IsNumeric(LOC_Str_test) = True Then
-                If CDec(LOC_Str_test) < 2 Then
+                If CDec(LOC_Str_test) < 0 Then
                     LOA_Sng_hy_vip_Up_ljjf(2) = 0 ' 累计积分
                 Else
                     LOA_Sng_hy_vip_Up_ljjf(2) = CDec(LOC_Str_test) ' 累计积分
@@ -404,7 +403,7 @@ Partial Public Class frmset_hy
 
             LOC_Str_test = txtUp_hylb_ljjf3.Text
             If IsNumeric(LOC_Str_test) = True Then
-                If CDec(LOC_Str_test) < 3 Then
+                If CDec(LOC_Str_test) < 0 Then
                     LOA_Sng_hy_vip_Up_ljjf(3) = 0 ' 累计积分
                 Else
                     LOA_Sng_hy_vip_Up_ljjf(3) = CDec(LOC_Str_test) ' 累计积分
@@ -414,7 +413,7 @@ Partial Public Class frmset_hy
 
             LOC_Str_test = txtUp_hylb_ljjf4.Text
             If IsNumeric(LOC_Str_test) = True Then
-                If CDec(LOC_Str_test) < 4 Then
+                If CDec(LOC_Str_test) < 0 Then
                     LOA_Sng_hy_vip_Up_ljjf(4) = 0 ' 累计积分
                 Else
                     LOA_Sng_hy_vip_Up_ljjf(4) = CDec(LOC_Str_test) ' 累计积分
@@ -424,7 +423,7 @@ Partial Public Class frmset_hy
 
             LOC_Str_test = txtUp_hylb_ljjf5.Text
             If IsNumeric(LOC_Str_test) = True Then
-                If CDec(LOC_Str_test) < 5 Then
+                If CDec(LOC_Str_test) < 0 Then
                     LOA_Sng_hy_vip_Up_ljjf(5) = 0 ' 累计积分
                 Else
                     LOA_Sng_hy_vip_Up_ljjf(5) = CDec(LOC_Str_test) ' 累计积分
