@@ -15,6 +15,7 @@ Partial Public Class frmset_hy
     Private Sub btnjf_hs_hylb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnjf_hs_hylb.Click
         Dim F As New frmset_hy_jfhs_hylb
         F.ShowDialog()
+        F.Dispose()
     End Sub
 
     Private Sub btnjf_hs_splb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnjf_hs_splb.Click
