@@ -396,6 +396,7 @@ Public Class frmset_hy_jjfs_splbhylbzk
         Dim str As String
         str = "delete * from 商品类别会员类别折扣 where 门店名称='" & Replace(Me.cmbstorename.Text, "'", "''") & "'"
         CNmain.RunSql(str)
+        edit_flag = False
 
         ' Setting the text raises TextChanged, which reloads the grids under the all-stores
         ' scheme.
