@@ -111,6 +111,7 @@ Public Class frmset_hyxcx
 
             MessageBox.Show("保存完成!")
         Catch ex As Exception
+            Prompt_Proc_Close()
             MessageBox.Show("保存失败!" & ex.Message)
         Finally
             Me.Cursor = Cursors.Default
