@@ -188,6 +188,7 @@ Public Class frmset_hyxcx_chat
         Catch ex As Exception
             MessageBox.Show("装入客户列表失败!" & vbCrLf & ex.Message)
         Finally
+            If dr_hy IsNot Nothing Then dr_hy.Close()
             GetInfoing_flag = False
         End Try
     End Sub
@@ -259,8 +260,10 @@ Public Class frmset_hyxcx_chat
         If recnum = 0 Then '返回没有数据
             For Each row As DataGridViewRow In DGVkhlist.Rows
                 row.Cells("新消息数").Value = DBNull.Value
-                row.Cells("max_id").Value = 0
-                row.Cells("min_id").Value = 0
+                If row.Cells("会员卡号").Value.ToString <> lbcur_hykh.Text Then
+                    row.Cells("max_id").Value = 0
+                    row.Cells("min_id").Value = 0
+                End If
             Next
             Exit Sub
         End If
@@ -426,6 +429,7 @@ Public Class frmset_hyxcx_chat
                     Dim ret_img As Image = Nothing
                     Dim ret_local_picfn As String = ""
                     Call look_server_pic(dat_msgcontent, ret_img, ret_local_picfn)
+                    If ret_img IsNot Nothing Then ret_img.Dispose()
                     dat_msgcontent = ret_local_picfn
                 Else
                     dat_msgcontent = OC_Str_Rules_BZ_to_char(dat_msgcontent)
@@ -457,7 +461,9 @@ Public Class frmset_hyxcx_chat
     End Sub
 
     Private Sub disp_info()
-        pantalk.Controls.Clear()
+        Do While pantalk.Controls.Count > 0
+            pantalk.Controls(0).Dispose()
+        Loop
         For i As Integer = 0 To infoNum
             Select Case dispinfo(i).msgtype
                 Case "text"
@@ -550,7 +556,13 @@ Public Class frmset_hyxcx_chat
                 ret_local_picfn = local_picfn
             End If
 
-            ret_img = Image.FromStream(System.Net.WebRequest.Create(ret_local_picfn).GetResponse.GetResponseStream)
+            Using picresp As System.Net.WebResponse = System.Net.WebRequest.Create(ret_local_picfn).GetResponse
+                Using picstream As System.IO.Stream = picresp.GetResponseStream
+                    Using tmpimg As Image = Image.FromStream(picstream)
+                        ret_img = New Bitmap(tmpimg)
+                    End Using
+                End Using
+            End Using
             If ret_local_picfn = "" Then Return False
             Return True
         Catch ex As Exception
@@ -732,7 +744,7 @@ Public Class frmset_hyxcx_chat
     End Sub
 
     Private Sub pantalk_Paint(sender As Object, e As PaintEventArgs) Handles pantalk.Paint
-        pantalk.Focus()
+        If Not txtinput.Focused Then pantalk.Focus()
     End Sub
 
     Private Sub Buttonspend_Click(sender As Object, e As EventArgs) Handles Buttonspend.Click
@@ -779,7 +791,7 @@ Public Class frmset_hyxcx_chat
             win.Dispose()
 
         Catch ex As Exception
-
+            MessageBox.Show("消息发送失败!" & vbCrLf & ex.Message)
         End Try
     End Sub
 End Class
