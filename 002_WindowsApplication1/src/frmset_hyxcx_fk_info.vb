@@ -78,7 +78,8 @@ Public Class frmset_hyxcx_fk_info
 
                 DialogResult = Windows.Forms.DialogResult.OK
                 Close()
-
+            Else
+                Prompt_Proc_Close()
             End If
 
         Catch ex As Exception
