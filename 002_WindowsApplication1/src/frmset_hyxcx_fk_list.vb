@@ -104,6 +104,7 @@ Public Class frmset_hyxcx_fk_list
             If openf.ShowDialog = Windows.Forms.DialogResult.OK Then
                 load_feedback_list()
             End If
+            openf.Dispose()
 
         End If
     End Sub
@@ -147,7 +148,11 @@ Public Class frmset_hyxcx_fk_list
         If mdl_wxxcx_hy_para.FeedBack_del(AR_del) = True Then
             Return True
         Else
-            MsgBox("您还没有选中，请点击表格选择")
+            If is_del = True Then
+                load_feedback_list()
+            Else
+                MsgBox("您还没有选中，请点击表格选择")
+            End If
             Return False
         End If
     End Function
