@@ -188,6 +188,7 @@ Public Class frmset_hyxcx_hd_ggxx_info
         If Frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' A first element of 0 is taken as no selection.
             If Frm.Select_SP_2(0) = 0 Then
+                Frm.Dispose()
                 Exit Sub
             End If
             批量增加行(Frm.Select_SP_2)
