@@ -82,6 +82,7 @@ Public Class frmset_hyxcx_hd_ggxx_list
 
 
         CLass_Dgv.OC_Close_DGV_Sort(-1)
+        If chkaloow_zx.Checked Then Call chkaloow_zx_CheckedChanged(chkaloow_zx, EventArgs.Empty)
     End Sub
 
     Private Sub Btnhd_Find_Click(sender As Object, e As EventArgs) Handles Btnhd_Find.Click
@@ -93,6 +94,7 @@ Public Class frmset_hyxcx_hd_ggxx_list
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Call load_hd_ggxx_list()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub Btnhd_chg_Click(sender As Object, e As EventArgs) Handles Btnhd_chg.Click
@@ -113,6 +115,7 @@ Public Class frmset_hyxcx_hd_ggxx_list
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Call load_hd_ggxx_list()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub Btnhd_del_Click(sender As Object, e As EventArgs) Handles Btnhd_del.Click
@@ -155,7 +158,11 @@ Public Class frmset_hyxcx_hd_ggxx_list
         If HY_wxxcx.mdl_wxxcx_hy_para.HD_GGXX_del(hd_bhArr) = True Then
             Return True
         Else
-            MsgBox("您还没有选中，请点击表格选择")
+            If getflag = False Then
+                MsgBox("您还没有选中，请点击表格选择")
+            Else
+                Call load_hd_ggxx_list()
+            End If
             Return False
         End If
     End Function
