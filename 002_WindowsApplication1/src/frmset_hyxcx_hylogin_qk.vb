@@ -192,6 +192,7 @@ Public Class frmset_hyxcx_hylogin_qk
         If Frm Is Nothing Then Exit Sub
         If Frm.IsDisposed = True Then Exit Sub
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub btntalk_Click(sender As Object, e As EventArgs) Handles btntalk.Click
