@@ -416,10 +416,15 @@ Public Class frmset_hyxcx_msgcent_list
         If DGV.Rows.Count = 0 Then
 
         Else
-            ' Row 0 holds the newest message because of the descending sort. Its time becomes the
-            ' start, so only newer messages are fetched. With an empty grid the start is "", as
-            ' after BtnFind.
-            sendtime_start = DGV.Rows(0).Cells("消息时间").Value.ToString
+            ' The descending sort puts the newest message first. The first server message (id not
+            ' -1) gives the start, so only newer messages are fetched. With an empty grid the
+            ' start is "", as after BtnFind.
+            For Each dgr As DataGridViewRow In DGV.Rows
+                If Not dgr.IsNewRow AndAlso Convert.ToString(dgr.Cells("id").Value) <> "-1" Then
+                    sendtime_start = dgr.Cells("消息时间").Value.ToString
+                    Exit For
+                End If
+            Next
         End If
 
         load_data(sendtime_start, sendtime_end)
@@ -530,6 +535,7 @@ Public Class frmset_hyxcx_msgcent_list
         End If
 
         frmset_hyxcx_msgcent_send.ShowDialog()
+        frmset_hyxcx_msgcent_send.Dispose()
 
     End Sub
 
