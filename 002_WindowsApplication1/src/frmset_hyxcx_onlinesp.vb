@@ -541,7 +541,7 @@ Public Class frmset_hyxcx_onlinesp
                 ' factor of 0.75 gives 30.00.
                 NR("零售折后价") = NR("单价") * NR("零售折扣")
 
-                NR("会员折扣") = OC_DbFiledVal_Ret_StrVal(Rd("会员折扣"))
+                NR("会员折扣") = OC_DbFiledVal_Ret_DecimalVal(Rd("会员折扣"))
                 NR("书号") = OC_DbFiledVal_Ret_StrVal(Rd("书号"))
                 NR("类别") = OC_DbFiledVal_Ret_StrVal(Rd("类别"))
 
@@ -701,6 +701,7 @@ Public Class frmset_hyxcx_onlinesp
         If Fm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' A zero first id is taken as an empty selection.
             If Fm.Select_SP_2(0) = 0 Then
+                Fm.Dispose()
                 Exit Sub
             End If
             Call 批量增加行(Fm.Select_SP_2, Nothing)
@@ -870,6 +871,13 @@ Public Class frmset_hyxcx_onlinesp
         ' The checks run before the transaction starts, so a refused save leaves no transaction
         ' open. The bookinfo updates and the seven write_sysinfo_simp_para calls then commit or
         ' roll back together.
+        Dim old_online_all = Hy_wxxcx_online_all
+        Dim old_ckname = Hy_wxxcx_ckname
+        Dim old_kcsl_check = Hy_wxxcx_kcsl_check
+        Dim old_disp_kcbz_get_kcsl = Hy_wxxcx_disp_kcbz_get_kcsl
+        Dim old_disp_kcbz_sp = Hy_wxxcx_disp_kcbz_sp
+        Dim old_disp_kcsl_flag = Hy_wxxcx_disp_kcsl_flag
+        Dim old_disp_lbname = Hy_wxxcx_disp_lbname
         CNmain.BeginTransaction()
 
         Try
@@ -972,6 +980,13 @@ Public Class frmset_hyxcx_onlinesp
             Return True
         Catch ex As Exception
             CNmain.Rollback()
+            Hy_wxxcx_online_all = old_online_all
+            Hy_wxxcx_ckname = old_ckname
+            Hy_wxxcx_kcsl_check = old_kcsl_check
+            Hy_wxxcx_disp_kcbz_get_kcsl = old_disp_kcbz_get_kcsl
+            Hy_wxxcx_disp_kcbz_sp = old_disp_kcbz_sp
+            Hy_wxxcx_disp_kcsl_flag = old_disp_kcsl_flag
+            Hy_wxxcx_disp_lbname = old_disp_lbname
             Call Prompt_Proc_Close()
             MsgBox("保存-微商城_线上商品失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
@@ -1067,7 +1082,7 @@ Public Class frmset_hyxcx_onlinesp
                     ' table.
                     NR("零售折后价") = NR("单价") * NR("零售折扣")
 
-                    NR("会员折扣") = OC_DbFiledVal_Ret_StrVal(Rd("会员折扣"))
+                    NR("会员折扣") = OC_DbFiledVal_Ret_DecimalVal(Rd("会员折扣"))
                     NR("书号") = OC_DbFiledVal_Ret_StrVal(Rd("书号"))
                     NR("类别") = OC_DbFiledVal_Ret_StrVal(Rd("类别"))
 
