@@ -1103,8 +1103,7 @@ LOA_Proc:
 
             FReport.PrintSettings.ShowDialog = False
             If _PrinterName = "" Then
-                Dim _frmprndj As frmprndj
-                _frmprndj = New frmprndj(DGV, LOC_Str_PrnFile_bs, Mdl_全局变量.YwDj_Type.Bs_zsd)
+                Using _frmprndj As New frmprndj(DGV, LOC_Str_PrnFile_bs, Mdl_全局变量.YwDj_Type.Bs_zsd)
                 If _frmprndj.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
 
                 ' The template chosen in the dialog replaces the default one loaded above.
@@ -1112,6 +1111,7 @@ LOA_Proc:
                 FReport.PrintSettings.Printer = _frmprndj.CmbPrinter.Text
                 FReport.PrintSettings.Copies = _frmprndj.NUDcopierNum.Value
                 If _frmprndj.Pre_Flag = True Then FReport.Show(True) : Exit Sub
+                End Using
             Else
                 FReport.PrintSettings.Printer = _PrinterName
             End If
@@ -1191,6 +1191,7 @@ LOA_Proc:
                 If Save_Djbh <> "" Then Call Clear_val(False)
                 Exit Sub
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         Finally
             BtnSave.Enabled = True
@@ -1264,6 +1265,7 @@ LOA_Proc:
 
         Dim LP_SP As New Class_SP
         Dim QueryDs As OleDb.OleDbDataReader = Nothing
+        Dim Committed As Boolean = False
 
         CNmain.BeginTransaction()
         Try
@@ -1337,6 +1339,7 @@ LOA_Proc:
             End If
 
             CNmain.Commit()
+            Committed = True
             Me.Cursor = Cursors.Default
 
             If Djsh_Flag = False Then
@@ -1368,6 +1371,10 @@ LOA_Proc:
             Return Txtdjbh.Text
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Committed Then
+                MsgBox("单据编号:" & Txtdjbh.Text & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+                Return Txtdjbh.Text
+            End If
             CNmain.Rollback()
             MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return ""
@@ -1720,6 +1727,7 @@ Dj_CXZF_Err_Pro:
 
         If (frm Is Nothing OrElse frm.IsDisposed) Then Exit Sub
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 End Class

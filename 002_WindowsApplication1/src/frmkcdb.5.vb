@@ -99,6 +99,7 @@ Partial Public Class frmkcdb
         Sp1 = New Class_SP
 
         Dim OLEReader As OleDb.OleDbDataReader = Nothing
+        Dim Committed As Boolean = False
         CNmain.BeginTransaction()
         Try
             '生成单据编号...........................................................
@@ -213,6 +214,7 @@ Partial Public Class frmkcdb
             ' printing. Those steps run outside the transaction, so they cannot undo the saved
             ' slip.
             CNmain.Commit()
+            Committed = True
             Me.Cursor = Cursors.Default
 
             If Djsh_Flag = False Then
@@ -259,10 +261,14 @@ Partial Public Class frmkcdb
             Return Txtdjbh.Text
 
 ' Failed helper calls jump here, leave the Try, run Finally and reach the rollback after End Try.
-' Thrown exceptions go to Catch instead. Both paths return "".
+' Thrown exceptions go to Catch instead. Both paths return "", unless Commit has already run.
 Save_Table_Error:
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If Committed Then
+                MsgBox("单据编号:" & Txtdjbh.Text & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+                Return Txtdjbh.Text
+            End If
             CNmain.Rollback()
             MsgBox("单据保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return ""
