@@ -263,11 +263,12 @@ Public Class frmkw_gl
         Get_slect_bkid()
         If IsNothing(select_bkid) Then Exit Sub
 
-        Dim frmkw_move As New frmkw_move
+        Using frmkw_move As New frmkw_move
 
         If frmkw_move.ShowDialog = Windows.Forms.DialogResult.OK Then
             class_kw.SP_move_kwmc(select_bkid, frmkw_move.txtkw.Text, frmkw_move.txtnewkw.Text)
         End If
+        End Using
 
     End Sub
 
@@ -288,6 +289,7 @@ Public Class frmkw_gl
         End If
 
         T_frmkw_info.ShowDialog()
+        T_frmkw_info.Dispose()
     End Sub
 
 
