@@ -203,6 +203,7 @@ Partial Public Class FrmDOC
         Dim frm As frmset_sp_auto_creat_spbh = New frmset_sp_auto_creat_spbh
         If frm Is Nothing OrElse frm.IsDisposed Then Exit Sub
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnhistory_pf_more_Click(sender As System.Object, e As System.EventArgs) Handles btnhistory_pf_more.Click

@@ -384,10 +384,11 @@ Public Class frmdjj_find
             MessageBox.Show("请先在表格中查询出代金券!")
             Return 2
         End If
-        Dim F_select As New Frmselect_window
-        F_select.btnall.Text = "所有代金券"
-        F_select.btnselect.Text = "选中的代金券"
-        Return F_select.ShowDialog
+        Using F_select As New Frmselect_window
+            F_select.btnall.Text = "所有代金券"
+            F_select.btnselect.Text = "选中的代金券"
+            Return F_select.ShowDialog
+        End Using
     End Function
 
     Private Sub frmhyxx_find_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

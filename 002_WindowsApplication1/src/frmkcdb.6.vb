@@ -242,6 +242,7 @@ Partial Public Class frmkcdb
         If (StockChg Is Nothing OrElse StockChg.IsDisposed) Then
         Else
             StockChg.ShowDialog()
+            StockChg.Dispose()
         End If
     End Sub
 End Class

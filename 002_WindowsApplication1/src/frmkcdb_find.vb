@@ -809,6 +809,7 @@ Public Class frmkcdb_find
     Private Sub btnprn_mult_Click(sender As System.Object, e As System.EventArgs) Handles btnprn_mult.Click
         Dim Frm As New Frmprndj_mult
         Frm.ShowDialog()
+        Frm.Dispose()
     End Sub
 
     Private Sub btnchgbz_Click(sender As System.Object, e As System.EventArgs) Handles btnchgbz.Click
@@ -819,11 +820,12 @@ Public Class frmkcdb_find
 
         Dim frm As New frminput_chg_bz
         ' If the remark cannot be loaded, the dialog is never shown.
-        If Not frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) Then Exit Sub
+        If Not frm.Load_dj_bz(Select_djbh(0), Cur_Find_DJ_TYPE) Then frm.Dispose() : Exit Sub
 
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             Find_sp("sql")
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub BtnDjsh_Click(sender As System.Object, e As System.EventArgs) Handles BtnDjsh.Click
@@ -837,6 +839,7 @@ Public Class frmkcdb_find
             If Wind.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Find_sp("sql")
             End If
+            Wind.Dispose()
         Else
             MsgBox("您还没有选中单据，请点击表格选择单据")
         End If

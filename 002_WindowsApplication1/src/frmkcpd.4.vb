@@ -107,7 +107,7 @@ Partial Public Class frmkcpd
         Chg_SL()
     End Sub
     Private Sub Chg_SL()
-        Dim Frm As New Frminput_Chg_SL(YwDj_Type.Pd_zsd)
+        Using Frm As New Frminput_Chg_SL(YwDj_Type.Pd_zsd)
         If Frm Is Nothing OrElse Frm.IsDisposed Then
             Exit Sub
         End If
@@ -179,6 +179,7 @@ Partial Public Class frmkcpd
             JE_Row_Chg(3, Dr, SoumySl, SouMY, souSy)
         Next
         MessageBox.Show("已对 " & (Rows_SelNum.GetUpperBound(0) + 1) & " 行的商品做了数量修改。", "操作完成", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
     End Sub
 
     Private Sub DGV_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGV.CellMouseClick

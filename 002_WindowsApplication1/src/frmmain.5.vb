@@ -161,6 +161,7 @@ Partial Public Class frmmain
         If frmset_prn Is Nothing OrElse frmset_prn.IsDisposed Then Exit Sub
 
         frmset_prn.ShowDialog()
+        frmset_prn.Dispose()
     End Sub
 
     Private Sub 打印商品标签ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 打印商品标签ToolStripMenuItem.Click, 打印商品标签ToolStripMenuItem1.Click

@@ -327,10 +327,11 @@ Partial Public Class frmqt
                 Return False
             End If
             If OC_Check_Ygqx("单品折扣", False, "") = False Then
-                Dim mention As New frmenter("单品折扣")
-                If mention.ShowDialog() <> DialogResult.OK Then
-                    Return False
-                End If
+                Using mention As New frmenter("单品折扣")
+                    If mention.ShowDialog() <> DialogResult.OK Then
+                        Return False
+                    End If
+                End Using
             End If
 
             ' The floor price is the unit price times 最低零售折扣. For example, 50 × 0.8 gives a floor

@@ -149,7 +149,9 @@ Public Class frmreport_xsrbb
         f.FormBorderStyle = FormBorderStyle.None
         f.Dock = DockStyle.Fill
         f.TopLevel = False
+        Dim olds(Tb.Controls.Count - 1) As Control : Tb.Controls.CopyTo(olds, 0)
         Tb.Controls.Clear()
+        For Each old As Control In olds : old.Dispose() : Next
         Tb.Controls.Add(f)
         f.Show()
     End Sub

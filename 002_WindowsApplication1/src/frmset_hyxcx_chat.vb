@@ -221,7 +221,9 @@ Public Class frmset_hyxcx_chat
 
         dispinfo = Nothing : infoNum = -1
         lbcur_hykh.Text = hykh
-        pantalk.Controls.Clear()
+        Do While pantalk.Controls.Count > 0
+            pantalk.Controls(0).Dispose()
+        Loop
 
         update_dgv_max_min_id_init(hykh)
 

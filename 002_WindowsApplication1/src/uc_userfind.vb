@@ -33,7 +33,9 @@ Public Class uc_userfind
             ' is looked up in the local download folder first and fetched through the hidden
             ' UC_imglist1 only when missing.
             If picfn.Substring(0, 4).ToUpper = "http".ToUpper Then
-                pic.Image = Image.FromStream(System.Net.WebRequest.Create(picfn).GetResponse().GetResponseStream())
+                Using resp = System.Net.WebRequest.Create(picfn).GetResponse(), img = Image.FromStream(resp.GetResponseStream())
+                    pic.Image = New Bitmap(img)
+                End Using
             Else
                 Dim f_down As String = LOA_Str_IMGlist_Down_local_save_path & picfn
                 Dim file_arr_fn As String = ""

@@ -37,6 +37,7 @@ Module DgvSelect
         sel_row_frm.btnall.Text = "所有" & prompt_text
         sel_row_frm.btnselect.Text = "选中的" & prompt_text
         Dim sel_flag As Integer = sel_row_frm.ShowDialog
+        sel_row_frm.Dispose()
 
         ' DialogResult values: Cancel (2) aborts. OK (1), below, keeps every row. Any other result
         ' keeps only ticked rows.
