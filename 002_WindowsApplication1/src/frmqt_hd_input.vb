@@ -387,12 +387,15 @@ Public Class frmqt_hd_input
             HD.Stop_Flag = chkstop.Checked
             ' Delete under the old name first, then add, so an edited name replaces the old
             ' record.
+            Dim OldHd() As _HD_MJZK = Nothing
             If Cur_HDName <> "" Then
+                OldHd = HD_MJZK_Read_ALL(Cur_HDName, "", False, True)
                 If Del_hdmc(Cur_HDName) = False Then
                     Return False
                 End If
             End If
             If HD_MJZK_Add(HD) = False Then
+                If IsNothing(OldHd) = False AndAlso OldHd.Length > 0 Then HD_MJZK_Add(OldHd(0))
                 Return False
             End If
 
@@ -567,12 +570,15 @@ Public Class frmqt_hd_input
             HD.Stop_Flag = chkstop.Checked
             ' Delete under the old name first, then add, so an edited name replaces the old
             ' record.
+            Dim OldHd() As _HD_GSPZSP = Nothing
             If Cur_HDName <> "" Then
+                OldHd = HD_GSPZSP_Read_ALL(Cur_HDName, "", "", False, True)
                 If Del_hdmc(Cur_HDName) = False Then
                     Return False
                 End If
             End If
             If HD_GSPZSP_Add(HD) = False Then
+                If IsNothing(OldHd) = False AndAlso OldHd.Length > 0 Then HD_GSPZSP_Add(OldHd(0))
                 Return False
             End If
             Return True

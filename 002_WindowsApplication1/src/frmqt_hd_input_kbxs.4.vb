@@ -137,10 +137,13 @@ Partial Public Class frmqt_hd_input_kbxs
                 NewHD.HDspzk(i) = CDec(DGV.Rows(i).Cells("折扣").Value)
             Next
             '删除旧活动
+            Dim OldHD() As MyHD.Mdl_零售活动._HD_KBXS = Nothing
             If Cur_HDName <> "" Then
+                OldHD = MyHD.Mdl_零售活动.HD_KBXS_Read_ALL(Cur_HDName, "", "", False, True)
                 If Not MyHD.Mdl_零售活动.Del_hdmc(Cur_HDName) Then Return False
             End If
             If Not MyHD.Mdl_零售活动.HD_KBXS_Add(NewHD) Then
+                If Not IsNothing(OldHD) AndAlso OldHD.Length > 0 Then MyHD.Mdl_零售活动.HD_KBXS_Add(OldHD(0))
                 Return False
             End If
             Return True
@@ -181,10 +184,13 @@ Partial Public Class frmqt_hd_input_kbxs
                 NewHD.HDspzk(i) = CDec(DGV.Rows(i).Cells("折扣").Value)
             Next
             '删除旧活动
+            Dim OldHD() As MyHD.Mdl_零售活动._HD_GDZHXS = Nothing
             If Cur_HDName <> "" Then
+                OldHD = MyHD.Mdl_零售活动.HD_GDZHXS_Read_ALL(Cur_HDName, "", False, True)
                 If Not MyHD.Mdl_零售活动.Del_hdmc(Cur_HDName) Then Return False
             End If
             If Not MyHD.Mdl_零售活动.HD_GDZHXS_Add(NewHD) Then
+                If Not IsNothing(OldHD) AndAlso OldHD.Length > 0 Then MyHD.Mdl_零售活动.HD_GDZHXS_Add(OldHD(0))
                 Return False
             End If
             Return True
@@ -252,10 +258,13 @@ Partial Public Class frmqt_hd_input_kbxs
                 NewHD.HDspzk(i) = OC_DbFiledVal_Ret_DecimalVal(DGV.Rows(i).Cells("折扣").Value)
             Next
             '删除旧活动
+            Dim OldHD() As MyHD.Mdl_零售活动._HD_RXSPZH = Nothing
             If Cur_HDName <> "" Then
+                OldHD = MyHD.Mdl_零售活动.HD_RXSPZH_Read_ALL(Cur_HDName, "", "", False, True)
                 If Not MyHD.Mdl_零售活动.Del_hdmc(Cur_HDName) Then Return False
             End If
             If Not MyHD.Mdl_零售活动.HD_RXSPZH_Add(NewHD) Then
+                If Not IsNothing(OldHD) AndAlso OldHD.Length > 0 Then MyHD.Mdl_零售活动.HD_RXSPZH_Add(OldHD(0))
                 Return False
             End If
             Return True
@@ -321,10 +330,13 @@ Partial Public Class frmqt_hd_input_kbxs
 
 
             '删除旧活动
+            Dim OldHD() As MyHD.Mdl_零售活动._HD_DPZK = Nothing
             If Cur_HDName <> "" Then
+                OldHD = MyHD.Mdl_零售活动.HD_DPZK_Read_ALL(Cur_HDName, "", "", False, True, True)
                 If Not MyHD.Mdl_零售活动.Del_hdmc(Cur_HDName) Then Return False
             End If
             If Not MyHD.Mdl_零售活动.HD_DPZK_Add(NewHD) Then
+                If Not IsNothing(OldHD) AndAlso OldHD.Length > 0 Then MyHD.Mdl_零售活动.HD_DPZK_Add(OldHD(0))
                 Return False
             End If
             Return True
