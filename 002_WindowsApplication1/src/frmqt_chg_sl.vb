@@ -35,7 +35,13 @@ Public Class frmqt_chg_sl
       Exit Sub
     End If
 
-    Dim Lsng_Sl As Decimal = CDec(txtsl.Text)
+    Dim Lsng_Sl As Decimal
+    Try
+      Lsng_Sl = CDec(txtsl.Text)
+    Catch ex As OverflowException
+      MessageBox.Show("您录入的数值过大！")
+      Exit Sub
+    End Try
     If Lsng_Sl > OC_Max_Val Then
       MessageBox.Show("您录入的数值过大！")
       Exit Sub
