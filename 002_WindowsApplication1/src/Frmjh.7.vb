@@ -16,14 +16,6 @@ Partial Public Class Frmjh
         If MsgBox("您确认要对单据:" & djbh & " 进行作废吗？", MsgBoxStyle.YesNo) = vbNo Then Return False
 
 
-        '检测该单的库存
-        If Cur_Dj_Type <> YwDj_Type.jh_cjtzd Then
-            ' This runs before the transaction, using Cur_Dj_Type as the form already holds it.
-            ' The record's own 业务类型 replaces it only after the receipt row is read.
-            If Not Check_kc(djbh, "作废") Then Return False
-        End If
-
-
         Dim OleDbDr As OleDbDataReader = Nothing
         Dim SP_Mdl As New Class_SP
 
@@ -42,8 +34,8 @@ Partial Public Class Frmjh
 
         Me.Cursor = Cursors.WaitCursor '设置为等待形状光标 
 
-        ' The confirmation and the stock check happen outside the transaction, so returns before
-        ' this point need no rollback.
+        ' The confirmation happens outside the transaction, so returns before this point need no
+        ' rollback.
         CNmain.BeginTransaction()
 
         Try
@@ -81,6 +73,10 @@ Partial Public Class Frmjh
             djck = zbDt.Rows(0)("仓库")
             GYS_BH = zbDt.Rows(0)("供应商编号")
             Cur_Dj_Type = zbDt.Rows(0)("业务类型")
+            '检测该单的库存
+            If Cur_Dj_Type <> YwDj_Type.jh_cjtzd Then
+                If Not Check_kc(djbh, "作废") Then Exit Try
+            End If
             Dim Dec_He_SYJE As Decimal = OC_DbFiledVal_Ret_DecimalVal(zbDt.Rows(0)("合计实洋"))
             Dim Dec_YFkje As Decimal = OC_DbFiledVal_Ret_DecimalVal(zbDt.Rows(0)("已付款"))
             Dim Dec_Qlje As Decimal = OC_DbFiledVal_Ret_DecimalVal(zbDt.Rows(0)("去零"))

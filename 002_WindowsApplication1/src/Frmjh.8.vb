@@ -19,13 +19,6 @@ Partial Public Class Frmjh
         If MsgBox("您确认要对单据:" & djbh & " 进行撤消作废吗？", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Return False
 
 
-        ' Only this receipt type skips the stock check. The test reads Cur_Dj_Type as it stands
-        ' before the header is loaded.
-        If Cur_Dj_Type <> YwDj_Type.jh_cjtzd Then
-            If Check_kc(djbh, "撤消作废") = False Then Return False
-        End If
-
-
         '------------------------声明变量部分
 
         Dim RD As System.Data.OleDb.OleDbDataReader = Nothing
@@ -96,6 +89,10 @@ Partial Public Class Frmjh
             ' From here on Cur_Dj_Type holds the receipt's own business type. The detail loop's
             ' branches test this stored value.
             Cur_Dj_Type = DT.Rows(0).Item("业务类型")
+            ' Only this receipt type skips the stock check.
+            If Cur_Dj_Type <> YwDj_Type.jh_cjtzd Then
+                If Check_kc(djbh, "撤消作废") = False Then GoTo Err1
+            End If
             hjzje = OC_DbFiledVal_Ret_DecimalVal(DT.Rows(0).Item("合计实洋"))
             Yfje = OC_DbFiledVal_Ret_DecimalVal(DT.Rows(0).Item("已付款"))
             Qlje = OC_DbFiledVal_Ret_DecimalVal(DT.Rows(0).Item("去零"))

@@ -25,13 +25,6 @@ Partial Public Class frmpf
         Dim SPKC_Change_Sn_Total As Integer = -1
         Dim Sp_Kc_Flag As Boolean = False
 
-        If Cur_Dj_Type <> YwDj_Type.Pf_cjtzd Then
-            If Check_kc(djbh, "作废") = False Then
-                Dj_ZF = False
-                Exit Function
-            End If
-        End If
-
         Dim SDR As OleDb.OleDbDataReader = Nothing
 
         Dim SP As New Class_SP
@@ -89,9 +82,12 @@ Partial Public Class frmpf
                 OljDate = CDate(ds.Rows(0).Item("日期"))
                 khbh = ds.Rows(0).Item("客户编号")
 
-                ' From here the stored business type decides the receipt's DjType and the
-                ' stock-restore branch below.
+                ' From here the stored business type decides the stock check, the receipt's
+                ' DjType and the stock-restore branch below.
                 Cur_Dj_Type = ds.Rows(0).Item("业务类型")
+                If Cur_Dj_Type <> YwDj_Type.Pf_cjtzd Then
+                    If Check_kc(djbh, "作废") = False Then GoTo err1
+                End If
 
                 If SP.kcdtb_del(djbh, YwDj_Type.Pf_zsd) = False Then GoTo err1
 
