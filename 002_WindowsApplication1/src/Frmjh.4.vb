@@ -126,15 +126,15 @@ Partial Public Class Frmjh
             Sql &= " as dj left join bookinfo on dj.bkid=bookinfo.bkid "
             Sql &= " where dj.单据编号 = '" & Replace(Djbh, "'", "''") & "'  "
             Cr_flag = False
-            ' An empty warehouse or "所有仓库" skips the stock join. Otherwise the filter on ck.仓库
-            ' keeps only lines that have a stock row in that warehouse.
+            ' An empty warehouse or "所有仓库" skips the stock join. Otherwise a line without a stock
+            ' row in that warehouse is kept with an empty stock.
             If cmbck.Text <> "" And cmbck.Text <> "所有仓库" Then
                 Cr_flag = True
-                Sql = "select dj.* , ck.数量 as 当前仓库库存 from (" & Sql & ") as dj left join book仓库 as ck on  dj.bkid=ck.bkid " & " where  ck.仓库='" & Replace(cmbck.Text, "'", "''") & "'"
+                Sql = "select dj.* , ck.数量 as 当前仓库库存 from (" & Sql & ") as dj left join (select bkid, 数量 from book仓库 where 仓库='" & Replace(cmbck.Text, "'", "''") & "') as ck on  dj.bkid=ck.bkid "
             Else
             End If
-            ' Ordering by the line id keeps the lines in entry order.
-            Sql &= " order by dj.djid"
+            ' Ordering by the line id (djid once wrapped) keeps the lines in entry order.
+            Sql &= IIf(Cr_flag, " order by dj.djid", " order by dj.id")
             If IsNothing(Dtl_Reader) = False Then Dtl_Reader.Close()
             CNmain.RunSql(Sql, Dtl_Reader)
             Do While Dtl_Reader.Read = True
@@ -317,13 +317,13 @@ Partial Public Class Frmjh
                 Sql &= " as dj left join bookinfo on dj.bkid=bookinfo.bkid "
                 Sql &= " where dj.单据编号 = '" & Replace(Djbh(i), "'", "''") & "'  "
                 gyspp_f = False
-                ' The first document's warehouse filters the lines of every merged document.
+                ' The first document's warehouse gives the stock of the lines of every merged document.
                 If cmbck.Text <> "" And cmbck.Text <> "所有仓库" Then
                     gyspp_f = True
-                    Sql = "select dj.* , ck.数量 as 当前仓库库存 from (" & Sql & ") as dj left join book仓库 as ck on  dj.bkid=ck.bkid " & " where  ck.仓库='" & Replace(cmbck.Text, "'", "''") & "'"
+                    Sql = "select dj.* , ck.数量 as 当前仓库库存 from (" & Sql & ") as dj left join (select bkid, 数量 from book仓库 where 仓库='" & Replace(cmbck.Text, "'", "''") & "') as ck on  dj.bkid=ck.bkid "
                 Else
                 End If
-                Sql &= " order by dj.djid"
+                Sql &= IIf(gyspp_f, " order by dj.djid", " order by dj.id")
                 If IsNothing(Dtl_Reader) = False Then Dtl_Reader.Close()
                 CNmain.RunSql(Sql, Dtl_Reader)
                 Do While Dtl_Reader.Read = True
