@@ -267,8 +267,8 @@ Public Class frmsk
         Dim Sumcol As String
         Dim SumColFldArr() As String
         Dim dr As OleDb.OleDbDataReader
-        Cur_khbh = Uc_kh1.GetBh
-        If Cur_khbh = "" Then
+        Dim Ydd_khbh As String = Uc_kh1.GetBh
+        If Ydd_khbh = "" Then
             MsgBox("请先选择客户！")
             Exit Sub
         End If
