@@ -139,14 +139,14 @@ Public Class frmsk_ys
     Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
         Try
             ' This is a re-entry guard against posting twice. Exceptions from save_dj are
-            ' swallowed here, and Finally always re-enables the button.
+            ' shown here, and Finally always re-enables the button.
             If BtnSave.Enabled = False Then
                 Exit Sub
             End If
             BtnSave.Enabled = False
             save_dj()
         Catch ex As Exception
-
+            MsgBox("单据保存操作失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             BtnSave.Enabled = True
         End Try
@@ -264,17 +264,21 @@ Public Class frmsk_ys
             End If
 
             CNmain.Commit()
-            ' The pending mini-program document is deleted only after Commit. If the save rolls
-            ' back, it stays available for another attempt.
-            If wxxcx_in_djbh <> "" Then
-                Wxxcx.MDL_wxxcx.deldj(wxxcx_in_djbh)
-            End If
-            MsgBox("单据保存操作成功！")
-            ' Printing must happen before Clear_val, because Prn_Dj reads the customer, amount and
-            ' number straight from the form fields.
-            If MsgBox("您现在要打印当前单据吗？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                Prn_Dj()
-            End If
+            Try
+                ' The pending mini-program document is deleted only after Commit. If the save rolls
+                ' back, it stays available for another attempt.
+                If wxxcx_in_djbh <> "" Then
+                    Wxxcx.MDL_wxxcx.deldj(wxxcx_in_djbh)
+                End If
+                MsgBox("单据保存操作成功！")
+                ' Printing must happen before Clear_val, because Prn_Dj reads the customer, amount and
+                ' number straight from the form fields.
+                If MsgBox("您现在要打印当前单据吗？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    Prn_Dj()
+                End If
+            Catch ex As Exception
+                MsgBox("单据已保存，但后续操作失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+            End Try
             Clear_val()
             save_dj = True
         Catch ex As Exception
