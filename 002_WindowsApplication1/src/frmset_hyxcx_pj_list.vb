@@ -136,7 +136,11 @@ Public Class frmset_hyxcx_pj_list
         If KhPj_del(Ret_arr) = True Then
             Return True
         Else
-            MsgBox("您还没有选中，请点击表格选择")
+            If Used Then
+                load_list()
+            Else
+                MsgBox("您还没有选中，请点击表格选择")
+            End If
             Return False
         End If
     End Function

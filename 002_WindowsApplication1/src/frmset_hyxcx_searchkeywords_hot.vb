@@ -101,7 +101,11 @@ Public Class frmset_hyxcx_searchkeywords_hot
         If HY_wxxcx.mdl_wxxcx_hy_para.searchkeywords_hot_del(gjz) = True Then
             Return True
         Else
-            MsgBox("您还没有选中，请点击表格选择")
+            If have_sel Then
+                load_list()
+            Else
+                MsgBox("您还没有选中，请点击表格选择")
+            End If
             Return False
         End If
 

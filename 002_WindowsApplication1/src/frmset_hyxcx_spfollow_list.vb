@@ -85,7 +85,11 @@ Public Class frmset_hyxcx_spfollow_list
         If HY_wxxcx.mdl_wxxcx_hy_para.KhSpFollow_del(fil) Then
             Return True
         Else
-            MsgBox("您还没有选中，请点击表格选择")
+            If y Then
+                load_list()
+            Else
+                MsgBox("您还没有选中，请点击表格选择")
+            End If
             Return False
         End If
     End Function

@@ -98,7 +98,11 @@ Public Class frmset_hyxcx_visit_list
         If HY_wxxcx.mdl_wxxcx_hy_para.KhVisit_del(idarr) = True Then
             Return True
         Else
-            MsgBox("您还没有选中，请点击表格选择")
+            If tf Then
+                load_list()
+            Else
+                MsgBox("您还没有选中，请点击表格选择")
+            End If
             Return False
         End If
 

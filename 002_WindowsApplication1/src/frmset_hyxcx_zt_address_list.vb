@@ -152,7 +152,11 @@ Public Class frmset_hyxcx_zt_address_list
         If mdl_wxxcx_hy_para.Zt_address_del(arr_string) Then
             Return True
         Else
-            MsgBox("您还没有选中，请点击表格选择")
+            If _find Then
+                load_list()
+            Else
+                MsgBox("您还没有选中，请点击表格选择")
+            End If
             Return False
         End If
 
