@@ -196,7 +196,7 @@ Module Mdl_业务单据表格
         Else
             DR("单价") = OC_DbFiledVal_Ret_DecimalVal(SQLrd("单价"))
             DR("零售折扣") = OC_DbFiledVal_Ret_DecimalVal(SQLrd("零售折扣"))
-            DR("会员折扣") = OC_DbFiledVal_Ret_StrVal(SQLrd("会员折扣"))
+            DR("会员折扣") = OC_DbFiledVal_Ret_DecimalVal(SQLrd("会员折扣"))
         End If
         DR("批发折扣1") = OC_DbFiledVal_Ret_DecimalVal(SQLrd("批发折扣1"))
         DR("批发折扣2") = OC_DbFiledVal_Ret_DecimalVal(SQLrd("批发折扣2"))

@@ -212,7 +212,7 @@ Public Class frmset_hyxcx_ptsp
             dr("包邮") = True
 
             dr("零售折扣") = OC_DbFiledVal_Ret_DecimalVal(myreader("零售折扣"))
-            dr("会员折扣") = OC_DbFiledVal_Ret_StrVal(myreader("会员折扣"))
+            dr("会员折扣") = OC_DbFiledVal_Ret_DecimalVal(myreader("会员折扣"))
             dr("书号") = OC_DbFiledVal_Ret_StrVal(myreader("书号"))
             dr("类别") = OC_DbFiledVal_Ret_StrVal(myreader("类别"))
             dr("出版社") = OC_DbFiledVal_Ret_StrVal(myreader("出版社"))
@@ -511,7 +511,7 @@ Public Class frmset_hyxcx_ptsp
 
 
                 Dr_new("零售折扣") = OC_DbFiledVal_Ret_DecimalVal(Dr("零售折扣"))
-                Dr_new("会员折扣") = OC_DbFiledVal_Ret_StrVal(Dr("会员折扣"))
+                Dr_new("会员折扣") = OC_DbFiledVal_Ret_DecimalVal(Dr("会员折扣"))
                 Dr_new("书号") = OC_DbFiledVal_Ret_StrVal(Dr("书号"))
                 Dr_new("类别") = OC_DbFiledVal_Ret_StrVal(Dr("类别"))
                 Dr_new("出版社") = OC_DbFiledVal_Ret_StrVal(Dr("出版社"))
