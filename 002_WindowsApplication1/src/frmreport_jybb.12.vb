@@ -61,11 +61,13 @@ Partial Public Class frmreport_jybb
 
             End If
 
-            ' The ByRef results are written only after both queries succeed. After an error the
-            ' caller's values stay as they were.
+            ' The ByRef results are written after both queries succeed. After an error they are
+            ' set to 0.
             RetJe = TmpJE
             RetMl = TmpMLJE
         Catch ex As Exception
+            RetJe = 0
+            RetMl = 0
             MsgBox("统计销售金额,毛利出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             If Not IsNothing(dr) Then dr.Close()

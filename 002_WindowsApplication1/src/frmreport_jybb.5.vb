@@ -147,8 +147,6 @@ Partial Public Class frmreport_jybb
                             sum_rkje = dr_bd("hj")
                         ' The grouped hj for this type is not used. The total is re-queried and
                         ' split by 备注 into points-conversion top-ups and all other top-ups.
-                        ' Records whose 备注 is NULL satisfy neither = nor <>, so they land in
-                        ' neither column.
                         Case YwDj_Type.Hycz '会员充值
 
                             ls_sql = "select  sum([金额]) as [hj]  from [出入金记录] " & _
@@ -170,7 +168,7 @@ Partial Public Class frmreport_jybb
                             ls_sql += " and [门店名称]='" & Replace(dr("门店名称").ToString(), "'", "''") & "'"
                             ls_sql += " and [单据类型]='" & YwDj_Type.Hycz & "'"
                             '备注 <>  积分换算充值金额
-                            ls_sql += " and [备注] <> '积分换算充值金额'"
+                            ls_sql += " and ([备注] <> '积分换算充值金额' or [备注] is null)"
                             If Not IsNothing(dr_jyjl) Then
                                 dr_jyjl.Close()
                             End If

@@ -240,7 +240,7 @@ Partial Public Class frmreport_jybb
                     CNmain.RunSql(DJ_Str, YwRecord_Hz)
                     While YwRecord_Hz.Read()
 
-                        ljxse = YwRecord_Hz("hj")
+                        ljxse = OC_DbFiledVal_Ret_DecimalVal(YwRecord_Hz("hj"))
 
 
 
@@ -258,7 +258,7 @@ Partial Public Class frmreport_jybb
                         ' Option Compare Text makes this match ignore case. A method with no
                         ' matching entry in SysVal_Jsfs_name is left out of the grand totals by
                         ' method.
-                        If SysVal_Jsfs_name(i) = YwRecord_JsFS("结算方式") Then
+                        If SysVal_Jsfs_name(i) = YwRecord_JsFS("结算方式").ToString() Then
                             All_Jsfs_Total(i) += ljxse - tje
 
                         End If
@@ -270,7 +270,7 @@ Partial Public Class frmreport_jybb
                     ' "会员卡" amounts are left out of the received amount for this store and of
                     ' All_ljxse. Any occurrence sets SjsrFlag, so the *实收金额* row appears only for
                     ' stores that used it.
-                    If YwRecord_JsFS("结算方式") <> "会员卡" Then
+                    If YwRecord_JsFS("结算方式").ToString() <> "会员卡" Then
                         SjsrHj += ljxse
                         All_ljxse += ljxse
                     Else

@@ -163,7 +163,7 @@ Partial Public Class frmreport_jybb
                     ' SysVal_Jsfs_name. Other methods still get a store breakdown row but appear
                     ' in no total. Option Compare Text makes the name match case-insensitive.
                     For i As Integer = 0 To Mdl_填充.SysVal_Jsfs_name.GetUpperBound(0)
-                        If Mdl_填充.SysVal_Jsfs_name(i) = rd2.Item("结算方式") Then
+                        If Mdl_填充.SysVal_Jsfs_name(i) = rd2.Item("结算方式").ToString Then
                             xs_jsfs_total(i) += xssr
                             th_jsfs_total(i) += thje
                             ' Here the per-method total is sales minus returns, e.g. 500 - 50 =
