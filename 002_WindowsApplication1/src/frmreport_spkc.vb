@@ -407,7 +407,7 @@ Public Class frmreport_spkc
             Exit Sub
         End If
         Dim YWdate As New Class_SP
-        YWdate.OPEN_window_SP_Look(DGV.Rows(DGV.CurrentRow.Index).Cells("bkid").Value.ToString)
+        YWdate.OPEN_window_SP_Look(OC_DbFiledVal_Ret_LongVal(DGV.Rows(DGV.CurrentRow.Index).Cells("bkid").Value))
     End Sub
 
     Private Sub cmbflhz_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbflhz.SelectedValueChanged

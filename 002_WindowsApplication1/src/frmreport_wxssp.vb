@@ -388,7 +388,7 @@ Public Class frmreport_wxssp
                 dgvrow.Cells("供应商").Value = spClass.Get_SpJh_ALLGys_Mc_Jhj_Text(CLng(OC_DbFiledVal_Ret_StrVal(dgvrow.Cells("bkid").Value)))
             Next
         Catch ex As Exception
-
+            MsgBox("报表出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             Me.Cursor = Cursors.Default
         End Try
