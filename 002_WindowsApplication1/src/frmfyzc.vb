@@ -243,6 +243,9 @@ Public Class frmfyzc
 
         Uc_kh1.Fill_Val(False, Nothing)
         Uc_Gys1.Fill_Val(False, Nothing)
+        Optdwtype_gs.Visible = True
+        Optdwtype_gys.Visible = True
+        Optdwtype_kh.Visible = True
         ' Company is the default unit type. Setting it fires the CheckedChanged handler, which
         ' hides the customer and supplier panels.
         Optdwtype_gs.Checked = True

@@ -337,8 +337,7 @@ Public Class frmpf_find
     Private Sub Find_sp_mx(ByVal Find_Type As String, Optional ByVal Outform_in_Sqlstr As String = "")
         Dim Title_Sum_Col As String = "品名"
         Dim Sumcols() As String = {"数量", "码洋", "实洋", "提成金额", "成本金额", _
-                                   "毛利金额", _
-                                   "库存数"}
+                                   "毛利金额"}
         Dim spStr As String = ""
         Dim SQLreader As OleDb.OleDbDataReader = Nothing
         Dim djmx_tab_name As String = ""
