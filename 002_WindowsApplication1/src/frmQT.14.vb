@@ -57,7 +57,7 @@ Partial Public Class frmqt
             If Not IsNothing(DR) Then DR.Close()
             Me.Cursor = Cursors.Default
 
-            FlowLayoutDocSPLBmax.AutoScroll = False
+            FlowLayoutDocSPLBmax.AutoScroll = True
         End Try
     End Sub
     Private Sub Load_MaxLb(ByVal MaxLbmc() As String)
@@ -221,7 +221,7 @@ Partial Public Class frmqt
 
             If Not IsNothing(DR) Then DR.Close()
             Me.Cursor = Cursors.Default
-            FlowLayoutDoc.AutoScroll = False
+            FlowLayoutDoc.AutoScroll = True
         End Try
 
 

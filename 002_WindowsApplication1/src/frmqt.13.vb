@@ -156,6 +156,7 @@ Partial Public Class frmqt
         Dim Frmset_prn_ As New frmset_prn
         If Frmset_prn_ Is Nothing OrElse Frmset_prn_.IsDisposed Then Exit Sub
         Frmset_prn_.ShowDialog()
+        Frmset_prn_.Dispose()
         txtbhtm.Focus()
 
     End Sub
@@ -614,7 +615,7 @@ Partial Public Class frmqt
                 DR.Close()
             End If
             Me.Cursor = System.Windows.Forms.Cursors.Default
-            Me.FlowLayoutDocSPLBmin.AutoScroll = False
+            Me.FlowLayoutDocSPLBmin.AutoScroll = True
         End Try
     End Sub
 
