@@ -785,4 +785,38 @@ Public Class BaseDataTests
                 Assert.Equal("会员积分;微信代金券", Read("select group_concat(结算方式,';') from (select 结算方式 from 出入金记录 order by 金额)"))
             End Sub)
     End Sub
+
+    ''' <summary>
+    ''' 商品查询 > 表格式录入商品: the 库存下限 and 库存上限 typed into a row are saved each in its own
+    ''' column.
+    ''' </summary>
+    <Fact>
+    Public Sub TableInput_StockLimitsAreSavedInTheirOwnColumns()
+        Run(Sub()
+                AddProducts("甲书")
+                Menu("商品查询")
+                Dim f = Opened(Of frmDoc_Find)()
+                Using u As New User()
+                    u.On("frmdoc_table_input", Sub(w)
+                                                   Own(w, "UC_find_windows_sp1").Controls.Find("Txttxm", True).Single().Text = "690000000000"
+                                                   Press(w, "BtnFind")
+                                                   Dim g = Grid(w)
+                                                   Dim row = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) Text_(r.Cells("品名").Value) = "甲书")
+                                                   For Each c In {({"库存下限", "5"}), ({"库存上限", "50"})}
+                                                       g.CurrentCell = row.Cells(c(0))
+                                                       g.BeginEdit(True)
+                                                       g.EditingControl.Text = c(1)
+                                                   Next
+                                                   g.CurrentCell = row.Cells("品名")
+                                                   u.Replies.Enqueue("Yes")
+                                                   Press(w, "BtnSave")
+                                                   w.Close()
+                                               End Sub)
+                    Dim tools = CType(Own(f, "ContextMenuStripTool"), ContextMenuStrip)
+                    tools.Items.OfType(Of ToolStripMenuItem)().First(Function(i) i.Text.Contains("表格式录入商品")).PerformClick()
+                End Using
+                Assert.Equal(5D, CDec(Read("select 库存下限 from bookinfo where 品名='甲书'")))
+                Assert.Equal(50D, CDec(Read("select 库存上限 from bookinfo where 品名='甲书'")))
+            End Sub)
+    End Sub
 End Class

@@ -341,4 +341,92 @@ Public Class MemberJobsTests
         End Try
         Assert.Equal(150D, CDec(ToolForms.ReadOne(MainDb, "select 金额 from IC卡 where 卡号=@p", "00000001")))
     End Sub
+
+    <Fact>
+    Public Sub MemberInformation_ClearedFormAddsTheNewMemberWithoutTheShownMembersValues()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("H001", "张三", 0D, 0D)
+            Exec("update 会员信息 set 累计积分=40,学校='实验小学',年级='三年级',班级='二班' where 会员卡号='H001'")
+            Using u As New User(), d As New Dialogs()
+                d.On("frmhyxx", Sub(w)
+                                    ToolForms.Click(w, "BtnCls")
+                                    ToolForms.Ctl(w, "txthykh").Text = "H002"
+                                    ToolForms.Ctl(w, "txtxm").Text = "李四"
+                                    ToolForms.Click(w, "BtnAdd")
+                                    w.Close()
+                                End Sub)
+                Program002.ClickMenu(f, "会员管理", "会员信息")
+                Dim list = Application.OpenForms.OfType(Of frmhyxx_find)().Single()
+                Try
+                    ToolForms.Click(list, "BtnFind")
+                    Dim g = CType(ToolForms.Ctl(list, "DGV"), DataGridView)
+                    g.CurrentCell = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("会员卡号").Value) = "H001").Cells("会员卡号")
+                    ToolForms.Click(list, "BtnLook")
+                    Assert.Equal({"会员增加成功！"}, u.Messages)
+                Finally
+                    list.Close()
+                End Try
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(0D, CDec(Member("H002", "累计积分")))
+        Assert.Equal({"", "", ""}, {Member("H002", "学校"), Member("H002", "年级"), Member("H002", "班级")})
+    End Sub
+
+    <Fact>
+    Public Sub PointsAdd_DateInAClosedPeriodIsRefused()
+        TestData.ResetDataFiles()
+        Exec("insert into 结帐表_日期 (结帐日期) values ('2024-02-29 23:59:59')")
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("H001", "张三", 0D, 10D)
+            Dim said = RunDialog(f, "增加积分", "frmhyxx_jf_add", Sub(w)
+                                                                 Type(w, "txthykh", "H001")
+                                                                 CType(ToolForms.Ctl(w, "DTPrq"), DateTimePicker).Value = #2/10/2024#
+                                                                 ToolForms.Ctl(w, "txtjf").Text = "5"
+                                                                 ToolForms.Click(w, "btnok")
+                                                             End Sub)
+            Assert.Equal({"当前时间已经结帐，不可以再操作！"}, said)
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(10D, CDec(Member("H001", "积分点数")))
+    End Sub
+
+    <Fact>
+    Public Sub MemberCardNumbers_ReplacementGivingTwoMembersOneNumberChangesOnlyOne()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            AddMember("X1", "张三", 0D, 0D)
+            AddMember("XX1", "李四", 0D, 0D)
+            Using u As New User(), d As New Dialogs()
+                u.Replies.Enqueue("Yes")
+                d.On("Frmselect_window", Sub(w) ToolForms.Click(w, "btnall"))
+                d.On("frmhyxx_chg_hykh", Sub(w)
+                                             CType(ToolForms.Ctl(w, "optall"), RadioButton).Checked = True
+                                             ToolForms.Ctl(w, "txtsoubh").Text = "X"
+                                             ToolForms.Ctl(w, "txtnewbh").Text = ""
+                                             ToolForms.Click(w, "btnchgcpbh_ok")
+                                             w.Close()
+                                         End Sub)
+                Program002.ClickMenu(f, "会员管理", "会员信息")
+                Dim list = Application.OpenForms.OfType(Of frmhyxx_find)().Single()
+                Try
+                    ToolForms.Click(list, "BtnFind")
+                    CType(list.GetType().GetProperty("批量更改会员卡号ToolStripMenuItem", ToolForms.Hidden).GetValue(list), ToolStripMenuItem).PerformClick()
+                    Assert.Equal("将有 1 个会员匹配到会被更改，您确认吗？", u.Messages.First())
+                Finally
+                    list.Close()
+                End Try
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(1L, CLng(ToolForms.ReadOne(MainDb, "select count(*) from 会员信息 where 会员卡号='1'")))
+        Assert.Equal(1L, CLng(ToolForms.ReadOne(MainDb, "select count(*) from 会员信息 where 会员卡号 like 'X%'")))
+    End Sub
 End Class

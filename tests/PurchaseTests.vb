@@ -262,4 +262,70 @@ Public Class PurchaseTests
                     w.Close()
                 End Sub)
     End Sub
+
+    ''' <summary>付款: after 列出单据 for G1, picking G2 and viewing its 待审核单 does not let the listed documents be paid as G2's.</summary>
+    <Fact>
+    Public Sub PaymentRefusesAnotherSupplierAfterPendingView()
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    SystemTests.Exec(Data, "insert into [供应商信息] ([供应商编号],[供应商],[门店名称],[停用]) values ('G2','供应商二','所有门店',0)")
+                    Program002.ClickMenu(f, "采购进货", "付款")
+                    Dim w = Opened(Of frmfk)()
+                    ListAndSettleFirst(w, "cmbgys", "G1")
+                    ToolForms.Ctl(w, "cmbgys").Text = "G2"
+                    u.On("frmDgv", Sub(d) d.Close())
+                    ToolForms.Click(w, "BtnLook_Ydd")
+                    u.Replies.Enqueue("Yes")
+                    ToolForms.Click(w, "BtnSave")
+                    w.Close()
+                    Assert.Contains("您当前选择的供应商与表格中的单据不相符，请重新列出单据 或是 选择单据的供应商！", u.Messages)
+                    Assert.Equal(0D, Num("select count(*) from 付款单 where 单据类型='付款单'"))
+                    Assert.Equal(30D, Num("select 应付款 from 进货总表"))
+                End Sub)
+    End Sub
+
+    ''' <summary>商品补货管理: a listed row whose 单据数量 is still empty is deleted.</summary>
+    <Fact>
+    Public Sub RestockDeletesARowWithoutQuantity()
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    Program002.ClickMenu(f, "采购进货", "商品补货管理")
+                    Dim w = Opened(Of frmjh_bh)()
+                    Dim gys = CType(ToolForms.Ctl(w, "cmbgys"), ComboBox)
+                    gys.SelectedItem = gys.Items.Cast(Of String)().Single(Function(x) x.StartsWith("G1 "))
+                    ToolForms.Ctl(w, "cmbglfs").Text = "同一商品按最后进货关联"
+                    ToolForms.Click(w, "btntj")
+                    Dim grid = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                    grid.Rows(0).Selected = True
+                    u.Replies.Enqueue("Yes")
+                    ToolForms.Click(w, "btnDelrow")
+                    Assert.Equal(0, grid.Rows.Count)
+                    w.Close()
+                End Sub)
+    End Sub
+
+    ''' <summary>查找单据 > 作废, then 撤消作废, of a 采购差价调整单 (it moves no stock) go through with no stock left.</summary>
+    <Fact>
+    Public Sub PriceAdjustmentIsVoidedAndRestoredWithNoStockLeft()
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    Document(f, u, "商品销售", "批发销售", "3")
+                    Document(f, u, "采购进货", "采购差价调整单", "1")
+                    Dim djbh = CStr(ToolForms.ReadOne(Data, "select 单据编号 from 进货总表 where 业务类型='进货差价调整单'"))
+                    Dim find As New Frmjh_Find()
+                    find.Show()
+                    For Each button In {"btndj_zf", "btndj_cxzf"}
+                        ToolForms.Click(find, "BtnFind")
+                        Dim grid = CType(ToolForms.Ctl(find, "DGV"), DataGridView)
+                        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("单据编号").Value.ToString() = djbh).Cells("单据编号")
+                        u.Replies.Enqueue("Yes")
+                        ToolForms.Click(find, button)
+                    Next
+                    find.Close()
+                    Assert.Contains("作废操作成功！", u.Messages)
+                    Assert.Equal("撤消作废操作成功！", u.Messages.Last())
+                    Assert.Equal("有效", ToolForms.ReadOne(Data, "select 作废 from 进货总表 where 单据编号=@p", djbh))
+                    Assert.Equal(0D, Stock())
+                End Sub)
+    End Sub
 End Class

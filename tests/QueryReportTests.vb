@@ -637,4 +637,163 @@ Public Class QueryReportTests
             CloseAll(f)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' F7 经营报表 by store, with a payment to a supplier by a method left empty: the sales-only
+    ''' 小计 is 25 sales + 100 top-up; the full one subtracts the payment (25 + 100 + 50 income - 20
+    ''' expense - 40). The slow sellers leave a date that was never set blank; the trend chart
+    ''' ends on its closing zero point.
+    ''' </summary>
+    <Fact>
+    Public Sub F7_BusinessReportStoreTotalsSlowSellersAndTrendEnd()
+        Dim f = StartWithDocuments()
+        Try
+            Exec("insert into 出入金记录 (单据类型,单据类型_单据编号,结算方式,门店名称,日期,金额,工号,机器编号,会员卡号) values ('付款单','FK2',null,'总店','" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "',-40,'管理员','01','')")
+            Using u As New User()
+                Dim saleOnly As Object = Nothing, subtotal As Object = Nothing, lastSale As Object = Nothing, lastBuy As Object = Nothing, closing As String = Nothing
+                OnWindow(u, "frmreport_jybb", Sub(w)
+                                                  ToolForms.Click(w, "btnzxsp")
+                                                  Dim slow = CType(ToolForms.Ctl(w, "dgvzxsp"), DataGridView)
+                                                  lastSale = Cell(slow, "品名", "滞销测试书", "最后销售时间")
+                                                  lastBuy = Cell(slow, "品名", "报表测试书", "最后进货时间")
+                                                  CType(ToolForms.Ctl(w, "optstorename"), RadioButton).Checked = True
+                                                  Dim g = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                                                  saleOnly = Cell(g, "门店名称", "总店", "小计")
+                                                  CType(ToolForms.Ctl(w, "chkstorename_onlysale"), CheckBox).Checked = False
+                                                  ToolForms.Click(w, "BtnFind")
+                                                  subtotal = Cell(g, "门店名称", "总店", "小计")
+                                                  CType(ToolForms.Ctl(w, "optchart"), RadioButton).Checked = True
+                                                  Dim chart = CType(w.GetType().GetProperty("Chart1", ToolForms.Hidden).GetValue(w), DataVisualization.Charting.Chart)
+                                                  closing = chart.Series(0).Points.Last().Label
+                                              End Sub)
+                PressKey(f, Keys.F7)
+                If Failure IsNot Nothing Then Throw Failure
+                Assert.Empty(u.Messages)
+                Assert.Equal({125D, 115D}, {CDec(saleOnly), CDec(subtotal)})
+                Assert.Equal({"", ""}, {Convert.ToString(lastSale), Convert.ToString(lastBuy)})
+                Assert.Equal("0", closing)
+            End Using
+        Finally
+            CloseAll(f)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 供应商报表 > 往来明细 with a payment record of a type the ledger does not list, and
+    ''' 库存报表 > 库存对比 naming each good's latest supplier.
+    ''' </summary>
+    <Fact>
+    Public Sub SupplierLedgerOtherTypeAndStockCompareSuppliers()
+        Dim f = StartWithDocuments()
+        Try
+            Exec("insert into 付款单 (单据编号,日期,单位类型,单位类型_单位编号,付款金额,从预付款中扣除,去零金额,单据金额,结算方式,单据类型,单据类型_单据编号,工号,门店名称,机器编号,作废) values ('FK2','" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "','供应商','G1',0,0,0,0,'现金','期初建帐','','管理员','总店','01','有效')",
+                 "insert into book进货折扣 (bkid,供应商编号,日期,数量,折扣) values (1,'G1','" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "',10,0.48),(2,'G1','" & Date.Now.AddDays(-402).ToString("yyyy-MM-dd HH:mm:ss") & "',3,0.5)")
+            Using u As New User()
+                Dim w = OpenTab(f, "供应商报表", "往来明细")
+                ToolForms.Ctl(w, "cmbgys").Text = "G1 | 供应商一"
+                Assert.Contains("JH1", Texts(Search(w), "单据编号"))
+                Dim g = Search(OpenTab(f, "库存报表", "库存对比"))
+                Assert.Equal({"供应商一", "供应商一"}, {"报表测试书", "滞销测试书"}.Select(Function(p) Convert.ToString(Cell(g, "品名", p, "供应商"))))
+                Assert.Empty(u.Messages)
+            End Using
+        Finally
+            CloseAll(f)
+        End Try
+    End Sub
+
+    ''' <summary>销售分析ABC over days when only a free gift left the shop.</summary>
+    <Fact>
+    Public Sub SalesAbc_RangeWithOnlyAFreeGift()
+        Dim f = StartWithDocuments()
+        Try
+            Exec("insert into 库存动态表 (bkid,日期,业务,数量,金额,仓库,门店名称,单据编号,成本金额,单价,折扣,折后单价,成本单价,单位名称,单位编号,工号,业务员,提成金额,机器编号) values (2,'" & Date.Now.AddDays(-2).ToString("yyyy-MM-dd HH:mm:ss") & "','零售单',-1,0,'总店仓库','总店','LS2',-10,20,0,0,10,'','','管理员','管理员',0,'01')")
+            Using u As New User()
+                Dim w = OpenTab(f, "销售报表", "销售分析ABC")
+                SetPicker(w, "DTPrq1", Date.Now.AddDays(-3))
+                SetPicker(w, "DTPrq2", Date.Now.AddDays(-1))
+                Dim g = Search(w)
+                Assert.Equal("0.00%", Cell(g, "品名", "滞销测试书", "销售金额占比"))
+                Assert.Empty(u.Messages)
+            End Using
+        Finally
+            CloseAll(f)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' 销售比较 counts a 销售差价调整单 (a wholesale price change: no quantity, an amount) alike by
+    ''' day, month and year.
+    ''' </summary>
+    <Fact>
+    Public Sub SalesComparison_PriceAdjustmentCountsInEveryMode()
+        TestData.ResetDataFiles()
+        SeedDocuments()
+        Exec("insert into 库存动态表 (bkid,日期,业务,数量,金额,仓库,门店名称,单据编号,成本金额,单价,折扣,折后单价,成本单价,单位名称,单位编号,工号,业务员,提成金额,机器编号) values " &
+             "(1,'" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "','销售差价调整单',0,-5,'总店仓库','总店','PF2',0,12.5,1,0,6,'客户一','K1','管理员','管理员',0,'01')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                Dim w = OpenTab(f, "销售报表", "销售比较")
+                ToolForms.Ctl(w, "txttxm").Text = "9787000000011"
+                Dim net As New List(Of Decimal)
+                For Each mode In {"optday", "optmonth", "optyear"}
+                    CType(ToolForms.Ctl(w, mode), RadioButton).Checked = True
+                    net.Add(CDec(Total(Search(w), "销售实洋")))
+                Next
+                Assert.Equal({60D, 60D, 60D}, net)
+                Assert.Empty(u.Messages)
+            End Using
+        Finally
+            CloseAll(f)
+        End Try
+    End Sub
+
+    ''' <summary>商品进销明细: a name two goods share opens the picker; cancelling it runs no report.</summary>
+    <Fact>
+    Public Sub GoodsInOutDetail_CancelledPickRunsNoReport()
+        Dim f = StartWithDocuments()
+        Try
+            Using u As New User()
+                Program002.ClickMenu(f, "查询报表", "综合查询")
+                Dim host = Opened(Of frmreport_zhcx)()
+                Dim tabs = CType(host.GetType().GetProperty("TabControl1", ToolForms.Hidden).GetValue(host), TabControl)
+                tabs.SelectedTab = tabs.TabPages("TabPage_spjxmx")
+                Dim w = CType(tabs.SelectedTab.Controls(0), Form)
+                SetPicker(w, "DTPrq1", Date.Now.AddDays(-403))
+                ToolForms.Ctl(w, "txtspmc").Text = "测试书"
+                OnWindow(u, "frmDoc_Find", Sub(d) d.DialogResult = DialogResult.Cancel)
+                Dim g = Search(w)
+                If Failure IsNot Nothing Then Throw Failure
+                Assert.Equal(0, g.Rows.Count)
+                Assert.Empty(u.Messages)
+            End Using
+        Finally
+            CloseAll(f)
+        End Try
+    End Sub
+
+    ''' <summary>业务员业绩汇总's 图表 offers its 提成金额 and draws it a goods row.</summary>
+    <Fact>
+    Public Sub SalespersonChart_DrawsTheCommission()
+        Dim f = StartWithDocuments()
+        Try
+            Using u As New User()
+                Dim w = OpenTab(f, "业务员报表")
+                Search(w)
+                Dim points As String() = Nothing
+                OnWindow(u, "frmselect_chart_colname", Sub(d)
+                                                            ToolForms.Ctl(d, "cmblb").Text = "提成金额"
+                                                            ToolForms.Click(d, "btnok")
+                                                        End Sub)
+                OnWindow(u, "frmchart", Sub(c)
+                                            Dim chart = CType(c.GetType().GetProperty("Chart1", ToolForms.Hidden).GetValue(c), DataVisualization.Charting.Chart)
+                                            points = chart.Series(0).Points.Take(1).Select(Function(p) p.AxisLabel & "=" & p.Label).ToArray()
+                                        End Sub)
+                ToolForms.Click(w, "btnchart")
+                If Failure IsNot Nothing Then Throw Failure
+                Assert.Equal({"报表测试书=2.75"}, points)
+            End Using
+        Finally
+            CloseAll(f)
+        End Try
+    End Sub
 End Class

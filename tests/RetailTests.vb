@@ -301,4 +301,158 @@ Public Class RetailTests
                       qt.Dispose()
                   End Sub)
     End Sub
+
+    ''' <summary>
+    ''' 改数量 on a purchase-limited goods (限购数量 5) already in the sale: raising 2 to 5 stays within
+    ''' the limit and is taken; the limit counts the row's new quantity once.
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_LimitedGoods_QuantityRaisedToTheLimitIsTaken()
+        WithGoods(Sub(f, u)
+                      Exec("update bookinfo set 限购商品=1,限购数量=5 where bkid=1")
+                      Dim qt = OpenRetail(f)
+                      Scan(qt, "9787000000011", "2")
+                      u.On("frmqt_chg_sl", Sub(w)
+                                               ToolForms.Ctl(w, "txtsl").Text = "5"
+                                               CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                           End Sub)
+                      ToolForms.Click(qt, "btnchgSL")
+                      Assert.DoesNotContain(u.Messages, Function(m) m.StartsWith("此商品是限购的"))
+                      Assert.Equal(5D, CDec(CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows(0).Cells("数量").Value))
+                      Assert.Equal(62.5D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
+                      qt.Dispose()
+                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' 单品折扣 at 0.8, then 改单价 confirmed as offered: the unit price stays 12.50 and the discount
+    ''' is taken once, so the row comes to 10.
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_SingleDiscount_PriceConfirmedAsOfferedKeepsTheAmount()
+        WithGoods(Sub(f, u)
+                      Dim qt = OpenRetail(f)
+                      Scan(qt, "9787000000011")
+                      u.On("frmqt_DPZK", Sub(w)
+                                             CType(ToolForms.Ctl(w, "nudzk"), NumericUpDown).Value = 0.8D
+                                             u.On("frmqt_chg_dj", Sub(d) CType(ToolForms.Ctl(d, "btnok"), Button).PerformClick())
+                                             CType(ToolForms.Ctl(w, "btnchgdj"), Button).PerformClick()
+                                             CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                         End Sub)
+                      ToolForms.Click(qt, "btndpzk")
+                      Dim row = CType(ToolForms.Ctl(qt, "DGV"), DataGridView).Rows(0)
+                      Assert.Equal(12.5D, CDec(row.Cells("单价").Value))
+                      Assert.Equal(10D, CDec(row.Cells("金额").Value))
+                      qt.Dispose()
+                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' 合计抹零 takes 12.50 down to 12 on a goods with commission (提成点数 0.1): the sale saves the
+    ''' commission of the new amount, 1.20.
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_WholeAmountRounded_CommissionFollowsTheNewAmount()
+        WithGoods(Sub(f, u)
+                      Exec("update bookinfo set 提成点数=0.1 where bkid=1")
+                      Dim qt = OpenRetail(f)
+                      Scan(qt, "9787000000011")
+                      u.Replies.Enqueue("Yes")
+                      ToolForms.Click(qt, "btnhjje_del_xsd")
+                      Assert.Equal(12D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
+                      u.Replies.Enqueue("Yes")
+                      PayCash(qt, u, "12")
+                      qt.Dispose()
+                  End Sub)
+        Assert.Equal("1200,120", One("select cast(round(金额*100) as int)||','||cast(round(提成金额*100) as int) from 零售明细表"))
+    End Sub
+
+    ''' <summary>
+    ''' 结算 cancelled in the payment window: nothing is saved, and the offline sales' upload is not
+    ''' left marked busy (a busy mark makes every later upload and download give up).
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_PaymentCancelled_LeavesUploadFree()
+        WithGoods(Sub(f, u)
+                      Dim qt = OpenRetail(f)
+                      Scan(qt, "9787000000011")
+                      u.On("frmqt_jywc", Sub(w)
+                                             Activate(w)
+                                             CType(ToolForms.Ctl(w, "btncancel"), Button).PerformClick()
+                                         End Sub)
+                      CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
+                      Assert.Equal(1, Rows(qt))
+                      Assert.False(CBool(CType(Program002.Member("Cur_OfflineSale_UploadingOR_Downing_Flag"), Reflection.FieldInfo).GetValue(Nothing)))
+                      qt.Dispose()
+                  End Sub)
+        Assert.Equal(0L, One("select count(*) from 零售总表"))
+    End Sub
+    ''' <summary>
+    ''' 零售活动定义: a spend-and-save activity renamed in its edit window to the name another activity
+    ''' holds is refused, and the activity edited stays as it was stored.
+    ''' </summary>
+    <Fact>
+    Public Sub RetailActivity_RenamedToATakenName_KeepsTheActivity()
+        TestData.ResetDataFiles()
+        Program002.WithProgram(Sub(f, u)
+                                   Program002.ClickMenu(f, "基础数据维护", "零售活动定义")
+                                   Dim hd = Application.OpenForms.OfType(Of frmqt_hd)().Single()
+                                   ToolForms.Click(hd, "opthd_mjje")
+                                   For Each a In {({"满百减十", "100", "10"}), ({"满二百减三十", "200", "30"})}
+                                       u.On("frmqt_hd_input", Sub(d)
+                                                                  ToolForms.Ctl(d, "txthdmc").Text = a(0)
+                                                                  ToolForms.Ctl(d, "txtmzje").Text = a(1)
+                                                                  ToolForms.Ctl(d, "txthdje").Text = a(2)
+                                                                  ToolForms.Click(d, "btnsave")
+                                                              End Sub)
+                                       ToolForms.Click(hd, "btnadd")
+                                   Next
+                                   Dim g = CType(ToolForms.Ctl(hd, "DGV"), DataGridView)
+                                   g.CurrentCell = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("活动名称").Value) = "满百减十").Cells("活动名称")
+                                   u.On("frmqt_hd_input", Sub(d)
+                                                              ToolForms.Ctl(d, "txthdmc").Text = "满二百减三十"
+                                                              ToolForms.Click(d, "btnsave")
+                                                              ToolForms.Click(d, "Btnclose")
+                                                          End Sub)
+                                   ToolForms.Click(hd, "btnchg")
+                                   Assert.Contains("此活动名称已经在活动有使用了，不可以再次使用！", u.Messages)
+                               End Sub)
+        Assert.Equal("满二百减三十,200,30;满百减十,100,10", One("select group_concat(活动名称||','||cast(满足金额 as int)||','||cast(活动金额 as int),';') from (select * from 零售活动 order by 活动名称)"))
+    End Sub
+
+    ''' <summary>
+    ''' A member's small change goes to the card (前台零售找零方式_会员消费低于指定金额的找零充值到卡, up to
+    ''' 5.00): the cashier types 30 and then 31 in cash for a 28.00 sale, and the card gets 3.00.
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_MemberChangeToCard_FollowsTheLastAmountTyped()
+        WithGoods(Sub(f, u)
+                      ToolForms.ReadOne(Path.Combine(Application.StartupPath, "bksys.mdb"), "insert into 新系统信息 (参数名,值) values ('前台零售找零方式_会员消费低于指定金额的找零充值到卡','1'),('前台零售找零方式_会员销售_找零金额','5')")
+                      Dim hy As New Class_hy
+                      hy.Hyxx.Hykh = "H001"
+                      hy.Hyxx.Xm = "会员甲"
+                      Assert.True(hy.HY_Add("旧版导入"))
+                      Dim qt = OpenRetail(f)
+                      u.On("frmhyxx_GetHykh", Sub(w)
+                                                  ToolForms.Ctl(w, "txthykh").Text = "H001"
+                                                  CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                              End Sub)
+                      ToolForms.Click(qt, "btnhyk")
+                      Scan(qt, "9787000000011", "2")
+                      Scan(qt, "9787000000028", "1")
+                      Assert.Equal(28D, CDec(ToolForms.Ctl(qt, "txthjje").Text))
+                      u.Replies.Enqueue("Yes")
+                      u.On("frmqt_jywc", Sub(w)
+                                             ToolForms.Ctl(w, "txtje1").Text = "30"
+                                             ToolForms.Ctl(w, "txtje1").Text = "31"
+                                             CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                         End Sub)
+                      CloseChange(u)
+                      CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
+                      Assert.DoesNotContain("找零窗口关不上", u.Messages)
+                      qt.Dispose()
+                  End Sub)
+        Assert.Equal("找零存卡【3.00】", One("select 找零方式 from 零售总表"))
+        Assert.Equal(3D, CDec(One("select 卡内余额 from 会员信息")))
+    End Sub
 End Class

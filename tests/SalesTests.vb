@@ -141,4 +141,26 @@ Public Class SalesTests
                     Assert.Equal(3D, Stock())
                 End Sub)
     End Sub
+
+    ''' <summary>查找单据 > 作废 of a 销售差价调整单 (it moves no stock) goes through with no stock left.</summary>
+    <Fact>
+    Public Sub PriceAdjustmentIsVoidedWithNoStockLeft()
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "3")
+                    Document(f, u, "商品销售", "批发销售", "3")
+                    Document(f, u, "商品销售", "销售差价调整单", "1")
+                    Dim djbh = CStr(ToolForms.ReadOne(Data, "select 单据编号 from 批发总表 where 业务类型='销售差价调整单'"))
+                    Dim find As New frmpf_find()
+                    find.Show()
+                    ToolForms.Click(find, "BtnFind")
+                    Dim grid = CType(ToolForms.Ctl(find, "DGV"), DataGridView)
+                    grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("单据编号").Value.ToString() = djbh).Cells("单据编号")
+                    u.Replies.Enqueue("Yes")
+                    ToolForms.Click(find, "btndj_zf")
+                    find.Close()
+                    Assert.Equal("作废操作成功！", u.Messages.Last())
+                    Assert.Equal("作废", ToolForms.ReadOne(Data, "select 作废 from 批发总表 where 单据编号=@p", djbh))
+                    Assert.Equal(0D, Stock())
+                End Sub)
+    End Sub
 End Class

@@ -419,6 +419,37 @@ Public Class StockTests
         Assert.Equal(4D, CDec(ToolForms.ReadOne(MainDb, "select 总数 from 分发门店仓库的图书 where bkid=2")))
         Assert.Equal(4D, CDec(ToolForms.ReadOne(MainDb, "select 数量 from 分发门店仓库 where bkid=2 and 仓库=@p", "总店仓库")))
     End Sub
+
+    ''' <summary>
+    ''' 调拨单: 书甲 entered twice as new rows and merged (相同商品进行合并) stays one row, so the
+    ''' document saves 书甲 6 once.
+    ''' </summary>
+    <Fact>
+    Public Sub CustomerAllocation_MergedRowsSaveAsOneRow()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Dim f = Program002.StartMain()
+        Try
+            Dim said = SaveDocument(f, "调拨单", "1", "BtnSave", Function(w)
+                                                                ToolForms.Ctl(w, "CmbDrDc").Text = "调出"
+                                                                CType(ToolForms.Ctl(w, "Uc_kh1"), Object).SetBh("K001")
+                                                                InMainWarehouse(w)
+                                                                Dim key = CType(ToolForms.Ctl(w, "UC_input_key1"), Object)
+                                                                key.Set_SampSp_Proc_Mode(3)
+                                                                EnterGoods(w, "9787000000011", "3")
+                                                                EnterGoods(w, "9787000000011", "2")
+                                                                MenuItem(w, "相同商品进行合并ToolStripMenuItem").PerformClick()
+                                                                key.Set_SampSp_Proc_Mode(1)
+                                                                Return w
+                                                            End Function, replies:={"Yes", "Yes"})
+            Assert.Contains(said, Function(m) m.StartsWith("保存操作完成！"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal(0D, Stock())
+        Assert.Equal(1L, ToolForms.ReadOne(MainDb, "select count(*) from 调拨单"))
+        Assert.Equal(-120D, CDec(ToolForms.ReadOne(MainDb, "select 合计码洋 from 调拨单 where bkid=1")))
+    End Sub
 End Class
 
 ''' <summary>

@@ -626,4 +626,26 @@ Public Class SystemTests
             End Try
         End Using
     End Sub
+
+    ''' <summary>
+    ''' 系统设置 > 零售参数设置 with no shortcut keys stored: the page's own default keys are all
+    ''' different, so 保存 passes its check for a key used twice and writes them.
+    ''' </summary>
+    <Fact>
+    Public Sub RetailSettings_DefaultShortcutKeysAreSaved()
+        TestData.ResetDataFiles()
+        Exec(SysMdb, "delete from [零售功能设置]")
+        Dim f = Program002.StartMain()
+        Try
+            Dim page = SettingsPage(Of frmset_LS)(f, "btnls")
+            Using u As New User()
+                ToolForms.Click(page, "Btnsave")
+                Assert.Equal({"保存完成！"}, u.Messages)
+            End Using
+            Opened(Of frmset)().Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("更改会员密码 Ctrl + K", ToolForms.ReadOne(SysMdb, "select 显示文字 from [零售功能设置] where 快捷键='Ctrl + K'"))
+    End Sub
 End Class

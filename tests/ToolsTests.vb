@@ -36,6 +36,31 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' 工具 > 软件异常退出时没保存的单据: two documents left at the same second, of two business
+    ''' types; deleting the one selected keeps the other.
+    ''' </summary>
+    <Fact>
+    Public Sub UnsavedDocuments_DeletingOneKeepsAnotherOfTheSameTime()
+        TestData.ResetDataFiles()
+        SystemTests.Exec(SysMdb, "insert into [临时单据] ([生成日期],[仓库],[数量],[bkid],[业务类型]) values ('2024-03-01 10:00:00','总店仓库',2,1,'批发单'),('2024-03-01 10:00:00','总店仓库',3,2,'采购单')")
+        Dim f = Program002.StartMain()
+        Try
+            Program002.ClickMenu(f, "工具", "软件异常退出时没保存的单据")
+            Dim w = SystemTests.Opened(Of frmabort)()
+            Dim grid = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("业务类型").Value) = "批发单").Cells("业务类型")
+            Using u As New User()
+                u.Replies.Enqueue("Yes")
+                ToolForms.Click(w, "Btndel")
+            End Using
+            Assert.Equal("采购单", ToolForms.ReadOne(SysMdb, "select group_concat(业务类型) from 临时单据"))
+            w.Close()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
     ''' <summary>工具 > 清除所有表格的格式设置: behind the password and the question, every saved grid layout is removed.</summary>
     <Fact>
     Public Sub ClearGridLayouts_RemovesEverySavedLayout()

@@ -533,4 +533,28 @@ Public Class ValueAddedTests
             Program002.CloseMain(f)
         End Try
     End Sub
+
+    ''' <summary>The shop's own product list loads a product whose member discount is empty.</summary>
+    <Fact>
+    Public Sub OnlineGoods_AProductWithoutAMemberDiscountIsListed()
+        Goods()
+        Exec("update bookinfo set 线上商品=1,线上顺序=0,会员折扣=NULL where bkid=1")
+        Exec("insert into 新系统设置 (参数名,值) values ('微信小程序_会员_线上销售商品','0')")
+        Dim f = StartBehindCheck()
+        Try
+            Using u As New User()
+                Program002.ClickMenu(f, "【增值服务】", "微商城", "微商城")
+                Dim w = Application.OpenForms.OfType(Of frmwxsc_set)().Single()
+                Registered()
+                ToolForms.Click(w, "btnonline_sale_sp")
+                Application.DoEvents()
+                Dim sp = Application.OpenForms.OfType(Of frmset_hyxcx_onlinesp)().Single()
+                Assert.Empty(u.Messages)
+                Assert.Equal({"语文一年级"}, Texts(CType(ToolForms.Ctl(sp, "DGV"), DataGridView), "品名"))
+                w.Close()
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
 End Class
