@@ -455,4 +455,50 @@ Public Class RetailTests
         Assert.Equal("找零存卡【3.00】", One("select 找零方式 from 零售总表"))
         Assert.Equal(3D, CDec(One("select 卡内余额 from 会员信息")))
     End Sub
+
+    ''' <summary>
+    ''' A return (退货 B) paid back to a member's IC card, a method the shop has added: the card on the
+    ''' reader and its record in IC卡 both take the amount back.
+    ''' </summary>
+    <Fact>
+    Public Sub Retail_ReturnPaidToAnIcCard_RefundsTheCardAndItsRecord()
+        Dim card = Path.Combine(Application.StartupPath, "mwrf32_card.bin")
+        File.WriteAllBytes(card, New Byte() {})
+        Try
+            WithGoods(Sub(f, u)
+                          Dim ic As Object = Activator.CreateInstance(GetType(frmqt).Assembly.GetType("WindowsApplication1.class_ic"))
+                          Assert.Equal("", ic.IC_new("00000001", "张三", 100D, False))
+                          Exec("insert into IC卡 (卡号,姓名,金额,停用) values ('00000001','张三',100,0)")
+                          Dim hy As New Class_hy
+                          hy.Hyxx.Hykh = "00000001"
+                          hy.Hyxx.Xm = "张三"
+                          Assert.True(hy.HY_Add("旧版导入"))
+                          Exec("insert into [结算方式] ([顺序],[名称],[金额]) values (6,'IC卡',0)")
+                          Program002.Run("SysVal_read", "结算方式")
+                          Dim qt = OpenRetail(f)
+                          CType(ToolForms.Ctl(qt, "optth"), RadioButton).PerformClick()
+                          Scan(qt, "9787000000011", "1")
+                          u.On("frmqt_jywc", Sub(w)
+                                                 ToolForms.Click(w, "btnjs_add")
+                                                 ToolForms.Ctl(w, "txtje1").Text = "0"
+                                                 CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                                             End Sub)
+                          u.On("frmqt_jywc_addjsfs", Sub(w)
+                                                         ToolForms.Ctl(w, "cmbjsfs").Text = "IC卡"
+                                                         w.GetType().GetMethod("Select_hykh", ToolForms.Hidden).Invoke(w, Nothing)
+                                                     End Sub)
+                          u.Replies.Enqueue("Yes")
+                          CloseChange(u)
+                          CType(ToolForms.Ctl(qt, "BtnJs_Cash"), Button).PerformClick()
+                          qt.Dispose()
+                      End Sub)
+            Assert.Equal("退货", One("select 退货 from 零售总表"))
+            Assert.Equal(112.5D, CDec(One("select 金额 from IC卡 where 卡号='00000001'")))
+            Dim ic2 As Object = Activator.CreateInstance(GetType(frmqt).Assembly.GetType("WindowsApplication1.class_ic"))
+            Assert.Equal("", ic2.IC_read(False))
+            Assert.Equal(112.5D, CDec(ic2.Ret_JE))
+        Finally
+            File.Delete(card)
+        End Try
+    End Sub
 End Class

@@ -346,6 +346,7 @@ Partial Public Class frmqt_jywc
         ' The third argument is the amount still owed, taken as the negated cash change. A cash
         ' change of -25.00 passes 25.00.
         Dim F As New frmqt_jywc_addjsfs(Default_Jsfs, lbhjje.Text, CDec(Lbzlje_Xj.Text) * (-1), QtHykh, QKJS_flag)
+        F.TH_Flag = TH_Flag
         If F.ShowDialog() <> Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If

@@ -8,6 +8,7 @@ Public Class frmqt_jywc_addjsfs
     Private Hykh As String = ""      '会员消费时：消费会员的会员卡号
     Private IC As New class_ic
     Private QKJS_flag As Boolean = False     '欠款结算时，隐藏会员与IC刷卡
+    Public TH_Flag As Boolean = False        '退货时，IC卡金额退回卡内
     Public Sub New(ByVal _Default_Jsfs As String, ByVal _LSD_hjje As Decimal, ByVal _Jsje As Decimal, ByVal _Hykh As String, ByVal _QKJS_flag As Boolean)
         ' 此调用是 Windows 窗体设计器所必需的。
         InitializeComponent()
@@ -146,9 +147,9 @@ Public Class frmqt_jywc_addjsfs
             Else
                 panhy.Visible = True
                 lbhykh.Text = IC.Ret_UserKh
-                ' Ret_JE comes from the re-read after the debit, so adding the amount debited
-                ' shows the balance before this sale.
-                lbknye.Text = (IC.Ret_JE + Jsje).ToString("0.00")
+                ' Ret_JE comes from the re-read after the debit (on a return, the refund), so undoing
+                ' it shows the balance before this sale.
+                lbknye.Text = (IC.Ret_JE + IIf(TH_Flag, -Jsje, Jsje)).ToString("0.00")
                 txtje.Text = Jsje.ToString("0.00")
 
                 ' The card has already been debited, so the dialog closes at once with OK.
@@ -184,6 +185,14 @@ Public Class frmqt_jywc_addjsfs
         If IC.check_ic_kh_stop(IC_kh) = True Then
             MessageBox.Show("当前IC卡已被停用,不可以再消费!")
             Return False
+        End If
+
+        ' A return pays the amount back onto the card.
+        If TH_Flag Then
+            jg = IC.IC_AddJE(Wx_Zfb_ZFJE, True)
+            If jg <> "" Then MessageBox.Show(jg) : Return False
+            IC.IC_read(False)
+            Return True
         End If
 
         Dim cur_dkje As Decimal = 0
