@@ -719,6 +719,7 @@ Public Class QueryReportTests
             CloseAll(f)
         End Try
     End Sub
+
     ''' <summary>
     ''' 销售比较 counts a 销售差价调整单 (a wholesale price change: no quantity, an amount) alike by
     ''' day, month and year.

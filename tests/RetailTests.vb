@@ -387,6 +387,7 @@ Public Class RetailTests
                   End Sub)
         Assert.Equal(0L, One("select count(*) from 零售总表"))
     End Sub
+
     ''' <summary>
     ''' 零售活动定义: a spend-and-save activity renamed in its edit window to the name another activity
     ''' holds is refused, and the activity edited stays as it was stored.
