@@ -475,6 +475,7 @@ init_dgv:
 			' screen as it is.
 			load_dj_info(lbdjbh.Text)
 		End If
+		frm_jdchg.Dispose()
 	End Sub
 #End Region
 
@@ -553,6 +554,7 @@ init_dgv:
                 load_dj_info(lbdjbh.Text)
             End If
         End If
+        frm1.Dispose()
     End Sub
 #End Region
 
