@@ -371,6 +371,7 @@ Partial Public Class frmset_hyxcx_order_info
             End If
         Catch ex As Exception
             '异常
+            MessageBox.Show("拼团订单读取失败!" + vbCrLf + ex.Message)
         Finally
             '结束
         End Try
@@ -494,7 +495,7 @@ Partial Public Class frmset_hyxcx_order_info
         Dt_Add_ColAndVal_Str(dt_djhz, "客户留言", rthremark.Text)
         Dt_Add_ColAndVal_Str(dt_djhz, "合计金额", lbtotalmoney.Text)
 
-        Dim FR As New Report
+        Using FR As New Report
 
         FR.RegisterData(ds)
 
@@ -530,6 +531,7 @@ Partial Public Class frmset_hyxcx_order_info
         End If
 
         FR.Print()
+        End Using
     End Sub
 
 End Class
