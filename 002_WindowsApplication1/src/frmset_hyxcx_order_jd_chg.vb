@@ -104,6 +104,7 @@ Public Class frmset_hyxcx_order_jd_chg
                 ' Stops at the first failed order; orders earlier in the list are already updated.
                 If data("retval") <> "0" Then
                     Dim errstr As String = data("errmsg")
+                    Me.Cursor = Cursors.Default
                     MessageBox.Show("订单:" & djbh(i) & " 失败!" & vbCrLf & errstr)
                     Return
                 End If
