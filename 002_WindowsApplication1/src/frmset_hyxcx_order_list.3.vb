@@ -31,8 +31,8 @@ Partial Public Class frmset_hyxcx_order_list
         Me.Cursor = Cursors.WaitCursor
         Try
 
-            ' The 3000-row cap is on this inner query, which has no order by. The sort added later
-            ' only orders the rows already kept.
+            ' The 3000-row cap is on this inner query, which is ordered newest first. The sort added
+            ' later only orders the rows already kept.
             SqlStr = "select top 3000 mx.*, " &
                         " zb.下单时间,zb.会员卡号,zb.进度,zb.进度时间,zb.支付方式,zb.配送方式,zb.配送金额," &
                         "zb.省,zb.市,zb.区,zb.收件地址,zb.收件电话,zb.收件手机,zb.收件人,zb.收款时间," &
@@ -195,6 +195,8 @@ Partial Public Class frmset_hyxcx_order_list
                 End If
 
             End If
+
+            SqlStr = SqlStr & " order by zb.下单时间 desc,mx.单据编号 desc"
 
             Dim Sql_mx As String
             ' sp.单价 is the catalogue price, shown as 原价. mx.单价 is the price on the order line.
