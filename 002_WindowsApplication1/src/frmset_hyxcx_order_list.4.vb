@@ -203,6 +203,7 @@ Partial Public Class frmset_hyxcx_order_list
     End Sub
     Private Sub select_row_get()
 
+        SELECT_ROW = Nothing
         If Me.chck_order_oper_flag(True) = False Then Exit Sub
         Dim CNT As Integer
         CNT = -1
