@@ -160,11 +160,11 @@ Partial Public Class frmset_hyxcx_order_list
             For kc = 0 To i
 
                 ' Each order is rechecked as still 已收货 before completion. On the first failure the
-                ' loop stops. Orders already completed stay completed, and sales totals are not
+                ' loop stops. Orders already completed stay completed, and sales totals are still
                 ' recalculated.
-                If HY_wxxcx.mdl_wxxcx_hy_para.order_check_jd(djbh(kc), jd(kc), "") = False Then Find_sp() : Exit Sub
+                If HY_wxxcx.mdl_wxxcx_hy_para.order_check_jd(djbh(kc), jd(kc), "") = False Then Exit For
 
-                If HY_wxxcx.mdl_wxxcx_hy_para.proc(djbh(kc)) = False Then Find_sp() : Exit Sub
+                If HY_wxxcx.mdl_wxxcx_hy_para.proc(djbh(kc)) = False Then Exit For
             Next
 
             Call proc_order_sp_alreadysaleNum(djbh)
@@ -319,8 +319,8 @@ Partial Public Class frmset_hyxcx_order_list
                 b_have_sel = b_have_sel + 1
                 ReDim Preserve selected_djbh(b_have_sel)
                 selected_djbh(b_have_sel) = DGV.Rows(g).Cells("单据编号").Value.ToString()
-                ' Ticked rows leave the grid before the database is updated, so they are gone from
-                ' view even if the lock update below fails.
+                ' Ticked rows leave the grid before the database is updated; the grid is reloaded
+                ' if the lock update below fails.
                 DGV.Rows.RemoveAt(g)
                 chk_true_flag = True
             End If
@@ -342,7 +342,7 @@ Partial Public Class frmset_hyxcx_order_list
         For k = 0 To b_have_sel
             ' Stops at the first order whose update fails: later orders are left unchanged and no
             ' completion message is shown.
-            If HY_wxxcx.mdl_wxxcx_hy_para.order_update_lock_val(selected_djbh(k), set_dj_lock_val) = False Then Exit Sub
+            If HY_wxxcx.mdl_wxxcx_hy_para.order_update_lock_val(selected_djbh(k), set_dj_lock_val) = False Then Find_sp() : Exit Sub
         Next
 
 
