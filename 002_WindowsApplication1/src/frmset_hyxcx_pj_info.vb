@@ -68,6 +68,9 @@ Public Class frmset_hyxcx_pj_info
                 ' OK tells the caller a reply was saved.
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
+            Else
+                ' KhPj_hf has already told the user why the reply was not saved.
+                Prompt_Proc_Close()
             End If
         Catch ex As Exception
             Prompt_Proc_Close()
