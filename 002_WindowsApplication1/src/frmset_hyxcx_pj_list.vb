@@ -99,6 +99,7 @@ Public Class frmset_hyxcx_pj_list
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 load_list()
             End If
+            frm.Dispose()
         End If
     End Sub
 
