@@ -297,8 +297,7 @@ Public Class frmset_hyxcx_ptsp
 
         If FShopId.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' A first element of 0 means nothing was picked.
-            If FShopId.Select_SP_2(0) = 0 Then Exit Sub
-            批量增加行(FShopId.Select_SP_2, Nothing)
+            If FShopId.Select_SP_2(0) <> 0 Then 批量增加行(FShopId.Select_SP_2, Nothing)
         End If
         FShopId.Dispose()
     End Sub
@@ -590,6 +589,7 @@ Public Class frmset_hyxcx_ptsp
             ' The edit form receives the grid itself and the selected row indices.
             Dim frmset_hyxcx_ptsp_edit As New frmset_hyxcx_ptsp_edit(DGV, SelectedIndex)
             frmset_hyxcx_ptsp_edit.ShowDialog()
+            frmset_hyxcx_ptsp_edit.Dispose()
         End If
 
     End Sub
