@@ -303,6 +303,7 @@ Public Class frmset_hyxcx_sd_info
                 ' A first element of 0 means the finder returned no pick. Add_row also rejects a
                 ' bkid of 0.
                 If ofrm.Select_SP_2(0) = 0 Then
+                    ofrm.Dispose()
                     Exit Sub
                 End If
                 批量增加行(ofrm.Select_SP_2, Nothing)
@@ -603,6 +604,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtpsdh.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub btnselect_psdz_Click(sender As Object, e As EventArgs) Handles btnselect_psdz.Click
@@ -622,6 +624,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtpsdz.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub btnselect_xx_Click(sender As Object, e As EventArgs) Handles btnselect_xx.Click
@@ -641,6 +644,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtxx.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub btnclose_Click(sender As Object, e As EventArgs) Handles btnclose.Click
@@ -694,6 +698,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtpslxr.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub btnselect_thdz_Click(sender As Object, e As EventArgs) Handles btnselect_thdz.Click
@@ -713,6 +718,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtthdz.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub btnselect_thdh_Click(sender As Object, e As EventArgs) Handles btnselect_thdh.Click
@@ -732,6 +738,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtthdh.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub btnselect_thlxr_Click(sender As Object, e As EventArgs) Handles btnselect_thlxr.Click
@@ -751,6 +758,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtthlxr.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub btnselect_nj_Click(sender As Object, e As EventArgs) Handles btnselect_nj.Click
@@ -770,6 +778,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtnj.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub btnselect_bj_Click(sender As Object, e As EventArgs) Handles btnselect_bj.Click
@@ -789,6 +798,7 @@ Public Class frmset_hyxcx_sd_info
         If ofrm.ShowDialog = DialogResult.OK Then
             txtbj.Text = ofrm.cmbmc.Text
         End If
+        ofrm.Dispose()
     End Sub
 
     ''' <summary>
@@ -807,8 +817,9 @@ Public Class frmset_hyxcx_sd_info
     End Sub
 
     Private Sub btncreat_ewm_Click(sender As Object, e As EventArgs) Handles btncreat_ewm.Click
-        ' The label stays empty until a number is assigned, and no QR code is made without one.
-        If lbdjbh.Text = "" Then
+        ' A QR code is made only for a list opened by its saved number, since a new list's label
+        ' may hold a number that was never saved.
+        If lbdjbh.Text = "" OrElse sou_djbh = "" Then
             MessageBox.Show("单号还没有创建,请先保存,然后再次调取打开书单!")
             Exit Sub
         End If
