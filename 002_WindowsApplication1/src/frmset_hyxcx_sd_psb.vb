@@ -396,8 +396,10 @@ Public Class frmset_hyxcx_sd_psb
 
             DGV.DataSource = DT
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
+            If dg_read IsNot Nothing AndAlso Not dg_read.IsClosed Then dg_read.Close()
+            If SDDRr IsNot Nothing AndAlso Not SDDRr.IsClosed Then SDDRr.Close()
             ' This also runs after the Exit Sub on an empty result and after any exception, so the
             ' prompt and cursor are always restored.
             Me.Cursor = Cursors.Default
