@@ -202,11 +202,11 @@ Public Class frmset_hyxcx_sd_tj
                             Next
                             If flg_bj_issp = False Then
                                 bjxx(t1).spnum = bjxx(t1).spnum + 1
-                                ReDim Preserve bjxx(bjnum).spxx(bjxx(bjnum).spnum)
-                                bjxx(bjnum).spxx(bjxx(bjnum).spnum).bkid = bkid
-                                bjxx(bjnum).spxx(bjxx(bjnum).spnum).spmc = bkmc
-                                bjxx(bjnum).spxx(bjxx(bjnum).spnum).dw = dw
-                                bjxx(bjnum).spxx(bjxx(bjnum).spnum).sl = sl
+                                ReDim Preserve bjxx(t1).spxx(bjxx(t1).spnum)
+                                bjxx(t1).spxx(bjxx(t1).spnum).bkid = bkid
+                                bjxx(t1).spxx(bjxx(t1).spnum).spmc = bkmc
+                                bjxx(t1).spxx(bjxx(t1).spnum).dw = dw
+                                bjxx(t1).spxx(bjxx(t1).spnum).sl = sl
                             End If
                         End If
                     Next
@@ -280,7 +280,10 @@ Public Class frmset_hyxcx_sd_tj
             DT.Rows.Add(dr)
             DGV.DataSource = DT
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
+            If dr2 IsNot Nothing AndAlso Not dr2.IsClosed Then dr2.Close()
+            If dr1 IsNot Nothing AndAlso Not dr1.IsClosed Then dr1.Close()
             Me.Cursor = Cursors.Default
             Prompt_Proc_Close()
         End Try
