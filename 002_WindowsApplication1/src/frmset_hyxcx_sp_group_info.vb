@@ -131,30 +131,34 @@ Public Class frmset_hyxcx_sp_group_info
                 sql = "select top 1 * from 微商城_商品分组 where 分组名称='" & Replace(txtmc.Text, "'", "''") & "'"
                 CNmain.RunSql(sql, rd)
                 If rd.HasRows = True Then
+                    rd.Close()
                     '已存在新的名称不允许重复
                     MessageBox.Show("分组名称已存在,不可以重复!")
                     Return False
                 End If
+                rd.Close()
             End If
-            '修改时先删除原组
-            CNmain.RunSql("delete * from 微商城_商品分组 where 分组名称='" & Replace(soumc, "'", "''") & "'")
         Else
             '新加时检查是否重复
             sql = "select top 1 * from 微商城_商品分组 where 分组名称='" & Replace(txtmc.Text, "'", "''") & "'"
             CNmain.RunSql(sql, rd)
             If rd.HasRows = True Then
+                rd.Close()
                 '已存在新的名称不允许重复
                 MessageBox.Show("分组名称已存在,不可以重复!")
                 Return False
             End If
+            rd.Close()
         End If
 
 
         '保存
         CNmain.BeginTransaction()
-        ' Every insert runs in one transaction. If any row fails, all inserts made in this save
-        ' are rolled back.
+        ' The delete of the old group and every insert run in one transaction. If any row fails,
+        ' all changes made in this save are rolled back.
         Try
+            '修改时先删除原组
+            If soumc <> "" Then CNmain.RunSql("delete * from 微商城_商品分组 where 分组名称='" & Replace(soumc, "'", "''") & "'")
             For Each row As DataGridViewRow In DGV.Rows
                 ' Saving applies OC_Str_Rules_BZ_to_zy, while Load_info applies
                 ' OC_Str_Rules_BZ_to_char. Change both together, or specs will not come back as
@@ -203,6 +207,7 @@ Public Class frmset_hyxcx_sp_group_info
         If rt_Fmdoc_Find.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' A first id of 0 is taken to mean nothing was picked.
             If rt_Fmdoc_Find.Select_SP_2(0) = 0 Then
+                rt_Fmdoc_Find.Dispose()
                 Exit Sub
             End If
             批量增加行(rt_Fmdoc_Find.Select_SP_2)
