@@ -31,12 +31,15 @@ Public Class frmset_hyxcx_yfmb_info
             FRMLB.Allow_Edit = False
             FRMLB.allow_mult_select_flag = True
             If FRMLB.ShowDialog = Windows.Forms.DialogResult.OK Then
-                If FRMLB.select_nodes.GetUpperBound(0) = 0 Then
+                If FRMLB.select_nodes.GetUpperBound(0) < 0 Then
+                    FRMLB.Dispose()
                     Exit Sub
                 End If
                 '录入数量金额
                 Dim Frm_input As New WindowsApplication1.frmset_hyxcx_yfmb_info_inputslje
                 If Frm_input.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+                    Frm_input.Dispose()
+                    FRMLB.Dispose()
                     Exit Sub
                 End If
                 Dim SL As Long = Frm_input.nudsl.Value
@@ -71,10 +74,12 @@ Public Class frmset_hyxcx_yfmb_info
                         If DT.Rows(i)("省") = Sheng And DT.Rows(i)("市") = Shi Then
                             ' Append the district to the row of the same province and city. Trim
                             ' drops the edge commas, e.g. "" & "," & "A" gives "A".
-                            DT.Rows(i)("区") = DT.Rows(i)("区") & "," & Qu
-                            DT.Rows(i)("区") = DT.Rows(i)("区").Trim(",")
-                            DT.Rows(i)("区id") = DT.Rows(i)("区id") & "," & id
-                            DT.Rows(i)("区id") = DT.Rows(i)("区id").Trim(",")
+                            If Array.IndexOf(DT.Rows(i)("区id").ToString().Split(","c), id) < 0 Then
+                                DT.Rows(i)("区") = DT.Rows(i)("区") & "," & Qu
+                                DT.Rows(i)("区") = DT.Rows(i)("区").Trim(",")
+                                DT.Rows(i)("区id") = DT.Rows(i)("区id") & "," & id
+                                DT.Rows(i)("区id") = DT.Rows(i)("区id").Trim(",")
+                            End If
                             flag = True
                         End If
                     Next
@@ -91,6 +96,7 @@ Public Class frmset_hyxcx_yfmb_info
                 Next
                 DGV.DataSource = DT
             End If
+            FRMLB.Dispose()
         End If
     End Sub
 End Class
