@@ -107,6 +107,7 @@ Public Class frmset_hyxcx_zt_address_list
         If s.ShowDialog() = Windows.Forms.DialogResult.OK Then
             load_list()
         End If
+        s.Dispose()
 
     End Sub
     Private Sub Btndel_Click(sender As Object, e As EventArgs) Handles Btndel.Click
@@ -195,6 +196,7 @@ Public Class frmset_hyxcx_zt_address_list
             If F.ShowDialog = Windows.Forms.DialogResult.OK Then
                 load_list()
             End If
+            F.Dispose()
         Else
             MessageBox.Show("请先选择表格中的行!")
 
