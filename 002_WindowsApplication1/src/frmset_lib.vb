@@ -114,7 +114,6 @@ Public Class frmset_lib
             If chknewadd_bs.Checked = True Then LOC_str_nofind_onadd = LOC_str_nofind_onadd & YwDj_Type.Bs_zsd & ","
             If chknewadd_by.Checked = True Then LOC_str_nofind_onadd = LOC_str_nofind_onadd & YwDj_Type.By_zsd & ","
             If chknewadd_zc.Checked = True Then LOC_str_nofind_onadd = LOC_str_nofind_onadd & YwDj_Type.Zc_zsd & ","
-            If chknewadd_jh.Checked = True Then LOC_str_nofind_onadd = LOC_str_nofind_onadd & YwDj_Type.Jh_zsd & ","
             ' Trimming removes the trailing comma left by the appends, e.g. "a,b," becomes "a,b".
             LOC_Str_Ywdj_Input_NoFind_NewAdd = LOC_str_nofind_onadd.Trim(",")
             write_gsxx_simp_para("业务单据商品找不到提示新增", LOC_Str_Ywdj_Input_NoFind_NewAdd.ToString)
@@ -133,6 +132,7 @@ Public Class frmset_lib
             MessageBox.Show("保存完成!")
 
         Catch ex As Exception
+            Call Prompt_Proc_Close()
             MessageBox.Show("保存失败!" & ex.Message)
         Finally
             Cursor = Cursors.Default
