@@ -107,6 +107,7 @@ Public Class frmset_runsql
             Catch ex As Exception
             End Try
         Loop
+        If Not IsNothing(rd) Then rd.Close()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
