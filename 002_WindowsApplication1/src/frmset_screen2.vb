@@ -65,17 +65,18 @@ Public Class frmset_screen2
     End Sub
 
     Private Sub BtnSelectpicFile_Click(sender As System.Object, e As System.EventArgs) Handles BtnSelectpicFile.Click
-        Dim OFDlg As New OpenFileDialog()
-        OFDlg.InitialDirectory = LOC_Str_default_File_Path  '初始目录
-        OFDlg.Filter = "图片文件|*.jpg;*.bmp;*.gif;*.png"  '限制文件类型
-        OFDlg.FilterIndex = 1            '    缺省类型索引
+        Using OFDlg As New OpenFileDialog()
+            OFDlg.InitialDirectory = LOC_Str_default_File_Path  '初始目录
+            OFDlg.Filter = "图片文件|*.jpg;*.bmp;*.gif;*.png"  '限制文件类型
+            OFDlg.FilterIndex = 1            '    缺省类型索引
 
-        '   如果不选择图片，按取消按钮，则返回
-        If OFDlg.ShowDialog() <> DialogResult.OK Then
-            Exit Sub
-        Else
-            txtgzpicfilename.Text = OFDlg.FileName
-        End If
+            '   如果不选择图片，按取消按钮，则返回
+            If OFDlg.ShowDialog() <> DialogResult.OK Then
+                Exit Sub
+            Else
+                txtgzpicfilename.Text = OFDlg.FileName
+            End If
+        End Using
 
     End Sub
 
