@@ -16,7 +16,7 @@ Public Class frmset_sp_auto_creat_spbh
         ' the window is then closed without Save.
         rtn = save()
         If rtn = False Then MessageBox.Show("请先保存") : Exit Sub
-        If chkSP_Auto_Creat_spbh_use.Checked = False Then MessageBox.Show("请先勾选点击【启用】")
+        If chkSP_Auto_Creat_spbh_use.Checked = False Then MessageBox.Show("请先勾选点击【启用】") : Exit Sub
         LOC_SP = New Class_SP
         lbnew_spbh.Text = LOC_SP.sp_auto_creat_spbh(False)
         ' Shows the counter as held after generating the code, so the box matches what the next
