@@ -90,12 +90,14 @@ Public Class frmset_wjsb
         ' The stored list separates categories with "::". For example, "::饮料::零食::" gives the rows
         ' 饮料 and 零食. Empty pieces from the leading and trailing separators are skipped.
         If LOC_Str_prn_lsd_2print_splb = "" Then
+            Fill_All_Splb()
             Me.OptAll.Checked = True
         Else
-            Me.Optsplb.Checked = True
             ' This must run first. It binds an empty table with a 商品类别 column, which the next
             ' lines read back from dgv.DataSource.
             Fill_All_Splb()
+            ' A list holding 所有商品 means all goods when the till prints, so OptAll stays checked.
+            If LOC_Str_prn_lsd_2print_splb.IndexOf("所有商品") < 0 Then Me.Optsplb.Checked = True
             Dim dt As System.Data.DataTable = New System.Data.DataTable
             dt = Me.dgv.DataSource
             dt.Rows.Clear()
@@ -160,7 +162,7 @@ Public Class frmset_wjsb
         If Save() Then MessageBox.Show("保存完成！")
     End Sub
     ''' <summary>
-    ''' Returns False without a message when an exception occurs, so the caller shows nothing.
+    ''' Returns False after showing the error message when an exception occurs.
     ''' </summary>
     Private Function Save() As Boolean
 
@@ -246,6 +248,7 @@ Public Class frmset_wjsb
 
             Return True
         Catch ex As Exception
+            MsgBox("保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         End Try
 
