@@ -128,9 +128,10 @@ Public Class frmset_ywdjbh
                     If Not (IsNumeric(e.FormattedValue.ToString())) Then
                         e.Cancel = True
                         MsgBox("要求录入数字！", MsgBoxStyle.Information)
+                        Exit Sub
                     End If
 
-                    ' A non-numeric value also throws here and is caught below.
+                    ' A value that cannot be converted throws here and is caught below.
                     xssl_Length = e.FormattedValue.ToString()
 
                     ' Serial length must be from 2 to 10 inclusive.
@@ -148,9 +149,10 @@ Public Class frmset_ywdjbh
                 If e.FormattedValue.ToString() = "" Then
                     e.Cancel = True
                     MessageBox.Show("不可以为空！")
+                    Exit Sub
                 End If
 
-                ' Writes the edited text into the cell even when validation was cancelled.
+                ' Writes the edited text into the cell.
                 Me.DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = e.FormattedValue.ToString()
 
             Case "中间"
