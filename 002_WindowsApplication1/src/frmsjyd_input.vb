@@ -502,6 +502,7 @@ Public Class frmsjyd_input
 
 
     Dim Inputval = New _Ret_Input_Val
+    Dim Load_Err As Boolean = False
 
     Dim dr As OleDb.OleDbDataReader = Nothing
     Try
@@ -582,9 +583,15 @@ Public Class frmsjyd_input
 
         ' Rows are added with Load_Dj_Flag True. This keeps stored quantities and picked counts
         ' exactly as saved, without the duplicate-item prompt.
-        Add_row(Inputval, True)
+        If Not Add_row(Inputval, True) Then Load_Err = True
 
       End While
+      ' A row whose product can no longer be read is left out; the load then reports failure, so
+      ' the user knows a save would rewrite the reservation without it.
+      If Load_Err Then
+        MsgBox("读取单据失败！")
+        Return False
+      End If
       Return True
     Catch ex As Exception
       MsgBox("读取单据失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
@@ -832,16 +839,13 @@ Public Class frmsjyd_input
     Class_hy.HYCZD.Jqbh = OC_Curr_jqbh
     Class_hy.HYCZD.Jsfs = cmbjsfs.Text
 
-    CNmain.BeginTransaction()
-
     Dim ret As String = Class_hy.Hy_CZ(Class_hy.HYCZD, True, False)
-    CNmain.Commit()
 
-    ' Hy_CZ returns an empty string on failure. Any other value counts as success.
+    ' Hy_CZ returns an empty string on failure. Any other value counts as success. The caller's
+    ' transaction is rolled back by SaveDj when False is returned.
     If Not ret = "" Then
       Return True
     Else
-      CNmain.Rollback()
       Return False
     End If
 
@@ -1052,7 +1056,7 @@ Public Class frmsjyd_input
 
     Prn_Fill_Dgv_To_DataTable(DT_Dgv, DGV, True, True)
 
-    Dim _report_mes = New FastReport.Report()
+    Using _report_mes As New FastReport.Report()
 
     _report_mes.RegisterData(My_DataSet)
     _report_mes.PrintSettings.ShowDialog = False
@@ -1065,7 +1069,7 @@ Public Class frmsjyd_input
       _report_mes.Load(Application.StartupPath & "\" & LOC_Str_PrnFile_sjyd)
       _report_mes.PrintSettings.ShowDialog = False
       If _PrinterName = "" Then
-        Dim _frmprndj = New frmprndj(DGV, LOC_Str_PrnFile_sjyd, YwDj_Type.Sjyd)
+        Using _frmprndj As New frmprndj(DGV, LOC_Str_PrnFile_sjyd, YwDj_Type.Sjyd)
         If _frmprndj.ShowDialog <> Windows.Forms.DialogResult.OK Then
           Exit Sub
         End If
@@ -1077,12 +1081,14 @@ Public Class frmsjyd_input
           _report_mes.Show(True)
           Exit Sub
         End If
+        End Using
       Else
         _report_mes.PrintSettings.Printer = _PrinterName
       End If
 
       _report_mes.Print()
     End If
+    End Using
   End Sub
   Private Sub Btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnclose.Click
     Me.Close()
