@@ -105,5 +105,6 @@ Public Class frmsoftid
         If obj Is Nothing OrElse obj.IsDisposed Then Exit Sub
 
         obj.ShowDialog()
+        obj.Dispose()
     End Sub
 End Class
