@@ -654,7 +654,10 @@ Public Class frmtsff_input_ck
         If doc_find Is Nothing OrElse doc_find.IsDisposed Then Return
         doc_find.Set_Window_Work_State("多选")
         doc_find.WindowState = FormWindowState.Normal
-        If doc_find.ShowDialog <> Windows.Forms.DialogResult.OK Then Return
+        If doc_find.ShowDialog <> Windows.Forms.DialogResult.OK Then
+            doc_find.Dispose()
+            Return
+        End If
 
         MyInData.Mdl_导入数据.IN_bkid = doc_find.Select_SP_2
         doc_find.Dispose()
@@ -752,7 +755,7 @@ Public Class frmtsff_input_ck
                 Rec_ck(arlen).Sl = 0
                 Rec_ck(arlen).Dj = dr("单价")
                 Rec_ck(arlen).FFMy = 0
-                Rec_ck(arlen).Cbdj = DGVck.Rows(i).Cells("成本单价").Value
+                Rec_ck(arlen).Cbdj = dr("成本单价")
                 Rec_ck(arlen).FFSy = 0
                 Rec_ck(arlen).bz = ""
 
@@ -817,6 +820,25 @@ Public Class frmtsff_input_ck
             ' Saves DGVck to Rec_ck under the old Cur_Bkid before the selection moves to the first
             ' row.
             Call Write_ck_To_Struct()
+            If Rec_ck IsNot Nothing Then
+                Dim Rec_ck_keep() As _ff_ck = Nothing
+                Dim keeplen As Integer = -1
+                For io As Integer = 0 To Rec_ck.GetUpperBound(0)
+                    Dim mflag As Boolean = False
+                    For Each row As DataGridViewRow In DGVbk.Rows
+                        If row.Cells("bkid").Value = Rec_ck(io).bkid Then
+                            mflag = True
+                            Exit For
+                        End If
+                    Next
+                    If Not mflag Then Continue For
+                    keeplen += 1
+                    ReDim Preserve Rec_ck_keep(keeplen)
+                    Rec_ck_keep(keeplen) = Rec_ck(io)
+                Next
+                Rec_ck = Rec_ck_keep
+            End If
+            Cur_Bkid = 0
 
             If DGVbk.Rows.Count > 0 Then
                 DGVbk.Rows(0).Selected = True
@@ -919,7 +941,11 @@ Public Class frmtsff_input_ck
         Next
 
         Dim fxkh As New frmselect_dgv("选择分发图书的门店仓库", DTCk)
-        If fxkh.ShowDialog <> Windows.Forms.DialogResult.OK Then Return
+        If fxkh.ShowDialog <> Windows.Forms.DialogResult.OK Then
+            fxkh.Dispose()
+            Return
+        End If
+        Call Write_ck_To_Struct()
 
         ' dgvck_Row_Addnew ignores a warehouse already in the plan. The redisplay below shows the
         ' current book either way.
@@ -1019,6 +1045,7 @@ Public Class frmtsff_input_ck
         Next
 
         If kk = -1 Then Return
+        If Cur_Bkid <> 0 Then Write_ck_To_Struct()
         Dim Rec_ck_new() As _ff_ck = Nothing
         Dim arlen As Integer = -1
         For io As Integer = 0 To Rec_ck.GetUpperBound(0)
@@ -1225,6 +1252,7 @@ Public Class frmtsff_input_ck
                 sourece_ck(arlen) = Rec_ck(i).Ck
             End If
         Next
+        Dim zc_count As Integer = 0
         For ick As Integer = 0 To sourece_ck.GetUpperBound(0)
 
 
@@ -1270,6 +1298,7 @@ Public Class frmtsff_input_ck
                     .cmbckin.Text = sourece_ck(ick)
 
                     .批量增加行(False)
+                    zc_count += 1
 
                 End With
             Else
@@ -1279,7 +1308,7 @@ Public Class frmtsff_input_ck
             End If
 
         Next
-        MessageBox.Show("共填写生成了:" & sourece_ck.GetUpperBound(0) + 1 & " 张转仓单据，您可以查看并保存.")
+        MessageBox.Show("共填写生成了:" & zc_count & " 张转仓单据，您可以查看并保存.")
 
     End Sub
 
