@@ -383,7 +383,7 @@ Public Class frmtsff_input_kh
     Private Function Write_kh_To_Struct() As Boolean
         '把当前在图书分发客户表格中显示的内容写入数据结构
         Try
-            If DGVkh.Rows.Count = 0 Then
+            If DGVkh.Rows.Count = 0 AndAlso Rec_kh Is Nothing Then
                 Rec_kh = Nothing
                 Write_kh_To_Struct = True
                 Exit Function
@@ -766,6 +766,8 @@ Public Class frmtsff_input_kh
                 DGVbk.Rows(i).Cells("序号").Value = i + 1
             Next
             Write_kh_To_Struct()
+            Drop_kh_Of_Removed_Bk()
+            Cur_Bkid = 0
             If DGVbk.Rows.Count > 0 Then
                 DGVbk.Rows(0).Selected = True
                 DGVbk.CurrentCell = DGVbk.Rows(0).Cells(0)
@@ -776,6 +778,22 @@ Public Class frmtsff_input_kh
         Else
             MsgBox("您还没有选中商品，请点击表格选择商品")
         End If
+    End Sub
+    Private Sub Drop_kh_Of_Removed_Bk()
+        If Rec_kh Is Nothing Then Exit Sub
+        Dim Keep_Rec_kh() As _ff_kh = Nothing
+        Dim k As Int32 = -1
+        For j As Int32 = 0 To Rec_kh.GetUpperBound(0)
+            For Each Row As DataGridViewRow In DGVbk.Rows
+                If Row.Cells("bkid").Value = Rec_kh(j).bkid Then
+                    k += 1
+                    ReDim Preserve Keep_Rec_kh(k)
+                    Keep_Rec_kh(k) = Rec_kh(j)
+                    Exit For
+                End If
+            Next
+        Next
+        Rec_kh = Keep_Rec_kh
     End Sub
     Private Sub 修改选中行的总数ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bk修改选中行的总数ToolStripMenuItem.Click
         If Not get_dgvbk_select_row() Then
@@ -857,6 +875,7 @@ Public Class frmtsff_input_kh
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Each chosen customer is added for every listed title, and the grid is then
                 ' rebuilt from Rec_kh.
+                Write_kh_To_Struct()
                 For i As Int32 = 0 To frm.Select_kh_2.GetUpperBound(0)
                     Dgvkh_Row_Addnew(frm.Select_kh_2(i))
                 Next
@@ -942,6 +961,7 @@ Public Class frmtsff_input_kh
         If ii = -1 Then
             Exit Sub
         End If
+        Write_kh_To_Struct()
         Dim New_Rec_kh() As _ff_kh = Nothing
         Dim jj As Int32 = -1
         ' Customers are matched by code, so a deleted customer is removed from every title, not
@@ -1123,10 +1143,10 @@ Public Class frmtsff_input_kh
             temprow.Cells("码洋").Value = temprow.Cells("数量").Value * temprow.Cells("单价").Value
             temprow.Cells("实洋").Value = temprow.Cells("数量").Value * temprow.Cells("单价").Value * temprow.Cells("折扣").Value
         Next
-        ' 已分发 is set to the sum over the chosen rows only.
+        ' 已分发 is set to the sum over all customer rows of the current title.
         Dim mysl As Decimal = 0
-        For i As Int32 = 0 To khnum
-            temprow = DGVkh.Rows(khrowarr(i))
+        For i As Int32 = 0 To DGVkh.Rows.Count - 1
+            temprow = DGVkh.Rows(i)
             mysl = mysl + temprow.Cells("数量").Value
         Next
         DGVbk.Rows(bkrow).Cells("已分发").Value = mysl
@@ -1215,9 +1235,11 @@ Public Class frmtsff_input_kh
         Next
         '按客号逐个填写单据
         Dim Jj As Int32
+        Dim Pf_Num As Int32 = 0
         Dim frm As frmpf
         For i As Int32 = 0 To Khbh_List.GetUpperBound(0)
             frm = New frmpf(YwDj_Type.Pf_zsd, False)
+            frm.Dispose()
             frm = Creat_New_Windows_pf_xs("")
             If frm Is Nothing Then Exit Sub
             '写明细 
@@ -1246,12 +1268,13 @@ Public Class frmtsff_input_kh
                 '填写仓库 
                 frm.cmbck.Text = cmbck.Text
                 frm.批量增加行(False)
+                Pf_Num += 1
             Else
                 frm.Close()
                 frm = Nothing
             End If
         Next
-        MessageBox.Show("共填写生成了:" & Khbh_List.GetUpperBound(0) + 1 & " 张批销单据，您可以查看并保存.")
+        MessageBox.Show("共填写生成了:" & Pf_Num & " 张批销单据，您可以查看并保存.")
     End Sub
 #Region "打印"
     Private Sub BtnPrnkh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrnkh.Click
