@@ -248,9 +248,9 @@ Public Class frmtsff_tj_kh
 
     Private Sub btnlook_kh_Click(sender As Object, e As EventArgs) Handles btnlook_kh.Click
         If DGVkh.CurrentRow Is Nothing = True Then Exit Sub
-        Dim khbh As Long = CLng(DGVkh.CurrentRow.Cells("编号").Value)
-
-        KH.OPEN_window_KH_Look(CStr(khbh))
+        Dim khbh As String = DGVkh.CurrentRow.Cells("编号").Value.ToString
+        If khbh = "所有客户" Then Exit Sub
+        KH.OPEN_window_KH_Look(khbh)
     End Sub
 
     ''' <summary>
