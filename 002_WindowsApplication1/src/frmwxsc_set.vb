@@ -110,7 +110,12 @@ Public Class frmwxsc_set
         f.WindowState = FormWindowState.Maximized
         f.Dock = DockStyle.Fill
         ' Only one page is shown at a time. Opening another page replaces whatever panset held.
+        Dim oldCtrls(panset.Controls.Count - 1) As Control
+        panset.Controls.CopyTo(oldCtrls, 0)
         panset.Controls.Clear()
+        For Each oldCtrl As Control In oldCtrls
+            oldCtrl.Dispose()
+        Next
         ' TopLevel must be False before the form is added to panset, because WinForms refuses to
         ' add a top-level form as a child control.
         f.TopLevel = False
