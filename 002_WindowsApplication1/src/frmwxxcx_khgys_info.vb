@@ -299,6 +299,7 @@ Public Class frmwxxcx_khgys_info
 
 
         End If
+        frm1.Dispose()
     End Sub
 
     Private Sub frmwxxcx_khgys_info_Shown(sender As Object, e As EventArgs) Handles Me.Shown
@@ -473,5 +474,6 @@ Public Class frmwxxcx_khgys_info
 
 
         End If
+        frm1.Dispose()
     End Sub
 End Class
