@@ -257,6 +257,7 @@ Public Class frmwxxcx_khgys_list
     Private Sub btnadd_Click(sender As Object, e As EventArgs) Handles btnadd.Click
         Dim frm As New frmwxxcx_khgys_info("")
         frm.ShowDialog()
+        frm.Dispose()
         Call find_val()
     End Sub
 
@@ -281,6 +282,7 @@ Public Class frmwxxcx_khgys_list
 
         fry = New frmwxxcx_khgys_info(frcode)
         fry.ShowDialog()
+        fry.Dispose()
         Call find_val()
     End Sub
 
@@ -340,6 +342,7 @@ Public Class frmwxxcx_khgys_list
     Private Sub btnhy_Click(sender As Object, e As EventArgs) Handles btnhy.Click
         Dim frm As New frmwxxcx_hy_enter
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub btnygxx_Click(sender As Object, e As EventArgs) Handles btnygxx.Click
