@@ -162,6 +162,9 @@ Public Class frmygxx
                         Exit Sub
                     End If
                 End If
+                ' The old row is deleted and the new one inserted in one transaction, so a failed
+                ' insert leaves the employee as stored.
+                CNmain.BeginTransaction()
                 CNmain.RunSql("delete * from [员工信息] where [工号]='" & SqlText(Sou_gh) & "'")
             Else
                 CNmain.RunSql("select [工号] from [员工信息] where [工号]='" & SqlText(Ygxx.Gh) & "'", SQLreader)
@@ -173,8 +176,10 @@ Public Class frmygxx
             SqlStr = "insert into [员工信息] (工号,姓名,学历,密码,联系电话,入职日期,简介,用户组,有效,门店仓库权限) values "
             SqlStr &= "('" & SqlText(Ygxx.Gh) & "','" & SqlText(Ygxx.Xm) & "','" & SqlText(Ygxx.XL) & "','" & SqlText(Ygxx.Pass) & "','" & SqlText(Ygxx.Lxdh) & "','" & Ygxx.Rzrq.ToString(OC_format_DateTime) & "','" & SqlText(Ygxx.Jj) & "','" & SqlText(Ygxx.UserGroup) & "'," & IIf(Ygxx.Use_Flag, 1, 0) & ",'" & SqlText(Ygxx.MdCkqx) & "')"
             CNmain.RunSql(SqlStr.ToString)
+            CNmain.Commit()
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
+            CNmain.Rollback()
             MsgBox("保存失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Exit Sub
         Finally
@@ -341,6 +346,7 @@ Public Class frmygxx
 
         If usergroupname = "管理员" And Not Is_Admin_Gh Then F.txtname.Enabled = False
         F.ShowDialog()
+        F.Dispose()
     End Sub
 
 
