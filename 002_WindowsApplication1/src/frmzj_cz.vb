@@ -362,6 +362,8 @@ Cls_Gh:
             If hy_No_GhCount > 0 Then lbDispDghrec.Text = "当前租客有 " & hy_No_GhCount.ToString & " 笔未归还的记录，点击查看详情"
         Catch ex As Exception
             MessageBox.Show("读取散客的租借记录数失败！" & vbCrLf & ex.Message)
+        Finally
+            If IsNothing(Dr) = False Then Dr.Close()
         End Try
     End Sub
     Private Sub BtnGetSkmc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGetSkmc.Click
@@ -377,6 +379,8 @@ Cls_Gh:
             Loop
         Catch ex As Exception
             MessageBox.Show("读取散客的租借人列表失败！" & vbCrLf & ex.Message) : Exit Sub
+        Finally
+            If IsNothing(Dr) = False Then Dr.Close()
         End Try
         Dim frmx As New FrmSelect_Info("散客名称:", "", cmbarray)
         If frmx.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
@@ -521,7 +525,7 @@ Cls_Gh:
                 If Crjjr_Add(New _DJStruct_Crjjr With {.DjType = YwDj_Type.Zj, .DjType_djbh = "", .gh = OC_Curr_Gh, .Hykh = mshykh, .Jsfs = cmbjsfs.Text, .je = CDec(lbhjyj.Text), .StoreName = OC_Curr_StoreName, .Rq = Now,
                         .Ywy = "", .Bz = "租借商品--收取押金", .Jqbh = OC_Curr_jqbh, .Jsr = ""}) = False Then Return False
                 If mshykh <> "" Then
-                    If HY.Hy_knye_Add(mshykh, CDec(lbhjyj.Text) * -1) = False Then Return ""
+                    If HY.Hy_knye_Add(mshykh, CDec(lbhjyj.Text) * -1) = False Then Return False
                 End If
             End If
             Dim i As Integer
