@@ -111,19 +111,19 @@ Public Class frmzj_find
             Exit Sub
         End If
         ' Renter totals hide the product filter and its button, because that query never joins
-        ' bookinfo. The other two modes show them again.
+        ' bookinfo. The other two modes show the button again, and the filter if its panel is open.
         If Optdispmode_objecttj.Checked = True Then
             UC_find_windows_sp1.Visible = False
             btnfind_sp.Visible = False
             Find_Object_tj(Find_Type, Outform_in_Sqlstr)
         End If
         If Optdispmode_mx.Checked = True Then
-            UC_find_windows_sp1.Visible = True
+            UC_find_windows_sp1.Visible = Find_SP_Window_FLag
             btnfind_sp.Visible = True
             Find_sp_mx(Find_Type, Outform_in_Sqlstr)
         End If
         If Optdispmode_sptj.Checked = True Then
-            UC_find_windows_sp1.Visible = True
+            UC_find_windows_sp1.Visible = Find_SP_Window_FLag
             btnfind_sp.Visible = True
             Find_sp_tj(Find_Type, Outform_in_Sqlstr)
         End If
