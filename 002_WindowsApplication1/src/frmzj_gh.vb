@@ -693,6 +693,7 @@ Public Class frmzj_gh
             btnsave.Enabled = False
             If Savedj() Then
                 MessageBox.Show("归还完成！")
+                btnsave.Enabled = True
                 ' The form is reset only after a successful save, so a failed save keeps the rows
                 ' for another try.
                 clear_Val()
@@ -789,10 +790,12 @@ Public Class frmzj_gh
             End If
             frm.lbmc.Text = "请选择结算方式:"
             If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
+                frm.Dispose()
                 Return False
             End If
 
             cmbjsfs.Text = frm.cmbmc.Text
+            frm.Dispose()
 
             If cmbjsfs.Text = "" Then
 
@@ -812,6 +815,7 @@ Public Class frmzj_gh
                 If frm_Get_Hykh.ShowDialog() = DialogResult.OK Then
                     Hykh = frm_Get_Hykh.txthykh.Text
                 End If
+                frm_Get_Hykh.Dispose()
                 If Hykh = "" Then
                     MessageBox.Show("您没有选择会员，不能使用【会员卡】进行结算！")
                     Return False
@@ -1022,11 +1026,13 @@ Public Class frmzj_gh
             Dim frm As frmselect_dgv
             frm = New frmselect_dgv("租借人选择", zjr_dt)
             If frm.ShowDialog() <> DialogResult.OK Then
+                frm.Dispose()
                 Return Nothing
             End If
 
             Dim zjr As String = frm.DGV.Rows(frm.cur_rowindex).Cells("租借人").Value.ToString
             frm.Close()
+            frm.Dispose()
             '2.读取出他的所有 并且未归还的 商品列表  出来，选择一个或者多个
             If Not IsNothing(reader) Then reader.Close()
             sql = "select  zj.租借id,zj.租借日期,zj.bkid,bk.条形码,bk.品名,bk.单位,bk.单价,bk.类别,bk.出版社,bk.著作,bk.版次,zj.租借门店,zj.备注"
@@ -1046,6 +1052,7 @@ Public Class frmzj_gh
             Dim zjid() As String = Nothing
             frm = New frmselect_dgv("选择归还的商品", zj_dt)
             If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
+                frm.Dispose()
                 Return Nothing
             End If
             ' A single selection is read through cur_rowindex, several through SelectedRows. With
@@ -1063,6 +1070,7 @@ Public Class frmzj_gh
             End If
 
             frm.Close()
+            frm.Dispose()
             Return zjid
 
 
