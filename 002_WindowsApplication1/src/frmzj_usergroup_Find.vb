@@ -12,6 +12,7 @@ Public Class frmzj_usergroup_Find
             Me.Btnadd.Visible = False
             Me.Btnchg.Visible = False
             Me.Btndel.Visible = False
+            Me.btncopyadd.Visible = False
         End If
 
         Disp_UserGroup_list()
@@ -71,6 +72,7 @@ Public Class frmzj_usergroup_Find
     End Sub
 
     Private Sub DGV_DoubleClick(sender As Object, e As EventArgs) Handles DGV.DoubleClick
+        If Not Me.Btnchg.Visible Then Exit Sub
         Chg_zjxx(False)
     End Sub
 
