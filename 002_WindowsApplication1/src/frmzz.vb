@@ -51,6 +51,9 @@ Public Class frmzz
         ' amounts agree.
         je = CType(rj.ToString(LOA_Str_dj_xsd), Decimal)
 
+        If je <= 0 Then
+            MessageBox.Show("转帐金额录入有误！") : Exit Sub
+        End If
         If je > OC_Max_Val Then
             MessageBox.Show("转帐金额过大！")
             Exit Sub
