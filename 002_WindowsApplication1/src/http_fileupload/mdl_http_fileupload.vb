@@ -57,13 +57,14 @@ Module mdl_http_fileupload
 
         '开始压缩
         Dim fs As Stream = Nothing
+        Dim img As System.Drawing.Image = Nothing
         Dim tmpnewheight As Integer
         Dim tmpnewwidth As Integer
 
         Try
-            ' The file is known to exist here, so OpenOrCreate only opens it.
-            fs = New FileStream(fn, FileMode.OpenOrCreate)
-            Dim img As System.Drawing.Image = System.Drawing.Bitmap.FromStream(fs)
+            ' The file is known to exist here; it is opened for reading only and may be open elsewhere.
+            fs = New FileStream(fn, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            img = System.Drawing.Bitmap.FromStream(fs)
 
             Dim temp_img_dir As String = LOA_Str_IMGlist_Down_local_save_path
             If Not Directory.Exists(temp_img_dir) Then '如果不存在本地保存图片的目录，就创建一个新的
@@ -82,11 +83,13 @@ Module mdl_http_fileupload
                     tmpnewheight = img.Height / (img.Width / Int_SmallSize)
                     tmpnewwidth = Int_SmallSize
                 End If
-                img.GetThumbnailImage(tmpnewwidth, tmpnewheight, Nothing, System.IntPtr.Zero).Save(tmp_imgfn)
+                Using thumb As System.Drawing.Image = img.GetThumbnailImage(tmpnewwidth, tmpnewheight, Nothing, System.IntPtr.Zero)
+                    thumb.Save(tmp_imgfn, System.Drawing.Imaging.ImageFormat.Jpeg)
+                End Using
 
                 Return tmp_imgfn
             Else
-                img.Save(tmp_imgfn)
+                img.Save(tmp_imgfn, System.Drawing.Imaging.ImageFormat.Jpeg)
                 fs.Close()
                 Return tmp_imgfn
             End If
@@ -95,6 +98,9 @@ Module mdl_http_fileupload
             Return ""
         Finally
             ' Finally closes the stream on every path, including the thumbnail return.
+            If Not IsNothing(img) Then
+                img.Dispose()
+            End If
             If Not IsNothing(fs) Then
                 fs.Close()
             End If
@@ -124,8 +130,9 @@ Module mdl_http_fileupload
             Dim tmp_imgfn As String = gd.ToString.Replace("-", "") & ".jpg"
             Dim tmp_imgfullfn As String = LOA_Str_IMGlist_Down_local_save_path & tmp_imgfn
 
-            Dim clip_img As Image = CType(dataObj.GetData(DataFormats.Bitmap, True), Image)
-            clip_img.Save(tmp_imgfullfn, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Using clip_img As Image = CType(dataObj.GetData(DataFormats.Bitmap, True), Image)
+                clip_img.Save(tmp_imgfullfn, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
 
             Return tmp_imgfullfn
         Catch ex As Exception
