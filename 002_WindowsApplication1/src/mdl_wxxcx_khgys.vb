@@ -127,13 +127,13 @@ Module mdl_wxxcx_khgys
     End Function
     ''' <summary>
     ''' Inserts Wxxcx_khgys_info_simp, so the caller fills it first. A duplicate account is refused
-    ''' before any SQL runs. Prompt_Flag controls only the success message; failure messages always
-    ''' show.
+    ''' before any SQL runs, unless Check_Zh is False. Prompt_Flag controls only the success message;
+    ''' failure messages always show.
     ''' </summary>
-    Public Function KhGys_Info_Add(Prompt_Flag As Boolean) As Boolean
+    Public Function KhGys_Info_Add(Prompt_Flag As Boolean, Optional Check_Zh As Boolean = True) As Boolean
         '检测登录帐号是否存在
 
-        If is_Exist_zh(Wxxcx_khgys_info_simp.zh) = True Then
+        If Check_Zh = True AndAlso is_Exist_zh(Wxxcx_khgys_info_simp.zh) = True Then
             MsgBox("登录帐号:" & Wxxcx_khgys_info_simp.zh & " 已存在，增加失败！", MsgBoxStyle.Information)
             Return False
         End If
@@ -269,6 +269,8 @@ Module mdl_wxxcx_khgys
         Catch ex As Exception
             MsgBox("读取失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return 0
+        Finally
+            If IsNothing(K_dtr) = False Then K_dtr.Close()
         End Try
 
     End Function
@@ -300,8 +302,22 @@ Module mdl_wxxcx_khgys
             End If
         End If
 
+        Dim new_info As _wxxcx_khgys_info = Wxxcx_khgys_info_simp
+        Dim old_arr() As _wxxcx_khgys_info = Wxxcx_khgys_info_arr
+        Dim has_old As Boolean = (KhGys_Info_read(sou_zh) > 0)
+        Dim old_info As _wxxcx_khgys_info = Nothing
+        If has_old Then old_info = Wxxcx_khgys_info_arr(0)
+        Wxxcx_khgys_info_arr = old_arr
         If KhGys_Info_del(sou_zh) = False Then Return False
-        Return KhGys_Info_Add(False)
+        If KhGys_Info_Add(False) = True Then Return True
+        ' The insert failed, so the original row is written back. The name check is skipped, as it
+        ' may be what refused the insert (a member card or staff number added since).
+        If has_old Then
+            Wxxcx_khgys_info_simp = old_info
+            KhGys_Info_Add(False, False)
+            Wxxcx_khgys_info_simp = new_info
+        End If
+        Return False
     End Function
 
 
@@ -346,6 +362,8 @@ Module mdl_wxxcx_khgys
         Catch ex As Exception
             MsgBox("读取失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
+        Finally
+            If IsNothing(K_dtr) = False Then K_dtr.Close()
         End Try
 
     End Function
