@@ -92,9 +92,7 @@ Public Class Class_oceanlib
         ret_errmsg = ""
         Try
             Dim libdir As String = ""
-            '测试标识
-            libdir = "lib_testsoft_bk"
-            '测试标识
+            libdir = Class_ocean.SOFTID
             Dim postdata As String
             postdata = ""
             postdata = "opertype=" + "api_libget_list"
@@ -116,6 +114,8 @@ Public Class Class_oceanlib
             Dim objHttpResponse As System.Net.HttpWebResponse = CType(objHttpRequest.GetResponse(), System.Net.HttpWebResponse)
             Dim sReader As System.IO.StreamReader = New System.IO.StreamReader(objHttpResponse.GetResponseStream, System.Text.Encoding.UTF8)
             Dim resphtml As String = sReader.ReadToEnd()
+            sReader.Close()
+            objHttpResponse.Close()
             ' Debug.Print only runs in debug builds.
             Debug.Print(resphtml)
             ' The reply must be a JSON object holding retval, errmsg and retrecnum. A missing key
@@ -256,19 +256,19 @@ Public Class Class_oceanlib
             postdata = postdata + "&dogser=" + MyLiv.living.DOG_Serieal_NO
             postdata = postdata + "&libuid=" + Class_ocean.SOFTID
             postdata = postdata + "&softtype=" + "bk"
-            postdata = postdata + "&txm=" + sj.txm
-            postdata = postdata + "&mc=" + sj.mc
-            postdata = postdata + "&lb=" + sj.lb
-            postdata = postdata + "&dw=" + sj.dw
-            postdata = postdata + "&dj=" + sj.dj
-            postdata = postdata + "&spjj=" + sj.spjj
-            postdata = postdata + "&bk_cbs=" + sj.bk_cbs
-            postdata = postdata + "&bk_zz=" + sj.bk_zz
-            postdata = postdata + "&bk_ys=" + sj.bk_ys
-            postdata = postdata + "&bk_cbrq=" + sj.bk_cbrq
-            postdata = postdata + "&cs_ggxh=" + sj.cs_ggxh
-            postdata = postdata + "&cs_cd=" + sj.cs_cd
-            postdata = postdata + "&cs_pp=" + sj.cs_pp
+            postdata = postdata + "&txm=" + WebUtility.UrlEncode(sj.txm)
+            postdata = postdata + "&mc=" + WebUtility.UrlEncode(sj.mc)
+            postdata = postdata + "&lb=" + WebUtility.UrlEncode(sj.lb)
+            postdata = postdata + "&dw=" + WebUtility.UrlEncode(sj.dw)
+            postdata = postdata + "&dj=" + WebUtility.UrlEncode(sj.dj)
+            postdata = postdata + "&spjj=" + WebUtility.UrlEncode(sj.spjj)
+            postdata = postdata + "&bk_cbs=" + WebUtility.UrlEncode(sj.bk_cbs)
+            postdata = postdata + "&bk_zz=" + WebUtility.UrlEncode(sj.bk_zz)
+            postdata = postdata + "&bk_ys=" + WebUtility.UrlEncode(sj.bk_ys)
+            postdata = postdata + "&bk_cbrq=" + WebUtility.UrlEncode(sj.bk_cbrq)
+            postdata = postdata + "&cs_ggxh=" + WebUtility.UrlEncode(sj.cs_ggxh)
+            postdata = postdata + "&cs_cd=" + WebUtility.UrlEncode(sj.cs_cd)
+            postdata = postdata + "&cs_pp=" + WebUtility.UrlEncode(sj.cs_pp)
 
             Dim objHttpRequest As System.Net.HttpWebRequest = CType(System.Net.HttpWebRequest.Create(ASHX.mdl_ashx.LOA_Str_splib), System.Net.HttpWebRequest)
             objHttpRequest.Method = "POST"
@@ -282,6 +282,8 @@ Public Class Class_oceanlib
             Dim objHttpResponse As System.Net.HttpWebResponse = CType(objHttpRequest.GetResponse(), System.Net.HttpWebResponse)
             Dim sReader As System.IO.StreamReader = New System.IO.StreamReader(objHttpResponse.GetResponseStream, System.Text.Encoding.UTF8)
             Dim resphtml As String = sReader.ReadToEnd
+            sReader.Close()
+            objHttpResponse.Close()
             Debug.Print(resphtml)
             Dim jdata As Newtonsoft.Json.Linq.JObject = CType(Newtonsoft.Json.JsonConvert.DeserializeObject(resphtml), Newtonsoft.Json.Linq.JObject)
             Dim retval As String = jdata.Item("retval").ToString
@@ -308,11 +310,11 @@ Public Class Class_oceanlib
             Return "哲学、宗教"
         ElseIf mc.IndexOf("社会科学") > -1 Then
             Return "社会科学"
-        ElseIf mc.IndexOf("政治") > -1 Or mc.IndexOf("法律") > -1 Or mc.IndexOf("理论") > -1 Or mc.IndexOf("共产主义") > -1 Or mc.IndexOf("共产党") > -1 Or mc.IndexOf("外交") > -1 Or mc.IndexOf("国际关际") > -1 Then
+        ElseIf mc.IndexOf("政治") > -1 Or mc.IndexOf("法律") > -1 Or mc.IndexOf("理论") > -1 Or mc.IndexOf("共产主义") > -1 Or mc.IndexOf("共产党") > -1 Or mc.IndexOf("外交") > -1 Or mc.IndexOf("国际关系") > -1 Then
             Return "政治、法律"
         ElseIf mc.IndexOf("军事") > -1 Or mc.IndexOf("战术") > -1 Or mc.IndexOf("战役") > -1 Or mc.IndexOf("兵种") > -1 Or mc.IndexOf("海军") > -1 Or mc.IndexOf("陆军") > -1 Or mc.IndexOf("空军") > -1 Or mc.IndexOf("导弹") > -1 Or mc.IndexOf("兵器") > -1 Then
             Return "军事"
-        ElseIf mc.IndexOf("经济") > -1 Or mc.IndexOf("财政") > -1 Or mc.IndexOf("经融") > -1 Or mc.IndexOf("贸易") > -1 Or mc.IndexOf("交通运输") > -1 Or mc.IndexOf("计划与管理") > -1 Or mc.IndexOf("会计") > -1 Or mc.IndexOf("审计") > -1 Or mc.IndexOf("国际贸易") > -1 Or mc.IndexOf("对外贸易") > -1 Then
+        ElseIf mc.IndexOf("经济") > -1 Or mc.IndexOf("财政") > -1 Or mc.IndexOf("金融") > -1 Or mc.IndexOf("贸易") > -1 Or mc.IndexOf("交通运输") > -1 Or mc.IndexOf("计划与管理") > -1 Or mc.IndexOf("会计") > -1 Or mc.IndexOf("审计") > -1 Or mc.IndexOf("国际贸易") > -1 Or mc.IndexOf("对外贸易") > -1 Then
             Return "经济"
         ElseIf mc.IndexOf("文化") > -1 Or mc.IndexOf("科学") > -1 Or mc.IndexOf("教育") > -1 Or mc.IndexOf("体育") > -1 Or mc.IndexOf("教师") > -1 Or mc.IndexOf("学生") > -1 Or mc.IndexOf("学校") > -1 Or mc.IndexOf("职业技术") > -1 Then
             Return "文化、科学、教育、体育"
