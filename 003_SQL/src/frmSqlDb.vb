@@ -46,17 +46,19 @@ Public Class frmSqlDb
                 MessageBox.Show("登录用户名没有填写！", "失败", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
-            sConnString = "Provider=SQLOLEDB;"
-            sConnString = sConnString & "Data Source=" & TxtSQLServerName.Text & ";"
-            sConnString = sConnString & "User ID=" & TxtSQLUsername.Text & ";"
+            Dim _Builder As New OleDbConnectionStringBuilder
+            _Builder.Provider = "SQLOLEDB"
+            _Builder("Data Source") = TxtSQLServerName.Text
+            _Builder("User ID") = TxtSQLUsername.Text
             ' Connecting to master works before the target database exists, which create and
             ' restore both require.
-            sConnString = sConnString & "Initial Catalog=master;" '先测试连接服务器，在master是不会被删除的库里测试，最后再尝试连接主库
-            sConnString = sConnString & "connect Timeout=10;"
+            _Builder("Initial Catalog") = "master" '先测试连接服务器，在master是不会被删除的库里测试，最后再尝试连接主库
+            _Builder("connect Timeout") = "10"
             ' The password key is added only when a password was typed.
             If Not TxtSQLPassword.Text = "" Then
-                sConnString = sConnString & "password=" & TxtSQLPassword.Text
+                _Builder("password") = TxtSQLPassword.Text
             End If
+            sConnString = _Builder.ConnectionString
 
             Me.Cursor = Cursors.WaitCursor
             ' Each test replaces the shared connection. Every later command in this form runs on
@@ -231,10 +233,14 @@ Public Class frmSqlDb
             '注意当登陆控制设置为"windows 身份验证"方式时，密码开头的-P后面不能空格 
             sCmd = sCmd & " -d" & Quote_Arg(TxtSQLDBname.Text) '登陆到那个数据库
             sCmd = sCmd & " -i""" & New_Sql_FN & """" '指定sql脚本文件
-            ' Process.Start returns once osql is launched. The script's exit code and output are
-            ' not read here.
-            Process.Start("osql", sCmd)
-            Threading.Thread.Sleep(500)
+            ' Waits for osql to finish and checks its exit code. The script's output is not read
+            ' here.
+            Dim _Proc As Process = Process.Start("osql", sCmd)
+            _Proc.WaitForExit()
+            If _Proc.ExitCode <> 0 Then
+                MessageBox.Show("使用osql执行创建SQL数据库的脚本失败！" & vbCrLf & "ExitCode: " & _Proc.ExitCode)
+                Return False
+            End If
             MessageBox.Show("创建数据库操作成功！" & vbCrLf & vbCrLf & "您可以现在打开大洋软件--选择数据库类型:Sql Server ，进行连接使用")
             Return True
         Catch ex As Exception
