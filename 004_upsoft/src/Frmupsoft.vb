@@ -132,52 +132,61 @@ Public Class Frmupsoft
         ' The button is disabled because DoEvents below could otherwise let a second click start
         ' another upgrade.
         btnok.Enabled = False
+        Try
+            '备份数据
+            If chkbak.Checked Then
+                lbstate.Text = "正在备份。。。"
+                Application.DoEvents()
+                ' If the backup fails, the upgrade stops before any file is copied, and the button is
+                ' enabled again.
+                If Not Bak_Db(txtpath.Text) Then
+                    btnok.Enabled = True
+                    Exit Sub
+                End If
 
-        '备份数据
-        If chkbak.Checked Then
-            lbstate.Text = "正在备份。。。"
-            Application.DoEvents()
-            ' If the backup fails, the upgrade stops before any file is copied, and the button is
-            ' enabled again.
-            If Not Bak_Db(txtpath.Text) Then
-                btnok.Enabled = True
-                Exit Sub
             End If
-
-        End If
-        '开始升级文件复制
-        lbstate.Text = "开始升级文件的复制。。。"
-        Application.DoEvents()
-        CopyFn(txtpath.Text)
-        '开始升级操作
-        lbstate.Text = "执行升级文件。。。"
-        Application.DoEvents()
-        ' updb.exe runs with the install folder as its current directory.
-        IO.Directory.SetCurrentDirectory(txtpath.Text) '设置updb.exe的当前目录
-        ' Shell returns without waiting for updb.exe, so the form closes while the updater may
-        ' still be running.
-        Shell(txtpath.Text + "\" + "updb.exe", AppWinStyle.NormalFocus)
-        '完成放开按钮
-        lbstate.Text = "完成升级,启动软件。。。"
-        Application.DoEvents()
-        btnok.Enabled = True
-        Me.Close()
+            '开始升级文件复制
+            lbstate.Text = "开始升级文件的复制。。。"
+            Application.DoEvents()
+            CopyFn(txtpath.Text)
+            '开始升级操作
+            lbstate.Text = "执行升级文件。。。"
+            Application.DoEvents()
+            ' updb.exe runs with the install folder as its current directory.
+            IO.Directory.SetCurrentDirectory(txtpath.Text) '设置updb.exe的当前目录
+            ' Shell returns without waiting for updb.exe, so the form closes while the updater may
+            ' still be running.
+            Shell(txtpath.Text + "\" + "updb.exe", AppWinStyle.NormalFocus)
+            '完成放开按钮
+            lbstate.Text = "完成升级,启动软件。。。"
+            Application.DoEvents()
+            btnok.Enabled = True
+            Me.Close()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            btnok.Enabled = True
+        End Try
     End Sub
 
 
     '检查文件是否被占用，用于检查软件是否在使用状态
     Private Function Check_Fn_Already_Use_Flag(ByVal PathFN As String) As Boolean
 
+        Dim tmpFn As String = IO.Path.Combine(IO.Path.GetTempPath(), "升级测试.exe")
         Try
             ' File.Move throws if the target already exists, so the temporary name is cleared
             ' first.
-            IO.File.Delete("c:\升级测试.exe")
+            IO.File.Delete(tmpFn)
             ' Moving the program out and back fails while the program is running, so any exception
             ' here is taken to mean it is still open.
-            IO.File.Move(PathFN, "c:\升级测试.exe")
-            IO.File.Move("c:\升级测试.exe", PathFN)
+            IO.File.Move(PathFN, tmpFn)
+            IO.File.Move(tmpFn, PathFN)
             Return True
         Catch ex As Exception
+            Try
+                If IO.File.Exists(tmpFn) AndAlso Not IO.File.Exists(PathFN) Then IO.File.Move(tmpFn, PathFN)
+            Catch
+            End Try
             MessageBox.Show(lbSoftName.Text & " 正在打开，不能升级，请先退出！")
             Return False
         End Try
@@ -185,6 +194,7 @@ Public Class Frmupsoft
     End Function
     '标签事件
     Private Sub txtpath_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtpath.TextChanged
+        LbCurVer.Text = Getcurversion(txtpath.Text & "\" & Soft_Exe_Fn)
         ' The new version always comes from the startup folder, not from the typed path.
         LbNewVer.Text = Getcurversion(Application.StartupPath & "\" & Soft_Exe_Fn)
     End Sub
