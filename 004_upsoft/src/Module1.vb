@@ -8,8 +8,12 @@ Module Module1
         Dim r As Microsoft.Win32.RegistryKey
         r = My.Computer.Registry.LocalMachine.OpenSubKey("Software")
         If r IsNot Nothing Then
-            readValue(r)
-            Return readReg(r)
+            Try
+                readValue(r)
+                Return readReg(r)
+            Finally
+                r.Close()
+            End Try
         Else
             Return ""
         End If
@@ -27,10 +31,13 @@ Module Module1
                     If subkeyPath(i).ToUpper = RegKeyName.ToUpper Then
                         Console.WriteLine("找到 bksale")
                         Dim bkr As Microsoft.Win32.RegistryKey
-                        ' The key is opened for writing, so without write access to this machine
-                        ' key the call throws and the catch returns an empty string.
-                        bkr = r.OpenSubKey(subkeyPath(i), True)
-                        bksubkeyPath = readValue(bkr)
+                        ' The key is opened read-only, since only its value is read.
+                        bkr = r.OpenSubKey(subkeyPath(i))
+                        Try
+                            bksubkeyPath = readValue(bkr)
+                        Finally
+                            If bkr IsNot Nothing Then bkr.Close()
+                        End Try
                         Return bksubkeyPath
                     End If
                 Catch ex As Exception
