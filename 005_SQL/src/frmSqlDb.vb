@@ -295,6 +295,7 @@ Public Class frmSqlDb
                     srcName = dr("LogicalName")
                 End If
             End While
+            dr.Close()
             ' MOVE paths are opened by the SQL Server service, so this folder must exist on the
             ' server machine.
             Dim destMDF As String = System.Windows.Forms.Application.StartupPath & "\" & TxtSQLDBname.Text & ".mdf"
