@@ -56,6 +56,7 @@ Partial Public Class frmset_hyxcx_order_info
                 Call load_dj_info(lbdjbh.Text)
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub btntj_sp_Click(sender As Object, e As EventArgs) Handles btntj_sp.Click
@@ -104,6 +105,7 @@ Partial Public Class frmset_hyxcx_order_info
                 Call load_dj_info(lbdjbh.Text)
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub DGVgoodslist_MouseUp(sender As Object, e As MouseEventArgs) Handles DGVgoodslist.MouseUp

@@ -103,6 +103,7 @@ Partial Public Class frmset_hyxcx_order_list
 
         jd = New frmset_hyxcx_order_jd_chg(chg_order_djbh, chg_order_hykh, chg_jdname, chg_Psmode)
         jd.ShowDialog()
+        jd.Dispose()
 
         Me.Find_sp()
 
