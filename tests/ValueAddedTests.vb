@@ -557,4 +557,51 @@ Public Class ValueAddedTests
             Program002.CloseMain(f)
         End Try
     End Sub
+
+    ''' <summary>商城订单's line view caps at 3000 lines: the newest order's lines are among them, as the list shows newest first.</summary>
+    <Fact>
+    Public Sub ShopOrders_TheNewestOrderIsListedPastTheLineCap()
+        Exec("insert into 微商城_订单总表 (单据编号,会员卡号,进度,下单时间,配送方式) values ('OLD1','H0009','待发货','2020-01-01 10:00:00','快递')")
+        Exec("with recursive n(i) as (select 1 union all select i+1 from n where i<3000) insert into 微商城_订单明细表 (单据编号,bkid,数量,金额小计) select 'OLD1',1,1,12.5 from n")
+        Dim f = StartBehindCheck()
+        Try
+            Dim djbh = MemberOrder("H0001")
+            Using u As New User()
+                Program002.ClickMenu(f, "【增值服务】", "微商城", "商城订单")
+                Dim w = Application.OpenForms.OfType(Of frmset_hyxcx_order_list)().Single()
+                CType(ToolForms.Ctl(w, "Optdispmode_mx"), RadioButton).Checked = True
+                Assert.Contains(djbh, Texts(CType(ToolForms.Ctl(w, "DGV"), DataGridView), "单据编号"))
+                w.Close()
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>An order operation refused in 商品统计 mode acts on none of the orders picked for the operation before it.</summary>
+    <Fact>
+    Public Sub ShopOrders_RefusedInStatisticsModeNothingIsSentForTheEarlierPick()
+        Dim f = StartBehindCheck()
+        Try
+            MemberOrder("H0001")
+            Using u As New User()
+                Program002.ClickMenu(f, "【增值服务】", "微商城", "商城订单")
+                Dim w = Application.OpenForms.OfType(Of frmset_hyxcx_order_list)().Single()
+                ToolForms.Click(w, "btnjd_wait_send")
+                CType(ToolForms.Ctl(w, "DGV"), DataGridView).Rows(0).Cells("选取").Value = True
+                Dim send = CType(w.GetType().GetProperty("发送订单已受理消息ToolStripMenuItem", ToolForms.Hidden).GetValue(w), ToolStripMenuItem)
+                u.Replies.Enqueue("Yes")
+                send.PerformClick()
+                Assert.Contains("消息已发送!", u.Messages)
+                u.Messages.Clear()
+                CType(ToolForms.Ctl(w, "Optdispmode_tj"), RadioButton).Checked = True
+                u.Replies.Enqueue("Yes")
+                send.PerformClick()
+                Assert.Equal({"商品统计模式,不能操作单据"}, u.Messages)
+                w.Close()
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
 End Class
