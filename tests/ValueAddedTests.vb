@@ -604,4 +604,28 @@ Public Class ValueAddedTests
             Program002.CloseMain(f)
         End Try
     End Sub
+
+    ''' <summary>A new book list whose save stopped at the missing name gets no QR code: its number was never saved.</summary>
+    <Fact>
+    Public Sub SchoolBookList_AnUnsavedListGetsNoQrCode()
+        Dim f = StartBehindCheck()
+        Try
+            Using u As New User()
+                Program002.ClickMenu(f, "【增值服务】", "微商城", "学校书单")
+                Dim w = Application.OpenForms.OfType(Of frmset_hyxcx_sd_list)().Single()
+                u.Replies.Enqueue("Yes")
+                u.On("frmset_hyxcx_sd_info", Sub(d)
+                                                 ToolForms.Click(d, "Btnsave")
+                                                 ToolForms.Click(d, "btncreat_ewm")
+                                                 d.Close()
+                                             End Sub)
+                ToolForms.Click(w, "btnadd")
+                Assert.Equal({"书单名称还没有填写!", "单号还没有创建,请先保存,然后再次调取打开书单!"}, u.Messages)
+                Assert.Empty(Application.OpenForms.OfType(Of frmimg_disp)())
+                w.Close()
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
 End Class
