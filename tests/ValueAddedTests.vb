@@ -628,4 +628,26 @@ Public Class ValueAddedTests
             Program002.CloseMain(f)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' 书单统计 puts a book that is new to a class in that class even when the class is met again
+    ''' after another: 1班 and １班 (typed full-width) are one class, but are sorted apart.
+    ''' </summary>
+    <Fact>
+    Public Sub SchoolBookList_ClassTotalsKeepABookInItsOwnClass()
+        Goods()
+        Exec("insert into 书单总表 (单据编号,书单名称,学校,年级,班级,配送方式,配送电话,配送地址,配送联系人,配送时间,提货地址,提货电话,提货联系人) values ('sd1','一年级书单','实验小学','','','','','','','','','','')")
+        For Each o In {({"o1", "1班", "1"}), ({"o2", "2班", "1"}), ({"o3", "１班", "2"})}
+            Exec("insert into 微商城_订单总表 (单据编号,书单单据编号,学生班级) values (@p,'sd1',@p1)", o(0), o(1))
+            Exec("insert into 微商城_订单明细表 (单据编号,bkid,数量) values (@p,@p1,2)", o(0), CLng(o(2)))
+        Next
+        Program002.WithProgram(Sub(f, u)
+                                   Dim w As New frmset_hyxcx_sd_tj("sd1")
+                                   w.Show()
+                                   ToolForms.Click(w, "btnfind")
+                                   Assert.Empty(u.Messages)
+                                   Assert.Equal({"语文一年级（2）,数学一年级（2）", "语文一年级（2）", "语文一年级（4）,数学一年级（2）"}, Texts(CType(ToolForms.Ctl(w, "DGV"), DataGridView), "商品信息"))
+                                   w.Close()
+                               End Sub)
+    End Sub
 End Class
