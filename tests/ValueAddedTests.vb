@@ -650,4 +650,55 @@ Public Class ValueAddedTests
                                    w.Close()
                                End Sub)
     End Sub
+
+    ''' <summary>A login whose change is refused (a member got its name as card number since) stays, not deleted.</summary>
+    <Fact>
+    Public Sub MiniProgramAccounts_ARefusedChangeKeepsTheLogin()
+        Goods()
+        Exec("insert into 微信小程序客户供应商登录 (帐号,密码,呢称,身份类型,单位编号,单位名称) values ('8001','pw','采购','客户','K001','实验小学')")
+        Exec("insert into 会员信息 (会员卡号,姓名) values ('8001','张三')")
+        Dim f = StartBehindCheck()
+        Try
+            Using u As New User()
+                Program002.ClickMenu(f, "【增值服务】", "商家-微信小程序", "微信商家小程序登陆帐号设置：客户、供应商、会员")
+                Dim w = Application.OpenForms.OfType(Of frmwxxcx_khgys_list)().Single()
+                Dim grid = CType(ToolForms.Ctl(w, "dgv"), DataGridView)
+                grid.CurrentCell = grid.Rows(0).Cells("登录帐号")
+                u.On("frmwxxcx_khgys_info", Sub(d)
+                                                ToolForms.Ctl(d, "txtnc").Text = "采购部"
+                                                ToolForms.Click(d, "btnsave")
+                                                d.Close()
+                                            End Sub)
+                ToolForms.Click(w, "btnchg")
+                Assert.Equal({"会员信息里有重名的卡号,请检查!", "登录帐号:8001 已存在，增加失败！"}, u.Messages)
+                Assert.Equal({"8001"}, Texts(grid, "登录帐号"))
+                w.Close()
+            End Using
+            Assert.Equal("采购", ToolForms.ReadOne(Main_Db, "select 呢称 from 微信小程序客户供应商登录 where 帐号='8001'"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
+    ''' <summary>A book added in 商品档案 reaches the catalogue with its name whole, "+" and all.</summary>
+    <Fact>
+    Public Sub Catalogue_AnAddedBookKeepsAPlusInItsName()
+        Dim f = StartBehindCheck()
+        Try
+            Using u As New User()
+                Program002.ClickMenu(f, "基础数据维护", "商品档案")
+                Dim d = Application.OpenForms.OfType(Of FrmDOC)().Single()
+                ToolForms.Ctl(d, "TxtTxm").Text = "9787000000035"
+                ToolForms.Ctl(d, "txtspmc").Text = "C++程序设计"
+                ToolForms.Ctl(d, "CmbLb").Text = "图书"
+                ToolForms.Ctl(d, "txtdj").Text = "30"
+                d.GetType().GetMethod("BtnAdd_Click", ToolForms.Hidden).Invoke(d, {Nothing, EventArgs.Empty})
+                Assert.Equal({"商品增加成功！"}, u.Messages)
+                d.Close()
+            End Using
+            Assert.Equal("C++程序设计", CStr(Records("splib").Single()("mc")))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
 End Class
