@@ -178,8 +178,8 @@ Public Class frmsys_qc_kh
                 End If
                 ' The parsed Decimal is written back before the edit commits, so cmp_hj below
                 ' already sums the new value.
+                If e.FormattedValue.ToString <> DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).FormattedValue.ToString Then Chg_kh_Flag = True
                 DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = CDec(e.FormattedValue.ToString)
-                Chg_kh_Flag = True
                 cmp_hj()
             Catch ex As Exception
                 e.Cancel = True

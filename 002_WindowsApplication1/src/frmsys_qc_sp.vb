@@ -127,8 +127,8 @@ Public Class frmsys_qc_sp
                     e.Cancel = True
                     Exit Sub
                 End If
+                If e.FormattedValue.ToString <> DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).FormattedValue.ToString Then Chg_sp_Flag = True
                 DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = CDec(e.FormattedValue.ToString)
-                Chg_sp_Flag = True
                 cmp_hj()
             Catch ex As Exception
                 e.Cancel = True
