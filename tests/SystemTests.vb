@@ -648,4 +648,58 @@ Public Class SystemTests
         End Try
         Assert.Equal("更改会员密码 Ctrl + K", ToolForms.ReadOne(SysMdb, "select 显示文字 from [零售功能设置] where 快捷键='Ctrl + K'"))
     End Sub
+
+    ''' <summary>
+    ''' 系统设置 > 零售外接设备的设置 with a category list stored for the second receipt: the page shows that
+    ''' list chosen by category, so 保存 keeps it instead of writing all goods.
+    ''' </summary>
+    <Fact>
+    Public Sub DeviceSettings_StoredCategoryListIsKeptOnSave()
+        TestData.ResetDataFiles()
+        Exec(SysMdb, "insert into 新系统信息 (参数名,值) values ('零售单2次打印分类','::饮料::零食::')")
+        Dim f = Program002.StartMain()
+        Try
+            Dim page = SettingsPage(Of frmset_wjsb)(f, "btnwjsb")
+            Using u As New User()
+                ToolForms.Click(page, "Btnok")
+                Assert.Equal({"保存完成！"}, u.Messages)
+            End Using
+            Opened(Of frmset)().Close()
+            page.Dispose()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("::饮料::零食::", Setting("零售单2次打印分类"))
+    End Sub
+
+    ''' <summary>
+    ''' 系统设置 > 单据编号: a prefix the user clears is refused with 不可以为空！ when the cell is left;
+    ''' once the edit is cancelled (Esc), 保存 keeps the prefix that was there.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentNumbers_ClearedPrefixIsRefusedAndKept()
+        TestData.ResetDataFiles()
+        Dim f = Program002.StartMain()
+        Try
+            Dim page = SettingsPage(Of frmset_ywdjbh)(f, "btndjbh")
+            Dim grid = CType(ToolForms.Ctl(page, "DGV"), DataGridView)
+            Dim kind = CStr(grid.Rows(0).Cells("单据类型").Value)
+            Dim prefix = CStr(grid.Rows(0).Cells("前缀").Value)
+            grid.CurrentCell = grid.Rows(0).Cells("前缀")
+            grid.BeginEdit(False)
+            grid.EditingControl.Text = ""
+            Using u As New User()
+                grid.CurrentCell = grid.Rows(1).Cells("前缀")
+                grid.CancelEdit()
+                grid.CurrentCell = grid.Rows(1).Cells("前缀")
+                ToolForms.Click(page, "BtnSave")
+                Assert.Equal({"不可以为空！", "保存完成！"}, u.Messages)
+            End Using
+            Assert.Equal(prefix, ToolForms.ReadOne(MainMdb, "select 前缀 from 单据编号定义 where 单据类型=@p", kind))
+            Opened(Of frmset)().Close()
+            page.Dispose()
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
 End Class
