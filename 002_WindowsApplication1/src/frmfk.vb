@@ -242,6 +242,7 @@ Public Class frmfk
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim frmD As New frmDgv(YwDj_Type.Jh_ydd)
+            Dim CLass_Dgv As New Class_SQLRD_DT_DGV
 
             Dim sqljh As String = ""
 

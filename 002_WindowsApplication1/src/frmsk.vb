@@ -260,7 +260,7 @@ Public Class frmsk
 
     ''' <summary>
     ''' Lists the customer's pending orders in a separate dialog. It replaces the form's Dt and
-    ''' points the shared CLass_Dgv at the dialog's grid.
+    ''' fills the dialog's grid through a local CLass_Dgv.
     ''' </summary>
     Private Sub Find_ydd()
         Dim flds() As String
@@ -282,6 +282,7 @@ Public Class frmsk
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim Frm As New frmDgv(YwDj_Type.Pf_ydd)
+            Dim CLass_Dgv As New Class_SQLRD_DT_DGV
             sql = ""
             sql = "select 日期,  业务类型,单据编号,收款期限,合计实洋 "
             sql = sql & " from   [批发待审核单总表] "
