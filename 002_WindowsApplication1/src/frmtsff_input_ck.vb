@@ -391,7 +391,7 @@ Public Class frmtsff_input_ck
         Dim mok As Boolean
         Dim arlen As Integer
         Try
-            If DGVck.Rows.Count = 0 Then
+            If DGVck.Rows.Count = 0 AndAlso Rec_ck Is Nothing Then
                 Rec_ck = Nothing
                 Return True
             End If
