@@ -615,6 +615,7 @@ Public Class frmtsff_input_kh
         frm.Set_Window_Work_State("多选")
         frm.WindowState = FormWindowState.Normal
         If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then
+            frm.Dispose()
             Exit Sub
         End If
         IN_bkid = frm.Select_SP_2
