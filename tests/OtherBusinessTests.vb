@@ -413,4 +413,23 @@ Public Class OtherBusinessTests
                         w.Dispose()
                     End Sub)
     End Sub
+
+    ''' <summary>转帐 of -10.00 from 现金 to 微信 is refused: nothing is booked.</summary>
+    <Fact>
+    Public Sub Transfer_RefusesANegativeAmount()
+        TestData.ResetDataFiles()
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "转帐")
+                        Dim w = Application.OpenForms.OfType(Of frmzz)().Single()
+                        ToolForms.Ctl(w, "cmbjsfs_sou").Text = "现金"
+                        ToolForms.Ctl(w, "cmbjsfs_dsg").Text = "微信"
+                        ToolForms.Ctl(w, "txtzzje").Text = "-10"
+                        u.Replies.Enqueue("Yes")
+                        u.Replies.Enqueue("Yes")
+                        CType(ToolForms.Ctl(w, "btnok"), Button).PerformClick()
+                        w.Dispose()
+                        Assert.Equal({"转帐金额录入有误！"}, u.Messages)
+                    End Sub)
+        Assert.Equal(0L, One("select count(*) from 出入金记录"))
+    End Sub
 End Class

@@ -163,4 +163,22 @@ Public Class SalesTests
                     Assert.Equal(0D, Stock())
                 End Sub)
     End Sub
+
+    ''' <summary>After 查看待审核单, a click on a column header of the collection grid sorts that grid.</summary>
+    <Fact>
+    Public Sub CollectionGridSortsAfterThePendingOrders()
+        Session(Sub(f, u)
+                    Document(f, u, "采购进货", "采购进货", "5")
+                    Document(f, u, "商品销售", "批发销售", "2")
+                    Document(f, u, "商品销售", "批发销售", "1")
+                    Program002.ClickMenu(f, "商品销售", "收款")
+                    Dim w = Opened(Of frmsk)()
+                    Dim grid = ListAndSettleFirst(w, "cmbkh", "K1")
+                    u.On("frmDgv", Sub(p) p.Close())
+                    ToolForms.Click(w, "BtnLook_Ydd")
+                    grid.GetType().GetMethod("OnColumnHeaderMouseClick", ToolForms.Hidden).Invoke(grid, {New DataGridViewCellMouseEventArgs(grid.Columns("未收金额").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                    Assert.Equal({10D, 20D, 30D}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDec(r.Cells("未收金额").Value)))
+                    w.Close()
+                End Sub)
+    End Sub
 End Class

@@ -450,6 +450,93 @@ Public Class StockTests
         Assert.Equal(1L, ToolForms.ReadOne(MainDb, "select count(*) from 调拨单"))
         Assert.Equal(-120D, CDec(ToolForms.ReadOne(MainDb, "select 合计码洋 from 调拨单 where bkid=1")))
     End Sub
+
+    ''' <summary>
+    ''' 商品分发给门店仓库 on a saved plan of both titles to 总店仓库: a quantity typed for 书甲 outlives
+    ''' 添加仓库, and 书乙 taken off the list (the last row: Mono's grid removes no other bound row) leaves the plan.
+    ''' </summary>
+    <Fact>
+    Public Sub DistributeToWarehouses_KeepsEditsAndDropsARemovedBook()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Exec("insert into 分发门店仓库的图书 (bkid,总数,已分发,剩余数) values (1,6,6,0),(2,4,4,0)",
+             "insert into 分发门店仓库 (bkid,仓库,数量,单价,码洋,成本单价,实洋,备注) values (1,'总店仓库',6,20,120,14,84,''),(2,'总店仓库',4,10,40,7,28,'')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User(), d As New Dialogs()
+                d.On("frmtsff_input_ck", Sub(w)
+                                             Try
+                                                 CType(ToolForms.Ctl(w, "DGVck"), DataGridView).Rows(0).Cells("数量").Value = 3D
+                                                 ToolForms.Click(w, "btnck_in")
+                                                 Dim bk = CType(ToolForms.Ctl(w, "DGVbk"), DataGridView)
+                                                 bk.ClearSelection()
+                                                 bk.Rows(1).Selected = True
+                                                 ToolForms.Click(w, "btnbk_del_select_row")
+                                                 ToolForms.Click(w, "BtnSave")
+                                             Finally
+                                                 w.Close()
+                                             End Try
+                                         End Sub)
+                d.On("frmselect_dgv", Sub(p) ToolForms.Click(p, "Btnok"))
+                u.Replies.Enqueue("Yes")
+                u.Replies.Enqueue("Yes")
+                Program002.ClickMenu(f, "库存管理", "商品分发给门店仓库")
+                Assert.Equal("保存成功！", u.Messages.Last())
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("1,总店仓库,3", ToolForms.ReadOne(MainDb, "select group_concat(bkid||','||仓库||','||cast(数量 as int),';') from 分发门店仓库"))
+    End Sub
+
+    ''' <summary>
+    ''' 商品分发给客户 on a saved plan of both titles to 客户甲: a quantity typed for 书甲 outlives 添加客户,
+    ''' 书乙 taken off the list (the last row) leaves the plan, and 统计 looks up no customer for its total row.
+    ''' </summary>
+    <Fact>
+    Public Sub DistributeToCustomers_KeepsEditsAndDropsARemovedTitle()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Exec("insert into 分发客户的图书 (bkid,总数,已分发,剩余数) values (1,6,0,6),(2,4,0,4)",
+             "insert into 分发客户 (bkid,客户编号,单价,数量,折扣,码洋,实洋,备注) values (1,'K001',20,0,1,0,0,''),(2,'K001',10,0,1,0,0,'')")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User(), d As New Dialogs()
+                d.On("frmtsff_input_kh", Sub(w)
+                                             Try
+                                                 CType(ToolForms.Ctl(w, "DGVkh"), DataGridView).Rows(0).Cells("数量").Value = 3D
+                                                 ToolForms.Click(w, "btnkh_in")
+                                                 Dim bk = CType(ToolForms.Ctl(w, "DGVbk"), DataGridView)
+                                                 bk.ClearSelection()
+                                                 bk.Rows(1).Selected = True
+                                                 ToolForms.Click(w, "btnbk_del_select_row")
+                                                 ToolForms.Click(w, "BtnSave")
+                                                 ToolForms.Click(w, "Btntj_kh")
+                                             Finally
+                                                 w.Close()
+                                             End Try
+                                         End Sub)
+                d.On("frmkh_Find", Sub(p)
+                                       ToolForms.Click(p, "BtnFind")
+                                       Pick(CType(ToolForms.Ctl(p, "DGV"), DataGridView))
+                                       ToolForms.Click(p, "BtnSelect_kh_2")
+                                   End Sub)
+                d.On("frmtsff_tj_kh", Sub(p)
+                                          Dim g = CType(ToolForms.Ctl(p, "DGVkh"), DataGridView)
+                                          g.CurrentCell = g.Rows(g.Rows.Count - 1).Cells("编号")
+                                          ToolForms.Click(p, "btnlook_kh")
+                                          p.Close()
+                                      End Sub)
+                u.Replies.Enqueue("Yes")
+                u.Replies.Enqueue("Yes")
+                Program002.ClickMenu(f, "库存管理", "商品分发给客户")
+                Assert.Equal("保存成功！", u.Messages.Last())
+            End Using
+        Finally
+            Program002.CloseMain(f)
+        End Try
+        Assert.Equal("1,K001,3;1,K002,0", ToolForms.ReadOne(MainDb, "select group_concat(bkid||','||客户编号||','||cast(数量 as int),';') from (select * from 分发客户 order by 客户编号)"))
+    End Sub
 End Class
 
 ''' <summary>
