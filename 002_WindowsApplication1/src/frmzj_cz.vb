@@ -430,7 +430,7 @@ Cls_Gh:
         Try
             If BtnSave.Enabled = False Then Exit Sub
             BtnSave.Enabled = False
-            If Savedj() = True Then MessageBox.Show("租借完成！") : Call clear_Val()
+            If Savedj() = True Then MessageBox.Show("租借完成！") : BtnSave.Enabled = True : Call clear_Val()
         Catch ex As Exception
 
         Finally
