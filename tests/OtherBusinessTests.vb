@@ -432,4 +432,31 @@ Public Class OtherBusinessTests
                     End Sub)
         Assert.Equal(0L, One("select count(*) from 出入金记录"))
     End Sub
+
+    ''' <summary>
+    ''' 商品租借: after a saved rental the next renter's deposit can still be edited in the grid (the reset
+    ''' after the save ran while 保存 was still disabled and locked the whole grid).
+    ''' </summary>
+    <Fact>
+    Public Sub Rental_DepositStaysEditableAfterASave()
+        TestData.ResetDataFiles()
+        AddRentalGoods()
+        Exec("insert into 租金设置 (类别,散客租金,散客租期,散客超期租金,会员租金,会员租期,会员超期租金) values ('图书',2,7,1,1,14,0.5)")
+        WithProgram(Sub(f, u)
+                        Program002.ClickMenu(f, "其它业务", "商品租借、商品归还")
+                        Dim cz = Application.OpenForms.OfType(Of frmzj_cz)().Single()
+                        CType(ToolForms.Ctl(cz, "optsk"), RadioButton).Checked = True
+                        For Each renter In {"李四", "王五"}
+                            ToolForms.Ctl(cz, "txtskmc").Text = renter
+                            ToolForms.Ctl(cz, "txtbhtm").Text = "9787000000011"
+                            Key(ToolForms.Ctl(cz, "txtbhtm"), Keys.Enter)
+                            Assert.False(CType(ToolForms.Ctl(cz, "DGV"), DataGridView).Rows(0).Cells("押金").ReadOnly)
+                            u.Replies.Enqueue("Yes")
+                            u.On("frmselect_cmb", Sub(s) CType(ToolForms.Ctl(s, "BtnSave"), Button).PerformClick())
+                            CType(ToolForms.Ctl(cz, "BtnSave"), Button).PerformClick()
+                        Next
+                        Application.OpenForms.OfType(Of frmzj_czgh)().Single().Dispose()
+                    End Sub)
+        Assert.Equal(0D, CDec(One("select 数量 from [book仓库] where bkid=1")))
+    End Sub
 End Class
