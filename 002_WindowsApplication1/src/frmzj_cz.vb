@@ -382,9 +382,10 @@ Cls_Gh:
         Finally
             If IsNothing(Dr) = False Then Dr.Close()
         End Try
-        Dim frmx As New FrmSelect_Info("散客名称:", "", cmbarray)
-        If frmx.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
-        txtskmc.Text = frmx.cmblb.Text
+        Using frmx As New FrmSelect_Info("散客名称:", "", cmbarray)
+            If frmx.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+            txtskmc.Text = frmx.cmblb.Text
+        End Using
         Call Disp_No_GH()
     End Sub
 
@@ -490,8 +491,8 @@ Cls_Gh:
                     If HY.HY_Read_knye(txthykh.Text) >= CDec(lbhjyj.Text) Then frmx.cmbmc.Text = "会员卡"
                 End If
                 frmx.lbmc.Text = "请选择结算方式:"
-                If frmx.ShowDialog <> Windows.Forms.DialogResult.OK Then Return False
-                cmbjsfs.Text = frmx.cmbmc.Text
+                If frmx.ShowDialog <> Windows.Forms.DialogResult.OK Then frmx.Dispose() : Return False
+                cmbjsfs.Text = frmx.cmbmc.Text : frmx.Dispose()
                 If cmbjsfs.Text = "会员卡" Then
                     ' The card that pays the deposit may differ from the renter, so a walk-in can
                     ' pay with a member card. For a member rental the renter's card is filled in
@@ -501,6 +502,7 @@ Cls_Gh:
                     If frmHy.ShowDialog = Windows.Forms.DialogResult.OK Then
                         mshykh = frmHy.txthykh.Text
                     End If
+                    frmHy.Dispose()
                     If mshykh = "" Then MessageBox.Show("您没有选择会员，不能使用【会员卡】进行结算！") : Return False
                     Dim f_knye As Decimal = HY.HY_Read_knye(mshykh)
                     If f_knye < CDec(lbhjyj.Text) Then MessageBox.Show("卡内余额不足，不能支付押金！") : Return False
@@ -509,7 +511,8 @@ Cls_Gh:
                     If HY.Check_Hy_Pass(mshykh, "") = True Then '如果免密码的话
                     Else
                         Dim frmy As New frmhyxx_CheckPass(mshykh)
-                        If frmy.ShowDialog <> DialogResult.OK Then Return False
+                        If frmy.ShowDialog <> DialogResult.OK Then frmy.Dispose() : Return False
+                        frmy.Dispose()
                     End If
                     '----以上校验会员卡密码----
                 End If
