@@ -982,11 +982,12 @@ Public Class frmzj_gh
                 Return CStr(zj_dt.Rows(0)("租借id"))
             End If
 
-            Dim frm As New frmselect_dgv("待归还商品选择", zj_dt)
-            If frm.ShowDialog() = DialogResult.OK Then
-                ' Returning inside Try still runs Finally, which closes the reader.
-                Return frm.DGV.Rows(frm.cur_rowindex).Cells("租借id").Value.ToString
-            End If
+            Using frm As New frmselect_dgv("待归还商品选择", zj_dt)
+                If frm.ShowDialog() = DialogResult.OK Then
+                    ' Returning inside Try still runs Finally, which closes the reader.
+                    Return frm.DGV.Rows(frm.cur_rowindex).Cells("租借id").Value.ToString
+                End If
+            End Using
             Return ""
 
         Catch ex As Exception
