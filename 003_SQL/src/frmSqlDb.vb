@@ -331,6 +331,7 @@ Public Class frmSqlDb
                     sLogicalName = _DBDataReader("LogicalName")
                 End If
             End While
+            _DBDataReader.Close()
 
             'MDF,LDF的文件路径固定在应用程序下，和新库同名
             Dim sMdfFN As String = Application.StartupPath & "\" & TxtSQLDBname.Text & ".mdf"
@@ -344,7 +345,7 @@ Public Class frmSqlDb
             _DBCmd.CommandText = _sSQL
             _DBCmd.Connection = _DBConn
             _DBCmd.CommandTimeout = Con_CommandTimeout
-            ' The RESTORE runs through a reader, which Finally closes along with any earlier one.
+            ' The RESTORE runs through a reader, which Finally closes.
             _DBDataReader = _DBCmd.ExecuteReader()
 
             Me.Cursor = Cursors.Default
