@@ -48,17 +48,19 @@ Public Class frmSqlDb
                 MessageBox.Show("登录用户名没有填写！", "失败", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
-            sConnString = "Provider=SQLOLEDB;"
-            sConnString += "Data Source=" & Me.TxtSQLServerName.Text & ";"
-            sConnString += "User ID=" & Me.TxtSQLUsername.Text & ";"
+            Dim builder As New System.Data.Common.DbConnectionStringBuilder
+            builder("Provider") = "SQLOLEDB"
+            builder("Data Source") = Me.TxtSQLServerName.Text
+            builder("User ID") = Me.TxtSQLUsername.Text
             ' Connects to master rather than the target database, because the target may not exist
             ' yet (create, restore) and the existence check reads the server catalog.
-            sConnString += "Initial Catalog=master;"
-            sConnString += "connect Timeout=10;"
+            builder("Initial Catalog") = "master"
+            builder("connect Timeout") = "10"
             ' The password key is left out entirely when the box is empty.
             If Me.TxtSQLPassword.Text <> "" Then
-                sConnString += "password=" & Me.TxtSQLPassword.Text
+                builder("password") = Me.TxtSQLPassword.Text
             End If
+            sConnString = builder.ConnectionString
             Me.Cursor = Cursors.WaitCursor
             ' Each action calls Test_Link first, so every operation runs on a newly opened
             ' connection.
