@@ -208,13 +208,17 @@ Public Class frmSqlDb
             sCmd += " -d" & QuoteArg(Me.TxtSQLDBname.Text)
             sCmd += " -i" & """" & New_Sql_FN & """"
 
-            ' Process.Start does not wait for osql, so the message below only confirms that osql
-            ' was launched.
-            System.Diagnostics.Process.Start("osql", sCmd)
+            ' Waits for osql to finish and checks its exit code, so the message below comes only
+            ' once the script has run. The script's output is not read here.
+            Dim proc As System.Diagnostics.Process = System.Diagnostics.Process.Start("osql", sCmd)
             '说明 用户可以调用osql命令来完成创建数据库。各参数的解释如下：－S —要连接的数据库所在的服务器
             '－U —连接数据库所用的用户名，－P —连接数据库所用的密码
             '－d —要连接的数据库，－i —要执行的sql脚本文件
-            System.Threading.Thread.Sleep(500)
+            proc.WaitForExit()
+            If proc.ExitCode <> 0 Then
+                MessageBox.Show("使用osql执行创建SQL数据库的脚本失败！" & vbCrLf & "ExitCode: " & proc.ExitCode)
+                Return False
+            End If
             MessageBox.Show("创建数据库操作成功！" & vbCrLf & vbCrLf & "您可以现在打开星河系统--选择数据库类型:Sql Server ，进行连接使用")
             Return True
         Catch ex As Exception
