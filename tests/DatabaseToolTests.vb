@@ -175,4 +175,15 @@ Public Class DatabaseToolTests
         Assert.Equal(target, ToolForms.ReadOne(sys, "select 值 from 新系统信息 where 参数名=@p", "数据库路径"))
         Assert.Equal("1", ToolForms.ReadOne(sys, "select 值 from 新系统信息 where 参数名=@p", "数据库升级"))
     End Sub
+
+    <Fact>
+    Public Sub TestLinkTakesAPasswordHoldingASemicolon()
+        Dim f = OpenSqlForm("bksale_net")
+        ToolForms.Ctl(f, "TxtSQLPassword").Text = "pa;ss"
+        Using d As New ToolDialogAnswers()
+            ToolForms.Click(f, "btnTestLink")
+            f.Dispose()
+            Assert.Equal("连接到服务器成功！", d.Messages.Single())
+        End Using
+    End Sub
 End Class

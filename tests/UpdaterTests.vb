@@ -80,4 +80,35 @@ Public Class UpdaterTests
         Assert.Empty(Directory.GetFileSystemEntries(install))
         f.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub UpgradeConfirmedOnAnEmptyPathFailsAndLeavesTheButtonUsable()
+        Dim f = ToolForms.StartForm(GetType(Frmupsoft))
+        Try
+            f.Show()
+            ToolForms.Ctl(f, "txtpath").Text = ""
+            CType(ToolForms.Ctl(f, "chkbak"), CheckBox).Checked = False
+            Using d As New ToolDialogAnswers("Yes")
+                ToolForms.Click(f, "btnok")
+                Assert.StartsWith("复制文件失败", d.Messages(1))
+            End Using
+            Assert.False(f.IsDisposed)
+            Assert.True(ToolForms.Ctl(f, "btnok").Enabled)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CurrentVersionFollowsTheFolderInThePathBox()
+        Dim f = ToolForms.StartForm(GetType(Frmupsoft))
+        Try
+            f.Show()
+            ToolForms.Ctl(f, "txtpath").Text = Application.StartupPath
+            Assert.NotEqual("", ToolForms.Ctl(f, "LbCurVer").Text)
+            Assert.Equal(ToolForms.Ctl(f, "LbNewVer").Text, ToolForms.Ctl(f, "LbCurVer").Text)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
