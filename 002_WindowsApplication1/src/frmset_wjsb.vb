@@ -87,15 +87,14 @@ Public Class frmset_wjsb
         Load_2PrinterList()
 
 
+        ' This must run first. It binds an empty table with a 商品类别 column, which the lines below
+        ' read back from dgv.DataSource.
+        Fill_All_Splb()
         ' The stored list separates categories with "::". For example, "::饮料::零食::" gives the rows
         ' 饮料 and 零食. Empty pieces from the leading and trailing separators are skipped.
         If LOC_Str_prn_lsd_2print_splb = "" Then
-            Fill_All_Splb()
             Me.OptAll.Checked = True
         Else
-            ' This must run first. It binds an empty table with a 商品类别 column, which the next
-            ' lines read back from dgv.DataSource.
-            Fill_All_Splb()
             ' A list holding 所有商品 means all goods when the till prints, so OptAll stays checked.
             If LOC_Str_prn_lsd_2print_splb.IndexOf("所有商品") < 0 Then Me.Optsplb.Checked = True
             Dim dt As System.Data.DataTable = New System.Data.DataTable

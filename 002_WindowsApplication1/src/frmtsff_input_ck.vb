@@ -392,7 +392,6 @@ Public Class frmtsff_input_ck
         Dim arlen As Integer
         Try
             If DGVck.Rows.Count = 0 AndAlso Rec_ck Is Nothing Then
-                Rec_ck = Nothing
                 Return True
             End If
 
@@ -820,24 +819,7 @@ Public Class frmtsff_input_ck
             ' Saves DGVck to Rec_ck under the old Cur_Bkid before the selection moves to the first
             ' row.
             Call Write_ck_To_Struct()
-            If Rec_ck IsNot Nothing Then
-                Dim Rec_ck_keep() As _ff_ck = Nothing
-                Dim keeplen As Integer = -1
-                For io As Integer = 0 To Rec_ck.GetUpperBound(0)
-                    Dim mflag As Boolean = False
-                    For Each row As DataGridViewRow In DGVbk.Rows
-                        If row.Cells("bkid").Value = Rec_ck(io).bkid Then
-                            mflag = True
-                            Exit For
-                        End If
-                    Next
-                    If Not mflag Then Continue For
-                    keeplen += 1
-                    ReDim Preserve Rec_ck_keep(keeplen)
-                    Rec_ck_keep(keeplen) = Rec_ck(io)
-                Next
-                Rec_ck = Rec_ck_keep
-            End If
+            Call Drop_ck_Of_Removed_Bk()
             Cur_Bkid = 0
 
             If DGVbk.Rows.Count > 0 Then
@@ -850,6 +832,22 @@ Public Class frmtsff_input_ck
         Else
             MsgBox("您还没有选中商品，请点击表格选择商品")
         End If
+    End Sub
+    Private Sub Drop_ck_Of_Removed_Bk()
+        If Rec_ck Is Nothing Then Exit Sub
+        Dim Keep_Rec_ck() As _ff_ck = Nothing
+        Dim k As Integer = -1
+        For j As Integer = 0 To Rec_ck.GetUpperBound(0)
+            For Each Row As DataGridViewRow In DGVbk.Rows
+                If Row.Cells("bkid").Value = Rec_ck(j).bkid Then
+                    k += 1
+                    ReDim Preserve Keep_Rec_ck(k)
+                    Keep_Rec_ck(k) = Rec_ck(j)
+                    Exit For
+                End If
+            Next
+        Next
+        Rec_ck = Keep_Rec_ck
     End Sub
 
     ''' <summary>

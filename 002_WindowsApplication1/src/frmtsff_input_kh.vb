@@ -384,7 +384,6 @@ Public Class frmtsff_input_kh
         '把当前在图书分发客户表格中显示的内容写入数据结构
         Try
             If DGVkh.Rows.Count = 0 AndAlso Rec_kh Is Nothing Then
-                Rec_kh = Nothing
                 Write_kh_To_Struct = True
                 Exit Function
             End If
@@ -1239,8 +1238,6 @@ Public Class frmtsff_input_kh
         Dim Pf_Num As Int32 = 0
         Dim frm As frmpf
         For i As Int32 = 0 To Khbh_List.GetUpperBound(0)
-            frm = New frmpf(YwDj_Type.Pf_zsd, False)
-            frm.Dispose()
             frm = Creat_New_Windows_pf_xs("")
             If frm Is Nothing Then Exit Sub
             '写明细 
