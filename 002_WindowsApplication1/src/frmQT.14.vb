@@ -56,8 +56,6 @@ Partial Public Class frmqt
             ' cursor restored on failure too.
             If Not IsNothing(DR) Then DR.Close()
             Me.Cursor = Cursors.Default
-
-            FlowLayoutDocSPLBmax.AutoScroll = True
         End Try
     End Sub
     Private Sub Load_MaxLb(ByVal MaxLbmc() As String)
@@ -221,7 +219,6 @@ Partial Public Class frmqt
 
             If Not IsNothing(DR) Then DR.Close()
             Me.Cursor = Cursors.Default
-            FlowLayoutDoc.AutoScroll = True
         End Try
 
 

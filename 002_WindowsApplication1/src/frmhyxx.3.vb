@@ -356,7 +356,6 @@ Partial Public Class frmhyxx
             If IsNothing(HY.Hyxx.Xgsp_bkid) = False Then
                 Me.Optxgsp_sp.Checked = True
 
-                Dt.Rows.Clear()
                 For i = 0 To HY.Hyxx.Xgsp_bkid.GetUpperBound(0)
                     Dim _txm, _mc, _dw As String
                     Dim _dj, _kcsl As Decimal

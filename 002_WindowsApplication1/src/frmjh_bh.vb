@@ -434,7 +434,7 @@ Public Class frmjh_bh
                 LBhjsl.Text = (sl - Sousl + je).ToString(OC_format_Num)
 
             Case 2 '删除行
-                je = OC_DbFiledVal_Ret_DecimalVal(dr.Cells("单据数量").Value)
+                je = Sousl
                 LBhjsl.Text = (sl - je).ToString(OC_format_Num)
 
             Case 4 '全部删除

@@ -126,19 +126,19 @@ Partial Public Class frmqt
             ' If the input is not numeric, CDec throws, and the Catch below reports the failure.
             Sl = CDec(frm.txtsl.Text)
             Bkid = DGV.CurrentRow.Cells("bkid").Value
-
-            If optxs.Checked Then
-                ' The limit check uses the new quantity minus the row's old quantity plus the value
-                ' Get_Sp_Dgv_hjSL returns for this bkid. It runs only when optxs is checked.
-                If SP.SP_Check_xgsl(Bkid, Sl - CDec(Me.DGV.CurrentRow.Cells("数量").Value) + Get_Sp_Dgv_hjSL(Bkid)) = False Then
-                    MessageBox.Show("此商品是限购的，您销售的数量超出了限购数，不可以销售！")
-                    Return False
-                End If
-            End If
             ' Read the old quantity and amount before the cells are overwritten, because
             ' JE_Row_Chg(3, ...) needs the values from before the change.
             old_sl = CDec(Me.DGV.CurrentRow.Cells("数量").Value)
             JE = CDec(Me.DGV.CurrentRow.Cells("金额").Value)
+
+            If optxs.Checked Then
+                ' The limit check uses the new quantity minus the row's old quantity plus the value
+                ' Get_Sp_Dgv_hjSL returns for this bkid. It runs only when optxs is checked.
+                If SP.SP_Check_xgsl(Bkid, Sl - old_sl + Get_Sp_Dgv_hjSL(Bkid)) = False Then
+                    MessageBox.Show("此商品是限购的，您销售的数量超出了限购数，不可以销售！")
+                    Return False
+                End If
+            End If
             ' The stock check is skipped when TH_Flag is set. Otherwise the change is passed as a
             ' negative movement: with old 2, new 5 and a grid sum of 5, it checks -(5 - 2 + 5) =
             ' -8 against cmbck's warehouse.
@@ -151,7 +151,7 @@ Partial Public Class frmqt
             End If
 
             If LOA_Int_Qtls_Sysrec_ALL = 1 Then
-                Call Sysrec_Add(Now, Mdl_全局变量.OC_Curr_Gh, "前台零售-更改数量-品名:" + Me.DGV.CurrentRow.Cells("品名").Value.ToString + ",原数量:" + CDec(Me.DGV.CurrentRow.Cells("数量").Value).ToString(LOA_Str_dj_xsd) + ",新数量:" + Sl.ToString)
+                Call Sysrec_Add(Now, Mdl_全局变量.OC_Curr_Gh, "前台零售-更改数量-品名:" + Me.DGV.CurrentRow.Cells("品名").Value.ToString + ",原数量:" + old_sl.ToString(LOA_Str_dj_xsd) + ",新数量:" + Sl.ToString)
             End If
 
             ' The quantity is written first, because the next three lines read it back from the

@@ -615,7 +615,6 @@ Partial Public Class frmqt
                 DR.Close()
             End If
             Me.Cursor = System.Windows.Forms.Cursors.Default
-            Me.FlowLayoutDocSPLBmin.AutoScroll = True
         End Try
     End Sub
 

@@ -66,11 +66,7 @@ Partial Public Class frmqt
                 txthjyhje.Text = "0"
             Case 5
         End Select
-        ' ZkjeA is first read from the running total built by the Select Case, and is read again
-        ' after the full recount below replaces txthjje_sou.
         txthjje.Text = MyDJ.Mdl_金额_收款单_付款单.qtjelj_je_xs(txthjje_sou.Text)
-        ZkjeA = 0
-        If IsNumeric(txthjje.Text) Then ZkjeA = CDec(txthjje.Text)
 
         ' Slot 0 is unused. Distinct bkids fill slots 1 to Row_count, and that count is shown as
         ' the number of distinct items.
@@ -110,6 +106,8 @@ Partial Public Class frmqt
         txthjje_sou.Text = hjjeZ
 
         txthjje.Text = MyDJ.Mdl_金额_收款单_付款单.qtjelj_je_xs(txthjje_sou.Text)
+        ' ZkjeA comes from the total of the full recount, not from the running total built by the
+        ' Select Case.
         If IsNumeric(txthjje.Text) Then ZkjeA = CDec(txthjje.Text)
         txthjtcje.Text = hjallcje.ToString(LOA_Str_dj_xsd)
         txthjMy.Text = hjpzsl.ToString(LOA_Str_dj_xsd)

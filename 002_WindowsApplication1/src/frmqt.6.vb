@@ -230,7 +230,6 @@ Partial Public Class frmqt
         Dim _GridRow As DataGridViewRow
         Dim dj_old As Decimal
         Dim Old_Zk As Decimal
-        Dim SelRow_Index As Integer
 
 
         Try
@@ -253,8 +252,6 @@ Partial Public Class frmqt
                     _GridRow.Cells("折扣").Value = _GridRow.Cells("零售折扣").Value
                     _GridRow.Cells("金额").Value = je_to_zero(_GridRow.Cells("单价").Value * _GridRow.Cells("数量").Value * _GridRow.Cells("折扣").Value)
                     _GridRow.Cells("提成金额").Value = _GridRow.Cells("金额").Value * _GridRow.Cells("提成点数").Value
-
-                    If DGV.CurrentRow IsNot Nothing Then SelRow_Index = DGV.CurrentRow.Index
 
                     Call JE_Row_Chg(3, _GridRow, Old_Zk, dj_old)
                 Next

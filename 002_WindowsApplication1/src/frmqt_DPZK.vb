@@ -87,13 +87,7 @@ Public Class frmqt_DPZK
 
 
     Private Sub nudzk_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles nudzk.Validating
-        Dim dTmp As Decimal = nuddj.Value * SL * nudzk.Value
-        If dTmp > OC_Max_Val Then
-            MessageBox.Show("数量乘以单价计算得出的金额过大，请修改小一些！")
-            e.Cancel = True
-        Else
-            nudje.Value = dTmp
-        End If
+        nuddj_Validating(sender, e)
     End Sub
 
 

@@ -136,10 +136,10 @@ Public Class frmreport_spcghzb
         Dim Lmx As frmreport_spcgmxb
         Dim Uc As UC_find_windows_sp
         Dim UcMx As UC_find_windows_sp
-        If IsNothing(DGV.CurrentRow) OrElse DGV.CurrentRow.Index = DGV.Rows.Count - 1 OrElse IsDBNull(DGV.CurrentRow.Cells("bkid").Value) Then
+        If IsNothing(DGV.CurrentRow) OrElse DGV.CurrentRow.Index = DGV.Rows.Count - 1 Then
             Bkid = 0
         Else
-            Bkid = CLng(DGV.CurrentRow.Cells("bkid").Value)
+            Bkid = OC_DbFiledVal_Ret_LongVal(DGV.CurrentRow.Cells("bkid").Value)
         End If
         Lmx = New frmreport_spcgmxb
         If Lmx Is Nothing OrElse Lmx.IsDisposed Then

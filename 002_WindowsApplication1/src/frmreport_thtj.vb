@@ -347,20 +347,15 @@ Public Class frmreport_thtj
     Private Sub look_Doc()
 
 
-        If DGV.CurrentRow Is Nothing Then
+        ' A row with an empty bkid, a movement whose product is no longer in bookinfo, opens
+        ' nothing either.
+        If DGV.CurrentRow Is Nothing OrElse Convert.ToString(DGV.CurrentRow.Cells("bkid").Value) = "" Then
             MsgBox("请先在表格中选中商品！", MsgBoxStyle.Information)
             Exit Sub
         End If
 
         Dim CLass_SP As New Class_SP()
-        ' The selected row must hold a numeric bkid. Rows with an empty bkid, a movement whose
-        ' product is no longer in bookinfo, open nothing.
-        Dim Bkid_Text As String = Convert.ToString(Me.DGV.Rows(Me.DGV.CurrentRow.Index).Cells("bkid").Value)
-        If Bkid_Text = "" Then
-            MsgBox("请先在表格中选中商品！", MsgBoxStyle.Information)
-            Exit Sub
-        End If
-        CLass_SP.OPEN_window_SP_Look(CLng(Bkid_Text))
+        CLass_SP.OPEN_window_SP_Look(CLng(Me.DGV.Rows(Me.DGV.CurrentRow.Index).Cells("bkid").Value.ToString))
 
     End Sub
 

@@ -29,9 +29,6 @@ Public Class frmselect_Btn
             MsgBox("显示信息失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
         Finally
             Me.Cursor = Cursors.Default
-            ' Auto-scroll stays on once the buttons are in, so the up and down buttons can
-            ' move the scroll position.
-            FlowLayoutDoc.AutoScroll = True
         End Try
 
     End Sub

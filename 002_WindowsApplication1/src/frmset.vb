@@ -122,7 +122,7 @@ Public Class frmset
         panset.Controls.CopyTo(olds, 0)
         panset.Controls.Clear()
         For Each c As Control In olds
-            If c IsNot f Then c.Dispose()
+            c.Dispose()
         Next
         ' A form must stop being top-level before it can be added to a panel's Controls; WinForms
         ' rejects a top-level form there.

@@ -420,7 +420,7 @@ Public Class frmset_hyxcx_msgcent_list
             ' -1) gives the start, so only newer messages are fetched. With an empty grid the
             ' start is "", as after BtnFind.
             For Each dgr As DataGridViewRow In DGV.Rows
-                If Not dgr.IsNewRow AndAlso Convert.ToString(dgr.Cells("id").Value) <> "-1" Then
+                If Convert.ToString(dgr.Cells("id").Value) <> "-1" Then
                     sendtime_start = dgr.Cells("消息时间").Value.ToString
                     Exit For
                 End If
