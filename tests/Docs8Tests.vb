@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports WindowsApplication1
 
 ''' <summary>
-''' Issue 8's daily sales report frmreport_xsrbb on the seed data, after the program's own start
+''' The daily sales report frmreport_xsrbb on the seed data, after the program's own start
 ''' (data files, system values, login as 管理员).
 ''' </summary>
 Public Class Docs8Tests

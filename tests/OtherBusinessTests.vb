@@ -400,7 +400,7 @@ Public Class OtherBusinessTests
                     End Sub)
     End Sub
 
-    ''' <summary>超期未归还记录: only 李四's rental is past its term; the 合计 row stays (issue 19.2).</summary>
+    ''' <summary>超期未归还记录: only 李四's rental is past its term; the 合计 row stays.</summary>
     <Fact>
     Public Sub OverdueRentals_ListOnlyTheOverdueOnes()
         TestData.ResetDataFiles()

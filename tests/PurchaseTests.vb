@@ -100,7 +100,7 @@ Public Class PurchaseTests
     ''' A purchase from the menu item 采购进货 (#35), typed in with goods and the supplier, saved
     ''' as a pending document (待审核单) and audited from 查找单据. The audit makes it a formal
     ''' purchase with its stock and payable, and the hidden window it uses closes without an input
-    ''' error (issue 19.3).
+    ''' error.
     ''' </summary>
     <Fact>
     Public Sub PendingPurchaseIsAuditedFromFind()
@@ -192,7 +192,7 @@ Public Class PurchaseTests
 
     ''' <summary>
     ''' 采购进货 > 付款 (#39) on two purchases: 列出单据 lists both (a union of purchases, other
-    ''' income and expenses, issue 17); 点击结清 on the first and saving pays it, the second stays owed.
+    ''' income and expenses); 点击结清 on the first and saving pays it, the second stays owed.
     ''' </summary>
     <Fact>
     Public Sub PaymentSettlesTheListedPurchase()

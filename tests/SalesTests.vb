@@ -76,7 +76,7 @@ Public Class SalesTests
 
     ''' <summary>
     ''' 商品销售 > 收款 (#46) on two sales: 列出单据 lists both (a union of sales, other income and
-    ''' expenses, issue 17); 点击结清 on the first and saving collects it, the second stays owed.
+    ''' expenses); 点击结清 on the first and saving collects it, the second stays owed.
     ''' </summary>
     <Fact>
     Public Sub CollectionSettlesTheListedSale()
