@@ -97,7 +97,7 @@ Public Class PurchaseTests
     End Function
 
     ''' <summary>
-    ''' A purchase from the menu item 采购进货 (#35), typed in with goods and the supplier, saved
+    ''' A purchase from the menu item 采购进货, typed in with goods and the supplier, saved
     ''' as a pending document (待审核单) and audited from 查找单据. The audit makes it a formal
     ''' purchase with its stock and payable, and the hidden window it uses closes without an input
     ''' error.
@@ -149,7 +149,7 @@ Public Class PurchaseTests
                 End Sub)
     End Sub
 
-    ''' <summary>采购进货 > 退货 (#36): the return takes the goods back out of stock and is stored negative.</summary>
+    ''' <summary>采购进货 > 退货: the return takes the goods back out of stock and is stored negative.</summary>
     <Fact>
     Public Sub ReturnTakesGoodsOutOfStock()
         Session(Sub(f, u)
@@ -161,7 +161,7 @@ Public Class PurchaseTests
                 End Sub)
     End Sub
 
-    ''' <summary>采购进货 > 采购差价调整单 (#37): changes the supplier's payable, not the stock.</summary>
+    ''' <summary>采购进货 > 采购差价调整单: changes the supplier's payable, not the stock.</summary>
     <Fact>
     Public Sub PriceAdjustmentChangesPayableOnly()
         Session(Sub(f, u)
@@ -172,7 +172,7 @@ Public Class PurchaseTests
                 End Sub)
     End Sub
 
-    ''' <summary>采购进货 > 预付 (#38): the prepayment is kept on the supplier.</summary>
+    ''' <summary>采购进货 > 预付: the prepayment is kept on the supplier.</summary>
     <Fact>
     Public Sub PrepaymentIsKeptOnSupplier()
         Session(Sub(f, u)
@@ -191,7 +191,7 @@ Public Class PurchaseTests
     End Sub
 
     ''' <summary>
-    ''' 采购进货 > 付款 (#39) on two purchases: 列出单据 lists both (a union of purchases, other
+    ''' 采购进货 > 付款 on two purchases: 列出单据 lists both (a union of purchases, other
     ''' income and expenses); 点击结清 on the first and saving pays it, the second stays owed.
     ''' </summary>
     <Fact>
@@ -232,7 +232,7 @@ Public Class PurchaseTests
                 End Sub)
     End Sub
 
-    ''' <summary>商品补货管理 (#40): the goods last bought from the supplier are listed with their stock; a quantity typed in makes a purchase window with them.</summary>
+    ''' <summary>商品补货管理: the goods last bought from the supplier are listed with their stock; a quantity typed in makes a purchase window with them.</summary>
     <Fact>
     Public Sub RestockMakesPurchaseForSupplier()
         Session(Sub(f, u)

@@ -7,7 +7,7 @@ Public Class SalesTests
         Return Num("select " & column & " from 客户信息 where 客户编号='K1'")
     End Function
 
-    ''' <summary>商品销售 > 批发销售 (#42): the sale takes the goods out of stock and the customer owes it.</summary>
+    ''' <summary>商品销售 > 批发销售: the sale takes the goods out of stock and the customer owes it.</summary>
     <Fact>
     Public Sub SaleTakesStockAndIsOwed()
         Session(Sub(f, u)
@@ -19,7 +19,7 @@ Public Class SalesTests
                 End Sub)
     End Sub
 
-    ''' <summary>商品销售 > 退货 (#43): the return puts the goods back and is stored negative.</summary>
+    ''' <summary>商品销售 > 退货: the return puts the goods back and is stored negative.</summary>
     <Fact>
     Public Sub ReturnPutsGoodsBack()
         Session(Sub(f, u)
@@ -32,7 +32,7 @@ Public Class SalesTests
                 End Sub)
     End Sub
 
-    ''' <summary>商品销售 > 销售差价调整单 (#44): changes what the customer owes, not the stock.</summary>
+    ''' <summary>商品销售 > 销售差价调整单: changes what the customer owes, not the stock.</summary>
     <Fact>
     Public Sub PriceAdjustmentChangesReceivableOnly()
         Session(Sub(f, u)
@@ -44,7 +44,7 @@ Public Class SalesTests
                 End Sub)
     End Sub
 
-    ''' <summary>商品销售 > 预收 (#45): the advance is kept on the customer.</summary>
+    ''' <summary>商品销售 > 预收: the advance is kept on the customer.</summary>
     <Fact>
     Public Sub AdvanceIsKeptOnCustomer()
         Session(Sub(f, u)
@@ -75,7 +75,7 @@ Public Class SalesTests
     End Sub
 
     ''' <summary>
-    ''' 商品销售 > 收款 (#46) on two sales: 列出单据 lists both (a union of sales, other income and
+    ''' 商品销售 > 收款 on two sales: 列出单据 lists both (a union of sales, other income and
     ''' expenses); 点击结清 on the first and saving collects it, the second stays owed.
     ''' </summary>
     <Fact>

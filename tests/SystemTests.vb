@@ -3,7 +3,7 @@ Imports Mono.Data.Sqlite
 Imports WindowsApplication1
 
 ''' <summary>
-''' 002's 系统 menu (jobs #108–#122) and the top bar's 聊天室 and 快速设置 (#133, #134), each job from
+''' 002's 系统 menu and the top bar's 聊天室 and 快速设置, each job from
 ''' frmmain's own menu item or button as the user runs it, then the rules those jobs rest on.
 ''' </summary>
 Public Class SystemTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports WindowsApplication1
 
 ''' <summary>
-''' 002's 工具 menu (jobs #93–#107), each job from frmmain's own menu item as the user runs it,
+''' 002's 工具 menu, each job from frmmain's own menu item as the user runs it,
 ''' behind the permission dialog the jobs open, then the rules those jobs rest on.
 ''' </summary>
 Public Class ToolsTests

@@ -111,7 +111,7 @@ Public Class ValueAddedTests
         Return ToolForms.ReadOne(Path.Combine(Application.StartupPath, "bksys.mdb"), "select 值 from 新系统信息 where 参数名=@p", name)
     End Function
 
-    ''' <summary>#123: the account service refuses the soft ID, so it is not kept and the shop stays unregistered.</summary>
+    ''' <summary>The account service refuses the soft ID, so it is not kept and the shop stays unregistered.</summary>
     <Fact>
     Public Sub MerchantNumber_RefusedByTheAccountServiceIsNotKept()
         Dim f = StartWithVendor()
@@ -131,7 +131,7 @@ Public Class ValueAddedTests
         End Try
     End Sub
 
-    ''' <summary>#124: a customer's login for the merchant mini-program is added and listed.</summary>
+    ''' <summary>A customer's login for the merchant mini-program is added and listed.</summary>
     <Fact>
     Public Sub MiniProgramAccounts_CustomerLoginIsAddedAndListed()
         Goods()
@@ -163,7 +163,7 @@ Public Class ValueAddedTests
         End Try
     End Sub
 
-    ''' <summary>#125: documents handed in from the merchant mini-program are listed; one becomes a wholesale sale.</summary>
+    ''' <summary>Documents handed in from the merchant mini-program are listed; one becomes a wholesale sale.</summary>
     <Fact>
     Public Sub MiniProgramDocuments_AreListedAndOneBecomesAWholesaleSale()
         Goods()
@@ -200,7 +200,7 @@ Public Class ValueAddedTests
     End Sub
 
     ''' <summary>
-    ''' #126: 微商城信息 shows the home picture from the fixed https address (hosts entry and trusted
+    ''' 微商城信息 shows the home picture from the fixed https address (hosts entry and trusted
     ''' certificate), and its 参数 page saves the shop's name and uploads a pasted logo there.
     ''' </summary>
     <Fact>
@@ -247,7 +247,7 @@ Public Class ValueAddedTests
         End Using
     End Sub
 
-    ''' <summary>#127: two members' orders are listed under 待发货 and shipped together.</summary>
+    ''' <summary>Two members' orders are listed under 待发货 and shipped together.</summary>
     <Fact>
     Public Sub ShopOrders_TwoMemberOrdersAreShippedTogether()
         Dim f = StartBehindCheck()
@@ -284,7 +284,7 @@ Public Class ValueAddedTests
         End Try
     End Sub
 
-    ''' <summary>#128: a school book list of two books is saved, listed and gets its QR code from the shop service.</summary>
+    ''' <summary>A school book list of two books is saved, listed and gets its QR code from the shop service.</summary>
     <Fact>
     Public Sub SchoolBookList_TwoBooksAreSavedListedAndGetTheirQrCode()
         Goods()
@@ -329,7 +329,7 @@ Public Class ValueAddedTests
         End Try
     End Sub
 
-    ''' <summary>#129: a member's chat message is shown and the shop's answer is sent to that member.</summary>
+    ''' <summary>A member's chat message is shown and the shop's answer is sent to that member.</summary>
     <Fact>
     Public Sub Chat_MemberMessageIsShownAndAnswered()
         Dim f = StartBehindCheck()
@@ -356,7 +356,7 @@ Public Class ValueAddedTests
         End Try
     End Sub
 
-    ''' <summary>#130: the new-order messages of two members are listed unread and marked read at the service.</summary>
+    ''' <summary>The new-order messages of two members are listed unread and marked read at the service.</summary>
     <Fact>
     Public Sub MessageCentre_TwoNewOrderMessagesAreListedAndMarkedRead()
         Dim f = StartBehindCheck()
@@ -381,7 +381,7 @@ Public Class ValueAddedTests
         End Try
     End Sub
 
-    ''' <summary>#131: the catalogue's settings are saved; the catalogue service refuses, so it shows as not usable.</summary>
+    ''' <summary>The catalogue's settings are saved; the catalogue service refuses, so it shows as not usable.</summary>
     <Fact>
     Public Sub Catalogue_SettingsAreSavedAndTheRefusedServiceShowsNotUsable()
         Dim f = StartBehindCheck()
@@ -406,7 +406,7 @@ Public Class ValueAddedTests
         End Try
     End Sub
 
-    ''' <summary>#132: a service-account ID the account service refuses is not saved; without one the message IDs are.</summary>
+    ''' <summary>A service-account ID the account service refuses is not saved; without one the message IDs are.</summary>
     <Fact>
     Public Sub ServiceAccount_RefusedIdIsNotSavedAndMessageIdsAre()
         Dim f = StartBehindCheck()
