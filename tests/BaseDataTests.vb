@@ -35,8 +35,8 @@ Public Class BaseDataTests
             Throw New Exception("left open: " & stuck, ex)
         Finally
             watch.Dispose()
-            ' The wait prompt of a search (frmprompt_Proc_Call) is a window of a worker thread; under
-            ' Mono the next start's windows can deadlock with it while it hides, so it goes first.
+            ' A search's wait prompt (frmprompt_Proc_Call's TaskProgress) is given up to 5 s to go before
+            ' the windows left are disposed.
             Dim t0 = Date.Now
             Do
                 Threading.Thread.Sleep(100)

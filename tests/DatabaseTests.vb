@@ -2,7 +2,7 @@ Imports System.IO
 Imports 数据库连接参数修改工具
 
 ''' <summary>
-''' The programs' own MyDB (001's copy; 002's MyDB.vb is still on its Compile Remove list) on a Jet
+''' The programs' own MyDB (001's copy) on a Jet
 ''' file and on a SQL Server catalog, as the programs send their SQL: create a table, fill, read
 ''' while writing, update with true row counts, count, list, probe, back up.
 ''' </summary>

@@ -90,7 +90,7 @@ Public Class DatabaseToolTests
             End Using
             Dim script = IO.File.ReadAllText(Path.Combine(Application.StartupPath, "creat_sqldb.sql"), Text.Encoding.Unicode)
             Assert.StartsWith("USE [shop_" & version & "]", script)
-            ' The tool does not wait for osql: wait here until it has ended.
+            ' The tool waits for osql before it reports; should one still run, wait here until it has ended.
             For i = 1 To 150
                 If Not OsqlRunning() Then Exit For
                 Thread.Sleep(200)

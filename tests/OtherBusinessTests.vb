@@ -434,8 +434,7 @@ Public Class OtherBusinessTests
     End Sub
 
     ''' <summary>
-    ''' 商品租借: after a saved rental the next renter's deposit can still be edited in the grid (the reset
-    ''' after the save ran while 保存 was still disabled and locked the whole grid).
+    ''' 商品租借: after a saved rental the next renter's deposit can still be edited in the grid.
     ''' </summary>
     <Fact>
     Public Sub Rental_DepositStaysEditableAfterASave()

@@ -140,7 +140,7 @@ Public Class QueryReportTests
     End Function
 
     ''' <summary>
-    ''' A query shows 软件正在处理 from a background thread (frmprompt_Proc_Call) and takes it down when
+    ''' A query shows 软件正在处理 (frmprompt_Proc_Call) and takes it down when
     ''' it ends; as a user does, the test goes on once it is gone.
     ''' </summary>
     Private Shared Sub WaitForPrompt()

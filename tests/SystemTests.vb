@@ -573,7 +573,7 @@ Public Class SystemTests
     ''' <summary>
     ''' Jobs that show the program's wait window (Prompt_Proc_Disp) and dialogs they never
     ''' dispose. The wait window is made on the program's own thread: under Mono a window made on the
-    ''' worker thread raced this one in the X11 driver and the process died. A closed dialog lets go
+    ''' worker thread races this one in the X11 driver and the process dies. A closed dialog lets go
     ''' of the message box shown over it, whose finalizer would otherwise lay the dialog out on the
     ''' finalizer thread. The collector then finalizes the dialogs and the program goes on working.
     ''' </summary>
