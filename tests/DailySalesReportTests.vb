@@ -7,7 +7,7 @@ Imports WindowsApplication1
 ''' The daily sales report frmreport_xsrbb on the seed data, after the program's own start
 ''' (data files, system values, login as 管理员).
 ''' </summary>
-Public Class Docs8Tests
+Public Class DailySalesReportTests
     Implements IDisposable
     Private Shared ReadOnly Program As Assembly = GetType(frmreport_xsrbb).Assembly
     Private Shared ReadOnly Main_Db As String = Path.Combine(Application.StartupPath, "bkdata.mdb")
