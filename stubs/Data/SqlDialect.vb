@@ -430,8 +430,8 @@ Namespace Global.System.Data.OleDb
         Private Function DateText(ByVal s As String) As String
             If Not Regex.IsMatch(s, "^\s*(\d{4}[-/]\d{1,2}[-/]\d{1,2}|\d{1,2}/\d{1,2}/\d{4})([ T]+\d{1,2}:\d{2}(:\d{2}(\.\d+)?)?(\s*[AaPp][Mm])?)?\s*$") Then Return Nothing
             Dim d As Date
-            Dim s2 = s.Trim()
-            If Date.TryParseExact(s2, {"yyyy-M-d H:m:s", "yyyy-M-d", "yyyy-M-d H:m", "yyyy/M/d H:m:s", "yyyy/M/d", "yyyy/M/d H:m", "yyyy-M-dTH:m:s.FFFFFFF", "yyyy-M-dTH:m:s"}, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, d) OrElse Date.TryParse(s2, d) Then
+            Dim trimmed = s.Trim()
+            If Date.TryParseExact(trimmed, {"yyyy-M-d H:m:s", "yyyy-M-d", "yyyy-M-d H:m", "yyyy/M/d H:m:s", "yyyy/M/d", "yyyy/M/d H:m", "yyyy-M-dTH:m:s.FFFFFFF", "yyyy-M-dTH:m:s"}, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, d) OrElse Date.TryParse(trimmed, d) Then
                 Return d.ToString(DateFormat, CultureInfo.InvariantCulture)
             End If
             Return Nothing
