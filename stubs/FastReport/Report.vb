@@ -84,7 +84,7 @@ Namespace Global.FastReport
             sb.AppendLine("打印格式" & vbTab & Path.GetFileName(FileName))
             sb.AppendLine("打印机" & vbTab & PrintSettings.Printer)
             sb.AppendLine("份数" & vbTab & PrintSettings.Copies)
-            sb.AppendLine("纸张" & vbTab & pg.PaperWidth & "x" & pg.PaperHeight & IIf(pg.Landscape, " 横向", "").ToString())
+            sb.AppendLine("纸张" & vbTab & pg.PaperWidth & "x" & pg.PaperHeight & IIf(pg.Landscape, " 横向", ""))
             For Each dt As DataTable In _tables
                 sb.AppendLine()
                 sb.AppendLine("[" & dt.TableName & "]")
