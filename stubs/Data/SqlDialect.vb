@@ -12,7 +12,7 @@ Namespace Global.System.Data.OleDb
 
     Friend Module SqlDialect
         Friend Const BackupInfoTable As String = "pos_backup_info"
-        Private Const DateFormat As String = "yyyy-MM-dd HH:mm:ss"
+        Friend Const DateFormat As String = "yyyy-MM-dd HH:mm:ss"
         Private Const Opt As RegexOptions = RegexOptions.IgnoreCase Or RegexOptions.Singleline
         Private _functionsRegistered As Boolean
 

@@ -51,7 +51,7 @@ Namespace Global.System.Data.OleDb
                         cmd.Parameters.Clear()
                         For c = 0 To width - 1
                             Dim v = values(c)
-                            If TypeOf v Is Date Then v = CDate(v).ToString("yyyy-MM-dd HH:mm:ss")
+                            If TypeOf v Is Date Then v = CDate(v).ToString(SqlDialect.DateFormat)
                             If kinds(c) = "TEXT" AndAlso TypeOf v Is Double Then v = CDbl(v).ToString(Globalization.CultureInfo.InvariantCulture)
                             cmd.Parameters.Add(New SqliteParameter("@c" & c, v))
                         Next
