@@ -227,8 +227,7 @@ Public Class frmfk
     ''' This shows the supplier's non-void pending-review documents in a separate read-only grid.
     ''' </summary>
     Private Sub Find_ydd()
-        Dim Ydd_Gysbh As String = Uc_Gys1.GetBh
-        If (Ydd_Gysbh = "") Then
+        If (Uc_Gys1.GetBh = "") Then
             MsgBox("请先选择供应商！")
             Exit Sub
         End If
