@@ -347,7 +347,7 @@ Public Class frmkw_info
         Dim tmp_frm As New Frmselect_window
         tmp_frm.btnall.Text = "所有库位"
         tmp_frm.btnselect.Text = "选中的库位"
-        Dim rtn As Integer = CInt(tmp_frm.ShowDialog())
+        Dim rtn As Integer = tmp_frm.ShowDialog()
         tmp_frm.Dispose()
         Return rtn
 
