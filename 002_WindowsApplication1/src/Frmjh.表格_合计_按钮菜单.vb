@@ -61,18 +61,18 @@ Partial Public Class Frmjh
         Dim my_ys As Decimal = MyProg.OC_DbFiledVal_Ret_DecimalVal(txthjmy.Text)
         Dim sy_ys As Decimal = MyProg.OC_DbFiledVal_Ret_DecimalVal(txthjsy.Text)
         Select Case Row_Proc
-            Case 1
+            Case Con_Row_Proc_Mode.AddRow
                 Class_Dgv.DgvRow_Row_Set_Color(dr, "数量")
                 MyTempSave.Mdl_临时文件.Add_Rec(New MyTempSave._TempSave With {.Djbh_RQ = TempSave_Djbh_Rq, .dwmc = Uc_Gys1.Getmc, .Ywlx = Cur_Dj_Type, .Ck = cmbck.Text, .TH_Flag = TH_Flag, .RowNum = dr.Cells("序号").Value, .Bkid = dr.Cells("bkid").Value, .Dj = dr.Cells("单价").Value, .SL = dr.Cells("数量").Value, .ZK = dr.Cells("折扣").Value})
                 sl_ys += CDec(dr.Cells("数量").Value) : my_ys += CDec(dr.Cells("码洋").Value) : sy_ys += CDec(dr.Cells("实洋").Value)
-            Case 2
+            Case Con_Row_Proc_Mode.DelRow
                 MyTempSave.Mdl_临时文件.Del_Rec(TempSave_Djbh_Rq, dr.Cells("序号").Value)
                 sl_ys -= CDec(dr.Cells("数量").Value) : my_ys -= CDec(dr.Cells("码洋").Value) : sy_ys -= CDec(dr.Cells("实洋").Value)
-            Case 3
+            Case Con_Row_Proc_Mode.ChgRow
                 Class_Dgv.DgvRow_Row_Set_Color(dr, "数量")
                 MyTempSave.Mdl_临时文件.Chg_SL_DJ_ZK(TempSave_Djbh_Rq, dr.Cells("序号").Value, dr.Cells("数量").Value, dr.Cells("单价").Value, dr.Cells("折扣").Value)
                 sl_ys += CDec(dr.Cells("数量").Value) - Sousl : my_ys += CDec(dr.Cells("码洋").Value) - SouMy : sy_ys += CDec(dr.Cells("实洋").Value) - SouSy
-            Case 4
+            Case Con_Row_Proc_Mode.ClsAllRow
                 sl_ys = 0 : my_ys = 0 : sy_ys = 0
                 txtyfje.Text = 0.ToString(LOA_Str_dj_xsd)
                 txtqlje.Text = 0.ToString(LOA_Str_dj_xsd)
@@ -120,7 +120,7 @@ Partial Public Class Frmjh
         For Each R As DataGridViewRow In Rows
             MyProg.Sysrec_Add(Now, OC_Curr_Gh, "采购进货-删除商品-品名:" & R.Cells("品名").Value.ToString & ",数量:" & R.Cells("数量").Value.ToString _
                      & ",单价:" & R.Cells("单价").Value.ToString & ",折扣:" & R.Cells("折扣").Value.ToString & ",实洋:" & R.Cells("实洋").Value.ToString)
-            JE_Row_Chg(2, R, 0D, 0D, 0D)
+            JE_Row_Chg(Con_Row_Proc_Mode.DelRow, R, 0D, 0D, 0D)
             DGV.Rows.Remove(R)
         Next
         Class_Dgv.OC_Dgv_XH_rewrite()
@@ -203,7 +203,7 @@ Partial Public Class Frmjh
                 If Dj <> 0 Then R.Cells("折扣").Value = MyProg.OC_DbFiledVal_Ret_DecimalVal((New_Val / Dj).ToString(OC_format_ZK_Xsd))
         End Select
         Dj_Row_Cmp(R)
-        JE_Row_Chg(3, R, Old_sl, Old_my, Old_sy)
+        JE_Row_Chg(Con_Row_Proc_Mode.ChgRow, R, Old_sl, Old_my, Old_sy)
     End Sub
 
     '按 数量、单价、折扣 重算一行的 折后价、码洋、实洋
@@ -230,31 +230,31 @@ Partial Public Class Frmjh
                 If Frm Is Nothing OrElse Frm.IsDisposed Then Return -2
                 Select Case Frm.ShowDialog
                     Case Windows.Forms.DialogResult.OK
-                        Ret = 1
+                        Ret = Con_In_Samp_Sp_Proc_RetVal.Add_Val
                     Case Windows.Forms.DialogResult.Yes
-                        Ret = 2
+                        Ret = Con_In_Samp_Sp_Proc_RetVal.Replace_Val
                     Case Windows.Forms.DialogResult.Abort
-                        Ret = 3
+                        Ret = Con_In_Samp_Sp_Proc_RetVal.Add_NewRow
                     Case Windows.Forms.DialogResult.Cancel
-                        Ret = 4
+                        Ret = Con_In_Samp_Sp_Proc_RetVal.Skip_Simp
                 End Select
                 If Frm.chkAll.Checked = True Then Me.UC_input_key1.Set_SampSp_Proc_Mode(Ret)
                 Frm.Dispose()
             ElseIf Me.UC_input_key1.新增一行ToolStripMenuItem.Checked = True Then
-                Ret = 3
+                Ret = Con_In_Samp_Sp_Proc_RetVal.Add_NewRow
             ElseIf Me.UC_input_key1.用新录入的数量覆盖相同商品的数量ToolStripMenuItem.Checked = True Then
-                Ret = 2
+                Ret = Con_In_Samp_Sp_Proc_RetVal.Replace_Val
             ElseIf Me.UC_input_key1.数量累加在相同商品上ToolStripMenuItem.Checked = True Then
-                Ret = 1
+                Ret = Con_In_Samp_Sp_Proc_RetVal.Add_Val
             ElseIf Me.UC_input_key1.跳过相同的商品不添加商品ToolStripMenuItem.Checked = True Then
-                Ret = 4
+                Ret = Con_In_Samp_Sp_Proc_RetVal.Skip_Simp
             End If
             Exit For
         Next
         Select Case Ret
-            Case 1
+            Case Con_In_Samp_Sp_Proc_RetVal.Add_Val
                 Set_Row_SL(i, CDec(DGV.Rows(i).Cells("数量").Value) + Add_Row_Field.sl)
-            Case 2
+            Case Con_In_Samp_Sp_Proc_RetVal.Replace_Val
                 Set_Row_SL(i, Add_Row_Field.sl)
         End Select
         Return Ret
@@ -267,7 +267,7 @@ Partial Public Class Frmjh
         R1.Cells("数量").Value = New_SL
         Dj_Row_Cmp(R1)
         MyProg.Sysrec_Add(Now, OC_Curr_Gh, "采购进货-商品更改数量-品名:" & R1.Cells("品名").Value.ToString & ",原数量:" & Old_sl.ToString & ",新数量:" & New_SL.ToString)
-        JE_Row_Chg(3, R1, Old_sl, Old_my, Old_sy)
+        JE_Row_Chg(Con_Row_Proc_Mode.ChgRow, R1, Old_sl, Old_my, Old_sy)
     End Sub
 
     Private Sub Chg_SL()
