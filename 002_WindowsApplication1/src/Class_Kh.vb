@@ -328,7 +328,7 @@ Public Class Class_Kh
         End If
         Return True
     End Function
-    Private Function Kh_SqlStr(ByVal s As String) As String
+    Private Function SqlText(ByVal s As String) As String
         Return Replace(s, "'", "''")
     End Function
 
@@ -355,35 +355,35 @@ Public Class Class_Kh
             SqlStr &= ",联系人2,联系人职务2,联系人电话2,联系人手机2,联系人qq2,联系人email2"
             SqlStr &= ",联系人3,联系人职务3,联系人电话3,联系人手机3,联系人qq3,联系人email3"
             SqlStr &= ") Values ("
-            SqlStr &= "'" & Kh_SqlStr(Khxx.Khbh) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khmc) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Dh) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Sj) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Cz) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Email) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Http) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.qq) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Yb) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Dz) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khh0) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khh1) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khh2) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Khh3) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Zh0) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Zh1) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Zh2) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Zh3) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Sh) & "'"
+            SqlStr &= "'" & SqlText(Khxx.Khbh) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Khmc) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Dh) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Sj) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Cz) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Email) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Http) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.qq) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Yb) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Dz) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Khh0) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Khh1) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Khh2) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Khh3) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Zh0) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Zh1) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Zh2) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Zh3) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Sh) & "'"
             SqlStr &= "," & 1
             SqlStr &= "," & 0
             SqlStr &= "," & Khxx.Qkqx
             SqlStr &= "," & Khxx.Qksx
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lb) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Jsfs) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Fhfs) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Jyfw) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lb) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Jsfs) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Fhfs) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Jyfw) & "'"
             SqlStr &= ",'" & Khxx.StoreName & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Xydj) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Xydj) & "'"
             If Add_Type <> "旧版导入" Then
                 SqlStr &= "," & 0
                 SqlStr &= "," & 0
@@ -399,24 +399,24 @@ Public Class Class_Kh
             SqlStr &= ",'" & Khxx.Dj_Val_Yxjy & "'"
             SqlStr &= "," & Khxx.Stop_Flag
             SqlStr &= ",'" & Khxx.Bz & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Xm) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Zw) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Dh) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Sj) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Qq) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(0).Email) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Xm) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Zw) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Dh) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Sj) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Qq) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(1).Email) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Xm) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Zw) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Dh) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Sj) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Qq) & "'"
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Lxr(2).Email) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(0).Xm) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(0).Zw) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(0).Dh) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(0).Sj) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(0).Qq) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(0).Email) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(1).Xm) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(1).Zw) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(1).Dh) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(1).Sj) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(1).Qq) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(1).Email) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(2).Xm) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(2).Zw) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(2).Dh) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(2).Sj) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(2).Qq) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Lxr(2).Email) & "'"
             SqlStr &= ")"
             CNmain.RunSql(SqlStr.ToString)
             If Add_Type <> "导入客户" Then
@@ -553,7 +553,7 @@ RollbackJob:
             SqlStr &= ",'" & Khxx.Dj_Val_type & "'"
             SqlStr &= ",'" & Khxx.Dj_Val_Yxjy & "'"
             SqlStr &= "," & 0
-            SqlStr &= ",'" & Kh_SqlStr(Khxx.Bz) & "'"
+            SqlStr &= ",'" & SqlText(Khxx.Bz) & "'"
             SqlStr &= ",'" & Khxx.Lxr(0).Xm & "'"
             SqlStr &= ",'" & Khxx.Lxr(0).Zw & "'"
             SqlStr &= ",'" & Khxx.Lxr(0).Dh & "'"
@@ -839,7 +839,7 @@ readlbdone:
                         If SysVal_Khlb_name(i3) = strarr(I2) Then bl = True
                     Next i3
                     If bl = False And strarr(I2) <> "" Then
-                        CNmain.RunSql("insert into 类别 (顺序,类别,类别层次,项目) values (" & 10000 + Today.Year + Today.Month + Today.Day + Now.Hour + Now.Minute + Now.Second & ",'" & Kh_SqlStr(strarr(I2)) & "',1,'客户')")
+                        CNmain.RunSql("insert into 类别 (顺序,类别,类别层次,项目) values (" & 10000 + Today.Year + Today.Month + Today.Day + Now.Hour + Now.Minute + Now.Second & ",'" & SqlText(strarr(I2)) & "',1,'客户')")
                     End If
                 Next
             End If
