@@ -277,7 +277,7 @@ int_next:
         frmsel = New Frmselect_window
         frmsel.btnall.Text = "所有商品"
         frmsel.btnselect.Text = "选中的商品"
-        Dim sel_result As Integer = CInt(frmsel.ShowDialog())
+        Dim sel_result As Integer = frmsel.ShowDialog()
         frmsel.Dispose()
         Return sel_result
     End Function
