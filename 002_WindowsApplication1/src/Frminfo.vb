@@ -134,7 +134,7 @@ Public Class Frminfo
 
     Private Sub DGV_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DGV.CellValidating
         If DGV.ReadOnly Then Exit Sub
-        If DGV.Columns(e.ColumnIndex).Name.ToString = "名称" Then
+        If DGV.Columns(e.ColumnIndex).Name = "名称" Then
             DGV.CurrentCell.Value = OC_Str_Rules(e.FormattedValue.ToString)
         End If
     End Sub
