@@ -36,8 +36,7 @@ Public Class Frmqt_dj_info
             Next
             If Js.Rows.Count = 0 Then lb3.Text &= "  " & r("结算方式").ToString
 
-            Dim Mx As DataTable = Get_CNmain_Dt("select mx.bkid,bookinfo.条形码,bookinfo.品名,bookinfo.单位,mx.单价,mx.折扣,mx.折后单价,mx.数量,mx.金额,mx.优惠金额,mx.已退货数,mx.活动名称 from 零售明细表 as mx left join bookinfo on mx.bkid=bookinfo.bkid where mx.单据编号=? order by mx.id", djbh)
-            CLass_Dgv.T_Dt = Mx
+            CLass_Dgv.T_Dt = Get_CNmain_Dt("select mx.bkid,bookinfo.条形码,bookinfo.品名,bookinfo.单位,mx.单价,mx.折扣,mx.折后单价,mx.数量,mx.金额,mx.优惠金额,mx.已退货数,mx.活动名称 from 零售明细表 as mx left join bookinfo on mx.bkid=bookinfo.bkid where mx.单据编号=? order by mx.id", djbh)
             CLass_Dgv.T_Dgv = DGV
             CLass_Dgv.T_Sumcol_Text = "品名"
             CLass_Dgv.T_Sumcol_hjcols = New String() {"数量", "金额", "优惠金额"}
