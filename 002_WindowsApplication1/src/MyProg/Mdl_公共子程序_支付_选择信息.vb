@@ -156,7 +156,7 @@ Partial Module Mdl_公共子程序
     End Sub
     ' Under Mono a grid that sizes its rows to their cells (AutoSizeRowsMode) leaves the cells' font
     ' and padding out of a row's height, and draws no text that does not fit the cell, so rows with a
-    ' large font or padding showed empty. Each grid of an open window is watched once: its rows are
+    ' large font or padding show empty. Each grid of an open window is watched once: its rows are
     ' made as tall as Windows makes them (the text, the padding, 3 px of margin and the border) when
     ' rows come in, a value changes or the mode is set.
     Private ReadOnly Mono_Fitted_Grids As New Runtime.CompilerServices.ConditionalWeakTable(Of DataGridView, Object)
