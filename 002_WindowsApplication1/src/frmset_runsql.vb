@@ -32,9 +32,9 @@ Public Class frmset_runsql
                 Else
                     CNsys.RunSql(txtsql.Text, sqlrd)
                 End If
-                Dim frmFalse = New frmFrom_Report
-                frmFalse.Show()
-                frmFalse.Disp_SQL_Ret_Sqlrd(sqlrd)
+                Dim frmReport = New frmFrom_Report
+                frmReport.Show()
+                frmReport.Disp_SQL_Ret_Sqlrd(sqlrd)
             Else
                 If optmain.Checked = True Then
                     CNmain.RunSql(txtsql.Text)
@@ -58,7 +58,7 @@ Public Class frmset_runsql
         Call SetIcon(Me)
     End Sub
 
-    Private Sub sss()
+    Private Sub 补记零售单号段库存数量()
         Dim sql As String
         Dim rd As OleDb.OleDbDataReader = Nothing
 
