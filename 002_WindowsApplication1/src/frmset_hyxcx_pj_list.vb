@@ -108,7 +108,7 @@ Public Class frmset_hyxcx_pj_list
     End Sub
     Private Function del() As Boolean
         If MessageBox.Show("您确认要删除吗？", "删除提示", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Return False
-        Dim Used As Boolean = False
+        Dim have_sel As Boolean = False
         Dim Ret_arr() As String = Nothing
         Dim k As Integer = -1
         ' Walk from the last row to the first, because RemoveAt shifts the indices of every later
@@ -120,24 +120,24 @@ Public Class frmset_hyxcx_pj_list
                 Ret_arr(k) = DGV.Rows(I).Cells("评价单号").Value.ToString
                 ' The row leaves the grid before KhPj_del runs.
                 DGV.Rows.RemoveAt(I)
-                Used = True
+                have_sel = True
             End If
         Next
         ' If no row is selected, fall back to the current row. If there is none, Ret_arr stays
         ' Nothing when passed on.
-        If Used = False Then
+        If have_sel = False Then
             If Not DGV.CurrentRow Is Nothing Then
                 k = k + 1
                 ReDim Preserve Ret_arr(k)
                 Ret_arr(k) = DGV.CurrentRow.Cells("评价单号").Value.ToString
                 DGV.Rows.Remove(DGV.CurrentRow)
-                Used = True
+                have_sel = True
             End If
         End If
         If KhPj_del(Ret_arr) = True Then
             Return True
         Else
-            If Used Then
+            If have_sel Then
                 load_list()
             Else
                 MsgBox("您还没有选中，请点击表格选择")

@@ -57,7 +57,7 @@ Public Class frmset_hyxcx_spfollow_list
 
     Private Function del() As Boolean
         If MessageBox.Show("您确认要删除吗？", "删除提示", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then Return False
-        Dim y As Boolean = False
+        Dim have_sel As Boolean = False
         ' fil stays Nothing when no row is selected and there is no current row.
         Dim fil() As Long = Nothing
         Dim ii As Integer = -1
@@ -69,23 +69,23 @@ Public Class frmset_hyxcx_spfollow_list
                 ReDim Preserve fil(ii)
                 fil(ii) = OC_DbFiledVal_Ret_LongVal(DGV.Rows(i).Cells("id").Value.ToString)
                 DGV.Rows.RemoveAt(i)
-                y = True
+                have_sel = True
             End If
         Next
         ' When no row is selected, the current row alone is deleted instead.
-        If y = False Then
+        If have_sel = False Then
             If Not DGV.CurrentRow Is Nothing Then
                 ii = ii + 1
                 ReDim Preserve fil(ii)
                 fil(ii) = OC_DbFiledVal_Ret_LongVal(DGV.CurrentRow.Cells("id").Value.ToString)
                 DGV.Rows.Remove(DGV.CurrentRow)
-                y = True
+                have_sel = True
             End If
         End If
         If HY_wxxcx.mdl_wxxcx_hy_para.KhSpFollow_del(fil) Then
             Return True
         Else
-            If y Then
+            If have_sel Then
                 load_list()
             Else
                 MsgBox("您还没有选中，请点击表格选择")

@@ -66,7 +66,7 @@ Public Class frmset_hyxcx_visit_list
         If MessageBox.Show("您确认要删除吗？", "删除提示", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
             Return False
         End If
-        Dim tf As Boolean = False
+        Dim have_sel As Boolean = False
         Dim idarr() As Long = Nothing
         ' Starting at -1 makes the first ReDim Preserve create a one-element array.
         Dim xnumb As Integer = -1
@@ -79,26 +79,26 @@ Public Class frmset_hyxcx_visit_list
                 ReDim Preserve idarr(xnumb)
                 idarr(xnumb) = OC_DbFiledVal_Ret_LongVal(DGV.Rows(i).Cells("id").Value.ToString)
                 Me.DGV.Rows.RemoveAt(i)
-                tf = True
+                have_sel = True
             End If
         Next
 
         '第二次遍历
-        If tf = False Then
+        If have_sel = False Then
             ' The current row is used only when no row is selected.
             If DGV.CurrentRow IsNot Nothing Then
                 xnumb += 1
                 ReDim Preserve idarr(xnumb)
                 idarr(xnumb) = OC_DbFiledVal_Ret_LongVal(DGV.CurrentRow.Cells("id").Value.ToString)
                 DGV.Rows.Remove(DGV.CurrentRow)
-                tf = True
+                have_sel = True
             End If
         End If
 
         If HY_wxxcx.mdl_wxxcx_hy_para.KhVisit_del(idarr) = True Then
             Return True
         Else
-            If tf Then
+            If have_sel Then
                 load_list()
             Else
                 MsgBox("您还没有选中，请点击表格选择")
