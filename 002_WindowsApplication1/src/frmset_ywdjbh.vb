@@ -212,13 +212,13 @@ Public Class frmset_ywdjbh
         Me.DGV.RefreshEdit()
     End Sub
 
-    Private Sub MaskTxt_Scrq_Dqrq_LostFocus(sender As Object, e As EventArgs) Handles cmbmid.LostFocus
+    Private Sub cmbmid_LostFocus(sender As Object, e As EventArgs) Handles cmbmid.LostFocus
         ' While the current cell is still in the middle-part column, focus goes back to the combo.
         Me.DGV.Focus()
-        Dim tt = Me.DGV.Columns(Me.DGV.CurrentCell.ColumnIndex).Name.ToString
+        Dim colname = Me.DGV.Columns(Me.DGV.CurrentCell.ColumnIndex).Name.ToString
 
-        Console.Write(tt)
-        Select Case tt
+        Console.Write(colname)
+        Select Case colname
             Case "中间"
                 cmbmid.Focus()
         End Select
