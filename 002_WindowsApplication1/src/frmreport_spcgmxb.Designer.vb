@@ -23,9 +23,9 @@ Partial Class frmreport_spcgmxb
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.pandj = New System.Windows.Forms.Panel()
-        Me.chkyw_ls = New System.Windows.Forms.CheckBox()
+        Me.chkyw_cjtz = New System.Windows.Forms.CheckBox()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.chkyw_pf = New System.Windows.Forms.CheckBox()
+        Me.chkyw_jh = New System.Windows.Forms.CheckBox()
         Me.Uc_Gys1 = New WindowsApplication1.Uc_Gys()
         Me.cmbStoreName = New System.Windows.Forms.ComboBox()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -66,9 +66,9 @@ Partial Class frmreport_spcgmxb
         '
         'pandj
         '
-        Me.pandj.Controls.Add(Me.chkyw_ls)
+        Me.pandj.Controls.Add(Me.chkyw_cjtz)
         Me.pandj.Controls.Add(Me.Label3)
-        Me.pandj.Controls.Add(Me.chkyw_pf)
+        Me.pandj.Controls.Add(Me.chkyw_jh)
         Me.pandj.Controls.Add(Me.Uc_Gys1)
         Me.pandj.Controls.Add(Me.cmbStoreName)
         Me.pandj.Controls.Add(Me.Label5)
@@ -89,17 +89,17 @@ Partial Class frmreport_spcgmxb
         Me.pandj.Size = New System.Drawing.Size(1102, 113)
         Me.pandj.TabIndex = 0
         '
-        'chkyw_ls
+        'chkyw_cjtz
         '
-        Me.chkyw_ls.AutoSize = True
-        Me.chkyw_ls.Checked = True
-        Me.chkyw_ls.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.chkyw_ls.Location = New System.Drawing.Point(150, 48)
-        Me.chkyw_ls.Name = "chkyw_ls"
-        Me.chkyw_ls.Size = New System.Drawing.Size(89, 19)
-        Me.chkyw_ls.TabIndex = 723
-        Me.chkyw_ls.Text = "差价调整"
-        Me.chkyw_ls.UseVisualStyleBackColor = True
+        Me.chkyw_cjtz.AutoSize = True
+        Me.chkyw_cjtz.Checked = True
+        Me.chkyw_cjtz.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkyw_cjtz.Location = New System.Drawing.Point(150, 48)
+        Me.chkyw_cjtz.Name = "chkyw_cjtz"
+        Me.chkyw_cjtz.Size = New System.Drawing.Size(89, 19)
+        Me.chkyw_cjtz.TabIndex = 723
+        Me.chkyw_cjtz.Text = "差价调整"
+        Me.chkyw_cjtz.UseVisualStyleBackColor = True
         '
         'Label3
         '
@@ -111,17 +111,17 @@ Partial Class frmreport_spcgmxb
         Me.Label3.TabIndex = 722
         Me.Label3.Text = "业务:"
         '
-        'chkyw_pf
+        'chkyw_jh
         '
-        Me.chkyw_pf.AutoSize = True
-        Me.chkyw_pf.Checked = True
-        Me.chkyw_pf.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.chkyw_pf.Location = New System.Drawing.Point(75, 48)
-        Me.chkyw_pf.Name = "chkyw_pf"
-        Me.chkyw_pf.Size = New System.Drawing.Size(59, 19)
-        Me.chkyw_pf.TabIndex = 721
-        Me.chkyw_pf.Text = "进货"
-        Me.chkyw_pf.UseVisualStyleBackColor = True
+        Me.chkyw_jh.AutoSize = True
+        Me.chkyw_jh.Checked = True
+        Me.chkyw_jh.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkyw_jh.Location = New System.Drawing.Point(75, 48)
+        Me.chkyw_jh.Name = "chkyw_jh"
+        Me.chkyw_jh.Size = New System.Drawing.Size(59, 19)
+        Me.chkyw_jh.TabIndex = 721
+        Me.chkyw_jh.Text = "进货"
+        Me.chkyw_jh.UseVisualStyleBackColor = True
         '
         'Uc_Gys1
         '
@@ -510,7 +510,7 @@ Partial Class frmreport_spcgmxb
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Uc_Gys1 As WindowsApplication1.Uc_Gys
     Friend WithEvents btnlooksp As System.Windows.Forms.Button
-    Friend WithEvents chkyw_ls As System.Windows.Forms.CheckBox
+    Friend WithEvents chkyw_cjtz As System.Windows.Forms.CheckBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents chkyw_pf As System.Windows.Forms.CheckBox
+    Friend WithEvents chkyw_jh As System.Windows.Forms.CheckBox
 End Class

@@ -30,7 +30,7 @@ Public Class frmreport_spcgmxb
         UC_find_windows_sp1.Txttxm.Text = txm
         Me.DTPrq1.Value = Now.AddYears(-1)         '起始日期
         Me.DTPrq2.Value = Now            '终止日期
-        Me.chkyw_ls.Checked = False
+        Me.chkyw_cjtz.Checked = False
         Call BtnFind_Click_1(Me, Nothing)
     End Sub
     ''' <summary>
@@ -113,7 +113,7 @@ Public Class frmreport_spcgmxb
         Me.Cursor = Cursors.WaitCursor
         Try
             ' Exit Sub inside Try still runs Finally, so the cursor is restored here too.
-            If Me.chkyw_ls.Checked = False And Me.chkyw_pf.Checked = False Then
+            If Me.chkyw_cjtz.Checked = False And Me.chkyw_jh.Checked = False Then
                 MessageBox.Show("至少需要选择一种业务!")
                 Exit Sub
             End If
@@ -125,11 +125,11 @@ Public Class frmreport_spcgmxb
             Dim Para As New List(Of Object) From {Me.DTPrq1.Value, Me.DTPrq2.Value}
             If Uc_Gys1.GetBh() <> "" Then sqlstr = sqlstr & " and mx.单位编号 = ?" : Para.Add(Uc_Gys1.GetBh())
             ' 进货 counts purchase documents, 差价调整 the purchase price adjustments.
-            If chkyw_pf.Checked = True And Me.chkyw_ls.Checked = True Then
+            If chkyw_jh.Checked = True And Me.chkyw_cjtz.Checked = True Then
                 sqlstr = sqlstr + " and 业务 in (?,?)" : Para.Add(YwDj_Type.Jh_zsd) : Para.Add(YwDj_Type.jh_cjtzd)
             Else
-                If Me.chkyw_pf.Checked Then sqlstr = sqlstr + " and 业务 = ?" : Para.Add(YwDj_Type.Jh_zsd)
-                If Me.chkyw_ls.Checked = True Then sqlstr = sqlstr + " and 业务 = ?" : Para.Add(YwDj_Type.jh_cjtzd)
+                If Me.chkyw_jh.Checked Then sqlstr = sqlstr + " and 业务 = ?" : Para.Add(YwDj_Type.Jh_zsd)
+                If Me.chkyw_cjtz.Checked = True Then sqlstr = sqlstr + " and 业务 = ?" : Para.Add(YwDj_Type.jh_cjtzd)
             End If
 
             ' Product conditions apply only while the product panel is shown. Hidden conditions
