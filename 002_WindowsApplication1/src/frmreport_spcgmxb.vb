@@ -108,7 +108,6 @@ Public Class frmreport_spcgmxb
         Me.DGV.DataSource = Nothing
         Dim Sumcol_Text As String = "品名"
         Dim hjcols() As String = New String() {"数量", "采购实洋"}               '合计列
-        Dim rd As OleDb.OleDbDataReader = Nothing
         Dim csqlstr As String = ""
         Me.Cursor = Cursors.WaitCursor
         Try
@@ -172,9 +171,6 @@ Public Class frmreport_spcgmxb
             MsgBox("报表出错！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Exit Sub
         Finally
-            If Not IsNothing(rd) Then
-                rd.Close()
-            End If
             Me.Cursor = Cursors.Default
             Call Prompt_Proc_Close()
         End Try
