@@ -161,7 +161,7 @@ Public Class frmsys_qc_kh
         ' checked.
         If DGV.ReadOnly = True Then Exit Sub
         Dim iRow As Integer = e.RowIndex
-        strDgvnm = DGV.Columns(e.ColumnIndex).Name.ToString
+        strDgvnm = DGV.Columns(e.ColumnIndex).Name
         If strDgvnm = "应收款" Then
             Try
                 If Not IsNumeric(e.FormattedValue.ToString) Then

@@ -114,7 +114,7 @@ Public Class frmsys_qc_sp
 
     Private Sub DGV_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DGV.CellValidating
         If DGV.ReadOnly = True Then Exit Sub
-        Dim strDgvnm As String = DGV.Columns(e.ColumnIndex).Name.ToString
+        Dim strDgvnm As String = DGV.Columns(e.ColumnIndex).Name
         If strDgvnm = "库存数量" OrElse strDgvnm = "成本单价" Then
             Try
                 If Not IsNumeric(e.FormattedValue.ToString) Then
