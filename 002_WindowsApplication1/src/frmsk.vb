@@ -267,8 +267,7 @@ Public Class frmsk
         Dim Sumcol As String
         Dim SumColFldArr() As String
         Dim dr As OleDb.OleDbDataReader
-        Dim Ydd_khbh As String = Uc_kh1.GetBh
-        If Ydd_khbh = "" Then
+        If Uc_kh1.GetBh = "" Then
             MsgBox("请先选择客户！")
             Exit Sub
         End If
