@@ -23,7 +23,7 @@ Partial Class frmprompt_text
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.rtbtext = New System.Windows.Forms.RichTextBox()
-        Me.BtnSave = New System.Windows.Forms.Button()
+        Me.BtnCopy = New System.Windows.Forms.Button()
         Me.Btnclose = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
@@ -35,14 +35,14 @@ Partial Class frmprompt_text
         Me.rtbtext.TabIndex = 0
         Me.rtbtext.ReadOnly = True
         '
-        'BtnSave
+        'BtnCopy
         '
-        Me.BtnSave.Location = New System.Drawing.Point(180, 355)
-        Me.BtnSave.Name = "BtnSave"
-        Me.BtnSave.Size = New System.Drawing.Size(92, 39)
-        Me.BtnSave.TabIndex = 1
-        Me.BtnSave.Text = "&C 复制"
-        Me.BtnSave.UseVisualStyleBackColor = True
+        Me.BtnCopy.Location = New System.Drawing.Point(180, 355)
+        Me.BtnCopy.Name = "BtnCopy"
+        Me.BtnCopy.Size = New System.Drawing.Size(92, 39)
+        Me.BtnCopy.TabIndex = 1
+        Me.BtnCopy.Text = "&C 复制"
+        Me.BtnCopy.UseVisualStyleBackColor = True
         '
         'Btnclose
         '
@@ -61,7 +61,7 @@ Partial Class frmprompt_text
         Me.CancelButton = Me.Btnclose
         Me.ClientSize = New System.Drawing.Size(560, 425)
         Me.Controls.Add(Me.rtbtext)
-        Me.Controls.Add(Me.BtnSave)
+        Me.Controls.Add(Me.BtnCopy)
         Me.Controls.Add(Me.Btnclose)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
@@ -74,6 +74,6 @@ Partial Class frmprompt_text
 
     End Sub
     Friend WithEvents rtbtext As System.Windows.Forms.RichTextBox
-    Friend WithEvents BtnSave As System.Windows.Forms.Button
+    Friend WithEvents BtnCopy As System.Windows.Forms.Button
     Friend WithEvents Btnclose As System.Windows.Forms.Button
 End Class
