@@ -121,4 +121,19 @@ Public Class DatabaseTests
         db.Close()
         master.Close()
     End Sub
+
+    ''' <summary>002's own MyDB on SQL Server turns the words True and False into 1 and 0, and leaves text that holds them.</summary>
+    <Fact>
+    Public Sub SqlServerTrueFalseWordsOnlyBecomeDigits()
+        Dim master As New MyDB
+        Assert.True(master.OpenDb("sqlserveroledb", "master", "sa", "", "(local)"))
+        master.RunSql("CREATE DATABASE [pos_tf]")
+        Dim db As New WindowsApplication1.MyDB
+        Assert.True(db.OpenDb("sqlserveroledb", "pos_tf", "sa", "", "(local)"))
+        db.RunSql("create table [员工] ([姓名] nvarchar(255), [有效] bit)")
+        db.RunSql("insert into [员工] ([姓名],[有效]) values ('Trueman',True)")
+        Assert.Equal("Trueman", db.GetOneData("select [姓名] from [员工] where [有效]=true"))
+        db.Close()
+        master.Close()
+    End Sub
 End Class

@@ -78,12 +78,9 @@ Public Class DBOleDB
             Else
                 Proc_DateSqlStr = SqlStr.Replace("###", "'")
             End If
-            ' String.Replace is case-sensitive, so both spellings are listed and "TRUE" stays as
-            ' written. It also matches inside names and values.
-            Proc_DateSqlStr = Proc_DateSqlStr.Replace("True", "1")
-            Proc_DateSqlStr = Proc_DateSqlStr.Replace("true", "1")
-            Proc_DateSqlStr = Proc_DateSqlStr.Replace("False", "0")
-            Proc_DateSqlStr = Proc_DateSqlStr.Replace("false", "0")
+            ' Only the whole words True/true and False/false outside quoted text are replaced, so
+            ' "TRUE" stays as written and names and values that hold them are left alone.
+            Proc_DateSqlStr = System.Text.RegularExpressions.Regex.Replace(Proc_DateSqlStr, "'[^']*'|\b([Tt]rue|[Ff]alse)\b", Function(m) If(Not m.Groups(1).Success, m.Value, If(m.Value = "true", "1", "0")))
 
         End If
 
