@@ -459,6 +459,7 @@ Public Class BaseDataTests
                 End Using
                 Press(f, "BtnFind")
                 Assert.Contains("Q100", GridValues(f, "DGV", "券号码"))
+                Assert.Equal("单次不找零", New Class_djj().Get_Jhm_syfs("Q100"))
                 Dim row = Grid(f).Rows.Cast(Of DataGridViewRow)().First(Function(r) Text_(r.Cells("券号码").Value) = "Q100")
                 Grid(f).ClearSelection()
                 row.Selected = True

@@ -777,7 +777,7 @@ Public Class Class_djj
         End Try
     End Function
 
-    Function Get_Jhm_syfs(ByVal Jhm As String) As Decimal
+    Function Get_Jhm_syfs(ByVal Jhm As String) As String
         Dim Rd As OleDbDataReader = Nothing
         Try
             Me.SqlStr = "select 使用方式 from 代金券 where 券号码='" & SqlEsc(Jhm) & "'"
