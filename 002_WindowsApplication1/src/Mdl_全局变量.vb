@@ -874,7 +874,7 @@ Module Mdl_全局变量
     Public LOA_Int_Yg_OnlyDisp_MyStoreName As Int32 = 0
     '员工信息，只显示本门店的员工。
     '未找到业务编码时的处理方式。'这里只能使用新增，才可以设置改表后的提示显示在抬头中。
-    Public LOC_Str_Ywdj_Input_NoFind_NewAdd As String = YwDj_Type.Jh_zsd & "," & YwDj_Type.Pd_zsd
+    Public LOC_Str_Ywdj_Input_NoFind_NewAdd As String = "进货单,盘点单"
 
     Public LOC_Int_Doc_Yw_NewAdd_Simp As Int32 = 1
     Public LOC_Int_qt_disp_btn As Int32 = 1
