@@ -250,6 +250,8 @@ Public Class frmpf_th
                 '也不判断了，允许多提。
             Next
             Dim sqlstr As String = ""
+            ' All rows are written in one transaction, so a failed row leaves none of them saved.
+            CNmain.BeginTransaction()
             For Each row As DataGridViewRow In DGV.Rows
                 Dim bcsl = OC_DbFiledVal_Ret_DecimalVal(row.Cells("本次提货数量").Value)
                 ' Only rows with a nonzero quantity write records, and num counts those rows.
@@ -266,6 +268,7 @@ Public Class frmpf_th
                 CNmain.RunSql(sqlstr)
                 num += 1
             Next
+            CNmain.Commit()
             ' When nothing was entered, the method returns False and the form stays open.
             If num = 0 Then
                 MessageBox.Show("您还没有录入本次的提货数量!")
@@ -280,6 +283,7 @@ Public Class frmpf_th
             End If
             save_dj = True
         Catch ex As Exception
+            CNmain.Rollback()
             MessageBox.Show("保存单据提货数量失败!" & vbCrLf & ex.Message)
             save_dj = False
         End Try
