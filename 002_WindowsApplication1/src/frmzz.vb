@@ -67,17 +67,20 @@ Public Class frmzz
         If MessageBox.Show("您确认要开始转帐吗？", "提示", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
 
         ' The outgoing entry is written first, with the amount negated; it shares its date,
-        ' handler and note with the incoming entry, so the pair nets to zero.
+        ' handler and note with the incoming entry, so the pair nets to zero. Both are written in
+        ' one transaction, so a failed incoming entry takes the outgoing one back.
+        CNmain.BeginTransaction()
         If Crjjr_Add(New _DJStruct_Crjjr With {.DjType = YwDj_Type.Cj, .DjType_djbh = "", .Jsr = cmbjsr.Text, _
             .gh = OC_Curr_Gh, .Hykh = "", .je = je * -1, .StoreName = OC_Curr_StoreName, .Jsfs = cmbjsfs_sou.Text, _
             .Rq = DTPrq.Value, .Ywy = "", .Bz = "转帐 " + cmbdjbz.Text, .Jqbh = OC_Curr_jqbh}) = False Then
-            Exit Sub
+            CNmain.Rollback() : Exit Sub
         End If
         If Crjjr_Add(New _DJStruct_Crjjr With {.DjType = YwDj_Type.Rj, .DjType_djbh = "", .Jsr = cmbjsr.Text, _
             .gh = OC_Curr_Gh, .Hykh = "", .je = je, .StoreName = OC_Curr_StoreName, .Jsfs = cmbjsfs_dsg.Text, _
             .Rq = DTPrq.Value, .Ywy = "", .Bz = "转帐 " + cmbdjbz.Text, .Jqbh = OC_Curr_jqbh}) = False Then
-            Exit Sub
+            CNmain.Rollback() : Exit Sub
         End If
+        CNmain.Commit()
         MessageBox.Show("转帐成功!" + vbCrLf + "您可以在【出入金查询】窗口查看")
         ' Reloads the lists and empties both balances so figures from before the transfer are not
         ' left on screen.
