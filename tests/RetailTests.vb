@@ -266,6 +266,31 @@ Public Class RetailTests
     End Sub
 
     ''' <summary>
+    ''' 自助收银 without the retail login right: the goods screen says so and closes, and the
+    ''' welcome window stays.
+    ''' </summary>
+    <Fact>
+    Public Sub SelfCheckout_WithoutRetailRightCloses()
+        WithGoods(Sub(f, u)
+                      Dim qx = GetType(frmqt).Assembly.GetType("WindowsApplication1.Mdl_全局变量").GetField("OC_Curr_Gh_Qx")
+                      qx.SetValue(Nothing, CType(qx.GetValue(Nothing), String()).Where(Function(q) q <> "零售登录").ToArray())
+                      Program002.ClickMenu(f, "商品销售", "自助收银")
+                      Dim welcome = Application.OpenForms.OfType(Of frmqt_zzsy_emp)().Single()
+                      CType(ToolForms.Ctl(welcome, "btnnohyjs"), Button).PerformClick()
+                      Application.DoEvents()
+                      Assert.Contains("您没有【零售登录】的权限！", u.Messages)
+                      Assert.Empty(Application.OpenForms.OfType(Of frmqt_zzsy_sp_input)())
+                      u.On("frmenter", Sub(w)
+                                           ToolForms.Ctl(w, "Cmbgh").Text = "管理员"
+                                           ToolForms.Ctl(w, "TxtPass").Text = "123"
+                                           CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
+                                       End Sub)
+                      ToolForms.Click(welcome, "lbexit")
+                      Assert.True(welcome.IsDisposed)
+                  End Sub)
+    End Sub
+
+    ''' <summary>
     ''' 交易挂起: the park window takes the customer; the parked sale keeps it with its goods, and the
     ''' screen is cleared for the next guest.
     ''' </summary>

@@ -18,9 +18,11 @@ Public Class frmqt_zzsy_sp_input
     End Sub
     ''' <summary>
     ''' The card number is handed to fqt before it is shown and cleared. fqt stays minimized so the
-    ''' customer only sees this screen.
+    ''' customer only sees this screen. Without the retail login right fqt closed itself when made,
+    ''' and this screen closes too.
     ''' </summary>
     Private Sub frmqt_zzsy_sp_input_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+        If fqt.IsDisposed Then Close() : Exit Sub
         Close_Window_Prompt_Flag = False
         fqt.WindowState = FormWindowState.Minimized
         fqt.zzsy_in_hykh = lbhykh.Text
