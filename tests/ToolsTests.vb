@@ -218,6 +218,30 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>工具 > 系统重建 whose last table cannot be emptied (a database error) leaves the tables it emptied before as they were.</summary>
+    <Fact>
+    Public Sub Rebuild_FailedStepKeepsTheData()
+        TestData.ResetDataFiles()
+        SystemTests.Exec(MainMdb, "insert into [费用支出] ([单据编号],[日期],[金额]) values ('FY001','2024-01-05 09:00:00',50)")
+        SystemTests.Exec(MainMdb, "drop table [图书预订明细表]")
+        Dim f = Program002.StartMain()
+        Try
+            Using u As New User()
+                SystemTests.Password(u)
+                u.Replies.Enqueue("Yes")
+                u.On("Frmsys_re_Creat", SystemTests.Guard(Sub(w)
+                                            ToolForms.Click(w, "btnok")
+                                            ToolForms.Click(w, "btnclose")
+                                        End Sub))
+                Program002.ClickMenu(f, "工具", "系统重建")
+                Assert.StartsWith("系统重建失败！", u.Messages.Last())
+            End Using
+            Assert.Equal(1L, Count(MainMdb, "费用支出"))
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
     ''' <summary>工具 > 商品批量更改、打印标签: goods chosen in the goods list are printed as labels.</summary>
     <Fact>
     Public Sub Labels_ChosenGoodsArePrinted()

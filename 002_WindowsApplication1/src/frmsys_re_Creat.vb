@@ -27,10 +27,14 @@ Public Class Frmsys_re_Creat
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
+        Dim Sou_qcjz_flag As Integer = LOA_Int_qcjz_flag
+        ' Every step up to the log entry runs in one transaction, so a step that fails rolls back
+        ' the flag and every table already changed.
+        CNmain.BeginTransaction()
         Try
             LOA_Int_qcjz_flag = 1
-            ' Written before the first delete, so the flag is already stored if a later step stops
-            ' the run. It is written again at the end.
+            ' Written before the first delete, inside the transaction. It is written again at the
+            ' end.
             Write_sysinfo()
 
             ' These tables are emptied whatever options are chosen. Only the later steps depend on
@@ -128,7 +132,7 @@ Public Class Frmsys_re_Creat
             Else
                 Dim hy_obj As New Class_hy
                 ' The keep branches hand the recalculation to the class routine. A False result
-                ' jumps to EXIT_SUB, where tables already emptied stay emptied and no message is
+                ' jumps to EXIT_SUB, where tables already emptied are restored and no message is
                 ' shown.
                 If hy_obj.Sys_re_Creat_JF = False Then GoTo EXIT_SUB
             End If
@@ -197,6 +201,7 @@ Public Class Frmsys_re_Creat
             Write_sysinfo()
 
             Sysrec_Add(Now, OC_Curr_Gh, "系统重建")
+            CNmain.Commit()
 
             Me.Cursor = Cursors.Default
             MessageBox.Show("系统重建成功,系统将自动终止，请重新进入！")
@@ -206,15 +211,20 @@ Public Class Frmsys_re_Creat
             CNsys.Close()
             End
         Catch ex As Exception
+            CNmain.Rollback()
+            LOA_Int_qcjz_flag = Sou_qcjz_flag
             Me.Cursor = Cursors.Default
-            ' This handler shows the error and returns. Statements that already ran before the
-            ' exception are not undone here.
+            ' This handler undoes every statement that already ran, then shows the error and
+            ' returns.
             MsgBox("系统重建失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Exit Sub
         End Try
         Exit Sub
-' Reached only from a failed keep branch. It only restores the cursor, and the form stays open.
+' Reached only from a failed keep branch. It undoes every statement that already ran and
+' restores the cursor, and the form stays open.
 EXIT_SUB:
+        CNmain.Rollback()
+        LOA_Int_qcjz_flag = Sou_qcjz_flag
         Me.Cursor = Cursors.Default
     End Sub
 
