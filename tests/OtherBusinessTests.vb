@@ -252,6 +252,22 @@ Public Class OtherBusinessTests
         Assert.Equal(-40D, Cash())
     End Sub
 
+    ''' <summary>A document's pictures saved again (as 费用支出 saves them) when the database refuses the insert: the pictures stored before stay.</summary>
+    <Fact>
+    Public Sub Expense_PicturesSaveThatFailsKeepsTheStoredOnes()
+        TestData.ResetDataFiles()
+        Exec("insert into 单据图片 (业务类型,单据编号,图片编号,名称,图片) values ('费用支出','FY1','P1','a.png',x'89504e47')")
+        Exec("create trigger refuse before insert on 单据图片 begin select raise(abort,'disk full'); end")
+        WithProgram(Sub(f, u)
+                        Dim pics As New UC_ywdj_pic_list()
+                        pics.initval("费用支出", "FY1")
+                        Dim save = GetType(frmfyzc).Assembly.GetType("WindowsApplication1.ywdj_pic.ywdj_pic").GetMethod("ywdj_save")
+                        Assert.False(CBool(save.Invoke(Nothing, {"费用支出", "FY1", pics})))
+                        Assert.StartsWith("保存图片失败！", u.Messages.Single())
+                    End Sub)
+        Assert.Equal("a.png", One("select 名称 from 单据图片 where 单据编号='FY1'"))
+    End Sub
+
     ''' <summary>转帐: refused between one account and itself; 10.00 from 现金 to 微信 books money out and in.</summary>
     <Fact>
     Public Sub Transfer_MovesMoneyBetweenAccounts()

@@ -81,19 +81,22 @@ Module ywdj_pic
 
         Dim cn As New OleDbConnection(CNmain.ConnString)
         Dim ds As OleDbDataReader = Nothing
+        Dim tr As OleDbTransaction = Nothing
         Try
             cn.Open()
+            tr = cn.BeginTransaction
 
             mycmd = New OleDbCommand
             mycmd.Connection = cn
+            mycmd.Transaction = tr
             mycmd.CommandType = CommandType.Text
             ' Access needs "delete *"; other database types take a plain "delete from".
             mycmd.CommandText = "delete  " & IIf(LOC_Str_DbType.ToUpper = "access".ToUpper, "*", "") & " from [单据图片] where 业务类型=? and 单据编号 =?"
             mycmd.Parameters.Add("?", OleDbType.VarChar).Value = ywlx
             mycmd.Parameters.Add("?", OleDbType.VarChar).Value = djbh
             ' Saving replaces the whole set: all stored pictures of this document are deleted,
-            ' then every picture still in the control is inserted. There is no transaction, so a
-            ' failed insert leaves only the rows written before it.
+            ' then every picture still in the control is inserted. All of it is one transaction,
+            ' so a failed insert restores the pictures stored before.
             mycmd.ExecuteNonQuery()
             mycmd = Nothing
 
@@ -101,7 +104,7 @@ Module ywdj_pic
             With uc
                 ' With no list in the control, the delete above still stands and the document
                 ' keeps no pictures.
-                If IsNothing(.piclist) Then Return True
+                If IsNothing(.piclist) Then tr.Commit() : Return True
 
                 Dim cnt As Integer = -1
                 For i As Integer = 0 To .piclist.GetUpperBound(0)
@@ -113,6 +116,7 @@ Module ywdj_pic
                     Dim Fileobj As Byte() = .piclist(i).memoryStream.ToArray
                     mycmd = New OleDbCommand
                     mycmd.Connection = cn
+                    mycmd.Transaction = tr
                     mycmd.CommandType = CommandType.Text
                     ' Option Compare Text makes this match case-insensitive. OLE DB binds
                     ' parameters by position, so the @ names are labels only and the Add calls
@@ -141,10 +145,11 @@ Module ywdj_pic
                 Next
             End With
 
-
+            tr.Commit()
             Return True
 
         Catch ex As Exception
+            If Not IsNothing(tr) Then tr.Rollback()
             MessageBox.Show("保存图片失败！" & vbCrLf & ex.Message)
             Return False
         Finally
