@@ -329,6 +329,28 @@ Public Class StockTests
         Assert.Null(ToolForms.ReadOne(MainDb, "select 名称 from 库位表 where bkid=1"))
     End Sub
 
+    ''' <summary>商品库位管理 lists goods with no total row, so a click on the last row's 选取 ticks that product alone.</summary>
+    <Fact>
+    Public Sub GoodsLocations_ClickOnTheLastRowTicksThatProductOnly()
+        TestData.ResetDataFiles()
+        SeedPurchase()
+        Dim f = Program002.StartMain()
+        Try
+            Program002.ClickMenu(f, "库存管理", "库位", "商品库位管理")
+            Dim w = Application.OpenForms.OfType(Of frmkw_gl)().Single()
+            Try
+                ToolForms.Click(w, "btnfind_sp")
+                Dim g = CType(ToolForms.Ctl(w, "DGV"), DataGridView)
+                g.GetType().GetMethod("OnCellMouseClick", ToolForms.Hidden).Invoke(g, {New DataGridViewCellMouseEventArgs(g.Columns("选取").Index, g.Rows.Count - 1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                Assert.Equal({False, True}, g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CBool(r.Cells("选取").Value)))
+            Finally
+                w.Close()
+            End Try
+        Finally
+            Program002.CloseMain(f)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub DistributeToCustomers_TakesAPurchaseDocumentsGoodsAndSplitsThem()
         TestData.ResetDataFiles()

@@ -326,8 +326,10 @@ Public Class frmkw_gl
             DGV.Rows(e.RowIndex).Cells("选取").Value = Not DGV.Rows(e.RowIndex).Cells("选取").Value
         End If
         Dim T_chk As Boolean = CBool(DGV.Rows(e.RowIndex).Cells("选取").Value)
-        ' Ticking or unticking the last row's 选取 cell copies that new state to every row.
-        If e.RowIndex = DGV.Rows.Count - 1 Then
+        ' Ticking or unticking the 选取 cell of a last row that is a total row (bkid 0) copies
+        ' that new state to every row. This grid adds no total row, so a last product row ticks
+        ' only itself.
+        If e.RowIndex = DGV.Rows.Count - 1 And t_bkid = 0 Then
             For i = 0 To DGV.Rows.Count - 1
                 DGV.Rows(i).Cells("选取").Value = T_chk
             Next
