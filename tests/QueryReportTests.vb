@@ -176,6 +176,13 @@ Public Class QueryReportTests
         Return g.Rows.Cast(Of DataGridViewRow)().Take(g.Rows.Count - 1).Select(Function(r) Convert.ToString(r.Cells(col).Value)).ToArray()
     End Function
 
+    ''' <summary>Makes the row of the given good current and presses 查看明细.</summary>
+    Private Shared Sub LookDetail(ByVal w As Form, ByVal g As DataGridView, ByVal good As String)
+        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("品名").Value) = good).Cells("品名")
+        ToolForms.Click(w, "Btnlookmx")
+        WaitForPrompt()
+    End Sub
+
     Private Shared Sub SetPicker(ByVal w As Form, ByVal name As String, ByVal value As Date)
         CType(ToolForms.Ctl(w, name), DateTimePicker).Value = value
     End Sub
@@ -287,6 +294,13 @@ Public Class QueryReportTests
                 Assert.Equal(5D, CDec(Cell(g, "品名", "报表测试书", "销售数量")))
                 g = Search(OpenTab(f, "库存报表", "综合业务表"))
                 Assert.Equal({7D, 10D, -3D, -2D}, {"当前库存", "进货单", "批发单", "零售单"}.Select(Function(c) CDec(Cell(g, "品名", "报表测试书", c))))
+                ' 调拨数统计's 查看明细 on a good lists the transfer documents of that good alone.
+                Dim today = Date.Now.ToString("yyyy-MM-dd HH:mm:ss")
+                Exec("insert into 商品调拨数 (客户编号,bkid,数量) values ('K1',2,1)",
+                     "insert into 调拨单 (单据编号,bkid,日期,仓库,作废,门店名称,客户编号,调拨方向,调拨数量) values ('DB1',1,'" & today & "','总店仓库','有效','总店','K1','调出',2),('DB2',2,'" & today & "','总店仓库','有效','总店','K1','调出',1)")
+                Dim w = OpenTab(f, "库存报表", "调拨数统计")
+                LookDetail(w, Search(w), "报表测试书")
+                Assert.Equal({"DB1"}, Texts(CType(ToolForms.Ctl(Opened(Of frmkcdb_find)(), "DGV"), DataGridView), "单据编号"))
                 Assert.Empty(u.Messages)
             End Using
         Finally

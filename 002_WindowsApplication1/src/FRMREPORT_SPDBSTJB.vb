@@ -229,6 +229,9 @@ Public Class frmreport_spdbstjb
             Exit Sub
         End If
         frm.Show()
+        ' A product row lists the transfer documents that hold that product; the total row opens
+        ' the window unqueried.
+        If bkid <> 0 Then frm.Find_sp("outform_in_sqlstr", "[bookinfo].[bkid]=" & bkid)
 
     End Sub
     Private Sub btnlook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnlookmx.Click
