@@ -513,6 +513,11 @@ Public Class QueryReportTests
                 Assert.Equal(2.75D, CDec(Cell(g, "品名", "报表测试书", "提成金额")))
                 g = Search(OpenTab(f, "业务员报表", "业务员业绩明细"))
                 Assert.Equal({1.25D, 1.5D}, {"LS1", "PF1"}.Select(Function(d) CDec(Cell(g, "单据编号", d, "提成金额"))))
+                ' 查看明细 on a good of 业务员业绩汇总 lists that good's rows alone.
+                Exec("insert into 库存动态表 (bkid,日期,业务,数量,金额,仓库,门店名称,单据编号,成本金额,单价,工号,业务员,提成金额,机器编号) values (2,'" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "','零售单',-1,-20,'总店仓库','总店','LS2',-10,20,'管理员','管理员',0.5,'01')")
+                Dim w = OpenTab(f, "业务员报表")
+                LookDetail(w, Search(w), "报表测试书")
+                Assert.Equal({"LS1", "PF1"}, Texts(CType(ToolForms.Ctl(Opened(Of frmreport_ywymxb)(), "DGV"), DataGridView), "单据编号").OrderBy(Function(d) d))
                 Assert.Empty(u.Messages)
             End Using
         Finally

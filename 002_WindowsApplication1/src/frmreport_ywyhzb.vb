@@ -254,6 +254,13 @@ Public Class frmreport_ywyhzb
 
         Call Copy_UC_find_windows_sp(UC_find_windows_sp1, f.UC_find_windows_sp1) '复制查询条件中的商品窗体
         f.Find_SP_Window_FLag_SetAndRet = Find_SP_Window_FLag_SetAndRet
+        ' A product row narrows the detail to that product's barcode, matched exactly; the total
+        ' row keeps only the copied filters.
+        If bkid <> 0 Then
+            f.UC_find_windows_sp1.Txttxm.Text = DGV.CurrentRow.Cells("条形码").Value.ToString
+            f.UC_find_windows_sp1.chkFind_SPbh_mhcz.Checked = False
+            f.Find_SP_Window_FLag_SetAndRet = True
+        End If
         f.chkInFdlZero.Checked = chkInFdlZero.Checked
         f.DTPrq1.Value = DTPrq1.Value
         f.DTPrq2.Value = DTPrq2.Value
