@@ -748,6 +748,35 @@ Public Class BaseDataTests
             End Sub)
     End Sub
 
+    ''' <summary>A store renamed, then its machine renumbered, carry its wholesale documents and payments with them.</summary>
+    <Fact>
+    Public Sub StoresWarehouses_RenamesReachWholesaleDocumentsAndPayments()
+        Run(Sub()
+                ToolForms.ReadOne(Bkdata, "insert into 批发总表 (单据编号,门店名称,机器编号) values ('PF1','总店','01')")
+                ToolForms.ReadOne(Bkdata, "insert into 付款单 (单据编号,门店名称,机器编号) values ('FK1','总店','01')")
+                Using u As New User()
+                    u.On("FrmStore_Ck_Jqbh", Sub(f)
+                                                 ClickRow(f, "DGV", "名称", "总店")
+                                                 Press(f, "BtnStore_Chg")
+                                             End Sub)
+                    u.On("Frmlb_jq", Sub(f) TypeName(f, "一店"))
+                    u.On("FrmStore_Ck_Jqbh", Sub(f)
+                                                 ClickRow(f, "DGV", "名称", "一店")
+                                                 ClickRow(f, "DGVJQ", "机器编号", "01")
+                                                 Press(f, "BtnJq_Chg")
+                                             End Sub)
+                    u.On("Frmlb_jqbh", Sub(f)
+                                           Type_(f, "TxtJqbh", "02")
+                                           Press(f, "BtnSave")
+                                       End Sub)
+                    u.On("FrmStore_Ck_Jqbh", Sub(f) f.Close())
+                    Menu("管理门店信息及所属的仓库和机器")
+                    Assert.Empty(u.Messages)
+                End Using
+                Assert.Equal({"一店", "02", "一店", "02"}, {Read("select 门店名称 from 批发总表"), Read("select 机器编号 from 批发总表"), Read("select 门店名称 from 付款单"), Read("select 机器编号 from 付款单")})
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub PaymentMethods_SaveOnTheFirstTry_RefuseWithoutCash()
         Run(Sub()

@@ -325,7 +325,7 @@ Public Class FrmStore_Ck_Jqbh
 
                 ' These are the tables that store the store name in a [门店名称] column; any table
                 ' left out keeps the old name after a rename. Entries start at index 1, and the
-                ' array holds up to 100; 27 are used here.
+                ' array holds up to 100; 29 are used here.
                 Xh = 0
                 Xh = Xh + 1 : tablename(Xh) = "报损待审核单"
                 Xh = Xh + 1 : tablename(Xh) = "报损单"
@@ -335,6 +335,7 @@ Public Class FrmStore_Ck_Jqbh
                 Xh = Xh + 1 : tablename(Xh) = "单据操作历史"
                 Xh = Xh + 1 : tablename(Xh) = "费用支出"
                 Xh = Xh + 1 : tablename(Xh) = "分店价格表"
+                Xh = Xh + 1 : tablename(Xh) = "付款单"
 
                 Xh = Xh + 1 : tablename(Xh) = "会员充值记录表"
                 Xh = Xh + 1 : tablename(Xh) = "进货待审核单总表"
@@ -345,6 +346,7 @@ Public Class FrmStore_Ck_Jqbh
                 Xh = Xh + 1 : tablename(Xh) = "盘点待审核单"
                 Xh = Xh + 1 : tablename(Xh) = "盘点单"
                 Xh = Xh + 1 : tablename(Xh) = "批发待审核单总表"
+                Xh = Xh + 1 : tablename(Xh) = "批发总表"
                 Xh = Xh + 1 : tablename(Xh) = "其它收入"
                 Xh = Xh + 1 : tablename(Xh) = "收款单"
                 Xh = Xh + 1 : tablename(Xh) = "调拨待审核单"
@@ -867,7 +869,7 @@ Public Class FrmStore_Ck_Jqbh
                 ' changes.
                 If SouMc <> NewMc Then
 
-                    ' These are the tables with a [机器编号] column, 25 entries. [默认机器信息] is not in
+                    ' These are the tables with a [机器编号] column, 26 entries. [默认机器信息] is not in
                     ' the list because its row was already renamed above.
                     Xh = 0
                     Xh = Xh + 1 : tablename(Xh) = "报损待审核单"
@@ -888,6 +890,7 @@ Public Class FrmStore_Ck_Jqbh
                     Xh = Xh + 1 : tablename(Xh) = "盘点待审核单"
                     Xh = Xh + 1 : tablename(Xh) = "盘点单"
                     Xh = Xh + 1 : tablename(Xh) = "批发待审核单总表"
+                    Xh = Xh + 1 : tablename(Xh) = "批发总表"
                     Xh = Xh + 1 : tablename(Xh) = "其它收入"
                     Xh = Xh + 1 : tablename(Xh) = "收款单"
                     Xh = Xh + 1 : tablename(Xh) = "调拨待审核单"
