@@ -414,6 +414,11 @@ Public Class QueryReportTests
                 Assert.Equal({"LS0"}, Texts(g, "单据编号"))
                 g = Search(OpenTab(f, "销售报表", "零售活动统计"))
                 Assert.Equal(25D, CDec(Cell(g, "活动名称", "测试活动", "销售实洋")))
+                ' 销售汇总's 查看明细 on a good lists that good's sales alone.
+                Exec("insert into 库存动态表 (bkid,日期,业务,数量,金额,仓库,门店名称,单据编号,成本金额,单价,工号,业务员,机器编号) values (2,'" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "','零售单',-1,-20,'总店仓库','总店','LS2',-10,20,'管理员','管理员','01')")
+                w = OpenTab(f, "销售报表", "销售汇总")
+                LookDetail(w, Search(w), "报表测试书")
+                Assert.Equal({"LS1", "PF1"}, Texts(CType(ToolForms.Ctl(Opened(Of frmreport_spxsmxb)(), "DGV"), DataGridView), "单据编号").Where(Function(d) d <> "").OrderBy(Function(d) d))
                 Assert.Empty(u.Messages)
             End Using
         Finally

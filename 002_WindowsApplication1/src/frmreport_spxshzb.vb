@@ -350,6 +350,13 @@ Public Class frmreport_spxshzb
         ' Setting this property also lays out the detail form's product panel.
         myfrmReport_spxsmxb.Find_SP_Window_FLag_SetAndRet = Find_SP_Window_FLag_SetAndRet
         myfrmReport_spxsmxb.UC_find_windows_sp1.Uc_Gys1.SetBh(UC_find_windows_sp1.Uc_Gys1.GetBh())
+        ' A product row narrows the detail to that product's barcode, matched exactly; the total
+        ' row keeps only the copied filters.
+        If DJ_bh <> 0 Then
+            myfrmReport_spxsmxb.UC_find_windows_sp1.Txttxm.Text = DGV.CurrentRow.Cells("条形码").Value.ToString
+            myfrmReport_spxsmxb.UC_find_windows_sp1.chkFind_SPbh_mhcz.Checked = False
+            myfrmReport_spxsmxb.Find_SP_Window_FLag_SetAndRet = True
+        End If
         myfrmReport_spxsmxb.Uc_kh1.SetBh(Uc_kh1.GetBh)
         myfrmReport_spxsmxb.cmbgh.Text = cmbgh.Text
         myfrmReport_spxsmxb.cmbywy.Text = cmbywy.Text
