@@ -486,6 +486,11 @@ Public Class QueryReportTests
                 Assert.Contains("供应商一", printed)
                 Assert.Contains("JH1", printed)
                 Assert.Contains("报表测试书", printed.Substring(printed.IndexOf("[明细记录]")))
+                ' 商品采购汇总's 查看明细 on a good lists that good's purchases alone.
+                Exec("insert into 库存动态表 (bkid,日期,业务,数量,金额,仓库,门店名称,单据编号,成本金额,单价,工号,机器编号) values (2,'" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "','进货单',1,10,'总店仓库','总店','JH2',10,20,'管理员','01')")
+                Dim w = OpenTab(f, "采购报表", "商品采购汇总")
+                LookDetail(w, Search(w), "报表测试书")
+                Assert.Equal({"JH1"}, Texts(CType(ToolForms.Ctl(Opened(Of frmreport_spcgmxb)(), "DGV"), DataGridView), "单据编号").Where(Function(d) d <> ""))
                 Assert.Empty(u.Messages)
             End Using
         Finally

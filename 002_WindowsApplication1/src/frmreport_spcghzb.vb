@@ -153,6 +153,13 @@ Public Class frmreport_spcghzb
         Lmx.UC_find_windows_sp1.Disp_State_Flag = UC_find_windows_sp1.Disp_State_Flag
         Uc = UC_find_windows_sp1
         Copy_UC_find_windows_sp(Uc, UcMx)
+        ' A product row narrows the detail to that product's barcode, matched exactly; the detail
+        ' applies product filters only while its product panel is shown.
+        If Bkid <> 0 Then
+            UcMx.Txttxm.Text = DGV.CurrentRow.Cells("条形码").Value.ToString
+            UcMx.chkFind_SPbh_mhcz.Checked = False
+            Lmx.Find_SP_Window_FLag_SetAndRet = True
+        End If
         Lmx.DTPrq1.Value = DTPrq1.Value
         Lmx.DTPrq2.Value = DTPrq2.Value
         Lmx.cmbck.Text = cmbck.Text
