@@ -100,6 +100,17 @@ Public Class RetailTests
                          End Sub)
     End Sub
 
+    ''' <summary>The staff exit of 自助收银: the operator logs in again and the welcome window closes.</summary>
+    Private Shared Sub ExitSelfCheckout(ByVal u As User, ByVal welcome As Form)
+        u.On("frmenter", Sub(w)
+                             ToolForms.Ctl(w, "Cmbgh").Text = "管理员"
+                             ToolForms.Ctl(w, "TxtPass").Text = "123"
+                             CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
+                         End Sub)
+        ToolForms.Click(welcome, "lbexit")
+        Assert.True(welcome.IsDisposed)
+    End Sub
+
     ''' <summary>What the window system does when a dialog comes up (Xvfb has no window manager to do it).</summary>
     Private Shared Sub Activate(ByVal w As Form)
         GetType(Form).GetMethod("OnActivated", ToolForms.Hidden).Invoke(w, {EventArgs.Empty})
@@ -251,13 +262,7 @@ Public Class RetailTests
                                               u.On("frmqt_zzsy_jywc", Sub(w) w.Close())
                                               CType(ToolForms.Ctl(scan, "btnjs_wxzfb"), Button).PerformClick()
                                               Assert.True(scan.IsDisposed)
-                                              u.On("frmenter", Sub(w)
-                                                                   ToolForms.Ctl(w, "Cmbgh").Text = "管理员"
-                                                                   ToolForms.Ctl(w, "TxtPass").Text = "123"
-                                                                   CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
-                                                               End Sub)
-                                              ToolForms.Click(welcome, "lbexit")
-                                              Assert.True(welcome.IsDisposed)
+                                              ExitSelfCheckout(u, welcome)
                                           End Sub))
         Assert.Equal("微信,8", One("select 结算方式||','||cast(合计金额 as int) from 零售总表"))
         Assert.Equal("2,1,8", One("select bkid||','||cast(数量 as int)||','||cast(金额 as int) from 零售明细表"))
@@ -280,13 +285,7 @@ Public Class RetailTests
                       Application.DoEvents()
                       Assert.Contains("您没有【零售登录】的权限！", u.Messages)
                       Assert.Empty(Application.OpenForms.OfType(Of frmqt_zzsy_sp_input)())
-                      u.On("frmenter", Sub(w)
-                                           ToolForms.Ctl(w, "Cmbgh").Text = "管理员"
-                                           ToolForms.Ctl(w, "TxtPass").Text = "123"
-                                           CType(ToolForms.Ctl(w, "BtnOk"), Button).PerformClick()
-                                       End Sub)
-                      ToolForms.Click(welcome, "lbexit")
-                      Assert.True(welcome.IsDisposed)
+                      ExitSelfCheckout(u, welcome)
                   End Sub)
     End Sub
 
