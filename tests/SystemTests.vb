@@ -378,17 +378,28 @@ Public Class SystemTests
         End Try
     End Sub
 
-    ''' <summary>系统 > 期初建帐 > 结束期初: after the confirmation the opening stock is posted and the opening setup is closed for good.</summary>
+    ''' <summary>系统 > 期初建帐 > 结束期初: after the confirmation the opening stock is posted and the opening setup is closed for good; when the database refuses one entry, nothing is posted and the setup stays open.</summary>
     <Fact>
     Public Sub EndOpening_PostsOpeningStockAndClosesTheSetup()
         TestData.ResetDataFiles()
         Exec(MainMdb, "insert into [bookinfo] ([bkid],[品名],[单价],[成本单价],[数量]) values (1,'语文',20,10,5)")
         Exec(MainMdb, "insert into [book仓库] ([bkid],[仓库],[数量]) values (1,'总店仓库',5)")
+        Exec(MainMdb, "insert into [bookinfo] ([bkid],[品名],[单价],[成本单价],[数量]) values (2,'数学',20,10,3)")
+        Exec(MainMdb, "insert into [book仓库] ([bkid],[仓库],[数量]) values (2,'总店仓库',3)")
+        Exec(MainMdb, "create trigger refuse before insert on 库存动态表 when new.bkid=2 begin select raise(abort,'disk full'); end")
         Dim f = Program002.StartMain()
         Try
             Using u As New User()
                 Program002.ClickMenu(f, "系统", "期初建帐", "结束期初")
                 Assert.Equal("1", MainSetting("期初建帐"))
+                u.Replies.Enqueue("Yes")
+                Program002.ClickMenu(f, "系统", "期初建帐", "结束期初")
+                Assert.StartsWith("增加库存动态表失败！", u.Messages.Last())
+            End Using
+            Assert.Equal("1", MainSetting("期初建帐"))
+            Assert.Equal(0L, Convert.ToInt64(ToolForms.ReadOne(MainMdb, "select count(*) from 库存动态表")))
+            Exec(MainMdb, "drop trigger refuse")
+            Using u As New User()
                 u.Replies.Enqueue("Yes")
                 Program002.ClickMenu(f, "系统", "期初建帐", "结束期初")
             End Using

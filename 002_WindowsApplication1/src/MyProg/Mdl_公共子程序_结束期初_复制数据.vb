@@ -170,10 +170,11 @@ Namespace MyProg
                 Return False
             End Try
 
+            Dim Sou_qcjz_flag As Integer = LOA_Int_qcjz_flag
+            ' The flag and every opening entry are written in one transaction, so a failure
+            ' further down rolls back the flag and the entries already written.
+            CNmain.BeginTransaction()
             Try
-                ' The flag is cleared and saved before any opening entry is posted, so a failure
-                ' further down leaves the opening phase ended with only part of the entries
-                ' written.
                 LOA_Int_qcjz_flag = 0
                 Write_sysinfo()
 
@@ -192,6 +193,7 @@ Namespace MyProg
                 End If
 
 
+                CNmain.Commit()
                 ' The same flag controls both the "already ended" and the "completed" message.
                 If Prompt_Already_NoQcstate_Flag Then
                     MessageBox.Show("结束期初操作完成，您可以开始录入业务单据！")
@@ -199,7 +201,8 @@ Namespace MyProg
                 Return True
 
             Catch ex As Exception
-
+                CNmain.Rollback()
+                LOA_Int_qcjz_flag = Sou_qcjz_flag
                 MsgBox("结束期初状态失败！" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical)
                 Return False
 
@@ -210,6 +213,8 @@ Namespace MyProg
             End Try
 
 失败返回:
+            CNmain.Rollback()
+            LOA_Int_qcjz_flag = Sou_qcjz_flag
             If Not IsNothing(dr) Then
                 dr.Close()
             End If
