@@ -135,12 +135,18 @@ Partial Module Mdl_公共子程序
         ' Under Mono a message box is owned by the window it is shown over and is never disposed.
         ' When the collector finalizes the two, Form.Dispose(False) takes the box out of the
         ' window's list and lays the window out on the finalizer thread, where GDI+ throws on a
-        ' font already finalized and the process ends. So under Mono every open window (each is
-        ' open when the program idles, a window behind a message box too) lets go of the closed
-        ' windows it owns as it closes, and is not finalized itself (its window is gone once closed).
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not Mono_Watching_Forms Then
-            Mono_Watching_Forms = True
-            AddHandler Application.Idle, AddressOf Watch_Open_Forms
+        ' font already finalized and the process ends. So under Mono every window that calls this,
+        ' and every open window (each is open when the program idles, a window behind a message
+        ' box too), lets go of the closed windows it owns as it closes, and is not finalized itself
+        ' (its window is gone once closed). A window closed before the program idles is caught by
+        ' the first.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            GC.SuppressFinalize(F)
+            AddHandler F.FormClosed, AddressOf Release_Closed_Owned_Forms
+            If Not Mono_Watching_Forms Then
+                Mono_Watching_Forms = True
+                AddHandler Application.Idle, AddressOf Watch_Open_Forms
+            End If
         End If
     End Sub
     Private Mono_Watching_Forms As Boolean
